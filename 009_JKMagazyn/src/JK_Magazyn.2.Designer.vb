@@ -1,0 +1,59 @@
+Partial Class JK_Magazyn
+    Inherits JK_Bibliotekax_4.Form_Pusta
+
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel_L_Wylogowanie As System.Windows.Forms.Panel
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Panel_L_Dokument As System.Windows.Forms.Panel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Panel_L_Logowanie As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Panel_L_Zakonczenie As System.Windows.Forms.Panel
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Panel_L_Wprowadzanie As System.Windows.Forms.Panel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel_Wybor_Dokumentu As System.Windows.Forms.Panel
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Dokument As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Button_Do_Wprowadzanie As System.Windows.Forms.Button
+    Friend WithEvents Button_Do_Logowanie As System.Windows.Forms.Button
+    Public WithEvents DGV_WZ As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel_Wylogowanie As System.Windows.Forms.Panel
+    Friend WithEvents Button_Wyloguj As System.Windows.Forms.Button
+    Friend WithEvents Button_Do_Zakonczenie As System.Windows.Forms.Button
+    Friend WithEvents Button_Do_Wybor_Dokumentow As System.Windows.Forms.Button
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Panel_Logowanie As System.Windows.Forms.Panel
+    Friend WithEvents Button_Do_Wybor_Dokumentu As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Logowanie As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Panel_Zapis_Dokumentu As System.Windows.Forms.Panel
+    Friend WithEvents Button_Pomin_Zmiany As System.Windows.Forms.Button
+    Friend WithEvents Button_Zapisz_Zmiany As System.Windows.Forms.Button
+    Friend WithEvents Button_Powrot_Do_Wprowadzanie As System.Windows.Forms.Button
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Panel_Wprowadzanie_Danych As System.Windows.Forms.Panel
+    Friend WithEvents Button_Zapis_Dokumentu As System.Windows.Forms.Button
+    Friend WithEvents Button_Zmiana_Dokumentu As System.Windows.Forms.Button
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Public WithEvents DGV_WZ_ELEM As System.Windows.Forms.DataGridView
+    Friend WithEvents Timer_DataGodzina As System.Windows.Forms.Timer
+    Friend WithEvents Timer_Odswiez As System.Windows.Forms.Timer
+    Friend WithEvents Label_Wybrany_Dokument As System.Windows.Forms.Label
+    Friend WithEvents Label_Zapis_Dokumentu As System.Windows.Forms.Label
+    Friend WithEvents Button_Drukuj_EAN As System.Windows.Forms.Button
+    Friend WithEvents Button_Koniec As System.Windows.Forms.Button
+    Friend WithEvents Button_Drukuj_Dok As System.Windows.Forms.Button
+
+    Friend WithEvents Panel_L_Wydruk_Dokumentow As System.Windows.Forms.Panel
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Panel_Wydruki As System.Windows.Forms.Panel
+    Friend WithEvents Button_Wydruk4 As System.Windows.Forms.Button
+End Class
