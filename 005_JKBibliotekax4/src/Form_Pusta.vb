@@ -6,7 +6,7 @@ Public Class Form_Pusta
 
     Public me_Text_Tylko_Nazwa_Aplikacji As Boolean = False
     Public me_Text_Nazwa_Aplikacji As String = My.Application.Info.AssemblyName
-    Public _Form_Opcje As Form = New Form
+    Public _Form_Opcje As Form = New JK_Form_Opcje
     Public Const WM_NCLBUTTONDOWN As Integer = &HA1
     Public Const HT_CAPTION As Integer = 2
     Public me_Text As String

@@ -334,7 +334,7 @@ Public Module JK_Module_Optima
             JK_OPT_Aplikacja = Nothing
 
             Form_Status_Dodaj_Opis("Wylogowano z Optimy.")
-            Form_StatusTree_Opis_AddNew(_TN_Status.Normalny, "Wylogowano z Optimy.", _TN_Poziom.Top_of_Top, _ikona:=_TN_Image.OK, _tlo:=_Tlo.Zielony)
+            Form_StatusTree_Opis_AddNew(_TN_Status.Normalny, "Wylogowano z Optimy.", _TN_Poziom.Top_of_Top, _ikona:=_TN_Image.OK, _kolor:=_Tlo.Zielony)
 
         Catch ex As Exception
 
@@ -494,7 +494,7 @@ Public Module JK_Module_Optima
                 _DokumentVAT.KntAdres.Miasto = _Miasto.Trim
                 _DokumentVAT.KntAdres.Kraj = _Kraj.Trim
             End If
-            Form_StatusTree_Opis_Zmien(, , _TN_Poziom.Current_Node, , _TN_Image.OK, , _Tlo.Bialy)
+            Form_StatusTree_Opis_Zmien(_TN_Status.Normalny, , _TN_Poziom.Current_Node, , _TN_Image.OK, , _Tlo.Bialy)
 
             _Podmiot = _DokumentVAT.Podmiot
         Else
@@ -652,6 +652,51 @@ Public Module JK_Module_Optima
         Catch ex As Exception
             Return "#Błąd Dodaj_Atrybut_Dokumentu => " & ex.Message
         End Try
+    End Function
+
+    ''' <summary>
+    ''' Sprawdza, czy baza firmy (Serwer_Baza) jest w tej samej wersji co Optima, czyli jej baza
+    ''' konfiguracyjna (Serwer_Konfiguracja); wersja obu baz to CDN.SystemCDN, SYS_ID = 3.
+    ''' Ustal_Connection woła ją przed ustaleniem połączenia, więc łączy się sama wg ustawień z
+    ''' rejestru. Brak ustawień, brak połączenia albo brak wersji nie blokuje (połączenie sprawdza i
+    ''' zgłasza dalej Ustal_Connection): False tylko wtedy, gdy obie wersje odczytano i się różnią.
+    ''' </summary>
+    Public Function Sprawdz_Wersje_Optimy() As Boolean
+        Dim _Komputer As String = (Rejestr_Odczytaj("Serwer_Komputer", False) & "").ToString.Trim
+        Dim _Instancja As String = (Rejestr_Odczytaj("Serwer_Instancja", False) & "").ToString.Trim
+        Dim _Bazy As String() = {(Rejestr_Odczytaj("Serwer_Konfiguracja", False) & "").ToString.Trim, (Rejestr_Odczytaj("Serwer_Baza", False) & "").ToString.Trim}
+        If _Komputer = "" Or _Bazy(0) = "" Or _Bazy(1) = "" Then Return True
+
+        Dim _Polaczenie As New System.Data.SqlClient.SqlConnectionStringBuilder
+        _Polaczenie.DataSource = _Komputer & IIf(_Instancja = "", "", "\" & _Instancja)
+        _Polaczenie.ConnectTimeout = 5
+        If (Rejestr_Odczytaj("Serwer_Integrated_Security", False) & "").ToString.Trim.ToUpper = "TRUE" Then
+            _Polaczenie.IntegratedSecurity = True
+        Else
+            _Polaczenie.UserID = (Rejestr_Odczytaj("Serwer_User", False) & "").ToString
+            _Polaczenie.Password = JK_Kr(Rejestr_Odczytaj("Serwer_Haslo", False) & "", False, "")
+        End If
+
+        Dim _Wersje(1) As String
+        For i As Integer = 0 To 1
+            _Polaczenie.InitialCatalog = _Bazy(i)
+            Try
+                Using _Con As New System.Data.SqlClient.SqlConnection(_Polaczenie.ConnectionString), _Cmd As New System.Data.SqlClient.SqlCommand("SELECT SYS_Wartosc FROM CDN.SystemCDN WHERE SYS_ID = @SYS_ID", _Con)
+                    _Cmd.Parameters.AddWithValue("@SYS_ID", 3)
+                    _Con.Open()
+                    _Wersje(i) = (_Cmd.ExecuteScalar() & "").ToString.Trim
+                End Using
+            Catch ex As Exception
+                Return True
+            End Try
+            If _Wersje(i) = "" Then Return True
+        Next
+
+        ' Porównanie liczbowe, gdy się da (np. 2023.5 i 2023.50 to ta sama wersja).
+        If _Wersje(0) = _Wersje(1) Or (IsNumeric(_Wersje(0)) And IsNumeric(_Wersje(1)) AndAlso Val(_Wersje(0)) = Val(_Wersje(1))) Then Return True
+
+        JK_Komunikat(_Tlo.Czerwony, _Ikona.ICO_Uwaga, "Wersja Optimy", "|Baza firmy " & _Bazy(1) & " jest w wersji " & _Wersje(1) & ",|a Optima (baza konfiguracyjna " & _Bazy(0) & ") w wersji " & _Wersje(0) & ".||Zaloguj się do Optimy i wykonaj konwersję bazy firmy|albo zaktualizuj Optimę na tym komputerze.", "", _Button_Ikona.ICO_OK, "", _Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", _Button_Ikona.ICO_Brak)
+        Return False
     End Function
 
 End Module

@@ -1,4 +1,4 @@
-Module JK_Reduktor_Pamieci
+Public Module JK_Reduktor_Pamieci
 
     ''' <summary>
     ''' Asks Windows to trim this process's working set. Any failure is swallowed, and the call is

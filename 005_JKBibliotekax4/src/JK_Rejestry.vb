@@ -454,7 +454,7 @@ Public Module JK_Rejestry
             _ParentKeyHive = Oddaj_ParentKeyHive(hive)
             Dim ThisKey As RegistryKey = _ParentKeyHive.OpenSubKey(regkey, True)
             Dim Value As Object = ThisKey.GetValueKind(ValueName)
-            ZwracanaWartosc = True
+            ZwracanaWartosc = Not IsNothing(ThisKey.GetValue(ValueName))
         Catch ex As Exception
             ZwracanaWartosc = False
         End Try

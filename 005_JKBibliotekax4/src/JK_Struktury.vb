@@ -364,4 +364,46 @@ Public Class JK_Struktury
     End Structure
 
 
+    ''' <summary>
+    ''' Parametry dodatkowe, które program rejestruje przy starcie (AddNew) i które użytkownik zmienia w
+    ''' oknie "Opcje programu" (JK_Form_Opcje). Wartości są trzymane w rejestrze pod nazwą parametru.
+    ''' </summary>
+    Public Class MyApp_Par_Dodatkowe_Class
+
+        Public Lista As New List(Of Par_Dodatkowy)
+
+        Public Class Par_Dodatkowy
+            Public Enum MyApp_Par_Dodatkowe_Enum_Typ_Elementow
+                TextBox = 0
+                ComboBox = 1
+            End Enum
+
+            Public Nazwa As String
+            Public Wartosc_Domyslna As String
+            Public Grupa As String
+            Public Typ As MyApp_Par_Dodatkowe_Enum_Typ_Elementow
+            Public Lista_Wartosci() As String
+        End Class
+
+        Public Sub AddNew(ByVal _Nazwa As String, ByVal _Wartosc_Domyslna As String, Optional ByVal _Grupa As String = "", Optional ByVal _Lista_Wartosci() As String = Nothing)
+            AddNew(False, _Nazwa, _Wartosc_Domyslna, _Grupa, IIf(IsNothing(_Lista_Wartosci), Par_Dodatkowy.MyApp_Par_Dodatkowe_Enum_Typ_Elementow.TextBox, Par_Dodatkowy.MyApp_Par_Dodatkowe_Enum_Typ_Elementow.ComboBox), _Lista_Wartosci)
+        End Sub
+
+        ''' <summary>
+        ''' _Nadpisz_Wartosc = True zapisuje w rejestrze wartość domyślną także wtedy, gdy parametr już tam jest.
+        ''' </summary>
+        Public Sub AddNew(ByVal _Nadpisz_Wartosc As Boolean, ByVal _Nazwa As String, ByVal _Wartosc_Domyslna As String, ByVal _Grupa As String,
+                          Optional ByVal _Typ As Par_Dodatkowy.MyApp_Par_Dodatkowe_Enum_Typ_Elementow = Par_Dodatkowy.MyApp_Par_Dodatkowe_Enum_Typ_Elementow.TextBox,
+                          Optional ByVal _Lista_Wartosci() As String = Nothing)
+            Lista.RemoveAll(Function(p) p.Nazwa = _Nazwa)
+            Lista.Add(New Par_Dodatkowy With {.Nazwa = _Nazwa, .Wartosc_Domyslna = _Wartosc_Domyslna, .Grupa = _Grupa, .Typ = _Typ, .Lista_Wartosci = _Lista_Wartosci})
+            If _Nadpisz_Wartosc Then
+                JK_Rejestry.Rejestr_Zapisz(_Nazwa, _Wartosc_Domyslna, False)
+            Else
+                JK_Rejestry.Rejestr_Odczytaj_DopiszJakNieMa(_Nazwa, _Wartosc_Domyslna)
+            End If
+        End Sub
+
+    End Class
+
 End Class

@@ -67,7 +67,7 @@ Public Class Form1
 
         Me.Text = "EPP (Edi ++) 2 JPK VAT" & " [" & _Licencja_Wersja & " ver." & My.Application.Info.Version.ToString & "]"
 
-        If _Czy_Wersja_Demo Then JK_Komunikat(_Tlo.Zwykłe, _Ikona.Informacja, "", "||Wersja DEMO eksportuje dokumenty od pierwszego dnia miesiąca do dziesiątego (01 do 10)!", "", _Button_Ikona.Brak, "", _Button_Ikona.OK, True, -1, DialogResult.OK)
+        If _Czy_Wersja_Demo Then JK_Komunikat(_Tlo.Bialy, _Ikona.ICO_Informacja, "", "||Wersja DEMO eksportuje dokumenty od pierwszego dnia miesiąca do dziesiątego (01 do 10)!", "", _Button_Ikona.ICO_Brak, "", _Button_Ikona.ICO_OK, True, -1, DialogResult.OK)
         ' The date pickers ignore their ValueChanged events until this flag is cleared, so values
         ' set during start-up are not forced to the demo range.
         _load = False
@@ -182,6 +182,7 @@ Public Class Form1
             Dim tab As String()
             Dim wiersz_tmp As String
             Dim cc As String
+            pierwotna_nazwa_Pliku = OpenFileDialog1.SafeFileName
             module_jk_progres.JK_Progres_Pokaz_Center_Form(Me, JK_Progres)
             Try
                 ' EPP files are read and the temp copy is written in Windows-1250 so Polish
@@ -205,7 +206,7 @@ Public Class Form1
                 ' Field 10, with spaces, dashes and quotes removed, must equal the licensed tax
                 ' number. Otherwise loading stops before the temp file exists.
                 If wiersze(10).Trim.Replace(" ", "").Replace("-", "").Replace("""", "") <> _Licencja_NIP Then
-                    JK_Komunikat(_Tlo.Zwykłe, _Ikona.Informacja, "", "||Nie posiadasz licencji na import z tej firmy (NIP: " & wiersze(10).Trim.Replace(" ", "").Replace("-", "").Replace("""", "") & " )!||Przerywam wczytywanie danych!", "", _Button_Ikona.Brak, "", _Button_Ikona.OK, True, -1, DialogResult.OK)
+                    JK_Komunikat(_Tlo.Bialy, _Ikona.ICO_Informacja, "", "||Nie posiadasz licencji na import z tej firmy (NIP: " & wiersze(10).Trim.Replace(" ", "").Replace("-", "").Replace("""", "") & " )!||Przerywam wczytywanie danych!", "", _Button_Ikona.ICO_Brak, "", _Button_Ikona.ICO_OK, True, -1, DialogResult.OK)
                     module_jk_progres.JK_Progres_Ukryj(JK_Progres)
                     sr.Close()
                     Exit Function
@@ -336,7 +337,7 @@ Public Class Form1
             Catch ex As Exception
 
                 module_jk_progres.JK_Progres_Ukryj(JK_Progres)
-                JK_Komunikat(_Tlo.Zwykłe, _Ikona.Błąd, "Błąd", ex.Message, "", _Button_Ikona.Brak, "", _Button_Ikona.OK, True, -1, DialogResult.OK)
+                JK_Komunikat(_Tlo.Bialy, _Ikona.ICO_Uwaga, "Błąd", ex.Message, "", _Button_Ikona.ICO_Brak, "", _Button_Ikona.ICO_OK, True, -1, DialogResult.OK)
 
                 Button_Zapisz.Text = "Rozpocznij import"
             End Try
@@ -414,10 +415,10 @@ Public Class Form1
                         pozycja_pz = {15, 16, 17}
 
                     Case Else
-                        JK_Komunikat(_Tlo.Zwykłe, _Ikona.Błąd, "Uwaga!", "|Plik pochodzi z IAI-Shop / IdoSell Shop  wersja " & typ_pliku_EPP(1) & "||Wersja ta nie była testowana z aplikacją!" _
+                        JK_Komunikat(_Tlo.Bialy, _Ikona.ICO_Uwaga, "Uwaga!", "|Plik pochodzi z IAI-Shop / IdoSell Shop  wersja " & typ_pliku_EPP(1) & "||Wersja ta nie była testowana z aplikacją!" _
                         & "|Podczas importu mogą wystąpić nieprawidłowości odczytu danych." _
                         & "||Aby dostosować aplikację do tej wersji pliku, prześlij przykładowy plik na adres aplikacje@producent.example" _
-                    , "", _Button_Ikona.Brak, "", _Button_Ikona.OK, True, -1, DialogResult.OK)
+                    , "", _Button_Ikona.ICO_Brak, "", _Button_Ikona.ICO_OK, True, -1, DialogResult.OK)
 
                         kolumny_fk = {13, 11, 6, 22, 21, 33, 34, 7}
                         kolumny_fk_odwrotnie = {33}
@@ -438,10 +439,10 @@ Public Class Form1
                         pozycja_pz = {15, 16, 17}
 
                     Case Else
-                        JK_Komunikat(_Tlo.Zwykłe, _Ikona.Błąd, "Uwaga!", "|Plik pochodzi z Subiekta GT wersja " & typ_pliku_EPP(1) & "||Wersja ta nie była testowana z aplikacją!" _
+                        JK_Komunikat(_Tlo.Bialy, _Ikona.ICO_Uwaga, "Uwaga!", "|Plik pochodzi z Subiekta GT wersja " & typ_pliku_EPP(1) & "||Wersja ta nie była testowana z aplikacją!" _
                         & "|Podczas importu mogą wystąpić nieprawidłowości odczytu danych." _
                         & "||Aby dostosować aplikację do tej wersji pliku, prześlij przykładowy plik na adres aplikacje@producent.example" _
-                    , "", _Button_Ikona.Brak, "", _Button_Ikona.OK, True, -1, DialogResult.OK)
+                    , "", _Button_Ikona.ICO_Brak, "", _Button_Ikona.ICO_OK, True, -1, DialogResult.OK)
 
                         kolumny_fk = {13, 11, 6, 22, 21, 33, 34, 7}
                         kolumny_fk_odwrotnie = {33}

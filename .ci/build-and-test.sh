@@ -1,0 +1,21 @@
+#!/usr/bin/env bash
+# Builds every part (JKSuite.slnx) and runs all xunit test projects under Mono with Xvfb.
+set -euo pipefail
+cd "$(dirname "$0")/.."
+export MONO_IOMAP=all
+dotnet build JKSuite.slnx -c Release -nologo -v minimal
+runner="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+mapfile -t assemblies < <(find . -path '*/tests/bin/Release/net48/*.Tests.dll' | sort)
+# A fresh HOME gives each run an empty Mono registry (~/.mono/registry), as on a new machine.
+export HOME="$(mktemp -d)"
+status=0
+LANG=pl_PL.UTF-8 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" "${assemblies[@]}" -parallel none -noshadow -noappdomain -xml "$HOME/results.xml" || status=$?
+python3 - "$HOME/results.xml" <<'PY'
+import sys, xml.etree.ElementTree as ET
+t = ET.parse(sys.argv[1]).getroot()
+p = sum(int(a.get("passed", 0)) for a in t.iter("assembly"))
+f = sum(int(a.get("failed", 0)) + int(a.get("errors", 0)) for a in t.iter("assembly"))
+s = sum(int(a.get("skipped", 0)) for a in t.iter("assembly"))
+print(f"{p} passed, {f} failed, {s} skipped")
+PY
+exit $status

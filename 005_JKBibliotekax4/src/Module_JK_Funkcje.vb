@@ -1,0 +1,102 @@
+Public Module Module_JK_Funkcje
+
+    ''' <summary>
+    ''' Parametry dodatkowe programu (rejestrowane przez AddNew, edytowane w "Opcje programu" okna Form_Pusta).
+    ''' </summary>
+    Public MyApp_Par_Dodatkowe As New JK_Struktury.MyApp_Par_Dodatkowe_Class
+
+    ''' <summary>
+    ''' Punkt zaczepienia dla debuggera w blokach Catch; nic nie robi.
+    ''' </summary>
+    Public Sub oo()
+    End Sub
+
+    ''' <summary>
+    ''' Zwraca _Domyslna gdy wartość jest Nothing lub DBNull, w przeciwnym razie samą wartość.
+    ''' </summary>
+    Public Function JK_Null(ByVal _Wartosc As Object, ByVal _Domyslna As Object) As Object
+        If IsNothing(_Wartosc) OrElse IsDBNull(_Wartosc) Then Return _Domyslna
+        Return _Wartosc
+    End Function
+
+    Public Function JK_MAX(ByVal _A As Integer, ByVal _B As Integer) As Integer
+        Return IIf(_A > _B, _A, _B)
+    End Function
+
+    ''' <summary>
+    ''' Dopisuje _Znak na końcu tekstu, jeżeli tekst nim się nie kończy, np. ("C:\Dane", "\") daje "C:\Dane\".
+    ''' </summary>
+    Public Function JK_LastChar(ByVal _Tekst As String, ByVal _Znak As String) As String
+        _Tekst = _Tekst & ""
+        If _Tekst.EndsWith(_Znak) Then Return _Tekst
+        Return _Tekst & _Znak
+    End Function
+
+    ''' <summary>
+    ''' Zwraca "" dla pustego tekstu, inaczej tekst z dopisanym separatorem (do sklejania list: "a" -> "a,").
+    ''' </summary>
+    Public Function JK_Czy_Puste(ByVal _Tekst As String, ByVal _Separator As String, ByVal _Dodaj_Separator As Boolean) As String
+        If (_Tekst & "").Trim = "" Then Return ""
+        Return _Tekst & IIf(_Dodaj_Separator, _Separator, "")
+    End Function
+
+    ''' <summary>
+    ''' Dzieli długi tekst komunikatu na linie najwyżej 80 znaków, wstawiając _Separator w miejscu spacji.
+    ''' </summary>
+    Public Function Komunikat_Podziel(ByVal _Tekst As String, ByVal _Separator As String) As String
+        Dim _Wynik As New System.Text.StringBuilder
+        Dim _Linia As Integer = 0
+        For Each _Slowo As String In (_Tekst & "").Split(" "c)
+            If _Linia > 0 AndAlso _Linia + _Slowo.Length + 1 > 80 Then
+                _Wynik.Append(_Separator)
+                _Linia = 0
+            ElseIf _Wynik.Length > 0 Then
+                _Wynik.Append(" ")
+                _Linia += 1
+            End If
+            _Wynik.Append(_Slowo)
+            If _Slowo.Contains(_Separator) Then
+                _Linia = _Slowo.Length - _Slowo.LastIndexOf(_Separator) - _Separator.Length
+            Else
+                _Linia += _Slowo.Length
+            End If
+        Next
+        Return _Wynik.ToString
+    End Function
+
+    ''' <summary>
+    ''' Zostawia w numerze NIP tylko litery i cyfry ("PL 123-456-32-18" -> "PL1234563218").
+    ''' </summary>
+    Public Function JK_NIP_usun_znaki(ByVal _NIP As String) As String
+        Return New String((_NIP & "").Where(Function(c) Char.IsLetterOrDigit(c)).ToArray)
+    End Function
+
+    ''' <summary>
+    ''' Zwraca dwuliterowy prefiks kraju z początku numeru NIP, albo "" gdy go nie ma.
+    ''' </summary>
+    Public Function JK_NIP_oddaj_Kraj(ByVal _NIP As String) As String
+        Dim _N As String = JK_NIP_usun_znaki(_NIP).ToUpper
+        If _N.Length > 2 AndAlso Char.IsLetter(_N(0)) AndAlso Char.IsLetter(_N(1)) Then Return _N.Substring(0, 2)
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' Odwracalne szyfrowanie wartości zapisywanych w rejestrze (hasła itp.).
+    ''' _Szyfruj = True szyfruje tekst do Base64, False odszyfrowuje; _Klucz dobiera klucz ("" - domyślny).
+    ''' Tekst, którego nie da się odszyfrować, daje "".
+    ''' </summary>
+    Public Function JK_Kr(ByVal _Tekst As String, Optional ByVal _Szyfruj As Boolean = False, Optional ByVal _Klucz As String = "") As String
+        If (_Tekst & "") = "" Then Return ""
+        Try
+            Dim _Bajty() As Byte = If(_Szyfruj, System.Text.Encoding.UTF8.GetBytes(_Tekst), Convert.FromBase64String(_Tekst))
+            Dim _K() As Byte = System.Security.Cryptography.SHA256.Create().ComputeHash(System.Text.Encoding.UTF8.GetBytes("JK_Bibliotekax_4" & _Klucz))
+            For i As Integer = 0 To _Bajty.Length - 1
+                _Bajty(i) = _Bajty(i) Xor _K(i Mod _K.Length) Xor CByte(i Mod 251)
+            Next
+            Return If(_Szyfruj, Convert.ToBase64String(_Bajty), System.Text.Encoding.UTF8.GetString(_Bajty))
+        Catch ex As Exception
+            Return ""
+        End Try
+    End Function
+
+End Module
