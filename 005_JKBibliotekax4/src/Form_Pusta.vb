@@ -231,6 +231,10 @@ Public Class Form_Pusta
 
     End Sub
 
+    Private Sub TSMI_Jezyk_Click(sender As Object, e As EventArgs) Handles TSMI_PL.Click, TSMI_DE.Click, TSMI_EN.Click, TSMI_RU.Click
+        Module_JK_Jezyk_Interfejsu.JK_Jezyk_Interfejsu_Ustaw([Enum].Parse(GetType(Module_JK_Jezyk_Interfejsu.JK_Jezyk_Interfejsu_Enum), Replace(CType(sender, ToolStripMenuItem).Text, "EN", "US")))
+    End Sub
+
     Private Sub TSMI_AutoStart_Click(sender As Object, e As EventArgs) Handles TSMI_AutoStart.Click
         If TSMI_AutoStart.Checked = True Then
             JK_Rejestry.Rejestr_Run_Usun()

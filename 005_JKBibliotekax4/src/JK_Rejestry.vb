@@ -99,10 +99,10 @@ Public Module JK_Rejestry
             Dim _ParentKeyHive As RegistryKey
             _ParentKeyHive = Oddaj_ParentKeyHive(hive)
             Dim ThisKey As RegistryKey = _ParentKeyHive.OpenSubKey(regkey, True)
-            ' GetValueKind throws when the value does not exist, so reaching the next line means
-            ' the Run entry is present.
+            ' GetValueKind throws when the value does not exist on Windows; Mono's registry
+            ' returns Unknown instead, so the value itself is checked as well.
             Dim Value As Object = ThisKey.GetValueKind(My.Application.Info.AssemblyName)
-            ZwracanaWartosc = True
+            ZwracanaWartosc = Not IsNothing(ThisKey.GetValue(My.Application.Info.AssemblyName))
         Catch ex As Exception
             ZwracanaWartosc = False
         End Try

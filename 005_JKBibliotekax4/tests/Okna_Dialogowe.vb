@@ -36,7 +36,7 @@ Public Class Okna_Dialogowe
                 CType(Pole(_Dialog, "okButton"), Button).PerformClick()
             Else
                 Dim _Etykiety() As Control = _Okno.Controls.Find("Label1", True)
-                Komunikaty.Add(_Okno.Text & " | " & If(_Etykiety.Length > 0, _Etykiety(0).Text, ""))
+                Komunikaty.Add(_Okno.Name & " | " & _Okno.Text & " | " & If(_Etykiety.Length > 0, _Etykiety(0).Text, ""))
                 _Okno.DialogResult = DialogResult.OK
             End If
         Next
