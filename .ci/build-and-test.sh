@@ -8,6 +8,13 @@ runner="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 mapfile -t assemblies < <(find . -path '*/tests/bin/Release/net48/*.Tests.dll' | sort)
 # A fresh HOME gives each run an empty Mono registry (~/.mono/registry), as on a new machine.
 export HOME="$(mktemp -d)"
+# The SQL Server stand-in (stubs/SqlServer) for the tests, with its data folder in that HOME.
+export SQL_STANDIN_PORT="${SQL_STANDIN_PORT:-14330}"
+mkdir -p "$HOME/sql"
+mono stubs/SqlServer/bin/Release/net48/SqlServer.exe "$SQL_STANDIN_PORT" "$HOME/sql" > "$HOME/sql/server.log" 2>&1 &
+sql_pid=$!
+trap 'kill $sql_pid 2>/dev/null || true' EXIT
+for _ in $(seq 50); do (echo > "/dev/tcp/127.0.0.1/$SQL_STANDIN_PORT") 2>/dev/null && break; sleep 0.2; done
 status=0
 LANG=pl_PL.UTF-8 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" "${assemblies[@]}" -parallel none -noshadow -noappdomain -xml "$HOME/results.xml" || status=$?
 python3 - "$HOME/results.xml" <<'PY'

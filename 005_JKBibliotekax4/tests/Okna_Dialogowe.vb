@@ -2,7 +2,7 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Odpowiada na okna modalne programu jak użytkownik: w oknie wyboru pliku wpisuje Plik i klika
-''' Otwórz, w oknie wyboru katalogu wybiera Katalog i klika OK, a komunikaty zapamiętuje i zamyka.
+''' Otwórz, w oknie wyboru katalogu wybiera Katalog i klika OK, a komunikaty zapamiętuje i zamyka z odpowiedzią Odpowiedz.
 ''' </summary>
 Public Class Okna_Dialogowe
     Implements IDisposable
@@ -10,6 +10,7 @@ Public Class Okna_Dialogowe
     Public Plik As String = ""
     Public Katalog As String = ""
     Public Komunikaty As New List(Of String)
+    Public Odpowiedz As DialogResult = DialogResult.OK
     Private WithEvents _Timer As New Timer With {.Interval = 200}
 
     Public Sub New()
@@ -37,7 +38,7 @@ Public Class Okna_Dialogowe
             Else
                 Dim _Etykiety() As Control = _Okno.Controls.Find("Label1", True)
                 Komunikaty.Add(_Okno.Name & " | " & _Okno.Text & " | " & If(_Etykiety.Length > 0, _Etykiety(0).Text, ""))
-                _Okno.DialogResult = DialogResult.OK
+                _Okno.DialogResult = Odpowiedz
             End If
         Next
     End Sub
