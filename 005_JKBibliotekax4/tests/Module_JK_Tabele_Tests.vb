@@ -89,4 +89,30 @@ Public Class Module_JK_Tabele_Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Operatorzy_dodanie_operatora_i_zmiana_hasla()
+        Using _Okna As New Okna_Dialogowe With {.Wpisz = "Kasia"}
+            Polacz(_Okna)
+            Using _Forma As New JK_Form_Operatorzy
+                _Forma.Show()
+                CType(_Forma.Controls.Find("Button_Dodaj", True)(0), Button).PerformClick()
+                Dim _Lista = CType(CType(_Forma.Controls.Find("DGV1", True)(0), DataGridView).DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r!Operator.ToString)
+                Assert.Contains("Admin", _Lista)
+                Assert.Contains("Kasia", _Lista)
+            End Using
+
+            JK_Rejestry.Rejestr_Zapisz("Operator", "admin", False)
+            Using _Forma As New JK_Form_Zmiana_Hasla
+                _Forma.Show()
+                Dim Pole As Func(Of String, Control) = Function(n) _Forma.Controls.Find(n, True)(0)
+                Pole("TextBox_Haslo_Stare").Text = "admin"
+                Pole("TextBox_Haslo_Nowe1").Text = "nowe"
+                Pole("TextBox_Haslo_Nowe2").Text = "nowe"
+                CType(Pole("Button_OK"), Button).PerformClick()
+            End Using
+            Assert.Contains(_Okna.Komunikaty, Function(k) k.Contains("Hasło zostało zmienione."))
+            Assert.Equal(Module_JK_Funkcje.JK_Kr("nowe", True, ""), Tabela_Select("Haslo", "JK_Operatorzy", "Operator = 'Admin'", "", False).Rows(0)!Haslo)
+        End Using
+    End Sub
+
 End Class

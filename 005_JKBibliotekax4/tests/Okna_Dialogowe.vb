@@ -2,7 +2,7 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Odpowiada na okna modalne programu jak użytkownik: w oknie wyboru pliku wpisuje Plik i klika
-''' Otwórz, w oknie wyboru katalogu wybiera Katalog i klika OK, a komunikaty zapamiętuje i zamyka z odpowiedzią Odpowiedz.
+''' Otwórz, w oknie wyboru katalogu wybiera Katalog i klika OK, a w okno z polem TextBox wpisuje Wpisz, a komunikaty zapamiętuje i zamyka z odpowiedzią Odpowiedz.
 ''' </summary>
 Public Class Okna_Dialogowe
     Implements IDisposable
@@ -11,6 +11,7 @@ Public Class Okna_Dialogowe
     Public Katalog As String = ""
     Public Komunikaty As New List(Of String)
     Public Odpowiedz As DialogResult = DialogResult.OK
+    Public Wpisz As String = Nothing
     Private WithEvents _Timer As New Timer With {.Interval = 200}
 
     Public Sub New()
@@ -37,6 +38,7 @@ Public Class Okna_Dialogowe
                 CType(Pole(_Dialog, "okButton"), Button).PerformClick()
             Else
                 Dim _Etykiety() As Control = _Okno.Controls.Find("Label1", True)
+                If Wpisz IsNot Nothing Then Array.ForEach(_Okno.Controls.Find("TextBox", True), Sub(t) t.Text = Wpisz)
                 Komunikaty.Add(_Okno.Name & " | " & _Okno.Text & " | " & If(_Etykiety.Length > 0, _Etykiety(0).Text, ""))
                 _Okno.DialogResult = Odpowiedz
             End If
