@@ -436,7 +436,7 @@ Public Class JK_Form_Status
     ''' Each scroll fetches up to 50 more rows for the current filter.
     ''' </summary>
     Private Sub DGV_Status_Scroll(sender As Object, e As System.Windows.Forms.ScrollEventArgs) Handles DGV_Status.Scroll
-        If _Czy_Jest_SQL Then
+        If _Czy_Jest_SQL And Not _load Then
             JK_Doczytaj_Dane2(Me, pom_stat_tab, "STAT_ID", "*", "JK_STAT", pom_where, "", 50)
         End If
     End Sub

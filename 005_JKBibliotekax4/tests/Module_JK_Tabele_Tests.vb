@@ -10,7 +10,7 @@ Public Class Module_JK_Tabele_Tests
     Private Shared ReadOnly _Port As String = If(Environment.GetEnvironmentVariable("SQL_STANDIN_PORT"), "14330")
 
     ''' <summary>Ustawienia połączenia jak po zapisie JK_Form_Log_Serwer, akceptacja umowy zapisana wcześniej.</summary>
-    Private Shared Function Polacz(_Okna As Okna_Dialogowe, Optional _Serwer As String = Nothing) As Form
+    Friend Shared Function Polacz(_Okna As Okna_Dialogowe, Optional _Serwer As String = Nothing) As Form
         For Each _Para In New Dictionary(Of String, String) From {{"Serwer_Komputer", If(_Serwer, "127.0.0.1," & _Port)}, {"Serwer_Instancja", ""}, {"Serwer_Baza", "CDN_Firma_Test"},
                            {"Serwer_Konfiguracja", "CDN_KNF_Test"}, {"Serwer_Baza_Akronim", "Firma_Test"}, {"Serwer_Integrated_Security", "False"},
                            {"Serwer_User", "sa"}, {"Serwer_Haslo", Module_JK_Funkcje.JK_Kr("haslo", True, "")}, {"Serwer_SQL_CommandTimeout", "30"},
@@ -86,6 +86,8 @@ Public Class Module_JK_Tabele_Tests
             Assert.Equal(False, _Forma.Tag)
             Assert.Contains(_Okna.Komunikaty, Function(k) k.Contains("Połączenie z serwerem SQL NIE powiodło się"))
             Assert.Contains(_Okna.Komunikaty, Function(k) k.StartsWith("JK_Form_Log_Serwer"))
+            _Okna.Odpowiedz = DialogResult.OK
+            Polacz(_Okna)
         End Using
     End Sub
 

@@ -1,0 +1,305 @@
+' Stand-in for the ERP's COM API (the ERP is a whole host program that can't be had here): the
+' namespaces, types and ProgIds the suite creates, with only the members it calls. It keeps its data
+' in the ERP's own databases through SqlClient (in tests and tries: the SQL Server stand-in), and
+' records each service call in the journal table dbo.Optima_Dziennik of the company database.
+' Where the SQL server is: environment variables OPTIMA_SQL (connection string without a database,
+' default "Data Source=127.0.0.1,<SQL_STANDIN_PORT or 14330>;User ID=sa;Password=optima") and
+' OPTIMA_KONFIGURACJA (configuration database, default CDN_KNF_Konfiguracja).
+
+Namespace CDNBase
+
+    <System.Runtime.InteropServices.ProgId("CDNBase.Application")>
+    Public Class Application
+        Public HASPErrorDesc As String = ""
+        Public HASPServerCommandLine As String = ""
+
+        Public Shared Function Polaczenie(_Baza As String) As SqlConnection
+            Dim _Port As String = If(Environment.GetEnvironmentVariable("SQL_STANDIN_PORT"), "14330")
+            Dim _Tekst As String = If(Environment.GetEnvironmentVariable("OPTIMA_SQL"), "Data Source=127.0.0.1," & _Port & ";User ID=sa;Password=optima")
+            Dim _Con As New SqlConnection(_Tekst & ";Initial Catalog=" & _Baza)
+            _Con.Open()
+            Return _Con
+        End Function
+
+        Public Shared ReadOnly Property Konfiguracja As String
+            Get
+                Return If(Environment.GetEnvironmentVariable("OPTIMA_KONFIGURACJA"), "CDN_KNF_Konfiguracja")
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' Checks the operator in CDN.Operatorzy and opens the company named in CDN.Bazy; the module
+        ''' flags that follow the company are accepted as given.
+        ''' </summary>
+        Public Function Login(_Operator As String, _Haslo As String, _Firma As String, ParamArray _Moduly() As Object) As Login
+            Using _Con = Polaczenie(Konfiguracja)
+                Dim _Cmd As New SqlCommand("SELECT COUNT(*) FROM CDN.Operatorzy WHERE Ope_Kod = @Kod AND Ope_Nieaktywny = 0", _Con)
+                _Cmd.Parameters.AddWithValue("@Kod", _Operator & "")
+                If CInt(_Cmd.ExecuteScalar()) = 0 Then Throw New Exception("Operator " & _Operator & " nie istnieje w bazie konfiguracyjnej lub jest nieaktywny.")
+                _Cmd = New SqlCommand("SELECT Baz_NazwaBazy FROM CDN.Bazy WHERE Baz_Nazwa = @Firma AND Baz_Nieaktywna = 0", _Con)
+                _Cmd.Parameters.AddWithValue("@Firma", _Firma & "")
+                Dim _Baza As Object = _Cmd.ExecuteScalar()
+                If IsNothing(_Baza) OrElse IsDBNull(_Baza) Then Throw New Exception("Firma " & _Firma & " nie jest zarejestrowana w CDN.Bazy.")
+                Return New Login With {.Operator = _Operator, .Firma = _Firma, .Baza = _Baza.ToString}
+            End Using
+        End Function
+
+        Public Sub LockApp(ParamArray _Argumenty() As Object)
+        End Sub
+
+        Public Sub UnlockApp(ParamArray _Argumenty() As Object)
+        End Sub
+
+        ''' <summary>Adds the company (acronym, database) to CDN.Bazy.</summary>
+        Public Sub RegisterFirm(_Firma As String, _Baza As String, ParamArray _Reszta() As Object)
+            Using _Con = Polaczenie(Konfiguracja)
+                Dim _Cmd As New SqlCommand("INSERT INTO CDN.Bazy (Baz_Nazwa, Baz_NazwaBazy, Baz_Nieaktywna) VALUES (@Firma, @Baza, 0)", _Con)
+                _Cmd.Parameters.AddWithValue("@Firma", _Firma & "")
+                _Cmd.Parameters.AddWithValue("@Baza", _Baza & "")
+                _Cmd.ExecuteNonQuery()
+            End Using
+        End Sub
+    End Class
+
+    Public Class Login
+        Public [Operator] As String
+        Public Firma As String
+        Public Baza As String
+
+        Public Function CreateSession() As AdoSession
+            Return New AdoSession With {.Login = Me}
+        End Function
+    End Class
+
+    Public Class AdoSession
+        Public Login As Login
+        Friend Obiekty As New List(Of Optima_Obiekt)
+        Private _Polaczenie As SqlConnection
+
+        Public ReadOnly Property Connection As SqlConnection
+            Get
+                If IsNothing(_Polaczenie) Then _Polaczenie = Application.Polaczenie(Login.Baza)
+                Return _Polaczenie
+            End Get
+        End Property
+
+        ''' <summary>Creates the collection or service whose ProgId (e.g. CDN.Kontrahenci) is given.</summary>
+        Public Function CreateObject(_ProgId As String) As Object
+            For Each _Typ As Type In GetType(AdoSession).Assembly.GetTypes()
+                Dim _Atrybut = _Typ.GetCustomAttributes(GetType(System.Runtime.InteropServices.ProgIdAttribute), False)
+                If _Atrybut.Length > 0 AndAlso String.Equals(CType(_Atrybut(0), System.Runtime.InteropServices.ProgIdAttribute).Value, _ProgId, StringComparison.OrdinalIgnoreCase) Then
+                    Dim _Obiekt As Object = Activator.CreateInstance(_Typ)
+                    If TypeOf _Obiekt Is Optima_Kolekcja Then CType(_Obiekt, Optima_Kolekcja).Sesja = Me
+                    Return _Obiekt
+                End If
+            Next
+            Throw New Exception("Nieznany obiekt: " & _ProgId)
+        End Function
+
+        ''' <summary>Writes the new and changed objects of the session; new ones get their ID.</summary>
+        Public Sub Save()
+            For Each _Obiekt In Obiekty.Where(Function(o) o.Zmieniony).ToList
+                _Obiekt.Zapisz(Connection)
+            Next
+        End Sub
+    End Class
+
+End Namespace
+
+''' <summary>
+''' A row of an ERP table: column values by name; members without a column stay plain values.
+''' </summary>
+Public MustInherit Class Optima_Obiekt
+    Friend Wartosci As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+    Friend Zmienione As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+    Friend Nowy As Boolean
+    Protected MustOverride ReadOnly Property Tabela As String
+    Protected MustOverride ReadOnly Property Klucz As String
+
+    Friend ReadOnly Property Zmieniony As Boolean
+        Get
+            Return Nowy OrElse Zmienione.Count > 0
+        End Get
+    End Property
+
+    Protected Function Pole(_Kolumna As String) As Object
+        Dim _Wartosc As Object = Nothing
+        If Wartosci.TryGetValue(_Kolumna, _Wartosc) AndAlso Not IsDBNull(_Wartosc) Then Return _Wartosc
+        Return Nothing
+    End Function
+
+    Protected Sub Ustaw(_Kolumna As String, _Wartosc As Object)
+        Wartosci(_Kolumna) = _Wartosc
+        Zmienione.Add(_Kolumna)
+    End Sub
+
+    Public ReadOnly Property ID As Integer
+        Get
+            Return CInt(If(Pole(Klucz), 0))
+        End Get
+    End Property
+
+    Friend Sub Zapisz(_Con As SqlConnection)
+        Dim _Kolumny As New List(Of String)
+        Using _Schemat As New SqlCommand("SELECT * FROM " & Tabela & " WHERE 1 = 0", _Con), _Czytnik = _Schemat.ExecuteReader()
+            For i As Integer = 0 To _Czytnik.FieldCount - 1
+                If Zmienione.Contains(_Czytnik.GetName(i)) Then _Kolumny.Add(_Czytnik.GetName(i))
+            Next
+        End Using
+        Dim _Cmd As New SqlCommand("", _Con)
+        For i As Integer = 0 To _Kolumny.Count - 1
+            _Cmd.Parameters.AddWithValue("@p" & i, If(Wartosci(_Kolumny(i)), DBNull.Value))
+        Next
+        If Nowy Then
+            _Cmd.CommandText = "INSERT INTO " & Tabela & " (" & String.Join(", ", _Kolumny) & ") VALUES (" & String.Join(", ", _Kolumny.Select(Function(k, i) "@p" & i)) & "); SELECT @@IDENTITY"
+            Wartosci(Klucz) = CInt(_Cmd.ExecuteScalar())
+            Nowy = False
+        ElseIf _Kolumny.Count > 0 Then
+            _Cmd.CommandText = "UPDATE " & Tabela & " SET " & String.Join(", ", _Kolumny.Select(Function(k, i) k & " = @p" & i)) & " WHERE " & Klucz & " = " & ID
+            _Cmd.ExecuteNonQuery()
+        End If
+        Zmienione.Clear()
+    End Sub
+End Class
+
+''' <summary>
+''' A collection of an ERP table: Item(filter) gives the one row the SQL filter selects, AddNew a
+''' new object that Session.Save writes.
+''' </summary>
+Public MustInherit Class Optima_Kolekcja
+    Friend Sesja As CDNBase.AdoSession
+    Protected MustOverride Function Nowy() As Optima_Obiekt
+    Protected MustOverride ReadOnly Property Tabela As String
+
+    Public Function Item(_Filtr As Object) As Object
+        Dim _Obiekt As Optima_Obiekt = Nowy()
+        Using _Cmd As New SqlCommand("SELECT TOP 1 * FROM " & Tabela & " WHERE " & _Filtr.ToString, Sesja.Connection), _Czytnik = _Cmd.ExecuteReader()
+            If Not _Czytnik.Read() Then Throw New Exception("Nie znaleziono obiektu w " & Tabela & " dla: " & _Filtr.ToString)
+            For i As Integer = 0 To _Czytnik.FieldCount - 1
+                _Obiekt.Wartosci(_Czytnik.GetName(i)) = _Czytnik.GetValue(i)
+            Next
+        End Using
+        Sesja.Obiekty.Add(_Obiekt)
+        Return _Obiekt
+    End Function
+
+    Public Function AddNew(Optional _Argument As Object = Nothing) As Object
+        Dim _Obiekt As Optima_Obiekt = Nowy()
+        _Obiekt.Nowy = True
+        Sesja.Obiekty.Add(_Obiekt)
+        Return _Obiekt
+    End Function
+End Class
+
+Namespace CDNHeal
+
+    <System.Runtime.InteropServices.ProgId("CDN.Kontrahenci")>
+    Public Class Kontrahenci
+        Inherits Optima_Kolekcja
+        Protected Overrides Function Nowy() As Optima_Obiekt
+            Return New Kontrahent
+        End Function
+        Protected Overrides ReadOnly Property Tabela As String = "CDN.Kontrahenci"
+    End Class
+
+    Public Class Kontrahent
+        Inherits Optima_Obiekt
+        Protected Overrides ReadOnly Property Tabela As String = "CDN.Kontrahenci"
+        Protected Overrides ReadOnly Property Klucz As String = "Knt_KntId"
+        Public Finalny As Integer
+        Public Telefon As String
+        Public ReadOnly Adres As New Adres
+        Public ReadOnly NumerNIP As New NumerNIP(Me)
+
+        Public Property Akronim As String
+            Get
+                Return Pole("Knt_Kod")
+            End Get
+            Set(value As String)
+                Ustaw("Knt_Kod", value)
+            End Set
+        End Property
+        Public Property NipE As String
+            Get
+                Return Pole("Knt_Nip")
+            End Get
+            Set(value As String)
+                Ustaw("Knt_Nip", value)
+            End Set
+        End Property
+        Public Property Nazwa1 As String
+            Get
+                Return Pole("Knt_Nazwa1")
+            End Get
+            Set(value As String)
+                Ustaw("Knt_Nazwa1", value)
+            End Set
+        End Property
+        Public Property Nazwa2 As String
+            Get
+                Return Pole("Knt_Nazwa2")
+            End Get
+            Set(value As String)
+                Ustaw("Knt_Nazwa2", value)
+            End Set
+        End Property
+        Public Property Nazwa3 As String
+            Get
+                Return Pole("Knt_Nazwa3")
+            End Get
+            Set(value As String)
+                Ustaw("Knt_Nazwa3", value)
+            End Set
+        End Property
+        Public Property Email As String
+            Get
+                Return Pole("Knt_Email")
+            End Get
+            Set(value As String)
+                Ustaw("Knt_Email", value)
+            End Set
+        End Property
+    End Class
+
+    Public Class Adres
+        Public Ulica As String
+        Public KodPocztowyZKreska As String
+        Public Miasto As String
+        Public Kraj As String
+        Public Dodatkowe As String
+    End Class
+
+    Public Class NumerNIP
+        Private ReadOnly _Kontrahent As Kontrahent
+        Public NIPKraj As String = ""
+
+        Public Sub New(_Wlasciciel As Kontrahent)
+            _Kontrahent = _Wlasciciel
+        End Sub
+
+        Public Property NipE As String
+            Get
+                Return _Kontrahent.NipE
+            End Get
+            Set(value As String)
+                _Kontrahent.NipE = value
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' 1 when the number is valid: a Polish NIP (no prefix or PL) has 10 digits with the check
+        ''' digit of weights 6,5,7,2,3,4,5,6,7; with another country prefix, letters and digits.
+        ''' </summary>
+        Public Function SprawdzNIP(_Kraj As String, _Nip As String) As Integer
+            _Nip = (_Nip & "").Trim
+            If (_Kraj & "").Trim <> "" AndAlso Not (_Kraj & "").Trim.Equals("PL", StringComparison.OrdinalIgnoreCase) Then
+                Return IIf(Char.IsLetter((_Kraj & "  ")(0)) AndAlso Char.IsLetter((_Kraj & "  ")(1)) AndAlso _Nip <> "" AndAlso _Nip.All(Function(c) Char.IsLetterOrDigit(c)), 1, 0)
+            End If
+            If _Nip.Length <> 10 OrElse Not _Nip.All(Function(c) Char.IsDigit(c)) Then Return 0
+            Dim _Wagi() As Integer = {6, 5, 7, 2, 3, 4, 5, 6, 7}
+            Dim _Suma As Integer = Enumerable.Range(0, 9).Sum(Function(i) _Wagi(i) * Val(_Nip(i)))
+            Return IIf(_Suma Mod 11 = Val(_Nip(9)), 1, 0)
+        End Function
+    End Class
+
+End Namespace
