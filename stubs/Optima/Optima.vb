@@ -8,7 +8,6 @@
 
 Namespace CDNBase
 
-    <System.Runtime.InteropServices.ProgId("CDNBase.Application")>
     Public Class Application
         Public HASPErrorDesc As String = ""
         Public HASPServerCommandLine As String = ""
@@ -61,12 +60,22 @@ Namespace CDNBase
         End Sub
     End Class
 
+    <System.Runtime.InteropServices.ProgId("CDNBase.Application")>
+    Public Class ApplicationClass
+        Inherits Application
+    End Class
+
+    Public Interface ILogin
+        Function CreateSession() As AdoSession
+    End Interface
+
     Public Class Login
+        Implements ILogin
         Public [Operator] As String
         Public Firma As String
         Public Baza As String
 
-        Public Function CreateSession() As AdoSession
+        Public Function CreateSession() As AdoSession Implements ILogin.CreateSession
             Return New AdoSession With {.Login = Me}
         End Function
     End Class
