@@ -98,7 +98,7 @@ Namespace CDNBase
                 Dim _Atrybut = _Typ.GetCustomAttributes(GetType(System.Runtime.InteropServices.ProgIdAttribute), False)
                 If _Atrybut.Length > 0 AndAlso String.Equals(CType(_Atrybut(0), System.Runtime.InteropServices.ProgIdAttribute).Value, _ProgId, StringComparison.OrdinalIgnoreCase) Then
                     Dim _Obiekt As Object = Activator.CreateInstance(_Typ)
-                    If TypeOf _Obiekt Is Optima_Kolekcja Then CType(_Obiekt, Optima_Kolekcja).Sesja = Me
+                    If TypeOf _Obiekt Is Optima_ZSesja Then CType(_Obiekt, Optima_ZSesja).Sesja = Me
                     Return _Obiekt
                 End If
             Next
@@ -175,8 +175,13 @@ End Class
 ''' A collection of an ERP table: Item(filter) gives the one row the SQL filter selects, AddNew a
 ''' new object that Session.Save writes.
 ''' </summary>
-Public MustInherit Class Optima_Kolekcja
+''' <summary>An object created by Session.CreateObject that works in that session.</summary>
+Public MustInherit Class Optima_ZSesja
     Friend Sesja As CDNBase.AdoSession
+End Class
+
+Public MustInherit Class Optima_Kolekcja
+    Inherits Optima_ZSesja
     Protected MustOverride Function Nowy() As Optima_Obiekt
     Protected MustOverride ReadOnly Property Tabela As String
 

@@ -1,0 +1,155 @@
+' Part of the ERP COM stand-in (see Optima.vb): the ERP's services. Each does the plainest thing its
+' callers need and records the call with its arguments in dbo.Optima_Dziennik of the company
+' database, so a run can be checked.
+
+''' <summary>The stand-in's journal of service calls.</summary>
+Public Module Optima_Dziennik
+    Public Sub Zapisz(_Sesja As CDNBase.AdoSession, _Usluga As String, ParamArray _Argumenty() As Object)
+        Dim _Con = _Sesja.Connection
+        Using _Czy As New SqlCommand("SELECT COUNT(*) FROM sys.objects WHERE object_id = OBJECT_ID(N'[dbo].[Optima_Dziennik]')", _Con)
+            If CInt(_Czy.ExecuteScalar()) = 0 Then
+                Using _Tworz As New SqlCommand("CREATE TABLE [dbo].[Optima_Dziennik]([Dzi_ID] [int] IDENTITY(1,1) NOT NULL, [Dzi_Usluga] [nvarchar](100) NOT NULL, [Dzi_Argumenty] [nvarchar](max) NULL, [Dzi_Data] [datetime] NOT NULL)", _Con)
+                    _Tworz.ExecuteNonQuery()
+                End Using
+            End If
+        End Using
+        Using _Cmd As New SqlCommand("INSERT INTO dbo.Optima_Dziennik (Dzi_Usluga, Dzi_Argumenty, Dzi_Data) VALUES (@Usluga, @Argumenty, @Data)", _Con)
+            _Cmd.Parameters.AddWithValue("@Usluga", _Usluga)
+            _Cmd.Parameters.AddWithValue("@Argumenty", String.Join("; ", _Argumenty.Select(Function(a) If(IsNothing(a), "Nothing", a.ToString))))
+            _Cmd.Parameters.AddWithValue("@Data", Now)
+            _Cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+End Module
+
+Namespace CDNKH
+    Public Interface ISerwisKsiegowy
+        Function KsiegujDokument(_Tryb As Integer, _Rodzaj As Integer, _Opcja As Integer, _Schemat As Object, _Kolekcja As String, _Pole_ID As String, _ID As Integer, _Typ As Object, _Schemat_ID As Object, _Data As Object) As Integer
+    End Interface
+
+    <System.Runtime.InteropServices.ProgId("CDN.SerwisKsiegowy")>
+    Public Class SerwisKsiegowy
+        Inherits Optima_ZSesja
+        Implements ISerwisKsiegowy
+        ''' <summary>Posts a document to the ledger: journal entry; 1 = posted.</summary>
+        Public Function KsiegujDokument(_Tryb As Integer, _Rodzaj As Integer, _Opcja As Integer, _Schemat As Object, _Kolekcja As String, _Pole_ID As String, _ID As Integer, _Typ As Object, _Schemat_ID As Object, _Data As Object) As Integer Implements ISerwisKsiegowy.KsiegujDokument
+            Optima_Dziennik.Zapisz(Sesja, "SerwisKsiegowy.KsiegujDokument", _Tryb, _Rodzaj, _Opcja, _Schemat, _Kolekcja, _Pole_ID, _ID, _Typ, _Schemat_ID, _Data)
+            Return 1
+        End Function
+    End Class
+End Namespace
+
+Namespace CDNKPRR
+    Public Interface ISerwisKPR
+        Function KsiegujDokument(_Typ As Integer, _ID As Integer) As Integer
+    End Interface
+
+    <System.Runtime.InteropServices.ProgId("CDN.SerwisKPR")>
+    Public Class SerwisKPR
+        Inherits Optima_ZSesja
+        Implements ISerwisKPR
+        Public Function KsiegujDokument(_Typ As Integer, _ID As Integer) As Integer Implements ISerwisKPR.KsiegujDokument
+            Optima_Dziennik.Zapisz(Sesja, "SerwisKPR.KsiegujDokument", _Typ, _ID)
+            Return 1
+        End Function
+    End Class
+End Namespace
+
+Namespace CDNSrtb
+    <System.Runtime.InteropServices.ProgId("CDN.SerwisAmortyzacji")>
+    Public Class SerwisAmortyzacji
+        Inherits Optima_ZSesja
+        Public Sub GenerujAm(_SrTID As Integer, _Tryb As Integer, _Rok_Od As Integer, _Miesiac_Od As Integer, _Dlugosc As Integer, _Rok As Integer, _Miesiac As Integer)
+            Optima_Dziennik.Zapisz(Sesja, "SerwisAmortyzacji.GenerujAm", _SrTID, _Tryb, _Rok_Od, _Miesiac_Od, _Dlugosc, _Rok, _Miesiac)
+        End Sub
+    End Class
+
+    <System.Runtime.InteropServices.ProgId("CDNSrtb.DokumentyST")>
+    Public Class DokumentyST
+        Inherits Optima_ZSesja
+        Public Function KsiegujDokument(_Typ As Integer, _ID As Integer) As Integer
+            Optima_Dziennik.Zapisz(Sesja, "DokumentyST.KsiegujDokument", _Typ, _ID)
+            Return 1
+        End Function
+    End Class
+End Namespace
+
+Namespace CDNLib
+    <System.Runtime.InteropServices.ProgId("CDNLib.Dictionary")>
+    Public Class Dictionary
+        Inherits System.Collections.Generic.Dictionary(Of String, Object)
+    End Class
+
+    <System.Runtime.InteropServices.ProgId("CDN.ZmiennaDyn")>
+    Public Class ZmiennaDyn
+        Public Nazwa As String
+        Public Wartosc As Object
+    End Class
+
+    ''' <summary>
+    ''' The ERP's report engine: Wykonaj writes the target file as a small PDF naming the report, the
+    ''' document, its filter and the variables it was given.
+    ''' </summary>
+    <System.Runtime.InteropServices.ProgId("CDN.WydrFormat")>
+    Public Class WydrFormat
+        Inherits Optima_ZSesja
+        Public OptimaObjectTypeInfo As Object
+        Public DokumentTyp As Integer
+        Public DokumentID As Integer
+        Public WatekID As Integer
+        Public FiltrTPS As String = ""
+        Public FiltrSQL As String = ""
+        Public ZrodloID As Integer
+        Public ID As Integer
+        Public Sortowanie As String = ""
+        Public IloscKopii As Integer
+        Public Urzadzenie As Integer
+        Public FormatPlikuDocelowego As Integer
+        Public PlikDocelowy As String = ""
+        Private ReadOnly _Zapytania As New List(Of String)
+
+        Public Sub DodajZapytanieAktualizacjiDanychRecordsetu(_Zapytanie As String)
+            _Zapytania.Add(_Zapytanie)
+        End Sub
+
+        Public Function Wykonaj(Optional _Filtry As Object = Nothing) As Integer
+            Dim _Linie As New List(Of String) From {"Wydruk " & ID & " (zrodlo " & ZrodloID & ")", "Dokument typ " & DokumentTyp & ", ID " & DokumentID, "Filtr: " & FiltrSQL}
+            _Linie.AddRange(_Zapytania.Select(Function(z) "Zapytanie: " & z))
+            If TypeOf _Filtry Is Dictionary Then
+                For Each _Para In CType(_Filtry, Dictionary)
+                    _Linie.Add(_Para.Key & " = " & If(TypeOf _Para.Value Is ZmiennaDyn, CType(_Para.Value, ZmiennaDyn).Wartosc, _Para.Value))
+                Next
+            End If
+            Optima_Dziennik.Zapisz(Sesja, "WydrFormat.Wykonaj", ID, ZrodloID, DokumentTyp, DokumentID, FiltrSQL, PlikDocelowy)
+            If PlikDocelowy <> "" Then IO.File.WriteAllBytes(PlikDocelowy, Pdf(_Linie))
+            Return 0
+        End Function
+
+        ''' <summary>A one-page PDF with the lines as text (characters outside ASCII as "?").</summary>
+        Private Shared Function Pdf(_Linie As List(Of String)) As Byte()
+            Dim _Tekst As New Text.StringBuilder("BT /F1 11 Tf 50 800 Td 14 TL")
+            For Each _Linia In _Linie
+                Dim _Ascii = New String(_Linia.Select(Function(c) If(AscW(c) < 32 Or AscW(c) > 126, "?"c, c)).ToArray)
+                _Tekst.Append(" (" & _Ascii.Replace("\", "\\").Replace("(", "\(").Replace(")", "\)") & ") ' ")
+            Next
+            _Tekst.Append(" ET")
+            Dim _Obiekty() As String = {"<< /Type /Catalog /Pages 2 0 R >>", "<< /Type /Pages /Kids [3 0 R] /Count 1 >>",
+                "<< /Type /Page /Parent 2 0 R /MediaBox [0 0 595 842] /Contents 4 0 R /Resources << /Font << /F1 5 0 R >> >> >>",
+                "<< /Length " & _Tekst.Length & " >>" & vbLf & "stream" & vbLf & _Tekst.ToString & vbLf & "endstream",
+                "<< /Type /Font /Subtype /Type1 /BaseFont /Helvetica >>"}
+            Dim _Pdf As New Text.StringBuilder("%PDF-1.4" & vbLf)
+            Dim _Pozycje As New List(Of Integer)
+            For i As Integer = 0 To _Obiekty.Length - 1
+                _Pozycje.Add(_Pdf.Length)
+                _Pdf.Append((i + 1) & " 0 obj" & vbLf & _Obiekty(i) & vbLf & "endobj" & vbLf)
+            Next
+            Dim _Xref As Integer = _Pdf.Length
+            _Pdf.Append("xref" & vbLf & "0 " & (_Obiekty.Length + 1) & vbLf & "0000000000 65535 f " & vbLf)
+            For Each _Pozycja In _Pozycje
+                _Pdf.Append(_Pozycja.ToString("0000000000") & " 00000 n " & vbLf)
+            Next
+            _Pdf.Append("trailer" & vbLf & "<< /Size " & (_Obiekty.Length + 1) & " /Root 1 0 R >>" & vbLf & "startxref" & vbLf & _Xref & vbLf & "%%EOF" & vbLf)
+            Return Text.Encoding.ASCII.GetBytes(_Pdf.ToString)
+        End Function
+    End Class
+End Namespace
