@@ -9,6 +9,7 @@
 Namespace CDNBase
 
     Public Class Application
+        Inherits Optima_ZSesja
         Public HASPErrorDesc As String = ""
         Public HASPServerCommandLine As String = ""
 
@@ -49,15 +50,45 @@ Namespace CDNBase
         Public Sub UnlockApp(ParamArray _Argumenty() As Object)
         End Sub
 
-        ''' <summary>Adds the company (acronym, database) to CDN.Bazy.</summary>
-        Public Sub RegisterFirm(_Firma As String, _Baza As String, ParamArray _Reszta() As Object)
-            Using _Con = Polaczenie(Konfiguracja)
-                Dim _Cmd As New SqlCommand("INSERT INTO CDN.Bazy (Baz_Nazwa, Baz_NazwaBazy, Baz_Nieaktywna) VALUES (@Firma, @Baza, 0)", _Con)
-                _Cmd.Parameters.AddWithValue("@Firma", _Firma & "")
-                _Cmd.Parameters.AddWithValue("@Baza", _Baza & "")
-                _Cmd.ExecuteNonQuery()
-            End Using
+        ''' <summary>
+        ''' Registers the company whose database is CDN_&lt;name&gt;: a new CDN.Bazy row, written by the
+        ''' session's Save.
+        ''' </summary>
+        Public Function RegisterFirm(_Firma As String) As IFirm
+            Dim _Firm As New Firm With {.Nowy = True}
+            _Firm.Ustaw_Firme(_Firma)
+            Sesja.Obiekty.Add(_Firm)
+            Return _Firm
+        End Function
+    End Class
+
+    Public Interface IFirm
+        Property Server As String
+        Property Active As Integer
+    End Interface
+
+    Public Class Firm
+        Inherits Optima_Obiekt
+        Implements IFirm
+        Protected Overrides ReadOnly Property Tabela As String = "CDN.Bazy"
+        Protected Overrides ReadOnly Property Klucz As String = "Baz_BazID"
+        Friend Overrides ReadOnly Property Konfiguracyjna As Boolean = True
+        Public Property Server As String Implements IFirm.Server
+
+        Friend Sub Ustaw_Firme(_Firma As String)
+            Ustaw("Baz_Nazwa", _Firma)
+            Ustaw("Baz_NazwaBazy", "CDN_" & _Firma)
+            Ustaw("Baz_Nieaktywna", 1)
         End Sub
+
+        Public Property Active As Integer Implements IFirm.Active
+            Get
+                Return 1 - CInt(If(Pole("Baz_Nieaktywna"), 0))
+            End Get
+            Set(value As Integer)
+                Ustaw("Baz_Nieaktywna", IIf(value = 0, 1, 0))
+            End Set
+        End Property
     End Class
 
     <System.Runtime.InteropServices.ProgId("CDNBase.Application")>
@@ -108,7 +139,13 @@ Namespace CDNBase
         ''' <summary>Writes the new and changed objects of the session; new ones get their ID.</summary>
         Public Sub Save()
             For Each _Obiekt In Obiekty.Where(Function(o) o.Zmieniony).ToList
-                _Obiekt.Zapisz(Connection)
+                If _Obiekt.Konfiguracyjna Then
+                    Using _Con = Application.Polaczenie(Application.Konfiguracja)
+                        _Obiekt.Zapisz(_Con)
+                    End Using
+                Else
+                    _Obiekt.Zapisz(Connection)
+                End If
             Next
         End Sub
     End Class
@@ -124,6 +161,8 @@ Public MustInherit Class Optima_Obiekt
     Friend Nowy As Boolean
     Protected MustOverride ReadOnly Property Tabela As String
     Protected MustOverride ReadOnly Property Klucz As String
+    ''' <summary>True for objects of the configuration database (CDN.Bazy).</summary>
+    Friend Overridable ReadOnly Property Konfiguracyjna As Boolean = False
 
     Friend ReadOnly Property Zmieniony As Boolean
         Get
