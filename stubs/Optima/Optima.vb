@@ -138,7 +138,7 @@ Namespace CDNBase
 
         ''' <summary>Writes the new and changed objects of the session; new ones get their ID.</summary>
         Public Sub Save()
-            For Each _Obiekt In Obiekty.Where(Function(o) o.Zmieniony).ToList
+            For Each _Obiekt In Obiekty.ToList
                 If _Obiekt.Konfiguracyjna Then
                     Using _Con = Application.Polaczenie(Application.Konfiguracja)
                         _Obiekt.Zapisz(_Con)
@@ -164,12 +164,6 @@ Public MustInherit Class Optima_Obiekt
     ''' <summary>True for objects of the configuration database (CDN.Bazy).</summary>
     Friend Overridable ReadOnly Property Konfiguracyjna As Boolean = False
 
-    Friend ReadOnly Property Zmieniony As Boolean
-        Get
-            Return Nowy OrElse Zmienione.Count > 0
-        End Get
-    End Property
-
     Protected Function Pole(_Kolumna As String) As Object
         Dim _Wartosc As Object = Nothing
         If Wartosci.TryGetValue(_Kolumna, _Wartosc) AndAlso Not IsDBNull(_Wartosc) Then Return _Wartosc
@@ -187,7 +181,33 @@ Public MustInherit Class Optima_Obiekt
         End Get
     End Property
 
+    ''' <summary>Plain public fields kept in columns: "Field=Column" pairs.</summary>
+    Protected Overridable ReadOnly Property Pola As String() = {}
+
+    ''' <summary>Fields from the columns (after the row is read).</summary>
+    Friend Sub Przepisz_Z_Kolumn()
+        For Each _Para In Pola.Select(Function(p) p.Split("="c))
+            Dim _Pole = Me.GetType.GetField(_Para(0), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic)
+            If Not IsNothing(Pole(_Para(1))) Then _Pole.SetValue(Me, Convert.ChangeType(Pole(_Para(1)), _Pole.FieldType))
+        Next
+    End Sub
+
+    ''' <summary>Changed fields into their columns; objects give their own columns (Podmiot -> ID ...).</summary>
+    Protected Overridable Sub Przed_Zapisem()
+        For Each _Para In Pola.Select(Function(p) p.Split("="c))
+            Dim _Wartosc = Me.GetType.GetField(_Para(0), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(Me)
+            Dim _Stara = Pole(_Para(1))
+            If IsNothing(_Wartosc) Then Continue For
+            If IsNothing(_Stara) OrElse Not _Wartosc.Equals(Convert.ChangeType(_Stara, _Wartosc.GetType)) Then Ustaw(_Para(1), _Wartosc)
+        Next
+    End Sub
+
+    ''' <summary>What belongs to the object and is saved after it (elements of a document).</summary>
+    Protected Overridable Sub Po_Zapisie(_Con As SqlConnection)
+    End Sub
+
     Friend Sub Zapisz(_Con As SqlConnection)
+        Przed_Zapisem()
         Dim _Kolumny As New List(Of String)
         Using _Schemat As New SqlCommand("SELECT * FROM " & Tabela & " WHERE 1 = 0", _Con), _Czytnik = _Schemat.ExecuteReader()
             For i As Integer = 0 To _Czytnik.FieldCount - 1
@@ -207,6 +227,7 @@ Public MustInherit Class Optima_Obiekt
             _Cmd.ExecuteNonQuery()
         End If
         Zmienione.Clear()
+        Po_Zapisie(_Con)
     End Sub
 End Class
 
@@ -232,6 +253,7 @@ Public MustInherit Class Optima_Kolekcja
                 _Obiekt.Wartosci(_Czytnik.GetName(i)) = _Czytnik.GetValue(i)
             Next
         End Using
+        _Obiekt.Przepisz_Z_Kolumn()
         Sesja.Obiekty.Add(_Obiekt)
         Return _Obiekt
     End Function
@@ -353,6 +375,111 @@ Namespace CDNHeal
             Dim _Suma As Integer = Enumerable.Range(0, 9).Sum(Function(i) _Wagi(i) * Val(_Nip(i)))
             Return IIf(_Suma Mod 11 = Val(_Nip(9)), 1, 0)
         End Function
+    End Class
+
+End Namespace
+
+Namespace CDNHlmn
+
+    <System.Runtime.InteropServices.ProgId("CDN.DokumentyHaMag")>
+    Public Class DokumentyHaMag
+        Inherits Optima_Kolekcja
+        Protected Overrides Function Nowy() As Optima_Obiekt
+            Return New DokumentHaMag
+        End Function
+        Protected Overrides ReadOnly Property Tabela As String = "CDN.TraNag"
+    End Class
+
+    ''' <summary>A trade/warehouse document (CDN.TraNag) with its elements (CDN.TraElem).</summary>
+    Public Class DokumentHaMag
+        Inherits Optima_Obiekt
+        Protected Overrides ReadOnly Property Tabela As String = "CDN.TraNag"
+        Protected Overrides ReadOnly Property Klucz As String = "TrN_TrNID"
+        Protected Overrides ReadOnly Property Pola As String() = {"Rodzaj=TrN_Rodzaj", "TypDokumentu=TrN_TypDokumentu", "Bufor=TrN_Bufor", "DataDok=TrN_DataDok",
+            "DataSprzedazy=TrN_DataOpe", "Termin=TrN_Termin", "PodID=TrN_PodID", "MagazynZrodlowyID=TrN_MagZrdId", "NumerObcy=TrN_NumerObcy"}
+        Public Rodzaj As Integer
+        Public TypDokumentu As Integer
+        Public Bufor As Integer
+        Public DataDok As Date = Today
+        Public DataSprzedazy As Date = Today
+        Public Termin As Date = Today
+        Public PodID As Integer
+        Public MagazynZrodlowyID As Integer
+        Public NumerObcy As String
+        Public TypNB As Integer
+        Public WalutaSymbol As String
+        Public Podmiot As Object
+        Public Odbiorca As Object
+        Public FormaPlatnosci As Object
+        Public ReadOnly Elementy As New ElementyHaMag
+
+        Protected Overrides Sub Przed_Zapisem()
+            If TypeOf Podmiot Is Optima_Obiekt Then PodID = CType(Podmiot, Optima_Obiekt).ID
+            If TypeOf Odbiorca Is Optima_Obiekt Then Ustaw("TrN_OdbID", CType(Odbiorca, Optima_Obiekt).ID)
+            If TypeOf FormaPlatnosci Is Optima_Obiekt Then Ustaw("TrN_FPlId", CType(FormaPlatnosci, Optima_Obiekt).ID)
+            MyBase.Przed_Zapisem()
+        End Sub
+
+        Protected Overrides Sub Po_Zapisie(_Con As SqlConnection)
+            For Each _Element In Elementy.Lista
+                _Element.Dokument_ID = ID
+                _Element.Zapisz(_Con)
+            Next
+        End Sub
+    End Class
+
+    Public Class ElementyHaMag
+        Friend ReadOnly Lista As New List(Of ElementHaMag)
+
+        Public Function AddNew(Optional _Argument As Object = Nothing) As ElementHaMag
+            Dim _Element As New ElementHaMag With {.Nowy = True, .Lp = Lista.Count + 1}
+            Lista.Add(_Element)
+            Return _Element
+        End Function
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return Lista.Count
+            End Get
+        End Property
+    End Class
+
+    Public Class ElementHaMag
+        Inherits Optima_Obiekt
+        Protected Overrides ReadOnly Property Tabela As String = "CDN.TraElem"
+        Protected Overrides ReadOnly Property Klucz As String = "TrE_TrEID"
+        Protected Overrides ReadOnly Property Pola As String() = {"Dokument_ID=TrE_TrNId", "Lp=TrE_Lp", "TowarKod=TrE_TwrKod", "TowarNazwa=TrE_TwrNazwa", "TowarOpis=TrE_TwrOpis",
+            "IloscJM=TrE_IloscJM", "JM=TrE_Jm", "Cena0WD=TrE_Cena0WD", "Rabat=TrE_Rabat"}
+        Friend Dokument_ID As Integer
+        Public Lp As Integer
+        Public TowarKod As String
+        Public TowarNazwa As String
+        Public TowarOpis As String
+        Public IloscJM As Decimal
+        Public JM As String
+        Public Cena0WD As Decimal
+        Public Rabat As Decimal
+    End Class
+
+End Namespace
+
+Namespace CDNHeal
+
+    <System.Runtime.InteropServices.ProgId("CDN.FormyPlatnosci")>
+    Public Class FormyPlatnosci
+        Inherits Optima_Kolekcja
+        Protected Overrides Function Nowy() As Optima_Obiekt
+            Return New FormaPlatnosci
+        End Function
+        Protected Overrides ReadOnly Property Tabela As String = "CDN.FormyPlatnosci"
+    End Class
+
+    Public Class FormaPlatnosci
+        Inherits Optima_Obiekt
+        Protected Overrides ReadOnly Property Tabela As String = "CDN.FormyPlatnosci"
+        Protected Overrides ReadOnly Property Klucz As String = "FPl_FPlId"
+        Protected Overrides ReadOnly Property Pola As String() = {"Nazwa=FPl_Nazwa"}
+        Public Nazwa As String
     End Class
 
 End Namespace
