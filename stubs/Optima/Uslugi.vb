@@ -153,3 +153,101 @@ Namespace CDNLib
         End Function
     End Class
 End Namespace
+
+Namespace CDNRVAT
+    <System.Runtime.InteropServices.ProgId("CDN.RejestryVat")>
+    Public Class RejestryVAT
+        Inherits Optima_Kolekcja
+        Protected Overrides Function Nowy() As Optima_Obiekt
+            Return New VATClass With {.Sesja = Sesja}
+        End Function
+        Protected Overrides ReadOnly Property Tabela As String = "CDN.VatNag"
+    End Class
+
+    ''' <summary>A VAT register record (CDN.VatNag).</summary>
+    Public Class VATClass
+        Inherits Optima_Obiekt
+        Protected Overrides ReadOnly Property Tabela As String = "CDN.VatNag"
+        Protected Overrides ReadOnly Property Klucz As String = "VaN_VaNID"
+        Protected Overrides ReadOnly Property Pola As String() = {"Typ=VaN_Typ", "Rejestr=VaN_Rejestr", "Dokument=VaN_Dokument"}
+        Friend Sesja As CDNBase.AdoSession
+        Public Typ As Integer
+        Public Rejestr As String
+        Public Dokument As String
+
+        ''' <summary>Transfers the sales document (TrN_TrNID) to the VAT register: journal entry; True = done.</summary>
+        Public Function KsiegujFS_ID(_TrN_TrNID As Integer, _Rejestr As String) As Boolean
+            Optima_Dziennik.Zapisz(Sesja, "VATClass.KsiegujFS_ID", _TrN_TrNID, _Rejestr)
+            Return True
+        End Function
+    End Class
+End Namespace
+
+Namespace CDNPrac
+    <System.Runtime.InteropServices.ProgId("CDN.Pracownicy")>
+    Public Class Pracownicy
+        Inherits Optima_Kolekcja
+        Protected Overrides Function Nowy() As Optima_Obiekt
+            Return New Pracownik
+        End Function
+        Protected Overrides ReadOnly Property Tabela As String = "CDN.Pracownicy"
+    End Class
+
+    Public Class Pracownik
+        Inherits Optima_Obiekt
+        Protected Overrides ReadOnly Property Tabela As String = "CDN.Pracownicy"
+        Protected Overrides ReadOnly Property Klucz As String = "PRA_PraId"
+        Protected Overrides ReadOnly Property Pola As String() = {"Kod=PRA_Kod"}
+        Public Kod As String
+    End Class
+End Namespace
+
+Namespace CDNDeklaracje
+    Public Interface IDeklaracja2
+        Property TypDeklar As Integer
+        Property Wersja As Integer
+        Property Rok As Integer
+        Property Miesiac As Integer
+        Property Pracownik As Object
+        ReadOnly Property ID As Integer
+        Sub Policz()
+    End Interface
+
+    <System.Runtime.InteropServices.ProgId("CDNDeklaracje.Deklaracje")>
+    Public Class Deklaracje
+        Inherits Optima_Kolekcja
+        Protected Overrides Function Nowy() As Optima_Obiekt
+            Return New Deklaracja With {.Sesja = Sesja}
+        End Function
+        Protected Overrides ReadOnly Property Tabela As String = "CDN.DeklNag"
+    End Class
+
+    ''' <summary>A declaration (CDN.DeklNag); Policz records the calculation and saves it, giving its ID.</summary>
+    Public Class Deklaracja
+        Inherits Optima_Obiekt
+        Implements IDeklaracja2
+        Protected Overrides ReadOnly Property Tabela As String = "CDN.DeklNag"
+        Protected Overrides ReadOnly Property Klucz As String = "DkN_DkNID"
+        Friend Sesja As CDNBase.AdoSession
+        Public Property TypDeklar As Integer Implements IDeklaracja2.TypDeklar
+        Public Property Wersja As Integer Implements IDeklaracja2.Wersja
+        Public Property Rok As Integer Implements IDeklaracja2.Rok
+        Public Property Miesiac As Integer Implements IDeklaracja2.Miesiac
+        Public Property Pracownik As Object Implements IDeklaracja2.Pracownik
+
+        Public ReadOnly Property ID_Deklaracji As Integer Implements IDeklaracja2.ID
+            Get
+                Return ID
+            End Get
+        End Property
+
+        Public Sub Policz() Implements IDeklaracja2.Policz
+            Ustaw("DkN_TypDeklar", TypDeklar)
+            Ustaw("DkN_Wersja", Wersja)
+            Ustaw("DkN_RokMiesiac", Rok * 100 + Miesiac)
+            If TypeOf Pracownik Is Optima_Obiekt Then Ustaw("DkN_PraID", CType(Pracownik, Optima_Obiekt).ID)
+            Zapisz(Sesja.Connection)
+            Optima_Dziennik.Zapisz(Sesja, "Deklaracja.Policz", ID, TypDeklar, Wersja, Rok, Miesiac)
+        End Sub
+    End Class
+End Namespace
