@@ -245,7 +245,13 @@ Public MustInherit Class Optima_Kolekcja
     Protected MustOverride Function Nowy() As Optima_Obiekt
     Protected MustOverride ReadOnly Property Tabela As String
 
-    Public Function Item(_Filtr As Object) As Object
+    Default Public ReadOnly Property Item(_Filtr As Object) As Object
+        Get
+            Return Wczytaj(_Filtr)
+        End Get
+    End Property
+
+    Private Function Wczytaj(_Filtr As Object) As Object
         Dim _Obiekt As Optima_Obiekt = Nowy()
         Using _Cmd As New SqlCommand("SELECT TOP 1 * FROM " & Tabela & " WHERE " & _Filtr.ToString, Sesja.Connection), _Czytnik = _Cmd.ExecuteReader()
             If Not _Czytnik.Read() Then Throw New Exception("Nie znaleziono obiektu w " & Tabela & " dla: " & _Filtr.ToString)

@@ -251,3 +251,60 @@ Namespace CDNDeklaracje
         End Sub
     End Class
 End Namespace
+
+Namespace ADODB
+    ''' <summary>The rows of a query over the session's connection (Open only, as the suite calls it).</summary>
+    Public Class Recordset
+        Friend ReadOnly Tabela As New DataTable
+
+        Public Sub Open(_Zrodlo As Object, _Polaczenie As Object, Optional _Kursor As Integer = 0, Optional _Blokada As Integer = 0, Optional _Opcje As Integer = 0)
+            Using _Adapter As New SqlDataAdapter(_Zrodlo.ToString, CType(_Polaczenie, SqlConnection))
+                _Adapter.Fill(Tabela)
+            End Using
+        End Sub
+    End Class
+End Namespace
+
+Namespace CDNHlmn
+    <System.Runtime.InteropServices.ProgId("CDN.SerwisHaMag")>
+    Public Class SerwisHaMagClass
+        Inherits Optima_ZSesja
+
+        ''' <summary>
+        ''' Builds one document of type _Typ_Docelowy from the documents whose IDs are in the first
+        ''' column of the recordset (header of the first, elements of all); gives the count, 1 as the
+        ''' result and the new document's ID.
+        ''' </summary>
+        Public Sub AgregujDokumenty2(_Typ As Integer, _Dokumenty As ADODB.Recordset, _Opcja As Integer, _Typ_Docelowy As Integer, ByRef _Ilosc As Integer, ByRef _Wynik As Integer, ByRef _ID_Docelowe As Integer)
+            Dim _Kolekcja As DokumentyHaMag = Sesja.CreateObject("CDN.DokumentyHaMag")
+            Dim _Nowy As DokumentHaMag = Nothing
+            _Ilosc = 0
+            For Each _Wiersz As DataRow In _Dokumenty.Tabela.Rows
+                Dim _Zrodlo As DokumentHaMag = _Kolekcja("TrN_TrNID = " & CInt(_Wiersz(0)))
+                If IsNothing(_Nowy) Then
+                    _Nowy = New DokumentHaMag With {.Nowy = True, .TypDokumentu = _Typ_Docelowy, .Rodzaj = _Typ_Docelowy * 1000, .PodID = _Zrodlo.PodID, .MagazynZrodlowyID = _Zrodlo.MagazynZrodlowyID, .NumerObcy = _Zrodlo.NumerObcy}
+                End If
+                Using _Cmd As New SqlCommand("SELECT TrE_TwrKod, TrE_TwrNazwa, TrE_TwrOpis, TrE_IloscJM, TrE_Jm, TrE_Cena0WD, TrE_Rabat FROM CDN.TraElem WHERE TrE_TrNId = @ID ORDER BY TrE_Lp", Sesja.Connection)
+                    _Cmd.Parameters.AddWithValue("@ID", _Zrodlo.ID)
+                    Using _Czytnik = _Cmd.ExecuteReader()
+                        While _Czytnik.Read()
+                            Dim _Element As ElementHaMag = _Nowy.Elementy.AddNew()
+                            _Element.TowarKod = _Czytnik(0) & "" : _Element.TowarNazwa = _Czytnik(1) & "" : _Element.TowarOpis = _Czytnik(2) & ""
+                            _Element.IloscJM = CDec(If(IsDBNull(_Czytnik(3)), 0, _Czytnik(3))) : _Element.JM = _Czytnik(4) & ""
+                            _Element.Cena0WD = CDec(If(IsDBNull(_Czytnik(5)), 0, _Czytnik(5))) : _Element.Rabat = CDec(If(IsDBNull(_Czytnik(6)), 0, _Czytnik(6)))
+                        End While
+                    End Using
+                End Using
+                _Ilosc += 1
+            Next
+            _ID_Docelowe = 0
+            _Wynik = 0
+            If Not IsNothing(_Nowy) Then
+                _Nowy.Zapisz(Sesja.Connection)
+                _ID_Docelowe = _Nowy.ID
+                _Wynik = 1
+            End If
+            Optima_Dziennik.Zapisz(Sesja, "SerwisHaMag.AgregujDokumenty2", _Typ, String.Join(",", _Dokumenty.Tabela.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)), _Opcja, _Typ_Docelowy, _ID_Docelowe)
+        End Sub
+    End Class
+End Namespace
