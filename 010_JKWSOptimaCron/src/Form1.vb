@@ -258,7 +258,7 @@ Public Class Form1
 
     Private Sub DGV_Elem_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGV_Elem.CellDoubleClick
         If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
-            JK_Komunikat(_Tlo.DOMYSLNY, _Ikona.Wykrzyknik, "Rezultat", DGV_Elem.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, "", _Button_Ikona.OK, "", _Button_Ikona.Brak, True, -1, DialogResult.OK, -1, "", _Button_Ikona.Brak)
+            JK_Komunikat(_Tlo.Bialy, _Ikona.ICO_Uwaga, "Rezultat", DGV_Elem.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, "", _Button_Ikona.ICO_OK, "", _Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", _Button_Ikona.ICO_Brak)
         End If
 
     End Sub
