@@ -61,6 +61,8 @@ Public Class Form1
         If Me.Tag = False Then
             End
         End If
+        Sprawdz_Tabele("JK_Session.sql", "JK_Session", True)
+        Sprawdz_Tabele("JK_Cron.sql", "JK_Cron", True)
 
     End Sub
 
