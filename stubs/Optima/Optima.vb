@@ -70,7 +70,7 @@ Namespace CDNBase
     Public Class Firm
         Inherits Optima_Obiekt
         Implements IFirm
-        Protected Overrides ReadOnly Property Tabela As String = "CDN.Bazy"
+        Protected Friend Overrides ReadOnly Property Tabela As String = "CDN.Bazy"
         Protected Overrides ReadOnly Property Klucz As String = "Baz_BazID"
         Friend Overrides ReadOnly Property Konfiguracyjna As Boolean = True
         Public Property Server As String Implements IFirm.Server
@@ -159,7 +159,7 @@ Public MustInherit Class Optima_Obiekt
     Friend Wartosci As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
     Friend Zmienione As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
     Friend Nowy As Boolean
-    Protected MustOverride ReadOnly Property Tabela As String
+    Protected Friend MustOverride ReadOnly Property Tabela As String
     Protected MustOverride ReadOnly Property Klucz As String
     ''' <summary>True for objects of the configuration database (CDN.Bazy).</summary>
     Friend Overridable ReadOnly Property Konfiguracyjna As Boolean = False
@@ -243,7 +243,13 @@ End Class
 Public MustInherit Class Optima_Kolekcja
     Inherits Optima_ZSesja
     Protected MustOverride Function Nowy() As Optima_Obiekt
-    Protected MustOverride ReadOnly Property Tabela As String
+
+    ''' <summary>The table of the collection's objects.</summary>
+    Private ReadOnly Property Tabela As String
+        Get
+            Return Nowy().Tabela
+        End Get
+    End Property
 
     Default Public ReadOnly Property Item(_Filtr As Object) As Object
         Get
@@ -280,12 +286,11 @@ Namespace CDNHeal
         Protected Overrides Function Nowy() As Optima_Obiekt
             Return New Kontrahent
         End Function
-        Protected Overrides ReadOnly Property Tabela As String = "CDN.Kontrahenci"
     End Class
 
     Public Class Kontrahent
         Inherits Optima_Obiekt
-        Protected Overrides ReadOnly Property Tabela As String = "CDN.Kontrahenci"
+        Protected Friend Overrides ReadOnly Property Tabela As String = "CDN.Kontrahenci"
         Protected Overrides ReadOnly Property Klucz As String = "Knt_KntId"
         Public Finalny As Integer
         Public Telefon As String
@@ -393,13 +398,12 @@ Namespace CDNHlmn
         Protected Overrides Function Nowy() As Optima_Obiekt
             Return New DokumentHaMag
         End Function
-        Protected Overrides ReadOnly Property Tabela As String = "CDN.TraNag"
     End Class
 
     ''' <summary>A trade/warehouse document (CDN.TraNag) with its elements (CDN.TraElem).</summary>
     Public Class DokumentHaMag
         Inherits Optima_Obiekt
-        Protected Overrides ReadOnly Property Tabela As String = "CDN.TraNag"
+        Protected Friend Overrides ReadOnly Property Tabela As String = "CDN.TraNag"
         Protected Overrides ReadOnly Property Klucz As String = "TrN_TrNID"
         Protected Overrides ReadOnly Property Pola As String() = {"Rodzaj=TrN_Rodzaj", "TypDokumentu=TrN_TypDokumentu", "Bufor=TrN_Bufor", "DataDok=TrN_DataDok",
             "DataSprzedazy=TrN_DataOpe", "Termin=TrN_Termin", "PodID=TrN_PodID", "MagazynZrodlowyID=TrN_MagZrdId", "NumerObcy=TrN_NumerObcy"}
@@ -452,7 +456,7 @@ Namespace CDNHlmn
 
     Public Class ElementHaMag
         Inherits Optima_Obiekt
-        Protected Overrides ReadOnly Property Tabela As String = "CDN.TraElem"
+        Protected Friend Overrides ReadOnly Property Tabela As String = "CDN.TraElem"
         Protected Overrides ReadOnly Property Klucz As String = "TrE_TrEID"
         Protected Overrides ReadOnly Property Pola As String() = {"Dokument_ID=TrE_TrNId", "Lp=TrE_Lp", "TowarKod=TrE_TwrKod", "TowarNazwa=TrE_TwrNazwa", "TowarOpis=TrE_TwrOpis",
             "IloscJM=TrE_IloscJM", "JM=TrE_Jm", "Cena0WD=TrE_Cena0WD", "Rabat=TrE_Rabat"}
@@ -477,12 +481,11 @@ Namespace CDNHeal
         Protected Overrides Function Nowy() As Optima_Obiekt
             Return New FormaPlatnosci
         End Function
-        Protected Overrides ReadOnly Property Tabela As String = "CDN.FormyPlatnosci"
     End Class
 
     Public Class FormaPlatnosci
         Inherits Optima_Obiekt
-        Protected Overrides ReadOnly Property Tabela As String = "CDN.FormyPlatnosci"
+        Protected Friend Overrides ReadOnly Property Tabela As String = "CDN.FormyPlatnosci"
         Protected Overrides ReadOnly Property Klucz As String = "FPl_FPlId"
         Protected Overrides ReadOnly Property Pola As String() = {"Nazwa=FPl_Nazwa"}
         Public Nazwa As String

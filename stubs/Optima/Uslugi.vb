@@ -161,13 +161,12 @@ Namespace CDNRVAT
         Protected Overrides Function Nowy() As Optima_Obiekt
             Return New VATClass With {.Sesja = Sesja}
         End Function
-        Protected Overrides ReadOnly Property Tabela As String = "CDN.VatNag"
     End Class
 
     ''' <summary>A VAT register record (CDN.VatNag).</summary>
     Public Class VATClass
         Inherits Optima_Obiekt
-        Protected Overrides ReadOnly Property Tabela As String = "CDN.VatNag"
+        Protected Friend Overrides ReadOnly Property Tabela As String = "CDN.VatNag"
         Protected Overrides ReadOnly Property Klucz As String = "VaN_VaNID"
         Protected Overrides ReadOnly Property Pola As String() = {"Typ=VaN_Typ", "Rejestr=VaN_Rejestr", "Dokument=VaN_Dokument"}
         Friend Sesja As CDNBase.AdoSession
@@ -190,12 +189,11 @@ Namespace CDNPrac
         Protected Overrides Function Nowy() As Optima_Obiekt
             Return New Pracownik
         End Function
-        Protected Overrides ReadOnly Property Tabela As String = "CDN.Pracownicy"
     End Class
 
     Public Class Pracownik
         Inherits Optima_Obiekt
-        Protected Overrides ReadOnly Property Tabela As String = "CDN.Pracownicy"
+        Protected Friend Overrides ReadOnly Property Tabela As String = "CDN.Pracownicy"
         Protected Overrides ReadOnly Property Klucz As String = "PRA_PraId"
         Protected Overrides ReadOnly Property Pola As String() = {"Kod=PRA_Kod"}
         Public Kod As String
@@ -219,14 +217,13 @@ Namespace CDNDeklaracje
         Protected Overrides Function Nowy() As Optima_Obiekt
             Return New Deklaracja With {.Sesja = Sesja}
         End Function
-        Protected Overrides ReadOnly Property Tabela As String = "CDN.DeklNag"
     End Class
 
     ''' <summary>A declaration (CDN.DeklNag); Policz records the calculation and saves it, giving its ID.</summary>
     Public Class Deklaracja
         Inherits Optima_Obiekt
         Implements IDeklaracja2
-        Protected Overrides ReadOnly Property Tabela As String = "CDN.DeklNag"
+        Protected Friend Overrides ReadOnly Property Tabela As String = "CDN.DeklNag"
         Protected Overrides ReadOnly Property Klucz As String = "DkN_DkNID"
         Friend Sesja As CDNBase.AdoSession
         Public Property TypDeklar As Integer Implements IDeklaracja2.TypDeklar
