@@ -4,7 +4,7 @@ set -euo pipefail
 cd "$(dirname "$0")/.."
 export MONO_IOMAP=all
 dotnet build JKSuite.slnx -c Release -nologo -v minimal
-runner="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+runner_dir="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')/xunit.runner.console/2.9.3/tools/net48"
 mapfile -t assemblies < <(find . -path '*/tests/bin/Release/net48/*.Tests.dll' | sort)
 # A fresh HOME gives each run an empty Mono registry (~/.mono/registry), as on a new machine.
 export HOME="$(mktemp -d)"
@@ -16,13 +16,21 @@ sql_pid=$!
 trap 'kill $sql_pid 2>/dev/null || true' EXIT
 for _ in $(seq 50); do (echo > "/dev/tcp/127.0.0.1/$SQL_STANDIN_PORT") 2>/dev/null && break; sleep 0.2; done
 status=0
-LANG=pl_PL.UTF-8 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" "${assemblies[@]}" -parallel none -noshadow -noappdomain -xml "$HOME/results.xml" || status=$?
-python3 - "$HOME/results.xml" <<'PY'
+n=0
+for a in "${assemblies[@]}"; do
+  # The runner is copied beside each test assembly, so that the program's folder
+  # (My.Application.Info.DirectoryPath: its .sql files, logs) is the test's output folder.
+  dir="$(dirname "$a")"
+  cp "$runner_dir"/xunit.* "$dir"/
+  n=$((n + 1))
+  LANG=pl_PL.UTF-8 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$dir/xunit.console.exe" "$a" -parallel none -noshadow -noappdomain -xml "$HOME/results-$n.xml" || status=$?
+done
+python3 - "$HOME"/results-*.xml <<'PY'
 import sys, xml.etree.ElementTree as ET
-t = ET.parse(sys.argv[1]).getroot()
-p = sum(int(a.get("passed", 0)) for a in t.iter("assembly"))
-f = sum(int(a.get("failed", 0)) + int(a.get("errors", 0)) for a in t.iter("assembly"))
-s = sum(int(a.get("skipped", 0)) for a in t.iter("assembly"))
+a = [x for f in sys.argv[1:] for x in ET.parse(f).getroot().iter("assembly")]
+p = sum(int(x.get("passed", 0)) for x in a)
+f = sum(int(x.get("failed", 0)) + int(x.get("errors", 0)) for x in a)
+s = sum(int(x.get("skipped", 0)) for x in a)
 print(f"{p} passed, {f} failed, {s} skipped")
 PY
 exit $status

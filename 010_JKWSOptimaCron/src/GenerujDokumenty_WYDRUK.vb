@@ -26,7 +26,7 @@ Partial Public Module GenerujDokumenty
                 End If
                 Dim _Proces As New Process
                 _Proces.StartInfo.FileName = JK_LastChar(CStr(JK_Rejestry.Rejestr_Odczytaj("Scieżka do LANLEVIK.exe", False)), "\") & "LANLEVIK.exe"
-                Dim _Argumenty As String = "#select '" & _Wydruk_Filtr.Replace("'", "''") & "'#   #LANLEVIK#   #   #" & _Wydruk_TYP & "#" & _Wydruk_ID & "#   #" & _KEY & "_" & _Wydruk_Nazwa & "#    #    #    #    #    #    #    #    #"
+                Dim _Argumenty As String = "#select '" & _Wydruk_Filtr.Replace("'", "''") & "'#   #LANLEVIK#   #   #" & _Wydruk_TYP & "#" & _Wydruk_ID & "#   #" & _KEY & "_" & _Wydruk_Nazwa & "#    #    #    #    #    #    #    #    #    #"
                 _Proces.StartInfo.Arguments = _Argumenty
                 _Proces.StartInfo.WindowStyle = ProcessWindowStyle.Normal
                 _Proces.Start()

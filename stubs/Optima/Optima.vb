@@ -231,15 +231,15 @@ Public MustInherit Class Optima_Obiekt
     End Sub
 End Class
 
-''' <summary>
-''' A collection of an ERP table: Item(filter) gives the one row the SQL filter selects, AddNew a
-''' new object that Session.Save writes.
-''' </summary>
 ''' <summary>An object created by Session.CreateObject that works in that session.</summary>
 Public MustInherit Class Optima_ZSesja
     Friend Sesja As CDNBase.AdoSession
 End Class
 
+''' <summary>
+''' A collection of an ERP table: Item(filter) gives the one row the SQL filter selects, AddNew a
+''' new object that Session.Save writes.
+''' </summary>
 Public MustInherit Class Optima_Kolekcja
     Inherits Optima_ZSesja
     Protected MustOverride Function Nowy() As Optima_Obiekt

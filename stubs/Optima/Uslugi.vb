@@ -36,6 +36,11 @@ Namespace CDNKH
             Optima_Dziennik.Zapisz(Sesja, "SerwisKsiegowy.KsiegujDokument", _Tryb, _Rodzaj, _Opcja, _Schemat, _Kolekcja, _Pole_ID, _ID, _Typ, _Schemat_ID, _Data)
             Return 1
         End Function
+
+        ''' <summary>Called late-bound after posting (010): journal entry.</summary>
+        Public Sub Operati()
+            Optima_Dziennik.Zapisz(Sesja, "SerwisKsiegowy.Operati")
+        End Sub
     End Class
 End Namespace
 
