@@ -8,7 +8,6 @@ using System.Threading;
 using elmevio.ccw.server.ocean;
 using Disposable = elmevio.ccw.server.ocean.Disposable;
 using Err = elmevio.ccw.server.ocean.Err;
-using DispError = elmevio.ccw.server.ocean.DispError;
 using System.Reflection;
 using System.Diagnostics;
 
@@ -547,10 +546,11 @@ namespace elmevio.ccw.server.host
 		private extern static bool QueryPerformanceFrequency(ref long lpFrequency);
 
 		/// <summary>
-		/// Both methods return 0 when the kernel call fails, because x starts at 0.
+		/// Both methods return 0 when the kernel call fails or Kernel32 (or its entry) is missing, because x starts
+		/// at 0.
 		/// </summary>
-		public static long getCounterFrequency() { long x = 0; QueryPerformanceFrequency(ref x); return x; }
-		public static long getCounterTicks() { long x = 0; QueryPerformanceCounter(ref x); return x; }
+		public static long getCounterFrequency() { long x = 0; try { QueryPerformanceFrequency(ref x); } catch (TypeLoadException) { } return x; }
+		public static long getCounterTicks() { long x = 0; try { QueryPerformanceCounter(ref x); } catch (TypeLoadException) { } return x; }
 	}
 
 	public class Win32User
@@ -559,9 +559,10 @@ namespace elmevio.ccw.server.host
 		public extern static int GetGuiResources(IntPtr hProcess, int uiFlags);
 	
 		/// <summary>
-		/// Flag 0 counts GDI objects and flag 1 counts USER objects for this process.
+		/// Flag 0 counts GDI objects and flag 1 counts USER objects for this process; 0 where User32 or
+		/// its entry is missing.
 		/// </summary>
-		public static int GetGuiResourcesGDICount() { return GetGuiResources(Process.GetCurrentProcess().Handle, 0); } //GR_GDIOBJECTS
-		public static int GetGuiResourcesUserCount() { return GetGuiResources(Process.GetCurrentProcess().Handle, 1); } //GR_USEROBJECTS
+		public static int GetGuiResourcesGDICount() { try { return GetGuiResources(Process.GetCurrentProcess().Handle, 0); } catch (TypeLoadException) { return 0; } } //GR_GDIOBJECTS
+		public static int GetGuiResourcesUserCount() { try { return GetGuiResources(Process.GetCurrentProcess().Handle, 1); } catch (TypeLoadException) { return 0; } } //GR_USEROBJECTS
 	};
 }
