@@ -64,7 +64,7 @@ Public Class Form1
             Next
 
         Catch ex As Exception
-            JK_Komunikat(_Tlo.Czerwone, _Ikona.Ikona_Nieprawidłowy, "", "||Błąd konfiguracji elementów!||Dalsza praca nie jest możliwa.", "", _Button_Ikona.ZATWIERDZ, "", _Button_Ikona.WYJŚCIE, True, -1, DialogResult.OK, -1, "", _Button_Ikona.WYJŚCIE, Nothing)
+            JK_Komunikat(_Tlo.Czerwony, _Ikona.ICO_Uwaga, "", "||Błąd konfiguracji elementów!||Dalsza praca nie jest możliwa.", "", _Button_Ikona.ICO_OK, "", _Button_Ikona.ICO_Zamknij, True, -1, DialogResult.OK, -1, "", _Button_Ikona.ICO_Zamknij)
 
             End
         End Try
@@ -77,7 +77,7 @@ Public Class Form1
         ' In demo mode the click does nothing and logs nothing.
         If Not _Czy_Wersja_Demo Then
 
-            If JK_CDN_LogowanieAutomatyczne("KB;PK", Nothing) Then
+            If JK_CDN_LogowanieAutomatyczne1("KB;PK", Nothing) Then
 
 
                 Try

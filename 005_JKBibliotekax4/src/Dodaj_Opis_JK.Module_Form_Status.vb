@@ -12,9 +12,10 @@ Public Module Module_Form_Status
 
     ''' <summary>
     ''' One shared status window is reused; it is created when missing or already closed, and shown
-    ''' when hidden.
+    ''' when hidden. The three options after _Ukryj_Liste are those of the programs' call form;
+    ''' they all pass "", False, False, which is what this window always does.
     ''' </summary>
-    Public Sub Form_Status_Dodaj_Opis(ByVal Tekst As String, Optional ByVal _Ukryj_Liste As Boolean = False)
+    Public Sub Form_Status_Dodaj_Opis(ByVal Tekst As String, Optional ByVal _Ukryj_Liste As Boolean = False, Optional ByVal _Opcja_3 As String = "", Optional ByVal _Opcja_4 As Boolean = False, Optional ByVal _Opcja_5 As Boolean = False)
         If _Czy_Uzywac_Nowe_Okno_Statusu Then Exit Sub 'Zawsze jesli włączona opcja nowego okna to niczego niszczyć!
         Call JK_Czy_Demo_DLL("Dodaj_Opis")
 

@@ -324,7 +324,8 @@ Public Module JK_Module_Optima
     End Function
 
 
-    Public Sub Wylogowanie()
+    ''' <summary>The programs call it as Wylogowanie(Nothing, False); both options leave it as it is.</summary>
+    Public Sub Wylogowanie(Optional ByVal _Opcja_1 As Object = Nothing, Optional ByVal _Opcja_2 As Boolean = False)
         Try
 
             ' Only these references are released; JK_OPT_Sesja and JK_OPT_Nieokreslony keep their

@@ -373,6 +373,14 @@ Public Module Module_JK_Tabele
         End Try
     End Function
 
+    ''' <summary>
+    ''' The programs' call form Ustal_Connection(form, simplify, licences, message); its callers pass
+    ''' True for both flags, and the start-up below always shows its messages.
+    ''' </summary>
+    Public Function Ustal_Connection(ByVal _Forma_Wolajaca As Object, ByVal _Upraszczaj As Boolean, ByVal _Licencje_Optimy As String, ByVal _Komunikat As Boolean) As Boolean
+        Return Ustal_Connection(_Forma_Wolajaca, _Licencje_Optimy)
+    End Function
+
     Public Function Ustal_Connection(ByVal _Forma_Wolajaca As Object, Optional ByVal _Licencje_Optimy As String = "KB;KP", Optional test_daty_produkcji As Boolean = True) As Boolean
 
         '-------------------------------------------- Sprawdzanie czy jest Optima

@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Reflection
-Imports System.Data.SqlClient
 Imports JK_Bibliotekax_4
 
 ''' <summary>
@@ -9,9 +8,8 @@ Imports JK_Bibliotekax_4
 ''' </summary>
 Public Class Form1_Tests
 
-    Private Shared ReadOnly _Port As String = If(Environment.GetEnvironmentVariable("SQL_STANDIN_PORT"), "14330")
     Private Shared ReadOnly _Katalog As String = Path.Combine(Path.GetTempPath, "JKWSOptimaCron_" & Guid.NewGuid.ToString("N").Substring(0, 8))
-    Private Const _Konfiguracja As String = "CDN_KNF_Konfiguracja"
+    Private Const _Konfiguracja As String = Start_Programu.Konfiguracja
     Private Const _Firma As String = "CDN_Firma_Cron"
 
     Public Sub New()
@@ -21,36 +19,14 @@ Public Class Form1_Tests
         Environment.CurrentDirectory = _Katalog
     End Sub
 
-    Private Shared Sub Sql(_Baza As String, _Polecenie As String)
-        Using _Con = CDNBase.Application.Polaczenie(_Baza), _Cmd As New SqlCommand(_Polecenie, _Con)
-            _Cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
-    Private Shared Function Wiersze(_Baza As String, _Zapytanie As String) As DataTable
-        Using _Con = CDNBase.Application.Polaczenie(_Baza), _Cmd As New SqlCommand(_Zapytanie, _Con)
-            Dim _T As New DataTable
-            _T.Load(_Cmd.ExecuteReader())
-            Return _T
-        End Using
-    End Function
-
     ''' <summary>
     ''' Ustawienia jak po zapisie okna połączenia i akceptacji umowy, operator i firma w ERP, potem
     ''' start Form1 (zakłada JK_Session i JK_Cron); kolejka pusta, jedna sesja z kluczem KLUCZ.
     ''' </summary>
     Private Shared Function Uruchom(_Co_Ile_Sekund As String, Optional _Ponownie As String = "Nie") As Form1
-        For Each _Para In New Dictionary(Of String, String) From {{"Serwer_Komputer", "127.0.0.1," & _Port}, {"Serwer_Instancja", ""}, {"Serwer_Baza", _Firma},
-                           {"Serwer_Konfiguracja", _Konfiguracja}, {"Serwer_Baza_Akronim", "Firma_Cron"}, {"Serwer_Integrated_Security", "False"},
-                           {"Serwer_User", "sa"}, {"Serwer_Haslo", Module_JK_Funkcje.JK_Kr("haslo", True, "")}, {"Serwer_SQL_CommandTimeout", "30"},
-                           {"Wersja", Assembly.GetEntryAssembly.GetName.Version.ToString},
-                           {"Parametry L", "Tak"}, {"Parametry L data", "2026-12-01"}, {"Parametry G", "Tak"}, {"Parametry G data", "2026-12-01"},
+        Ustawienia(_Firma, "Firma_Cron", New Dictionary(Of String, String) From {
                            {"Co ile sekund sprawdzać zadania", _Co_Ile_Sekund}, {"Czy po błędzie próbować ponownie <Tak/Nie>", _Ponownie},
-                           {"Scieżka do LANLEVIK.exe", _Katalog}, {"Scieżka do wzorów baz Optimy", _Katalog}, {"Scieżka do kopii baz Optimy", _Katalog}, {"Scieżka do baz Optimy", _Katalog}}
-            JK_Rejestry.Rejestr_Zapisz(_Para.Key, _Para.Value, False)
-        Next
-        Module_JK_Tabele._Czy_Jest_SQL = True
-        Sql(_Konfiguracja, "DELETE FROM CDN.Operatorzy; DELETE FROM CDN.Bazy WHERE Baz_Nazwa = 'Firma_Cron'; INSERT INTO CDN.Operatorzy (Ope_Kod, Ope_Nazwisko) VALUES ('ADMIN', 'Administrator'); INSERT INTO CDN.Bazy (Baz_Nazwa, Baz_NazwaBazy) VALUES ('Firma_Cron', '" & _Firma & "')")
+                           {"Scieżka do LANLEVIK.exe", _Katalog}, {"Scieżka do wzorów baz Optimy", _Katalog}, {"Scieżka do kopii baz Optimy", _Katalog}, {"Scieżka do baz Optimy", _Katalog}})
         Dim _Forma As New Form1
         Sql(_Konfiguracja, "DELETE FROM JK_Cron; DELETE FROM JK_Session; INSERT INTO JK_Session (JK_Session_KEY, JK_Session_User, JK_Session_Pass, JK_Session_Baza) VALUES ('KLUCZ', 'ADMIN', '', '" & _Firma & "')")
         Return _Forma
@@ -84,10 +60,6 @@ Public Class Form1_Tests
             If Not IsDBNull(_Wiersz!JK_Cron_Koniec) Then Return _Wiersz
         Loop While Now < _Koniec
         Throw New TimeoutException("Zadanie " & _ID & " nie zostało wykonane.")
-    End Function
-
-    Private Shared Function Dziennik(_Usluga As String) As String()
-        Return Wiersze(_Firma, "SELECT Dzi_Argumenty FROM dbo.Optima_Dziennik WHERE Dzi_Usluga = '" & _Usluga & "' ORDER BY Dzi_ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray
     End Function
 
     Private Shared Function Kontrolka(Of T As Control)(_Forma As Form, _Nazwa As String) As T
@@ -166,7 +138,7 @@ Public Class Form1_Tests
         Assert.Equal(1, CInt(_Wiersz!JK_Cron_Poprawnie))
         Assert.Equal(1, CInt(_Wiersz!JK_Cron_Zakonczony))
         Assert.StartsWith("{""success"":true", _Wiersz!JK_Cron_Rezultat.ToString)
-        Assert.Equal(_Argumenty, Dziennik(_Usluga).Last)
+        Assert.Equal(_Argumenty, Dziennik(_Firma, _Usluga).Last)
     End Sub
 
     <Fact>

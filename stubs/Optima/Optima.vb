@@ -181,6 +181,10 @@ Public MustInherit Class Optima_Obiekt
         End Get
     End Property
 
+    Friend Function Kolumna_Klucza() As String
+        Return Klucz
+    End Function
+
     ''' <summary>Plain public fields kept in columns: "Field=Column" pairs.</summary>
     Protected Overridable ReadOnly Property Pola As String() = {}
 
@@ -259,6 +263,8 @@ Public MustInherit Class Optima_Kolekcja
 
     Private Function Wczytaj(_Filtr As Object) As Object
         Dim _Obiekt As Optima_Obiekt = Nowy()
+        ' An ID alone selects the object by its key.
+        If IsNumeric(_Filtr) Then _Filtr = _Obiekt.Kolumna_Klucza & " = " & _Filtr
         Using _Cmd As New SqlCommand("SELECT TOP 1 * FROM " & Tabela & " WHERE " & _Filtr.ToString, Sesja.Connection), _Czytnik = _Cmd.ExecuteReader()
             If Not _Czytnik.Read() Then Throw New Exception("Nie znaleziono obiektu w " & Tabela & " dla: " & _Filtr.ToString)
             For i As Integer = 0 To _Czytnik.FieldCount - 1

@@ -202,6 +202,12 @@ Namespace CDNPrac
         Protected Overrides ReadOnly Property Klucz As String = "PRA_PraId"
         Protected Overrides ReadOnly Property Pola As String() = {"Kod=PRA_Kod"}
         Public Kod As String
+
+        Public ReadOnly Property NazwiskoImie As String
+            Get
+                Return (Pole("PRA_Nazwisko") & " " & Pole("PRA_Imie1")).Trim
+            End Get
+        End Property
     End Class
 End Namespace
 
