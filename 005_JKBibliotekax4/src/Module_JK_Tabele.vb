@@ -96,9 +96,9 @@ Public Module Module_JK_Tabele
 
     Public Function Tabela_Select(ByVal _select As String _
                                   , ByVal _from As String _
-                                  , ByVal _filtr As String _
-                                  , ByVal _sortuj As String _
-                                  , ByVal _Czy_Konfiguracja As Boolean _
+                                  , Optional ByVal _filtr As String = "" _
+                                  , Optional ByVal _sortuj As String = "" _
+                                  , Optional ByVal _Czy_Konfiguracja As Boolean = False _
                                   , Optional ByVal _proba_Nr As Integer = 0) As DataTable
 
         Tabela_Select = Nothing
@@ -143,7 +143,7 @@ Public Module Module_JK_Tabele
         End Try
     End Function
 
-    Public Function Tabela_WykonajPolecenie(ByVal TekstPolecenia As String, ByVal _Czy_Konfiguracja As Boolean, Optional ByVal _proba_Nr As Integer = 0) As Integer
+    Public Function Tabela_WykonajPolecenie(ByVal TekstPolecenia As String, Optional ByVal _Czy_Konfiguracja As Boolean = False, Optional ByVal _proba_Nr As Integer = 0) As Integer
 
         Try
             If _Czy_Konfiguracja Then
@@ -202,7 +202,7 @@ Public Module Module_JK_Tabele
 
     End Function
 
-    Public Function Tabela_WykonajPolecenie_ExecuteReader(ByVal TekstPolecenia As String, ByVal _Czy_Konfiguracja As Boolean, Optional ByVal _proba_Nr As Integer = 0) As Object
+    Public Function Tabela_WykonajPolecenie_ExecuteReader(ByVal TekstPolecenia As String, Optional ByVal _Czy_Konfiguracja As Boolean = False, Optional ByVal _proba_Nr As Integer = 0) As Object
         JK_Czy_Demo_DLL("Tabela_WykonajPolecenie_ExecuteReader")
 
         Tabela_WykonajPolecenie_ExecuteReader = Nothing
@@ -685,7 +685,7 @@ Public Module Module_JK_Tabele
                                   , ByVal _wartosci As String _
                                   , ByVal _oddaj As String _
                                   , ByVal _oddaj_ID As String _
-                                  , ByVal _Czy_Konfiguracja As Boolean _
+                                  , Optional ByVal _Czy_Konfiguracja As Boolean = False _
                          , Optional ByVal _proba_Nr As Integer = 0) As Object
 
         Tabela_Insert = Nothing
