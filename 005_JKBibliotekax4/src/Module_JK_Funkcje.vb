@@ -33,11 +33,18 @@ Public Module Module_JK_Funkcje
     End Function
 
     ''' <summary>
-    ''' Zwraca "" dla pustego tekstu, inaczej tekst z dopisanym separatorem (do sklejania list: "a" -> "a,").
+    ''' Zwraca "" dla pustego tekstu (także NULL z bazy), inaczej tekst z separatorem: dopisanym po nim
+    ''' (do sklejania list: "a" -> "a,"), a bez _Dodaj_Separator przed nim (do sklejania części nazwy:
+    ''' "Sp. z o.o." -> " Sp. z o.o.").
     ''' </summary>
-    Public Function JK_Czy_Puste(ByVal _Tekst As String, ByVal _Separator As String, ByVal _Dodaj_Separator As Boolean) As String
+    Public Function JK_Czy_Puste(ByVal _Tekst As Object, ByVal _Separator As String, Optional ByVal _Dodaj_Separator As Boolean = False) As String
         If (_Tekst & "").Trim = "" Then Return ""
-        Return _Tekst & IIf(_Dodaj_Separator, _Separator, "")
+        Return IIf(_Dodaj_Separator, _Tekst & _Separator, _Separator & _Tekst)
+    End Function
+
+    ''' <summary>Data w zapisie Clarion: liczba dni od 28.12.1800 (1.01.1801 = 4).</summary>
+    Public Function JK_Data_to_Data_Clarion(ByVal _Data As Date) As Integer
+        Return (_Data.Date - #12/28/1800#).Days
     End Function
 
     ''' <summary>

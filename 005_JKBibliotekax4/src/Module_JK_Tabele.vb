@@ -868,6 +868,14 @@ Public Module Module_JK_Tabele
 
     End Sub
 
+    ''' <summary>True, gdy obiekt bazy firmy (tabela, widok, funkcja, np. "[dbo].[Widok]") istnieje.</summary>
+    Public Function Tabele_Czy_Jest_Obiekt(ByVal _Obiekt As String) As Boolean
+        Using _Cmd As New SqlClient.SqlCommand("SELECT COUNT(*) FROM sys.objects WHERE object_id = OBJECT_ID(@Obiekt)", Connection_Baza)
+            _Cmd.Parameters.AddWithValue("@Obiekt", _Obiekt)
+            Return CInt(_Cmd.ExecuteScalar()) > 0
+        End Using
+    End Function
+
     Public Sub Sprawdz_Tabele(ByVal _Nazwa_Pliku_SQL As String, ByVal _Nazwa_Tabeli As String, ByVal _Czy_Konfiguracja As Boolean)
 
         Dim T As DataTable = Tabela_Select("*", "sys.objects", "object_id = OBJECT_ID(N'[dbo].[" & Replace(_Nazwa_Tabeli, "'", "''") & "]') AND type in (N'U')", "", _Czy_Konfiguracja)

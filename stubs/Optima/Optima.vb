@@ -489,6 +489,23 @@ Namespace CDNHeal
         End Function
     End Class
 
+    <System.Runtime.InteropServices.ProgId("CDN.DokumentyKK")>
+    Public Class DokumentyKK
+        Inherits Optima_Kolekcja
+        Protected Overrides Function Nowy() As Optima_Obiekt
+            Return New DokumentKK
+        End Function
+    End Class
+
+    ''' <summary>A cash/bank document (CDN.BnkDokNag).</summary>
+    Public Class DokumentKK
+        Inherits Optima_Obiekt
+        Protected Friend Overrides ReadOnly Property Tabela As String = "CDN.BnkDokNag"
+        Protected Overrides ReadOnly Property Klucz As String = "BDN_BDNId"
+        Protected Overrides ReadOnly Property Pola As String() = {"PodmiotID=BDN_PodmiotID"}
+        Public PodmiotID As Integer
+    End Class
+
     Public Class FormaPlatnosci
         Inherits Optima_Obiekt
         Protected Friend Overrides ReadOnly Property Tabela As String = "CDN.FormyPlatnosci"

@@ -74,8 +74,12 @@ Namespace CDNWypb
     Public Class Wyplaty
         Inherits Optima_Kolekcja
         Protected Overrides Function Nowy() As Optima_Obiekt
-            Return New Wyplata With {.Sesja = Sesja}
+            Return New WyplataClass With {.Sesja = Sesja}
         End Function
+    End Class
+
+    Public Class WyplataClass
+        Inherits Wyplata
     End Class
 
     ''' <summary>An employee's payout on a list (CDN.Wyplaty) with its elements (CDN.WypElementy).</summary>

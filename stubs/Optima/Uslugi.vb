@@ -83,6 +83,11 @@ Namespace CDNLib
     <System.Runtime.InteropServices.ProgId("CDNLib.Dictionary")>
     Public Class Dictionary
         Inherits System.Collections.Generic.Dictionary(Of String, Object)
+
+        ''' <summary>A name added again takes the newer value (004 adds "Identyfikator" twice).</summary>
+        Public Shadows Sub Add(_Nazwa As String, _Wartosc As Object)
+            Me(_Nazwa) = _Wartosc
+        End Sub
     End Class
 
     <System.Runtime.InteropServices.ProgId("CDN.ZmiennaDyn")>
@@ -226,8 +231,12 @@ Namespace CDNDeklaracje
     Public Class Deklaracje
         Inherits Optima_Kolekcja
         Protected Overrides Function Nowy() As Optima_Obiekt
-            Return New Deklaracja With {.Sesja = Sesja}
+            Return New DeklaracjaClass With {.Sesja = Sesja}
         End Function
+    End Class
+
+    Public Class DeklaracjaClass
+        Inherits Deklaracja
     End Class
 
     ''' <summary>A declaration (CDN.DeklNag); Policz records the calculation and saves it, giving its ID.</summary>
@@ -241,7 +250,18 @@ Namespace CDNDeklaracje
         Public Property Wersja As Integer Implements IDeklaracja2.Wersja
         Public Property Rok As Integer Implements IDeklaracja2.Rok
         Public Property Miesiac As Integer Implements IDeklaracja2.Miesiac
+        Private _Pracownik As Object
+
+        ''' <summary>The employee set on a new declaration, or read by DkN_PraID for a stored one.</summary>
         Public Property Pracownik As Object Implements IDeklaracja2.Pracownik
+            Get
+                If IsNothing(_Pracownik) AndAlso Not IsNothing(Pole("DkN_PraID")) Then _Pracownik = Sesja.CreateObject("CDN.Pracownicy").Item(Pole("DkN_PraID"))
+                Return _Pracownik
+            End Get
+            Set(value As Object)
+                _Pracownik = value
+            End Set
+        End Property
 
         Public ReadOnly Property ID_Deklaracji As Integer Implements IDeklaracja2.ID
             Get

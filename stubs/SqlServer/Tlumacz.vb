@@ -803,7 +803,9 @@ Public Module Tlumacz
             Dim schemat = If(czesci.Count >= 2, czesci(czesci.Count - 2), "dbo")
             Return New Token(RodzajTokenu.Napis, (schemat & "." & nazwa).ToLowerInvariant(), spacja)
         End If
-        Return Slowo("lower(" & TlumaczNaTekst(arg, k) & ")", spacja)
+        ' A value (a parameter): the same without brackets, dbo when no schema is named.
+        Dim v = "lower(replace(replace(" & TlumaczNaTekst(arg, k) & ", '[', ''), ']', ''))"
+        Return Slowo("(CASE WHEN instr(" & v & ", '.') > 0 THEN " & v & " ELSE 'dbo.' || " & v & " END)", spacja)
     End Function
 
     ' Ready SQLite text as tokens, so that its brackets count when brackets are matched.

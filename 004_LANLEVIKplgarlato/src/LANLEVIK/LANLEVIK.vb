@@ -190,7 +190,7 @@ Public Class LANLEVIK
                 Log_Wiersz = ""
             Else
                 Log_Wiersz = Log_Wiersz & vbCrLf & _tekst.Replace("#C", "")
-                NotifyIcon1.ShowBalloonTip(5000, "SOLLAZO OPT 2 PDF [" & My.Application.Info.Version.ToString & "]", Log_Wiersz, ToolTipIcon.Info)
+                NotifyIcon1.ShowBalloonTip(5000, "SOLLAZO OPT 2 PDF [" & Global.LANLEVIK.pl.garlato.My.Application.Info.Version.ToString & "]", Log_Wiersz, ToolTipIcon.Info)
                 If _Loguj_Wszystko = True Then LOG_Zapisz_Do_LOGu(_tekst)
             End If
         End If
@@ -237,18 +237,20 @@ Public Class LANLEVIK
         _Param_20 = Rejestr_Odczytaj("Zapytanie SQL zwracające MiesOd, RokOd, MiesDo, RokDo dla wydruku IMIR", False).ToString.Trim
 
         Try
-            If IO.File.Exists(JK_LastChar(My.Application.Info.DirectoryPath, "\") & "ElmeVioClient.exe") = False Then
-                Kopiuj_Folder(JK_LastChar(JK_Rejestry.Rejestr_Odczytaj_Sciezka_Optima, "\") & "ElmeVio", My.Application.Info.DirectoryPath)
+            ' Without the ERP's ElmeVio folder there is nothing to copy; the print goes on.
+            If Not Directory.Exists(JK_LastChar(JK_Rejestry.Rejestr_Odczytaj_Sciezka_Optima, "\") & "ElmeVio") Then
+            ElseIf IO.File.Exists(JK_LastChar(Global.LANLEVIK.pl.garlato.My.Application.Info.DirectoryPath, "\") & "ElmeVioClient.exe") = False Then
+                Kopiuj_Folder(JK_LastChar(JK_Rejestry.Rejestr_Odczytaj_Sciezka_Optima, "\") & "ElmeVio", Global.LANLEVIK.pl.garlato.My.Application.Info.DirectoryPath)
             Else
                 Dim _modification_GenRapeClient_Optima As Object = File.GetLastWriteTime(JK_LastChar(JK_Rejestry.Rejestr_Odczytaj_Sciezka_Optima, "\") & "ElmeVio\ElmeVioClient.exe")
-                Dim _modification_GenRapeClient_LANLEVIK As Object = File.GetLastWriteTime(JK_LastChar(My.Application.Info.DirectoryPath, "\") & "ElmeVioClient.exe")
+                Dim _modification_GenRapeClient_LANLEVIK As Object = File.GetLastWriteTime(JK_LastChar(Global.LANLEVIK.pl.garlato.My.Application.Info.DirectoryPath, "\") & "ElmeVioClient.exe")
                 If _modification_GenRapeClient_Optima <> _modification_GenRapeClient_LANLEVIK Then
-                    Kopiuj_Folder(JK_LastChar(JK_Rejestry.Rejestr_Odczytaj_Sciezka_Optima, "\") & "ElmeVio", My.Application.Info.DirectoryPath)
+                    Kopiuj_Folder(JK_LastChar(JK_Rejestry.Rejestr_Odczytaj_Sciezka_Optima, "\") & "ElmeVio", Global.LANLEVIK.pl.garlato.My.Application.Info.DirectoryPath)
                 End If
             End If
 
         Catch ex As Exception
-            JK_Komunikat(_Tlo.Bialy, _Ikona.Error_Ikona, "", "Błąd kopiowania ElmeVio-a: " & ex.Message)
+            JK_Komunikat(_Tlo.Bialy, _Ikona.ICO_Uwaga, "", "Błąd kopiowania ElmeVio-a: " & ex.Message)
         End Try
         System.Windows.Forms.Application.DoEvents()
 
@@ -349,7 +351,7 @@ Public Class LANLEVIK
                             End If
                             If _Sprawdz_licencje_sieciowa Then
 
-                                Dim Licencja_Aplikacji As String = FTP_Odczytaj_Licencje_Aplikacji(_dff.Rows(0).Item("Fir_Wartosc").ToString.Replace(" ", "").Replace("-", ""), My.Application.Info.AssemblyName)
+                                Dim Licencja_Aplikacji As String = FTP_Odczytaj_Licencje_Aplikacji(_dff.Rows(0).Item("Fir_Wartosc").ToString.Replace(" ", "").Replace("-", ""), Global.LANLEVIK.pl.garlato.My.Application.Info.AssemblyName)
                                 JK_Rejestry.Rejestr_Zapisz("Parametry" & Format(_dt.Rows(0).Item("Baz_BazID"), "00000"), JK_Kr(JK_Data_to_Data_Clarion(CDate(Format(Now, "yyyy-MM-dd"))) & "^" & Licencja_Aplikacji.Split(vbCrLf)(0).Trim, True, "DLL"), False)
                                 _Tablica_Danych_Licencji_Aplikacji_Sieciowej = Przetlumacz_Licencje_Tablica_Danych(Licencja_Aplikacji)
                             End If
@@ -821,7 +823,7 @@ Public Class LANLEVIK
                                 Pokaz_Balon("#CBłąd wydruku (Param 21): " & ex.Message)
                                 _Wynik = ex.Message
                                 Environment.CurrentDirectory = Rejestr_Odczytaj_Sciezka_Optima
-                                My.Computer.FileSystem.CurrentDirectory = Rejestr_Odczytaj_Sciezka_Optima
+                                Global.LANLEVIK.pl.garlato.My.Computer.FileSystem.CurrentDirectory = Rejestr_Odczytaj_Sciezka_Optima
                                 Return _Wynik
                             End Try
                         End Try
@@ -1004,7 +1006,7 @@ Public Class LANLEVIK
         End Try
 
         Environment.CurrentDirectory = Rejestr_Odczytaj_Sciezka_Optima
-        My.Computer.FileSystem.CurrentDirectory = Rejestr_Odczytaj_Sciezka_Optima
+        Global.LANLEVIK.pl.garlato.My.Computer.FileSystem.CurrentDirectory = Rejestr_Odczytaj_Sciezka_Optima
         Return _Wynik
     End Function
 
@@ -1014,7 +1016,7 @@ Public Class LANLEVIK
         Try
             Dim _Sciezka_Optimy As String = JK_Rejestry.Rejestr_Odczytaj_Sciezka_Optima
             Environment.CurrentDirectory = JK_Rejestry.Rejestr_Odczytaj_Sciezka_Optima
-            My.Computer.FileSystem.CurrentDirectory = JK_Rejestry.Rejestr_Odczytaj_Sciezka_Optima
+            Global.LANLEVIK.pl.garlato.My.Computer.FileSystem.CurrentDirectory = JK_Rejestry.Rejestr_Odczytaj_Sciezka_Optima
             JK_OPT_Application = New CDNBase.Application
             If (JK_Rejestry.Rejestr_Czy_jest("Serwer_HASP")) Then
                 Dim Serwer_HASP As String = Rejestr_Odczytaj("Serwer_HASP").ToString.Trim

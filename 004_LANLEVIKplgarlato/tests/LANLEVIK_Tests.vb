@@ -1,0 +1,105 @@
+Imports System.IO
+Imports Microsoft.Win32
+Imports JK_Bibliotekax_4
+
+''' <summary>
+''' LANLEVIK.exe uruchamiany jak z wiersza poleceń (osobny proces, bo kończy się Environment.Exit):
+''' w wersji DEMO sam program, z licencją przez LANLEVIK_Start (ustawia ją przed startem formularza).
+''' Ustawienia każdego z nich to klucz rejestru jego nazwy, zapisany tu.
+''' </summary>
+Public Class LANLEVIK_Tests
+
+    Private Const _Firma As String = "CDN_Firma_L"
+    Private Shared ReadOnly _Katalog As String = Path.Combine(Path.GetTempPath, "LANLEVIK_" & Guid.NewGuid.ToString("N").Substring(0, 8))
+    Private Shared ReadOnly _Wydruki As String = Path.Combine(_Katalog, "WYDRUKI")
+    Private Shared ReadOnly _Bin As String = Path.GetDirectoryName(GetType(LANLEVIK_Tests).Assembly.Location)
+
+    ''' <summary>Ustawienia programu _Aplikacja (bez wysyłki, z kompresją), faktura 5 w bazie firmy i w ERP.</summary>
+    Private Shared Sub Przygotuj(_Aplikacja As String)
+        Directory.CreateDirectory(_Wydruki)
+        ' Ścieżka wydruku względem katalogu ERP (program przechodzi do niego przy logowaniu): program
+        ' zamienia w niej "/" na "_" i zmienia ją na wielkie litery, jak w Windows.
+        Ustawienia(_Firma, "Firma_L", New Dictionary(Of String, String) From {
+            {"Czy przeczytany komunikat o Asyście", "TAK"}, {"Czy przeczytany komunikat o Asyście (data)", Format(Now, "yyyy-MM-dd")},
+            {"Domyślny akronim firmy", "Firma_L"}, {"Czy pokazywać okno postępu <Tak/Nie>", "Nie"},
+            {"Czy Filtr SQL umożliwiający wybór dokumentu do wydrukowania zwraca wiele pozycji <Tak/Nie>", "Nie"},
+            {"Pełna ścieżka określająca gdzie zapisać plik wynikowy PDF", "WYDRUKI"}, {"Ścieżka do Optimy", _Katalog}, {"Pełna ścieżka określająca gdzie zapisać plik LOG z wysyłki", _Katalog},
+            {"Zapytanie SQL zawracające w jednym polu (kolumnie) domyślną nazwę generowanego pliku wraz z rozszerzeniem", "SELECT 'Faktura_' + TrN_NumerPelny + '.pdf' FROM CDN.TraNag WHERE TrN_TrNID = @@TRNID@@"},
+            {"Zapytanie SQL zwracające hasło do archiwum", "SELECT 'tajne'"},
+            {"Czy wydruk wysyłać pocztą <Tak/Nie/TakZip>", "Nie"}, {"Czy wysyłać plik na FTP <Tak/Nie/TakZip>", "Nie"}})
+        ' Klucz programu: te same wartości co klucz procesu testów.
+        Using _Zrodlo = Registry.CurrentUser.OpenSubKey("GarlaTo\" & Reflection.Assembly.GetEntryAssembly.GetName.Name), _Cel = Registry.CurrentUser.CreateSubKey("GarlaTo\" & _Aplikacja)
+            For Each _Nazwa In _Zrodlo.GetValueNames
+                _Cel.SetValue(_Nazwa, _Zrodlo.GetValue(_Nazwa))
+            Next
+        End Using
+        Sql(_Firma, "DELETE FROM CDN.TraNag; INSERT INTO CDN.TraNag (TrN_TrNID, TrN_NumerPelny, TrN_PodID, TrN_PodNazwa1, TrN_PodNazwa2, TrN_OdbNazwa1, TrN_Opis) VALUES (5, 'FA-5-2026', 1, 'Firma', 'Sp. z o.o.', 'Odbiorca', 'zam. 77')")
+    End Sub
+
+    ''' <summary>Uruchamia program z wierszem poleceń; oddaje kod wyjścia.</summary>
+    Private Shared Function Uruchom(_Program As String, _Argumenty As String) As Integer
+        Dim _Start As New ProcessStartInfo("mono", """" & Path.Combine(_Bin, _Program) & """ """ & _Argumenty & """") With {.UseShellExecute = False, .WorkingDirectory = _Bin}
+        _Start.EnvironmentVariables("LANLEVIK_OPCJE_LICENCJI") = "31" ' HA, LP, PIT/IMIR, PS i wydruki dodatkowe
+        Using _Proces = Process.Start(_Start)
+            If Not _Proces.WaitForExit(120000) Then _Proces.Kill()
+            Return _Proces.ExitCode
+        End Using
+    End Function
+
+    Private Shared Function Wiersz_Polecen(_Filtr As String) As String
+        Return "#" & _Filtr & "#   #LANLEVIK#   #Firma_L#0#2744#   #   #HA#   #   #   #   #   #   #   #   #   #"
+    End Function
+
+    Private Shared Function Wydruki() As DataTable
+        Return Wiersze(_Firma, "SELECT OPT2PDF_Wydr_Typ, OPT2PDF_Filtr, OPT2PDF_Wydr_Status, OPT2PDF_Archiwalny FROM dbo.LANLEVIK ORDER BY OPT2PDF_ID")
+    End Function
+
+    <Fact>
+    Public Sub Wydruk_dokumentu_HA_do_PDF_i_ZIP_z_haslem()
+        Przygotuj("LANLEVIK_Start")
+        Assert.Equal(0, Uruchom("LANLEVIK_Start.exe", Wiersz_Polecen("TrN_TrNID = 5")))
+        Dim _Pdf As String = Directory.GetFiles(_Wydruki, "*.PDF").Single
+        Assert.Equal("FAKTURA_FA-5-2026.PDF", Path.GetFileName(_Pdf))
+        Assert.StartsWith("%PDF", File.ReadAllText(_Pdf))
+        Assert.Contains("Dokument typ 0, ID 0", File.ReadAllText(_Pdf))
+        Assert.Contains("Identyfikator = 5", File.ReadAllText(_Pdf))
+        ' Pod Mono DotNetZip zapisuje archiwum pod nazwą z "\" ścieżki z Windows, której MONO_IOMAP
+        ' tego procesu nie otworzy: czyta ją cat.
+        Dim _Cat As New ProcessStartInfo("cat", """" & Directory.GetFiles(_Katalog, "*.PDF.zip", SearchOption.AllDirectories).Single & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Dim _Bajty As New MemoryStream
+        Using _Proces = Process.Start(_Cat)
+            _Proces.StandardOutput.BaseStream.CopyTo(_Bajty)
+        End Using
+        _Bajty.Position = 0
+        Using _Zip = Ionic.Zip.ZipFile.Read(_Bajty)
+            Assert.Equal({"FAKTURA_FA-5-2026.PDF"}, _Zip.EntryFileNames.ToArray)
+            Assert.True(_Zip(0).UsesEncryption)
+            _Zip(0).ExtractWithPassword(New MemoryStream, "TAJNE")
+        End Using
+        Dim _Wiersz As DataRow = Wydruki.Rows.Cast(Of DataRow).Last
+        Assert.Equal({"HA", "TrN_TrNID = 5", "OK"}, {_Wiersz(0), _Wiersz(1), _Wiersz(2)})
+
+        ' Ten sam dokument drugi raz: poprzedni wiersz staje się archiwalny, nowy nie.
+        Assert.Equal(0, Uruchom("LANLEVIK_Start.exe", Wiersz_Polecen("TrN_TrNID = 5")))
+        Assert.Equal({True, False}, Wydruki.Rows.Cast(Of DataRow).Skip(Wydruki.Rows.Count - 2).Select(Function(r) CBool(r!OPT2PDF_Archiwalny)).ToArray)
+    End Sub
+
+    <Fact>
+    Public Sub Dokument_ktorego_nie_ma_konczy_sie_kodem_1_i_bledem_w_wierszu()
+        Przygotuj("LANLEVIK_Start")
+        Assert.Equal(1, Uruchom("LANLEVIK_Start.exe", Wiersz_Polecen("TrN_TrNID = 999")))
+        Dim _Wiersz As DataRow = Wydruki.Rows.Cast(Of DataRow).Last
+        Assert.Equal("TrN_TrNID = 999", _Wiersz(1))
+        Assert.NotEqual("OK", _Wiersz(2).ToString)
+        Assert.Contains("999", _Wiersz(2).ToString)
+    End Sub
+
+    <Fact>
+    Public Sub W_wersji_DEMO_nic_nie_drukuje()
+        Przygotuj("LANLEVIK")
+        Dim _Przed As Integer = Directory.GetFiles(_Wydruki).Length
+        Assert.Equal(1, Uruchom("LANLEVIK.exe", Wiersz_Polecen("TrN_TrNID = 5")))
+        Assert.Equal(_Przed, Directory.GetFiles(_Wydruki).Length)
+    End Sub
+
+End Class
