@@ -13,7 +13,11 @@ export SQL_STANDIN_PORT="${SQL_STANDIN_PORT:-14330}"
 mkdir -p "$HOME/sql"
 mono stubs/SqlServer/bin/Release/net48/SqlServer.exe "$SQL_STANDIN_PORT" "$HOME/sql" > "$HOME/sql/server.log" 2>&1 &
 sql_pid=$!
-trap 'kill $sql_pid 2>/dev/null || true' EXIT
+# A local SMTP sink (Python's smtpd, which prints each message it gets) for the mail that 004 sends.
+export SMTP_STANDIN_PORT="${SMTP_STANDIN_PORT:-2525}" SMTP_LOG="$HOME/smtp.log"
+/usr/bin/python3 -u -W ignore -m smtpd -n -c DebuggingServer "127.0.0.1:$SMTP_STANDIN_PORT" > "$SMTP_LOG" 2>&1 &
+smtp_pid=$!
+trap 'kill $sql_pid $smtp_pid 2>/dev/null || true' EXIT
 for _ in $(seq 50); do (echo > "/dev/tcp/127.0.0.1/$SQL_STANDIN_PORT") 2>/dev/null && break; sleep 0.2; done
 status=0
 n=0

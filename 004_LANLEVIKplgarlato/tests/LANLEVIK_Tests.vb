@@ -26,7 +26,16 @@ Public Class LANLEVIK_Tests
             {"Pełna ścieżka określająca gdzie zapisać plik wynikowy PDF", "WYDRUKI"}, {"Ścieżka do Optimy", _Katalog}, {"Pełna ścieżka określająca gdzie zapisać plik LOG z wysyłki", _Katalog},
             {"Zapytanie SQL zawracające w jednym polu (kolumnie) domyślną nazwę generowanego pliku wraz z rozszerzeniem", "SELECT 'Faktura_' + TrN_NumerPelny + '.pdf' FROM CDN.TraNag WHERE TrN_TrNID = @@TRNID@@"},
             {"Zapytanie SQL zwracające hasło do archiwum", "SELECT 'tajne'"},
-            {"Czy wydruk wysyłać pocztą <Tak/Nie/TakZip>", "Nie"}, {"Czy wysyłać plik na FTP <Tak/Nie/TakZip>", "Nie"}})
+            {"Czy wysyłać plik na FTP <Tak/Nie/TakZip>", "Nie"},
+            {"Czy wydruk wysyłać pocztą <Tak/Nie/TakZip>", "Tak"}, {"SMTP_Wylaczone", "False"}, {"SMTP_Host", "127.0.0.1"},
+            {"SMTP_port", If(Environment.GetEnvironmentVariable("SMTP_STANDIN_PORT"), "2525")}, {"SMTP_Login", "biuro"}, {"SMTP_SSL", "NIE"}, {"SMTP_eMail", "biuro@firma.example"},
+            {"Service Provider Name (SPN)", ""}, {"SMTP_uwierzytelnienia_klienta", "NIE"},
+            {"SMTP_Pass", Module_JK_Funkcje.JK_Kr(Module_JK_Funkcje.JK_Kr("0123456789haslo12345678", True, ""), True, "")},
+            {"Zapytanie SQL zawracające w jednym polu (kolumnie) adres nadawcy wiadomości", "SELECT 'biuro@firma.example'"},
+            {"Zapytanie SQL zawracające w jednym polu (kolumnie) temat wiadomości", "SELECT 'Faktura @@NUMERPELNY@@ dla @@NABYWCA@@'"},
+            {"Zapytanie SQL zawracające w jednym polu (kolumnie) treść wiadomości", "SELECT 'W załączeniu faktura.'"},
+            {"Zapytanie SQL zawracające w jednym polu (kolumnie) adres (lub adresy rozdzielone średnikami) poczty DO", "SELECT 'klient@firma.example'"},
+            {"Zapytanie SQL zawracające w jednym polu (kolumnie) adres (lub adresy rozdzielone średnikami) poczty Ukrytej kopii", "SELECT 'archiwum@firma.example'"}})
         ' Klucz programu: te same wartości co klucz procesu testów.
         Using _Zrodlo = Registry.CurrentUser.OpenSubKey("GarlaTo\" & Reflection.Assembly.GetEntryAssembly.GetName.Name), _Cel = Registry.CurrentUser.CreateSubKey("GarlaTo\" & _Aplikacja)
             For Each _Nazwa In _Zrodlo.GetValueNames
@@ -51,7 +60,7 @@ Public Class LANLEVIK_Tests
     End Function
 
     Private Shared Function Wydruki() As DataTable
-        Return Wiersze(_Firma, "SELECT OPT2PDF_Wydr_Typ, OPT2PDF_Filtr, OPT2PDF_Wydr_Status, OPT2PDF_Archiwalny FROM dbo.LANLEVIK ORDER BY OPT2PDF_ID")
+        Return Wiersze(_Firma, "SELECT OPT2PDF_Wydr_Typ, OPT2PDF_Filtr, OPT2PDF_Wydr_Status, OPT2PDF_Archiwalny, OPT2PDF_eMail_eMail, OPT2PDF_eMail_Status FROM dbo.LANLEVIK ORDER BY OPT2PDF_ID")
     End Function
 
     <Fact>
@@ -77,7 +86,12 @@ Public Class LANLEVIK_Tests
             _Zip(0).ExtractWithPassword(New MemoryStream, "TAJNE")
         End Using
         Dim _Wiersz As DataRow = Wydruki.Rows.Cast(Of DataRow).Last
-        Assert.Equal({"HA", "TrN_TrNID = 5", "OK"}, {_Wiersz(0), _Wiersz(1), _Wiersz(2)})
+        Assert.Equal({"HA", "TrN_TrNID = 5", "OK", "klient@firma.example", "OK"}, {_Wiersz(0), _Wiersz(1), _Wiersz(2), _Wiersz(4), _Wiersz(5)})
+        ' Poczta w lokalnym odbiorniku SMTP: temat z danymi dokumentu, PDF w załączniku.
+        Dim _Poczta As String = File.ReadAllText(Environment.GetEnvironmentVariable("SMTP_LOG"))
+        Assert.Contains("Subject: Faktura FA-5-2026 dla Firma Sp. z o.o.", _Poczta)
+        Assert.Contains("To: klient@firma.example", _Poczta)
+        Assert.Contains("FAKTURA_FA-5-2026.PDF", _Poczta)
 
         ' Ten sam dokument drugi raz: poprzedni wiersz staje się archiwalny, nowy nie.
         Assert.Equal(0, Uruchom("LANLEVIK_Start.exe", Wiersz_Polecen("TrN_TrNID = 5")))

@@ -689,6 +689,7 @@ Public Class LANLEVIK
                             Tabela_WykonajPolecenie("update dbo.LANLEVIK set  OPT2PDF_FTP_Data = convert( nvarchar(20), getdate() , 120), OPT2PDF_FTP_Status = N'" & Replace(_Wynik, "'", "''") & "' where OPT2PDF_ID = " & _Id_dokudemntu_Opt2PDF)
                         Else
                             Tabela_WykonajPolecenie("update dbo.LANLEVIK set OPT2PDF_FTP_Data = convert( nvarchar(20), getdate() , 120), OPT2PDF_FTP_Status = N'" & Replace(_Wynik, "'", "''") & "' where OPT2PDF_ID = " & _Id_dokudemntu_Opt2PDF)
+                            _Wynik = "OK"
                         End If
                     Catch ex As Exception
                         _Wynik = ex.Message
@@ -709,6 +710,7 @@ Public Class LANLEVIK
                             Tabela_WykonajPolecenie("update dbo.LANLEVIK set  OPT2PDF_FTP_Data = convert( nvarchar(20), getdate() , 120), OPT2PDF_FTP_Status = N'" & Replace(_Wynik, "'", "''") & "' where OPT2PDF_ID = " & _Id_dokudemntu_Opt2PDF)
                         Else
                             Tabela_WykonajPolecenie("update dbo.LANLEVIK set OPT2PDF_FTP_Data = convert( nvarchar(20), getdate() , 120), OPT2PDF_FTP_Status = N'" & Replace(_Wynik, "'", "''") & "' where OPT2PDF_ID = " & _Id_dokudemntu_Opt2PDF)
+                            _Wynik = "OK"
                         End If
                     Next
                     ' pliki dodatkowe
@@ -727,6 +729,7 @@ Public Class LANLEVIK
                                 Tabela_WykonajPolecenie("update dbo.LANLEVIK set  OPT2PDF_FTP_Data = convert( nvarchar(20), getdate() , 120), OPT2PDF_FTP_Status = N'" & Replace(_Wynik, "'", "''") & "' where OPT2PDF_ID = " & _Id_dokudemntu_Opt2PDF)
                             Else
                                 Tabela_WykonajPolecenie("update dbo.LANLEVIK set OPT2PDF_FTP_Data = convert( nvarchar(20), getdate() , 120), OPT2PDF_FTP_Status = N'" & Replace(_Wynik, "'", "''") & "' where OPT2PDF_ID = " & _Id_dokudemntu_Opt2PDF)
+                                _Wynik = "OK"
                             End If
                         Next
                     End If
