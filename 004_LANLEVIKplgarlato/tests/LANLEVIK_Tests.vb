@@ -55,8 +55,8 @@ Public Class LANLEVIK_Tests
         End Using
     End Function
 
-    Private Shared Function Wiersz_Polecen(_Filtr As String) As String
-        Return "#" & _Filtr & "#   #LANLEVIK#   #Firma_L#0#2744#   #   #HA#   #   #   #   #   #   #   #   #   #"
+    Private Shared Function Wiersz_Polecen(_Filtr As String, Optional _Typ As String = "HA", Optional _Plik As String = "") As String
+        Return "#" & _Filtr & "#   #LANLEVIK#   #Firma_L#0#2744#   #" & _Plik & "#" & _Typ & "#   #   #   #   #   #   #   #   #   #"
     End Function
 
     Private Shared Function Wydruki() As DataTable
@@ -96,6 +96,22 @@ Public Class LANLEVIK_Tests
         ' Ten sam dokument drugi raz: poprzedni wiersz staje się archiwalny, nowy nie.
         Assert.Equal(0, Uruchom("LANLEVIK_Start.exe", Wiersz_Polecen("TrN_TrNID = 5")))
         Assert.Equal({True, False}, Wydruki.Rows.Cast(Of DataRow).Skip(Wydruki.Rows.Count - 2).Select(Function(r) CBool(r!OPT2PDF_Archiwalny)).ToArray)
+    End Sub
+
+    <Theory>
+    <InlineData("PIT", "DkN_DkNID = 3", "Identyfikator = DkN_DkNID = 3")>
+    <InlineData("IMIR", "PRA_PraId = 2", "MIESDO = 12")>
+    <InlineData("LP", "WPL_WplId = 7", "CZYAKRONIM = 1")>
+    <InlineData("PS", "BDN_BDNId = 4", "Identyfikator = 4")>
+    Public Sub Wydruk_dokumentow_innych_typow(_Typ As String, _Filtr As String, _Zmienna As String)
+        Przygotuj("LANLEVIK_Start")
+        Sql(_Firma, "DELETE FROM CDN.Pracownicy; DELETE FROM CDN.DeklNag; DELETE FROM CDN.Wyplaty; DELETE FROM CDN.BnkDokNag; DELETE FROM CDN.Kontrahenci; " &
+            "INSERT INTO CDN.Pracownicy (PRA_PraId, PRA_Kod) VALUES (2, 'NOWAK'); INSERT INTO CDN.DeklNag (DkN_DkNID, DkN_TypDeklar, DkN_PraID) VALUES (3, 1, 2); " &
+            "INSERT INTO CDN.Wyplaty (WPL_WplId, WPL_LplId, WPL_PraId) VALUES (7, 1, 2); INSERT INTO CDN.Kontrahenci (Knt_KntId, Knt_Kod, Knt_Nazwa1) VALUES (9, 'K', 'Klient'); " &
+            "INSERT INTO CDN.BnkDokNag (BDN_BDNId, BDN_NumerPelny, BDN_PodmiotTyp, BDN_PodmiotID) VALUES (4, 'KP/4', 1, 9)")
+        Assert.Equal(0, Uruchom("LANLEVIK_Start.exe", Wiersz_Polecen(_Filtr, _Typ, _Typ & ".pdf")))
+        Assert.Contains(_Zmienna, File.ReadAllText(Path.Combine(_Wydruki, _Typ & ".PDF")))
+        Assert.Equal({_Typ, "OK"}, {Wydruki.Rows.Cast(Of DataRow).Last()(0), Wydruki.Rows.Cast(Of DataRow).Last()(2)})
     End Sub
 
     <Fact>
