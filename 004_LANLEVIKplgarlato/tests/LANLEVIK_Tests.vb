@@ -1,5 +1,4 @@
 Imports System.IO
-Imports Microsoft.Win32
 Imports JK_Bibliotekax_4
 
 ''' <summary>
@@ -36,12 +35,7 @@ Public Class LANLEVIK_Tests
             {"Zapytanie SQL zawracające w jednym polu (kolumnie) treść wiadomości", "SELECT 'W załączeniu faktura.'"},
             {"Zapytanie SQL zawracające w jednym polu (kolumnie) adres (lub adresy rozdzielone średnikami) poczty DO", "SELECT 'klient@firma.example'"},
             {"Zapytanie SQL zawracające w jednym polu (kolumnie) adres (lub adresy rozdzielone średnikami) poczty Ukrytej kopii", "SELECT 'archiwum@firma.example'"}})
-        ' Klucz programu: te same wartości co klucz procesu testów.
-        Using _Zrodlo = Registry.CurrentUser.OpenSubKey("GarlaTo\" & Reflection.Assembly.GetEntryAssembly.GetName.Name), _Cel = Registry.CurrentUser.CreateSubKey("GarlaTo\" & _Aplikacja)
-            For Each _Nazwa In _Zrodlo.GetValueNames
-                _Cel.SetValue(_Nazwa, _Zrodlo.GetValue(_Nazwa))
-            Next
-        End Using
+        Ustawienia_Programu(_Aplikacja)
         Sql(_Firma, "DELETE FROM CDN.TraNag; INSERT INTO CDN.TraNag (TrN_TrNID, TrN_NumerPelny, TrN_PodID, TrN_PodNazwa1, TrN_PodNazwa2, TrN_OdbNazwa1, TrN_Opis) VALUES (5, 'FA-5-2026', 1, 'Firma', 'Sp. z o.o.', 'Odbiorca', 'zam. 77')")
     End Sub
 

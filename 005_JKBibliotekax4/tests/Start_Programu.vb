@@ -30,6 +30,15 @@ Public Module Start_Programu
         Sql(Konfiguracja, "DELETE FROM CDN.Operatorzy; DELETE FROM CDN.Bazy WHERE Baz_Nazwa = '" & _Firma & "'; INSERT INTO CDN.Operatorzy (Ope_Kod, Ope_Nazwisko) VALUES ('ADMIN', 'Administrator'); INSERT INTO CDN.Bazy (Baz_Nazwa, Baz_NazwaBazy) VALUES ('" & _Firma & "', '" & _Baza & "')")
     End Sub
 
+    ''' <summary>Ustawienia zapisane wyżej (klucz procesu testów) także w kluczu programu _Aplikacja, uruchamianego osobno.</summary>
+    Public Sub Ustawienia_Programu(_Aplikacja As String)
+        Using _Zrodlo = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("GarlaTo\" & Reflection.Assembly.GetEntryAssembly.GetName.Name), _Cel = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("GarlaTo\" & _Aplikacja)
+            For Each _Nazwa In _Zrodlo.GetValueNames
+                _Cel.SetValue(_Nazwa, _Zrodlo.GetValue(_Nazwa))
+            Next
+        End Using
+    End Sub
+
     Public Sub Sql(_Baza As String, _Polecenie As String)
         Using _Con = CDNBase.Application.Polaczenie(_Baza), _Cmd As New SqlCommand(_Polecenie, _Con)
             _Cmd.ExecuteNonQuery()

@@ -26,7 +26,7 @@ Public Class Form1_Tests
     Private Shared Function Uruchom(_Co_Ile_Sekund As String, Optional _Ponownie As String = "Nie") As Form1
         Ustawienia(_Firma, "Firma_Cron", New Dictionary(Of String, String) From {
                            {"Co ile sekund sprawdzać zadania", _Co_Ile_Sekund}, {"Czy po błędzie próbować ponownie <Tak/Nie>", _Ponownie},
-                           {"Scieżka do LANLEVIK.exe", _Katalog}, {"Scieżka do wzorów baz Optimy", _Katalog}, {"Scieżka do kopii baz Optimy", _Katalog}, {"Scieżka do baz Optimy", _Katalog}})
+                           {"Scieżka do LANLEVIK.exe", Path.GetDirectoryName(GetType(Form1_Tests).Assembly.Location) & "/"}, {"Scieżka do wzorów baz Optimy", _Katalog}, {"Scieżka do kopii baz Optimy", _Katalog}, {"Scieżka do baz Optimy", _Katalog}})
         Dim _Forma As New Form1
         Sql(_Konfiguracja, "DELETE FROM JK_Cron; DELETE FROM JK_Session; INSERT INTO JK_Session (JK_Session_KEY, JK_Session_User, JK_Session_Pass, JK_Session_Baza) VALUES ('KLUCZ', 'ADMIN', '', '" & _Firma & "')")
         Return _Forma
@@ -199,10 +199,15 @@ Public Class Form1_Tests
     End Sub
 
     <Fact>
-    Public Sub Wydruk_bez_LANLEVIK_zapisuje_blad_w_zadaniu()
-        Dim _Wiersz As DataRow = Wykonaj("Wydruk", "TrN_TrNID=5#FA#5#faktura.pdf#KLUCZ")
+    Public Sub Wydruk_uruchamia_LANLEVIK_i_zapisuje_jego_wynik()
+        ' LANLEVIK.exe (004) obok testów, ze swoimi ustawieniami; w wersji DEMO nic nie drukuje i kończy się kodem 1.
+        ' Katalog kończy "/", bo program dopisuje "\" przed nazwą pliku: Mono bierze wtedy katalog programu
+        ' (i jego bibliotek) sprzed "/".
+        Ustawienia(_Firma, "Firma_Cron", New Dictionary(Of String, String) From {{"Czy przeczytany komunikat o Asyście", "TAK"}, {"Czy przeczytany komunikat o Asyście (data)", Format(Now, "yyyy-MM-dd")}})
+        Ustawienia_Programu("LANLEVIK")
+        Dim _Wiersz As DataRow = Wykonaj("Wydruk", "TrN_TrNID=5#HA#5#faktura.pdf#KLUCZ")
         Assert.Equal(0, CInt(_Wiersz!JK_Cron_Poprawnie))
-        Assert.Contains("Błąd generowania PDF!", _Wiersz!JK_Cron_Rezultat.ToString)
+        Assert.Equal("{""success"":false,""results"":{""error"":""Błąd generowania PDF!""},""totalcount"":0}", _Wiersz!JK_Cron_Rezultat)
     End Sub
 
     <Fact>
