@@ -27,14 +27,19 @@ for a in "${assemblies[@]}"; do
   dir="$(dirname "$a")"
   cp "$runner_dir"/xunit.* "$dir"/
   n=$((n + 1))
-  LANG=pl_PL.UTF-8 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$dir/xunit.console.exe" "$a" -parallel none -noshadow -noappdomain -xml "$HOME/results-$n.xml" || status=$?
+  rc=0
+  LANG=pl_PL.UTF-8 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$dir/xunit.console.exe" "$a" -parallel none -noshadow -noappdomain -xml "$HOME/results-$n.xml" || rc=$?
+  # Mono's WinForms can crash while the runner exits (a tray icon's finalizer, after the results are
+  # written): the results file decides then; without it the runner's code stands.
+  [ -s "$HOME/results-$n.xml" ] || status=$rc
 done
-python3 - "$HOME"/results-*.xml <<'PY'
+python3 - "$HOME"/results-*.xml <<'PY' || status=1
 import sys, xml.etree.ElementTree as ET
 a = [x for f in sys.argv[1:] for x in ET.parse(f).getroot().iter("assembly")]
 p = sum(int(x.get("passed", 0)) for x in a)
 f = sum(int(x.get("failed", 0)) + int(x.get("errors", 0)) for x in a)
 s = sum(int(x.get("skipped", 0)) for x in a)
 print(f"{p} passed, {f} failed, {s} skipped")
+sys.exit(1 if f else 0)
 PY
 exit $status
