@@ -32,6 +32,22 @@ Public Module Module_Form_Status
     End Sub
 
     ''' <summary>
+    ''' Starts a new run of statuses: the counters and the last message are cleared and an open
+    ''' window's list is emptied.
+    ''' </summary>
+    Public Sub Form_Status_Kasuj_Poprzedne_Statusy()
+        Form_Status_Bledow = 0
+        Form_Status_Ostrzezen = 0
+        Form_Status_Status_Blad = False
+        Form_Status_Ostatni_Komunikat = ""
+        If Not IsNothing(Form_Status_Formatka) AndAlso Not Form_Status_Formatka.IsDisposed Then
+            Form_Status_Formatka.DGV_Status.DataSource = Nothing
+            Form_Status_Formatka.DGV_Status.Rows.Clear()
+            Form_Status_Formatka.Label1.Visible = False
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Closing a shown window disposes it, so the next Form_Status_Dodaj_Opis creates a new one.
     ''' </summary>
     Public Sub Form_Status_Zamknij_Okno()

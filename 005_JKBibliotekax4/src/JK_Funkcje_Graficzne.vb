@@ -3,6 +3,21 @@ Option Infer On
 
 Public Module JK_Funkcje_Graficzne
 
+    ''' <summary>
+    ''' True when both are images of the same size with the same pixels (a grid cell holding a copy of a
+    ''' resource image matches that resource); False when either is not an image.
+    ''' </summary>
+    Public Function Porownaj_Image(_Image1 As Object, _Image2 As Object) As Boolean
+        Dim _B1 = TryCast(_Image1, Bitmap), _B2 = TryCast(_Image2, Bitmap)
+        If _B1 Is Nothing OrElse _B2 Is Nothing OrElse _B1.Size <> _B2.Size Then Return False
+        For x As Integer = 0 To _B1.Width - 1
+            For y As Integer = 0 To _B1.Height - 1
+                If _B1.GetPixel(x, y) <> _B2.GetPixel(x, y) Then Return False
+            Next
+        Next
+        Return True
+    End Function
+
     Public JK_Funkcje_Graficzne_KolorLeave As Image = My.Resources.Grad_niebieski_Jasny2
     Public JK_Funkcje_Graficzne_KolorEnter As Image = My.Resources.Pomaranczowy
     Public JK_Funkcje_Graficzne_KolorChecked As Image = My.Resources.Czerwony

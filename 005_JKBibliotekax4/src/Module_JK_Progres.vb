@@ -1,5 +1,8 @@
 Public Module Module_JK_Progres
 
+    ''' <summary>The progress window the programs show with JK_Progres_Pokaz_Center_Form.</summary>
+    Public JK_Progres As New JK_Progress
+
     ''' <summary>
     ''' Pokazuje okno postępu na środku formatki wołającej (bez blokowania jej kodu).
     ''' </summary>

@@ -723,6 +723,11 @@ Public Module Module_JK_Tabele
 
 #Region "Tables"
 
+    ''' <summary>The retry number the programs pass to Tabela_Select: _null is a first try.</summary>
+    Public Enum EnumConnectionParameters_Operation
+        _null = 0
+    End Enum
+
     Public Enum Tabela_Dodaj_Jak_Nie_Ma_wynik
         Dodano_Tabele = 1
         Byla_Tabela = 2

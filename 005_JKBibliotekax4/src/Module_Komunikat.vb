@@ -1,6 +1,12 @@
 Imports System.Windows.Forms
 
 Public Module Module_Komunikat
+
+    ''' <summary>The answers of JK_Komunikat: Tak is its first (OK) button.</summary>
+    Public Enum JK_Komunikat_DialogResult_Enum
+        Tak = DialogResult.OK
+    End Enum
+
     Public Function JK_Komunikat(_Tlo As JK_Funkcje_Graficzne._Tlo, _Ikona As JK_Funkcje_Graficzne._Ikona, _Nazwa As String, _Tekst As String, Optional _Button_OK As String = "", Optional _Button_OK_ICO As JK_Funkcje_Graficzne._Button_Ikona = JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, Optional _Button_Cancel As String = "", Optional _Button_Cancel_ICO As JK_Funkcje_Graficzne._Button_Ikona = JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Optional _Czy_Koperta As Boolean = True, Optional _ID_Komunikatu As Integer = -1, Optional _Domyslna_Wartosc_DialogResult As DialogResult = DialogResult.OK, Optional _Czas_Wyswietlania As Integer = -1, Optional _Button_Inne As String = "", Optional _Button_Inne_ICO As JK_Funkcje_Graficzne._Button_Ikona = JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak) As System.Windows.Forms.DialogResult
 
         ' Sprawdza czy wyświetlanie tego komunikatu nie zostało wstrzymane

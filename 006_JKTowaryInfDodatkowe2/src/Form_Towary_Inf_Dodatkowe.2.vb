@@ -16,6 +16,56 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
     Dim pT_TwrGrupy As DataTable
 
+    Public Sub New()
+
+        InitializeComponent()
+
+        ' Sheet names and column maps ("header in sheet;alias" joined by "#") read by Wczytaj_XLS.
+        MyApp_Par_Dodatkowe.AddNew("Arkusz JM", "JM")
+        MyApp_Par_Dodatkowe.AddNew("Arkusz JM - kolumny", "Twr_Kod;Twr_Kod#TwJZ_JM;TwJZ_JM#TwJZ_JMPrzelicznikL;TwJZ_JMPrzelicznikL#TwJZ_JMPrzelicznikM;TwJZ_JMPrzelicznikM")
+        MyApp_Par_Dodatkowe.AddNew("Arkusz Kody Kreskowe", "Kody kreskowe")
+        MyApp_Par_Dodatkowe.AddNew("Arkusz Kody Kreskowe - kolumny", "Twr_Kod;Twr_Kod#TwE_EAN;TwE_EAN#TwE_JM;TwE_JM#TwE_Domyslny;TwE_Domyslny")
+        MyApp_Par_Dodatkowe.AddNew("Arkusz Atrybuty", "Atrybuty")
+        MyApp_Par_Dodatkowe.AddNew("Arkusz Atrybuty - kolumny", "Twr_Kod;Twr_Kod#DeA_Kod;DeA_Kod#TwA_WartoscTxt;TwA_WartoscTxt")
+        MyApp_Par_Dodatkowe.AddNew("Arkusz Opisy", "Opisy")
+        MyApp_Par_Dodatkowe.AddNew("Arkusz Opisy - kolumny", "ESS_Nazwa;ESS_Nazwa#Jezyk;Jezyk#Twr_Kod;Twr_Kod#TwrJ_NazwaHTML;TwrJ_NazwaHTML#TwrJ_OpisHTML;TwrJ_OpisHTML")
+        MyApp_Par_Dodatkowe.AddNew("Arkusz Pozycjonowanie", "Pozycjonowanie")
+        MyApp_Par_Dodatkowe.AddNew("Arkusz Pozycjonowanie - kolumny", "ESS_Nazwa;ESS_Nazwa#Jezyk;Jezyk#Twr_Kod;Twr_Kod#TwrJ_MetaTytul;TwrJ_MetaTytul#TwrJ_Link;TwrJ_Link#TwrJ_MetaSlowaKluczowe;TwrJ_MetaSlowaKluczowe#TwrJ_MetaOpis;TwrJ_MetaOpis#TwrJ_OpisKrotki;TwrJ_OpisKrotki#TwrJ_Szukaj;TwrJ_Szukaj")
+        MyApp_Par_Dodatkowe.AddNew("Arkusz Języki (nazwy/opisy)", "Języki")
+        MyApp_Par_Dodatkowe.AddNew("Arkusz Języki (nazwy/opisy) - kolumny", "Jezyk;Jezyk#Twr_Kod;Twr_Kod#TwrJ_Nazwa;TwrJ_Nazwa#TwrJ_Opis;TwrJ_Opis")
+        MyApp_Par_Dodatkowe.AddNew("Arkusz Grupy", "Grupy")
+        MyApp_Par_Dodatkowe.AddNew("Arkusz Grupy - kolumny", "Twr_Kod;Twr_Kod#Grupa;Grupa")
+        ' "Kod grupy": the sheet's group paths are made of group codes, otherwise of group names.
+        MyApp_Par_Dodatkowe.AddNew("Kolumna grupy zawiera", "Kod grupy")
+
+        _Bledy_Do_Logu = True
+        Ustal_Connection(Me, True, "KB;KP", True)
+        If Me.Tag = False Then
+
+            End
+        End If
+
+        Kolumna_grupy_zawiera = JK_Rejestry.Rejestr_Odczytaj("Kolumna grupy zawiera", False)
+        ' The group paths of the groups sheet (dbo.JK_fnTwrGrupy) ship with the program.
+        If Module_JK_Tabele.Tabela_Select("*", "sys.objects", "object_id = OBJECT_ID(N'[dbo].[JK_fnTwrGrupy]')").Rows.Count = 0 Then
+            Module_JK_Tabele.Tabela_WykonajPolecenie(IO.File.ReadAllText(IO.Path.Combine(My.Application.Info.DirectoryPath, "JK_fnTwrGrupy.sql")))
+        End If
+        ' Groups are saved through the ERP (JK_OPT_Login in Zaspisz_zmiany).
+        JK_Module_Optima.JK_CDN_LogowanieAutomatyczne1("KB;KP", Nothing)
+    End Sub
+
+    Private Sub Button_Zapisz_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Zapisz.Click
+        Zaspisz_zmiany()
+        Button_Zapisz.Enabled = False
+    End Sub
+
+    ''' <summary>
+    ''' Reloads the grids from a workbook the way the import does.
+    ''' </summary>
+    Private Sub Button_Odswiez_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Odswiez.Click
+        Button_Importuj_Click(sender, e)
+    End Sub
+
     Private Sub Button_Importuj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Importuj.Click
 
         ' Reset so the new import does not reuse the previous import's group table.
@@ -25,7 +75,7 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
         ' set it. Prompting here matters because the grids are cleared below and any unsaved edits
         ' would be lost.
         If Button_Zapisz.Enabled = True Then
-            If JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Warning, JK_Funkcje_Graficzne._Ikona.Question, "Uwaga", "|Istnieją nie zapisane dane!||Czy zapisać zmiany?", "Tak", JK_Funkcje_Graficzne._Button_Ikona.OK, "Nie", JK_Funkcje_Graficzne._Button_Ikona.Close) = Module_Komunikat.JK_Komunikat_DialogResult_Enum.Tak Then Zaspisz_zmiany()
+            If JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Pomaranczowy, JK_Funkcje_Graficzne._Ikona.ICO_Pytanie, "Uwaga", "|Istnieją nie zapisane dane!||Czy zapisać zmiany?", "Tak", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "Nie", JK_Funkcje_Graficzne._Button_Ikona.ICO_Zamknij) = Module_Komunikat.JK_Komunikat_DialogResult_Enum.Tak Then Zaspisz_zmiany()
             ' Disabled whatever the answer, so choosing "Nie" throws the pending edits away.
             Button_Zapisz.Enabled = False
         End If

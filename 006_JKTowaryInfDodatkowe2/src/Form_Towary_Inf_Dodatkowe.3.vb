@@ -560,7 +560,7 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
             Catch ex As Exception
                 JK_Progres_Ukryj(JK_Progres)
-                JK_Komunikat(_Tlo.Czerwony, _Ikona.Error_, "Błąd", ex.Message, "", _Button_Ikona.OK, "", _Button_Ikona.Brak, True, -1, DialogResult.OK, -1, "", _Button_Ikona.Brak, Nothing)
+                JK_Komunikat(_Tlo.Czerwony, _Ikona.ICO_Uwaga, "Błąd", ex.Message, "", _Button_Ikona.ICO_OK, "", _Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", _Button_Ikona.ICO_Brak)
             End Try
 
             JK_Progres_Ukryj(JK_Progres)

@@ -77,7 +77,7 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
                 Dim KanalSQl_Shared_Wyslij_Zapytanie = 0
 
             Else
-                JK_Komunikat(_Tlo.No_Tlo, _Ikona.Zielony_alert, "", "||Twoja licencja nie zawiera importu atybutów!||W celu dokupienia licencji na atrybuty, skontaktuj się ze sprzedawcą.")
+                JK_Komunikat(_Tlo.Bialy, _Ikona.ICO_Informacja, "", "||Twoja licencja nie zawiera importu atybutów!||W celu dokupienia licencji na atrybuty, skontaktuj się ze sprzedawcą.")
                 TabControl1.SelectedIndex = 1
             End If
         End If

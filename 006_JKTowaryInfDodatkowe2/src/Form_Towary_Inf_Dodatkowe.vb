@@ -17,9 +17,9 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
         ' The demo version leaves here before any database call, so nothing is written.
         If _Czy_Wersja_Demo = True Then
-            JK_Komunikat(_Tlo.Zolte, _Ikona.Wykrzyknik,
+            JK_Komunikat(_Tlo.Pomaranczowy, _Ikona.ICO_Uwaga,
                          "Uwaga", "|To jest wersja demo aplikacji!||Dane NIE zostaną zapisane!",
-                         "", _Button_Ikona.Brak, "", _Button_Ikona.OK, True, -1, DialogResult.OK, -1, "", _Button_Ikona.Brak, Nothing)
+                         "", _Button_Ikona.ICO_Brak, "", _Button_Ikona.ICO_OK, True, -1, DialogResult.OK, -1, "", _Button_Ikona.ICO_Brak)
             Exit Sub
         End If
 
@@ -162,9 +162,8 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
                                             ' The new attribute goes after the product's highest
                                             ' TwA_Lp, so a highest value of 3 gives 4. If the
-                                            ' product has no attributes yet, Lp keeps the value
-                                            ' from the previous row, which is 1 for the first one.
-                                            If tmp_table3.Rows.Count > 0 Then Lp = tmp_table3.Rows(0).Item("TwA_Lp") + 1
+                                            ' product has no attributes yet, it gets 1.
+                                            Lp = If(tmp_table3.Rows.Count > 0, tmp_table3.Rows(0).Item("TwA_Lp") + 1, 1)
 
 
                                             ' The 22 values must match the 22 columns of the
@@ -239,9 +238,9 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
                             If Porownaj_Image(wiersz.Cells(0).Value, My.Resources.ZAPISZ_OK_16x16) = True Then
 
-                                ' Cell 2 supplies both the language name, uppercased here, and the
-                                ' shop name used in the lookup below.
-                                _Id_Jezyka = Oddaj_Jezyk_By_nazwa(wiersz.Cells(2).Value.ToString.ToUpper)
+                                ' Cell 3 holds the language name, cell 2 the shop name used in the
+                                ' lookup below.
+                                _Id_Jezyka = Oddaj_Jezyk_By_nazwa(wiersz.Cells(3).Value.ToString.ToUpper)
                                 tmp_table = Tabela_Select("twr_twrid", "cdn.towary", "twr_kod='" & wiersz.Cells(4).Value.ToString.Replace("'", "''") & "'", "", False, 0)
 
                                 If tmp_table.Rows.Count > 0 Then
