@@ -19,6 +19,26 @@ Public Module Module_JK_Funkcje
         Return _Wartosc
     End Function
 
+    ''' <summary>
+    ''' Zwraca _Domyslna gdy wartość jest Nothing, DBNull lub pustym tekstem (np. pusta komórka tabeli), w przeciwnym razie samą wartość.
+    ''' </summary>
+    Public Function JK_Nothing(ByVal _Wartosc As Object, ByVal _Domyslna As Object) As Object
+        If IsNothing(_Wartosc) OrElse IsDBNull(_Wartosc) OrElse _Wartosc.ToString = "" Then Return _Domyslna
+        Return _Wartosc
+    End Function
+
+    Public Function JK_MIN(ByVal _A As Integer, ByVal _B As Integer) As Integer
+        Return IIf(_A < _B, _A, _B)
+    End Function
+
+    ''' <summary>
+    ''' Odtwarza komunikat głosowy (dźwięk WAV z zasobów programu); _Czekaj = True czeka do końca odtwarzania.
+    ''' </summary>
+    Public Sub JK_Powiedz_Co(ByVal _Dzwiek As System.IO.Stream, Optional ByVal _Czekaj As Boolean = True)
+        Dim _Odtwarzacz As New System.Media.SoundPlayer(_Dzwiek)
+        If _Czekaj Then _Odtwarzacz.PlaySync() Else _Odtwarzacz.Play()
+    End Sub
+
     Public Function JK_MAX(ByVal _A As Integer, ByVal _B As Integer) As Integer
         Return IIf(_A > _B, _A, _B)
     End Function

@@ -148,6 +148,9 @@ Partial Public Class JK_Magazyn
         Dodaj_Tabele()
 
     End Sub
+    Private Sub KonfiguracjaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Konfiguracja_Call()
+    End Sub
     Public Sub Konfiguracja_Call()
         ' MousePosition is in screen coordinates, which is what Show(Point) expects, so the menu
         ' opens at the cursor.

@@ -217,7 +217,14 @@ Module Module_Podstawowy
                             Sql &= " ( JK_Mag_Elem_Ilosc_Dok, JK_Mag_Elem_DokID, JK_Mag_Elem_ElemID, JK_Mag_Elem_Operator, JK_Mag_Elem_Ilosc_Skan, JK_Mag_Elem_Sesja, JK_Mag_Elem_Zapisane, JK_Mag_Elem_TwrID                                            , JK_Mag_Elem_Ilosc_Skan_Nadwyzka) " & vbNewLine
                             Sql &= " values " & vbNewLine
                             Sql &= " (   0,                        @DokID      ,      	@ID   	   ,           @Oper	  ,     0     ,   @Sesja   ,         0	       ,    (select Twe_TwrID from CDN.TwrEan WHERE (CDN.TwrEan.TwE_EAN = @EAN))	,   0) " & vbNewLine
-                            Tabela_WykonajPolecenie(Sql)
+                            ' Goods from outside the document get a negative element ID (minus the goods ID): skipping changes removes them.
+                            Dim Polecenie As New SqlClient.SqlCommand(Sql, Tabela_WykonajPolecenie_Baza_Command.Connection)
+                            Polecenie.Parameters.AddWithValue("@DokID", _pom_DokumentID)
+                            Polecenie.Parameters.AddWithValue("@ID", -CInt(pom_dt_Operator.Rows(0)("TwE_TwrID")))
+                            Polecenie.Parameters.AddWithValue("@Oper", __Operator_Kod)
+                            Polecenie.Parameters.AddWithValue("@Sesja", _Sesja.ToString)
+                            Polecenie.Parameters.AddWithValue("@EAN", _ZESKANOWANY_STRING)
+                            Polecenie.ExecuteNonQuery()
 
                             Dim Select_Wyliczanie_Ilosci As String
                             ' After the insert, the grid is rebound to a per-product total for

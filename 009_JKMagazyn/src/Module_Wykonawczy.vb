@@ -104,8 +104,8 @@ Module Module_Wykonawczy
         Dim _Wynik_Komunikatu As Boolean = True
         ' In full automatic mode the confirmation is skipped and closing proceeds.
         If _Czy_full_automat = False Then
-            _Wynik_Komunikatu = JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Cyjan, JK_Funkcje_Graficzne._Ikona.Znak_zapytania, "Uwaga", "Czy zapisać i zamknąć ostatecznie dokument?||Zostaną dokonane zmiany w dokumencie!|" _
-           & "Zmiany są nieodwracalne!||Czy kontynuować?", "Zapisz i zamknij", JK_Funkcje_Graficzne._Button_Ikona.Brak, "Nie zapisuj i zamykaj", JK_Funkcje_Graficzne._Button_Ikona.Brak) = DialogResult.OK
+            _Wynik_Komunikatu = JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Niebieski, JK_Funkcje_Graficzne._Ikona.ICO_Pytanie, "Uwaga", "Czy zapisać i zamknąć ostatecznie dokument?||Zostaną dokonane zmiany w dokumencie!|" _
+           & "Zmiany są nieodwracalne!||Czy kontynuować?", "Zapisz i zamknij", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, "Nie zapisuj i zamykaj", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak) = DialogResult.OK
         End If
 
         If _Wynik_Komunikatu = True Then
@@ -114,7 +114,7 @@ Module Module_Wykonawczy
             ' At least one saved line is required before the document can be closed.
             DT_Pozycje_Klikniete = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("TOP (1) JK_Mag_Elem_DokID", "dbo.JK_Magazyn_Elem", "JK_Mag_Elem_Zapisane = 1 and JK_Mag_Elem_DokID = " & _pom_DokumentID)
             If DT_Pozycje_Klikniete.Rows.Count = 0 Then
-                JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Cyjan, JK_Funkcje_Graficzne._Ikona.Uwaga, "Uwaga", "Brak pozycji klikniętych||Nie można zamknąć dokumentu!")
+                JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Niebieski, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Uwaga", "Brak pozycji klikniętych||Nie można zamknąć dokumentu!")
 
             Else
                 'jeśli są różnice porównaj dokument z wyklikanymi
@@ -122,7 +122,7 @@ Module Module_Wykonawczy
                 Dim DT_Elem As DataTable = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("JK_Mag_Elem_Ilosc_Skan", "JK_Magazyn_pom", "(JK_Mag_Elem_Ilosc_Skan <> TrE_IloscJM) AND (Dok_Id = " & _pom_DokumentID & ") AND (Oper = N'" & Replace(__Operator_Kod, "'", "''") & "')")
                 Dim ok As Boolean = False
                 If DT_Elem.Rows.Count > 0 Then
-                    If JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Cyjan, JK_Funkcje_Graficzne._Ikona.Uwaga, "Uwaga", "Stwierdzono różnice pomiędzy RO a pozycjami wyklikanymi!||Sprawdź dane na raporcie różnic i zdecyduj|czy zamknąć ostatecznie dokument!", "Zamknij ostatecznie", JK_Funkcje_Graficzne._Button_Ikona.Brak, "Nie zamykaj", JK_Funkcje_Graficzne._Button_Ikona.Brak) = DialogResult.OK Then
+                    If JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Niebieski, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Uwaga", "Stwierdzono różnice pomiędzy RO a pozycjami wyklikanymi!||Sprawdź dane na raporcie różnic i zdecyduj|czy zamknąć ostatecznie dokument!", "Zamknij ostatecznie", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, "Nie zamykaj", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak) = DialogResult.OK Then
                         ok = True
                     End If
                 Else

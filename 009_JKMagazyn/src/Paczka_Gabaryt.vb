@@ -19,17 +19,17 @@ Public Class Paczka_Gabaryt
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         ' The choice goes back through the shared _Paczka_Gabaryt, not DialogResult, so set it
         ' before Close.
-        _Paczka_Gabaryt = JK_InPost_Paczkomaty.Module_JK_PaczkomatyAPI.Paczka_Gabaryt.Gabaryt_A
+        _Paczka_Gabaryt = JK_InPost_Paczkomaty.Module_JK_PaczkomatyAPI.Paczka_Gabaryt.A
         Me.Close()
     End Sub
 
     Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
-        _Paczka_Gabaryt = JK_InPost_Paczkomaty.Module_JK_PaczkomatyAPI.Paczka_Gabaryt.Gabaryt_B
+        _Paczka_Gabaryt = JK_InPost_Paczkomaty.Module_JK_PaczkomatyAPI.Paczka_Gabaryt.B
         Me.Close()
     End Sub
 
     Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
-        _Paczka_Gabaryt = JK_InPost_Paczkomaty.Module_JK_PaczkomatyAPI.Paczka_Gabaryt.Gabaryt_C
+        _Paczka_Gabaryt = JK_InPost_Paczkomaty.Module_JK_PaczkomatyAPI.Paczka_Gabaryt.C
         Me.Close()
     End Sub
 

@@ -159,6 +159,8 @@ Public MustInherit Class Optima_Obiekt
     Friend Wartosci As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
     Friend Zmienione As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
     Friend Nowy As Boolean
+    ''' <summary>The session that read the object (what belongs to it, such as attributes, is read there).</summary>
+    Friend Sesja As CDNBase.AdoSession
     Protected Friend MustOverride ReadOnly Property Tabela As String
     Protected MustOverride ReadOnly Property Klucz As String
     ''' <summary>True for objects of the configuration database (CDN.Bazy).</summary>
@@ -272,6 +274,7 @@ Public MustInherit Class Optima_Kolekcja
             Next
         End Using
         _Obiekt.Przepisz_Z_Kolumn()
+        _Obiekt.Sesja = Sesja
         Sesja.Obiekty.Add(_Obiekt)
         Return _Obiekt
     End Function
@@ -353,7 +356,7 @@ Namespace CDNHeal
         End Property
     End Class
 
-    Public Class Adres
+    Partial Public Class Adres
         Public Ulica As String
         Public KodPocztowyZKreska As String
         Public Miasto As String
@@ -407,7 +410,7 @@ Namespace CDNHlmn
     End Class
 
     ''' <summary>A trade/warehouse document (CDN.TraNag) with its elements (CDN.TraElem).</summary>
-    Public Class DokumentHaMag
+    Partial Public Class DokumentHaMag
         Inherits Optima_Obiekt
         Protected Friend Overrides ReadOnly Property Tabela As String = "CDN.TraNag"
         Protected Overrides ReadOnly Property Klucz As String = "TrN_TrNID"
