@@ -72,7 +72,7 @@ Partial Public Class JK_Magazyn
         ' A locked document is refused before any session row is written or label chosen.
         Dim d As DataTable = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("*", "dbo.JK_Magazyn_Blokada", "JK_Mag_Blk_DokID=" & _pom_DokumentID, "", False, 0)
         If d.Rows.Count > 0 Then
-            Dim _Blok As Boolean = d.Rows(0)("JK_Mag_Blk_DokID")
+            Dim _Blok As Boolean = d.Rows(0)("JK_Mag_Blk_Blokada")
             If _Blok = True Then
                 _Czy_Blokada = True
             End If

@@ -179,7 +179,7 @@ Partial Public Class JK_Magazyn
                 ' No lock record means no padlock. The blank icon is always written so a reused
                 ' row loses an old padlock.
                 If Tabela.Rows.Count > 0 Then
-                    If Tabela.Rows(0).Item("JK_Mag_Blk_DokID") Then
+                    If Tabela.Rows(0).Item("JK_Mag_Blk_Blokada") Then
                         DGV_WZ.Rows(e.Row.Index).Cells("DGV_WZ_Blokada").Value = My.Resources.KLODKA_CZERWONA_16x16
                     Else
                         DGV_WZ.Rows(e.Row.Index).Cells("DGV_WZ_Blokada").Value = My.Resources.PUSTE_ICO_16x16

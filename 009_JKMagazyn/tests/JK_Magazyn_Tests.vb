@@ -1,0 +1,140 @@
+Imports System.Reflection
+Imports JK_Bibliotekax_4
+
+''' <summary>
+''' Program 009 od startu (domyślna instancja JK_Magazyn przez Ustal_Connection 005) przy zastępczym
+''' SQL Server i zastępniku ERP: operator Jan Kowalski (kod "JanKow"), towary z EAN-ami i jednostkami,
+''' dokument RO/1/2026 z elementami.
+''' </summary>
+Public Class JK_Magazyn_Tests
+
+    Private Const _Firma As String = "CDN_Firma_Magazyn"
+
+    Private Shared ReadOnly _Formy As Object = Assembly.GetAssembly(GetType(Global.JK_Magazyn.JK_Magazyn)).GetType("JK_Magazyn.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
+
+    ''' <summary>Domyślna instancja formy programu (przez nią moduły programu sięgają do formy).</summary>
+    Private Shared Property Forma(_Nazwa As String) As Form
+        Get
+            Return _Formy.GetType.GetProperty(_Nazwa).GetValue(_Formy)
+        End Get
+        Set(value As Form)
+            _Formy.GetType.GetProperty(_Nazwa).SetValue(_Formy, value)
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Towar A (EAN 5900000000011, szt., karton po 6 szt. z EAN 5900000000028), towar B (EAN
+    ''' 5900000000035), komplet K (produkt z recepturą: 2 x A i 1 x B), usługa KOSZT_WYSYLKI.
+    ''' RO/1/2026 (kontrahent z NIP): 4 x A, 1 x K, 1 x KOSZT_WYSYLKI; RO/2/2026 zablokowany.
+    ''' </summary>
+    Private Shared Function Uruchom(Optional _Dodatkowe As Dictionary(Of String, String) = Nothing) As Global.JK_Magazyn.JK_Magazyn
+        Dim _Ustawienia As New Dictionary(Of String, String) From {{"Znacznik dostępu do aplikacji w opisie na karcie operatora", "MAGAZYN"},
+            {"Dokument 1 maska", "RO%"}, {"Dokument 2 maska", "RO%"}, {"Komunikaty_Głosowe", "False"}, {"Kolumny w tabeli dokumentów", "TrN_DataOpe,Wystawiony"},
+            {"Kolumny w tabeli towarów", "TrE_TwrKod,Kod tow.;TrE_TwrNazwa,Nazwa;TrE_JM,JM;TrE_Lp,Lp."}, {"Dodatkowy filtr dokumentów RO", "(TrN_Bufor = 0)"},
+            {"Dodatkowy filtr dokumentów ZD", ""}, {"Pozwalaj na nadwyżki <Tak/Nie>", "Tak"}, {"Lista kodów usług <'USL1','KOSZT_WYSYLKI', ... ,'Transport'>", "'KOSZT_WYSYLKI'"},
+            {"Faktura VAT jeśli: 1 - jest nip; 2 - jest atrybut dokumentu", "1"}, {"Kod atrybutu dokumentu dla Faktura VAT (z wartością TAK)", "FAKTURA"}}
+        For Each _Para In If(_Dodatkowe, New Dictionary(Of String, String))
+            _Ustawienia(_Para.Key) = _Para.Value
+        Next
+        Ustawienia(_Firma, "Firma_Magazyn", _Ustawienia)
+        Sql(Konfiguracja, "INSERT INTO CDN.Operatorzy (Ope_Kod, Ope_Nazwisko, Ope_Opis) VALUES ('JK', 'Jan Kowalski', 'MAGAZYN'), ('AN', 'Anna Nowak', 'BIURO')")
+        Sql(_Firma, "DELETE FROM CDN.Towary; DELETE FROM CDN.TwrEan; DELETE FROM CDN.TwrJMZ; DELETE FROM CDN.TraNag; DELETE FROM CDN.TraElem; DELETE FROM CDN.ProdReceptury; DELETE FROM CDN.ProdSkladniki; DELETE FROM CDN.Magazyny; DELETE FROM CDN.Kontrahenci; DELETE FROM CDN.DokAtrybuty; " &
+            "INSERT INTO CDN.Magazyny (Mag_MagId, Mag_Symbol) VALUES (1, 'MAGAZYN'); INSERT INTO CDN.Kontrahenci (Knt_KntId, Knt_Kod, Knt_Nip) VALUES (1, 'FIRMA', '5260250274'), (2, 'JAN', ''); " &
+            "INSERT INTO CDN.Towary (Twr_TwrId, Twr_Kod, Twr_Nazwa, Twr_EAN, Twr_JM, Twr_Typ, Twr_Produkt) VALUES (1, 'A', 'Towar A', '5900000000011', 'szt.', 1, 0), (2, 'B', 'Towar B', '5900000000035', 'szt.', 1, 0), (3, 'K', 'Komplet K', '', 'kpl.', 0, 1), (4, 'KOSZT_WYSYLKI', 'Wysyłka', '', 'szt.', 0, 0); " &
+            "INSERT INTO CDN.TwrEan (TwE_TwrID, TwE_EAN, TwE_JM) VALUES (1, '5900000000011', 'szt.'), (1, '5900000000028', 'karton'), (2, '5900000000035', 'szt.'); " &
+            "INSERT INTO CDN.TwrJMZ (TwJZ_TwrID, TwJZ_JM, TwJZ_JMPrzelicznikL, TwJZ_JMPrzelicznikM) VALUES (1, 'szt.', 1, 1), (1, 'karton', 1, 6), (2, 'szt.', 1, 1); " &
+            "INSERT INTO CDN.ProdReceptury (PdR_PdRId, PdR_TwrId) VALUES (1, 3); INSERT INTO CDN.ProdSkladniki (PdS_PdRId, PdS_TwrId, PdS_Ilosc) VALUES (1, 1, 2), (1, 2, 1); " &
+            "INSERT INTO CDN.TraNag (TrN_TrNID, TrN_TypDokumentu, TrN_NumerPelny, TrN_NumerString, TrN_Bufor, TrN_MagZrdId, TrN_PodID, TrN_DataOpe) VALUES (1, 308, 'RO/1/2026', 'RO/1/2026', 0, 1, 1, '2026-12-01'), (2, 308, 'RO/2/2026', 'RO/2/2026', 0, 1, 2, '2026-12-02'); " &
+            "INSERT INTO CDN.TraElem (TrE_TrEID, TrE_TrNId, TrE_Lp, TrE_TwrId, TrE_TwrKod, TrE_TwrNazwa, TrE_TwrEAN, TrE_IloscJM, TrE_Jm, TrE_Cena0WD) VALUES (1, 1, 1, 1, 'A', 'Towar A', '5900000000011', 4, 'szt.', 10), (2, 1, 2, 3, 'K', 'Komplet K', '', 1, 'kpl.', 50), (3, 1, 3, 4, 'KOSZT_WYSYLKI', 'Wysyłka', '', 1, 'szt.', 15), (4, 2, 1, 2, 'B', 'Towar B', '5900000000035', 1, 'szt.', 20)")
+        Forma("JK_Magazyn") = Nothing
+        Dim _Forma As Global.JK_Magazyn.JK_Magazyn = Forma("JK_Magazyn")
+        ' Parametry dodatkowe programu z ich wartościami domyślnymi, jak po zapisie opcji programu.
+        For Each _Parametr As String() In JK_Module1.DGV_Par_Dodatkowe
+            If IsNothing(JK_Rejestry.Rejestr_Odczytaj(_Parametr(0))) Then JK_Rejestry.Rejestr_Zapisz(_Parametr(0), _Parametr(1), False)
+        Next
+        _Forma.Show()
+        Application.DoEvents()
+        Sql(_Firma, "DELETE FROM dbo.JK_Magazyn; DELETE FROM dbo.JK_Magazyn_Elem; DELETE FROM dbo.JK_Magazyn_Blokada; DELETE FROM dbo.JK_Magazyn_Pom; INSERT INTO dbo.JK_Magazyn_Blokada (JK_Mag_Blk_DokID, JK_Mag_Blk_Blokada) VALUES (2, 1)")
+        Return _Forma
+    End Function
+
+    Private Shared Function Kontrolka(Of T As Control)(_Forma As Form, _Nazwa As String) As T
+        Return CType(_Forma.Controls.Find(_Nazwa, True)(0), T)
+    End Function
+
+    ''' <summary>Wpisuje tekst w kontrolkę klawisz po klawiszu (KeyPress), jak czytnik kodów.</summary>
+    Private Shared Sub Wpisz(_Kontrolka As Control, _Tekst As String)
+        Dim _Metoda = GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic)
+        For Each _Znak As Char In _Tekst
+            Dim _Zdarzenie As New KeyPressEventArgs(_Znak)
+            _Metoda.Invoke(_Kontrolka, {_Zdarzenie})
+            If Not _Zdarzenie.Handled AndAlso TypeOf _Kontrolka Is TextBox AndAlso _Znak <> vbCr Then _Kontrolka.Text &= _Znak
+            Application.DoEvents()
+        Next
+    End Sub
+
+    Private Shared Function Zaloguj(_Forma As Global.JK_Magazyn.JK_Magazyn) As Global.JK_Magazyn.JK_Magazyn
+        Wpisz(Kontrolka(Of TextBox)(_Forma, "TextBox_Logowanie"), "JanKow" & vbCr)
+        Return _Forma
+    End Function
+
+    <Fact>
+    Public Sub Logowanie_kodem_operatora_zly_kod_odrzucony_a_etykieta_z_podkreslnikiem_wykonana()
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom()
+            Wpisz(Kontrolka(Of TextBox)(_Forma, "TextBox_Logowanie"), "AnnNow" & vbCr)
+            Assert.False(Kontrolka(Of Panel)(_Forma, "Panel_Wybor_Dokumentu").Visible)
+            Assert.Contains(_Okna.Komunikaty, Function(k) k.StartsWith("Komunikat1"))
+            Wpisz(Kontrolka(Of TextBox)(_Forma, "TextBox_Logowanie"), "_XYZ" & vbCr)
+            ' Etykieta pomocnicza spoza listy: komunikat (MsgBox) i brak logowania.
+            Assert.Contains(" | JKMagazyn | ", _Okna.Komunikaty)
+            Assert.False(Kontrolka(Of Panel)(_Forma, "Panel_Wybor_Dokumentu").Visible)
+            Zaloguj(_Forma)
+            Assert.True(Kontrolka(Of Panel)(_Forma, "Panel_Wybor_Dokumentu").Visible)
+        End Using
+    End Sub
+
+    ''' <summary>Klawisz funkcyjny wciśnięty na formie (KeyDown).</summary>
+    Private Shared Sub Klawisz(_Forma As Form, _Klawisz As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(_Forma, {New KeyEventArgs(_Klawisz)})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Wybiera dokument z listy (wiersz _Wiersz) i otwiera go (F4).</summary>
+    Private Shared Function Otworz(_Forma As Global.JK_Magazyn.JK_Magazyn, _Wiersz As Integer) As DataGridView
+        Dim _DGV = Kontrolka(Of DataGridView)(_Forma, "DGV_WZ")
+        _DGV.ClearSelection()
+        _DGV.Rows(_Wiersz).Selected = True
+        Application.DoEvents()
+        Kontrolka(Of Button)(_Forma, "Button_Do_Wprowadzanie").PerformClick()
+        Application.DoEvents()
+        Return Kontrolka(Of DataGridView)(_Forma, "DGV_WZ_ELEM")
+    End Function
+
+    Private Shared Function Pozycje(_DGV As DataGridView) As String()
+        Dim _W As New List(Of String)
+        For Each r As DataGridViewRow In _DGV.Rows
+            _W.Add(r.Cells("DGV_WZ_ELEM_dod_TrE_TwrKod").Value & "=" & Val(r.Cells("DGV_WZ_ELEM_Ilosc").Value & "") & "/" & Val(r.Cells("DGV_WZ_ELEM_Ilosc_Skan").Value & ""))
+        Next
+        Return _W.ToArray
+    End Function
+
+    <Fact>
+    Public Sub Lista_dokumentow_z_blokada_i_otwarcie_dokumentu_z_rozwinieta_receptura()
+        Using _Okna As New Okna_Dialogowe, _Forma = Zaloguj(Uruchom())
+            Dim _DGV = Kontrolka(Of DataGridView)(_Forma, "DGV_WZ")
+            Assert.Equal({"RO/1/2026", "RO/2/2026"}, _DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(2).Value.ToString).ToArray)
+            ' RO/1 ma wiersz blokady ze zdjętą blokadą (0): otwiera się; RO/2 zablokowany: odmowa.
+            Sql(_Firma, "INSERT INTO dbo.JK_Magazyn_Blokada (JK_Mag_Blk_DokID, JK_Mag_Blk_Blokada) VALUES (1, 0)")
+            Otworz(_Forma, 1)
+            Assert.Contains(_Okna.Komunikaty, Function(k) k.StartsWith("Komunikat1"))
+            Assert.Equal("Dokument jest zablokowany !", Kontrolka(Of Label)(Forma("Komunikat1"), "Label_Opis").Text)
+            Assert.False(Kontrolka(Of Panel)(_Forma, "Panel_Wprowadzanie_Danych").Visible)
+            Dim _Elementy = Otworz(_Forma, 0)
+            Assert.True(Kontrolka(Of Panel)(_Forma, "Panel_Wprowadzanie_Danych").Visible)
+            ' Pozycje dokumentu; komplet K rozwinięty na składniki receptury (2 x A, 1 x B), usługa pominięta.
+            Assert.Equal("A=4/0", Pozycje(_Elementy)(0))
+            Assert.Equal({"A=4", "A=2", "B=1"}, Wiersze(_Firma, "SELECT TrE_TwrKod, TrE_IloscJM FROM dbo.JK_Magazyn_Pom WHERE Oper = 'JanKow' AND Dok_Id = 1 ORDER BY TrE_Lp, TrE_IloscJM DESC").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "=" & CDec(r(1)).ToString("0.##")).ToArray)
+        End Using
+    End Sub
+
+End Class
