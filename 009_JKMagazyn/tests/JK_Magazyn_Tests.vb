@@ -42,7 +42,7 @@ Public Class JK_Magazyn_Tests
             "INSERT INTO CDN.Magazyny (Mag_MagId, Mag_Symbol) VALUES (1, 'MAGAZYN'); INSERT INTO CDN.Kontrahenci (Knt_KntId, Knt_Kod, Knt_Nip) VALUES (1, 'FIRMA', '5260250274'), (2, 'JAN', ''); " &
             "INSERT INTO CDN.Towary (Twr_TwrId, Twr_Kod, Twr_Nazwa, Twr_EAN, Twr_JM, Twr_Typ, Twr_Produkt) VALUES (1, 'A', 'Towar A', '5900000000011', 'szt.', 1, 0), (2, 'B', 'Towar B', '5900000000035', 'szt.', 1, 0), (3, 'K', 'Komplet K', '', 'kpl.', 0, 1), (4, 'KOSZT_WYSYLKI', 'Wysyłka', '', 'szt.', 0, 0); " &
             "INSERT INTO CDN.TwrEan (TwE_TwrID, TwE_EAN, TwE_JM) VALUES (1, '5900000000011', 'szt.'), (1, '5900000000028', 'karton'), (2, '5900000000035', 'szt.'); " &
-            "INSERT INTO CDN.TwrJMZ (TwJZ_TwrID, TwJZ_JM, TwJZ_JMPrzelicznikL, TwJZ_JMPrzelicznikM) VALUES (1, 'szt.', 1, 1), (1, 'karton', 1, 6), (2, 'szt.', 1, 1); " &
+            "INSERT INTO CDN.TwrJMZ (TwJZ_TwrID, TwJZ_JM, TwJZ_JMPrzelicznikL, TwJZ_JMPrzelicznikM) VALUES (1, 'szt.', 1, 1), (1, 'karton', 1, 6), (2, 'szt.', 1, 1), (2, 'kpl.', 1, 1); " &
             "INSERT INTO CDN.ProdReceptury (PdR_PdRId, PdR_TwrId) VALUES (1, 3); INSERT INTO CDN.ProdSkladniki (PdS_PdRId, PdS_TwrId, PdS_Ilosc) VALUES (1, 1, 2), (1, 2, 1); " &
             "INSERT INTO CDN.TraNag (TrN_TrNID, TrN_TypDokumentu, TrN_NumerPelny, TrN_NumerString, TrN_Bufor, TrN_MagZrdId, TrN_PodID, TrN_DataOpe) VALUES (1, 308, 'RO/1/2026', 'RO/1/2026', 0, 1, 1, '2026-12-01'), (2, 308, 'RO/2/2026', 'RO/2/2026', 0, 1, 2, '2026-12-02'); " &
             "INSERT INTO CDN.TraElem (TrE_TrEID, TrE_TrNId, TrE_Lp, TrE_TwrId, TrE_TwrKod, TrE_TwrNazwa, TrE_TwrEAN, TrE_IloscJM, TrE_Jm, TrE_Cena0WD) VALUES (1, 1, 1, 1, 'A', 'Towar A', '5900000000011', 4, 'szt.', 10), (2, 1, 2, 3, 'K', 'Komplet K', '', 1, 'kpl.', 50), (3, 1, 3, 4, 'KOSZT_WYSYLKI', 'Wysyłka', '', 1, 'szt.', 15), (4, 2, 1, 2, 'B', 'Towar B', '5900000000035', 1, 'szt.', 20)")
@@ -134,6 +134,29 @@ Public Class JK_Magazyn_Tests
             ' Pozycje dokumentu; komplet K rozwinięty na składniki receptury (2 x A, 1 x B), usługa pominięta.
             Assert.Equal("A=4/0", Pozycje(_Elementy)(0))
             Assert.Equal({"A=4", "A=2", "B=1"}, Wiersze(_Firma, "SELECT TrE_TwrKod, TrE_IloscJM FROM dbo.JK_Magazyn_Pom WHERE Oper = 'JanKow' AND Dok_Id = 1 ORDER BY TrE_Lp, TrE_IloscJM DESC").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "=" & CDec(r(1)).ToString("0.##")).ToArray)
+        End Using
+    End Sub
+
+    Private Shared Function Skan(_Elem As Integer, _Twr As Integer) As String
+        Return String.Join("/", Wiersze(_Firma, "SELECT JK_Mag_Elem_Ilosc_Skan, JK_Mag_Elem_Ilosc_Skan_Nadwyzka FROM dbo.JK_Magazyn_Elem WHERE JK_Mag_Elem_DokID = 1 AND JK_Mag_Elem_ElemID = " & _Elem & " AND JK_Mag_Elem_TwrID = " & _Twr).Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0)).ToString("0.##") & "+" & CDec(r(1)).ToString("0.##")))
+    End Function
+
+    <Fact>
+    Public Sub Skanowanie_EAN_z_przeliczeniem_jednostki_nadwyzka_skladnik_receptury_i_nieznany_kod()
+        Using _Okna As New Okna_Dialogowe, _Forma = Zaloguj(Uruchom())
+            Dim _Elementy = Otworz(_Forma, 0)
+            Wpisz(_Elementy, "5900000000011" & vbCr)
+            Assert.Equal("1+0", Skan(1, 1))
+            ' Karton = 6 szt.: 7 z 4 na dokumencie, nadwyżka 3.
+            Wpisz(_Elementy, "5900000000028" & vbCr)
+            Assert.Equal("7+3", Skan(1, 1))
+            ' Składnik B liczy się na pozycji kompletu K (element 2), w jego jednostce.
+            Wpisz(_Elementy, "5900000000035" & vbCr)
+            Assert.Equal("1+0", Skan(2, 3))
+            Dim _Ile As Integer = _Okna.Komunikaty.Count
+            Wpisz(_Elementy, "5901234123457" & vbCr)
+            Assert.True(_Okna.Komunikaty.Count > _Ile)
+            Assert.Equal("7+3", Skan(1, 1))
         End Using
     End Sub
 
