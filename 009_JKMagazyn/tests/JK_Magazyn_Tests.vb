@@ -27,7 +27,7 @@ Public Class JK_Magazyn_Tests
     ''' 5900000000035), komplet K (produkt z recepturą: 2 x A i 1 x B), usługa KOSZT_WYSYLKI.
     ''' RO/1/2026 (kontrahent z NIP): 4 x A, 1 x K, 1 x KOSZT_WYSYLKI; RO/2/2026 zablokowany.
     ''' </summary>
-    Private Shared Function Uruchom(Optional _Dodatkowe As Dictionary(Of String, String) = Nothing) As Global.JK_Magazyn.JK_Magazyn
+    Private Shared Function Uruchom(Optional _Licencja As Boolean = False, Optional _Dodatkowe As Dictionary(Of String, String) = Nothing) As Global.JK_Magazyn.JK_Magazyn
         Dim _Ustawienia As New Dictionary(Of String, String) From {{"Znacznik dostępu do aplikacji w opisie na karcie operatora", "MAGAZYN"},
             {"Dokument 1 maska", "RO%"}, {"Dokument 2 maska", "RO%"}, {"Komunikaty_Głosowe", "False"}, {"Kolumny w tabeli dokumentów", "TrN_DataOpe,Wystawiony"},
             {"Kolumny w tabeli towarów", "TrE_TwrKod,Kod tow.;TrE_TwrNazwa,Nazwa;TrE_JM,JM;TrE_Lp,Lp."}, {"Dodatkowy filtr dokumentów RO", "(TrN_Bufor = 0)"},
@@ -46,12 +46,15 @@ Public Class JK_Magazyn_Tests
             "INSERT INTO CDN.ProdReceptury (PdR_PdRId, PdR_TwrId) VALUES (1, 3); INSERT INTO CDN.ProdSkladniki (PdS_PdRId, PdS_TwrId, PdS_Ilosc) VALUES (1, 1, 2), (1, 2, 1); " &
             "INSERT INTO CDN.TraNag (TrN_TrNID, TrN_TypDokumentu, TrN_NumerPelny, TrN_NumerString, TrN_Bufor, TrN_MagZrdId, TrN_PodID, TrN_DataOpe) VALUES (1, 308, 'RO/1/2026', 'RO/1/2026', 0, 1, 1, '2026-12-01'), (2, 308, 'RO/2/2026', 'RO/2/2026', 0, 1, 2, '2026-12-02'); " &
             "INSERT INTO CDN.TraElem (TrE_TrEID, TrE_TrNId, TrE_Lp, TrE_TwrId, TrE_TwrKod, TrE_TwrNazwa, TrE_TwrEAN, TrE_IloscJM, TrE_Jm, TrE_Cena0WD) VALUES (1, 1, 1, 1, 'A', 'Towar A', '5900000000011', 4, 'szt.', 10), (2, 1, 2, 3, 'K', 'Komplet K', '', 1, 'kpl.', 50), (3, 1, 3, 4, 'KOSZT_WYSYLKI', 'Wysyłka', '', 1, 'szt.', 15), (4, 2, 1, 2, 'B', 'Towar B', '5900000000035', 1, 'szt.', 20)")
+        ' Nowy start programu: nowa forma i pusty kod operatora.
         Forma("JK_Magazyn") = Nothing
+        Global.JK_Magazyn.Module_JK_Magazyn.__Operator_Kod = ""
         Dim _Forma As Global.JK_Magazyn.JK_Magazyn = Forma("JK_Magazyn")
         ' Parametry dodatkowe programu z ich wartościami domyślnymi, jak po zapisie opcji programu.
         For Each _Parametr As String() In JK_Module1.DGV_Par_Dodatkowe
             If IsNothing(JK_Rejestry.Rejestr_Odczytaj(_Parametr(0))) Then JK_Rejestry.Rejestr_Zapisz(_Parametr(0), _Parametr(1), False)
         Next
+        If _Licencja Then Module_JK_Licencja._Czy_Wersja_Demo = False
         _Forma.Show()
         Application.DoEvents()
         Sql(_Firma, "DELETE FROM dbo.JK_Magazyn; DELETE FROM dbo.JK_Magazyn_Elem; DELETE FROM dbo.JK_Magazyn_Blokada; DELETE FROM dbo.JK_Magazyn_Pom; INSERT INTO dbo.JK_Magazyn_Blokada (JK_Mag_Blk_DokID, JK_Mag_Blk_Blokada) VALUES (2, 1)")
@@ -133,7 +136,7 @@ Public Class JK_Magazyn_Tests
             Assert.True(Kontrolka(Of Panel)(_Forma, "Panel_Wprowadzanie_Danych").Visible)
             ' Pozycje dokumentu; komplet K rozwinięty na składniki receptury (2 x A, 1 x B), usługa pominięta.
             Assert.Equal("A=4/0", Pozycje(_Elementy)(0))
-            Assert.Equal({"A=4", "A=2", "B=1"}, Wiersze(_Firma, "SELECT TrE_TwrKod, TrE_IloscJM FROM dbo.JK_Magazyn_Pom WHERE Oper = 'JanKow' AND Dok_Id = 1 ORDER BY TrE_Lp, TrE_IloscJM DESC").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "=" & CDec(r(1)).ToString("0.##")).ToArray)
+            Assert.Equal({"A=4", "A=2", "B=1"}, Wiersze(_Firma, "SELECT TrE_TwrKod, TrE_IloscJM FROM dbo.JK_Magazyn_Pom WHERE Oper = 'JanKow' AND Dok_Id = 1 ORDER BY TrE_Lp, TrE_IloscJM DESC").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0) & "=" & CDec(r(1)).ToString("0.##"))).ToArray)
         End Using
     End Sub
 
@@ -157,6 +160,36 @@ Public Class JK_Magazyn_Tests
             Wpisz(_Elementy, "5901234123457" & vbCr)
             Assert.True(_Okna.Komunikaty.Count > _Ile)
             Assert.Equal("7+3", Skan(1, 1))
+        End Using
+    End Sub
+
+    Private Shared Function Dokumenty_Koncowe() As String()
+        Return Wiersze(_Firma, "SELECT TrN_TypDokumentu, TrN_PodID FROM CDN.TraNag WHERE TrN_TypDokumentu <> 308 ORDER BY TrN_TrNID").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0) & ":" & r(1))).ToArray
+    End Function
+
+    <Fact>
+    Public Sub Zapis_i_zamkniecie_generuje_fakture_i_blokuje_dokument_a_w_DEMO_pomija_zmiany()
+        Using _Okna As New Okna_Dialogowe
+            For Each _Demo In {True, False}
+                Using _Forma = Zaloguj(Uruchom(Not _Demo))
+                    Dim _Elementy = Otworz(_Forma, 0)
+                    Wpisz(_Elementy, "5900000000011;4" & vbCr)
+                    Kontrolka(Of Button)(_Forma, "Button_Zapis_Dokumentu").PerformClick()
+                    Application.DoEvents()
+                    Kontrolka(Of Button)(_Forma, "Button_Zamknij_Dokument").PerformClick()
+                    Application.DoEvents()
+                    If _Demo Then
+                        Assert.Empty(Dokumenty_Koncowe())
+                        Assert.Equal("", Skan(1, 1))
+                    Else
+                        ' Kontrahent RO/1 ma NIP: faktura (302) z pozycjami RO, RO zostaje i jest zablokowany.
+                        Assert.Equal({"302:1"}, Dokumenty_Koncowe())
+                        Assert.Equal({"A", "K", "KOSZT_WYSYLKI"}, Wiersze(_Firma, "SELECT TrE_TwrKod FROM CDN.TraElem INNER JOIN CDN.TraNag ON TrE_TrNId = TrN_TrNID WHERE TrN_TypDokumentu = 302 ORDER BY TrE_Lp").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray)
+                        Assert.Equal(1, CInt(Wiersze(_Firma, "SELECT JK_Mag_Blk_Blokada FROM dbo.JK_Magazyn_Blokada WHERE JK_Mag_Blk_DokID = 1").Rows(0)(0)))
+                        Assert.Equal("1", Global.JK_Magazyn.GenerujDokumenty.InPost_Dokument_RO.ID.ToString)
+                    End If
+                End Using
+            Next
         End Using
     End Sub
 
