@@ -193,4 +193,36 @@ Public Class JK_Magazyn_Tests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Reguła faktury: 1 - NIP kontrahenta (RO/2: brak NIP → paragon), 2 - atrybut FAKTURA = TAK;
+    ''' z modyfikacją RO pozycje towarów biorą ilości zebrane, usługa z listy kodów zostaje.
+    ''' </summary>
+    <Theory>
+    <InlineData("1", 2, "", "Nie", "305:2", "1")>
+    <InlineData("2", 1, "TAK", "Nie", "302:1", "4;1;1")>
+    <InlineData("2", 1, "", "Tak", "305:1", "3;1;1")>
+    Public Sub Generowanie_dokumentow_wedlug_reguly_faktury_i_ilosci_zebranych(_Regula As String, _Dok As Integer, _Atrybut As String, _Modyfikuj As String, _Oczekiwany As String, _Ilosci As String)
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(True, New Dictionary(Of String, String) From {{"Faktura VAT jeśli: 1 - jest nip; 2 - jest atrybut dokumentu", _Regula}, {"Czy modyfikować dokument źródłowy pozycjami 'klikniętymi' <Tak/Nie>", _Modyfikuj}})
+            If _Atrybut <> "" Then Sql(_Firma, "INSERT INTO CDN.DokAtrybuty (DAt_TrNID, DAt_Kod, DAt_WartoscTxt) VALUES (" & _Dok & ", 'FAKTURA', '" & _Atrybut & "')")
+            Sql(_Firma, "INSERT INTO dbo.JK_Magazyn_Elem (JK_Mag_Elem_DokID, JK_Mag_Elem_ElemID, JK_Mag_Elem_TwrID, JK_Mag_Elem_Operator, JK_Mag_Elem_Ilosc_Dok, JK_Mag_Elem_Ilosc_Skan, JK_Mag_Elem_Zapisane) VALUES (1, 1, 1, 'JanKow', 4, 3, 1), (1, 3, 4, 'JanKow', 1, 0, 1)")
+            Global.JK_Magazyn.Module_JK_Magazyn._pom_DokumentID = _Dok
+            Global.JK_Magazyn.GenerujDokumenty.GenerujDokumenty_BLAD = False
+            Global.JK_Magazyn.GenerujDokumenty.Generuj_Dokumenty()
+            Assert.False(Global.JK_Magazyn.GenerujDokumenty.GenerujDokumenty_BLAD)
+            Assert.Equal({_Oczekiwany}, Dokumenty_Koncowe())
+            Assert.Equal(_Ilosci, String.Join(";", Wiersze(_Firma, "SELECT TrE_IloscJM FROM CDN.TraElem INNER JOIN CDN.TraNag ON TrE_TrNId = TrN_TrNID WHERE TrN_TypDokumentu <> 308 ORDER BY TrE_Lp").Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0)).ToString("0.##"))))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Blad_generowania_jest_zgloszony_flaga()
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(True)
+            Global.JK_Magazyn.Module_JK_Magazyn._pom_DokumentID = 99
+            Global.JK_Magazyn.GenerujDokumenty.GenerujDokumenty_BLAD = False
+            Global.JK_Magazyn.GenerujDokumenty.Generuj_Dokumenty()
+            Assert.True(Global.JK_Magazyn.GenerujDokumenty.GenerujDokumenty_BLAD)
+            Assert.Empty(Dokumenty_Koncowe())
+        End Using
+    End Sub
+
 End Class
