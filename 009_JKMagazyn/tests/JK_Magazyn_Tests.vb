@@ -225,4 +225,21 @@ Public Class JK_Magazyn_Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Import_z_kolektora_czyta_kody_jako_skany()
+        Using _Okna As New Okna_Dialogowe, _Forma = Zaloguj(Uruchom())
+            Otworz(_Forma, 0)
+            IO.File.WriteAllLines("kolektor.txt", {"5900000000011", "5900000000028"})
+            ' Kolektor jest opcją licencji: w DEMO przycisk jest wyłączony; próba zaczyna się za tym sprawdzeniem.
+            Dim _Przycisk = Kontrolka(Of Button)(_Forma, "Button_Kolektor")
+            Assert.False(_Przycisk.Enabled)
+            _Przycisk.Enabled = True
+            _Przycisk.PerformClick()
+            Application.DoEvents()
+            Assert.Equal("7+3", Skan(1, 1))
+            Assert.False(IO.File.Exists("dane.txt"))
+            Assert.Equal("", IO.File.ReadAllText("kolektor.txt"))
+        End Using
+    End Sub
+
 End Class
