@@ -46,15 +46,19 @@ Public Class JK_Magazyn_Tests
             "INSERT INTO CDN.ProdReceptury (PdR_PdRId, PdR_TwrId) VALUES (1, 3); INSERT INTO CDN.ProdSkladniki (PdS_PdRId, PdS_TwrId, PdS_Ilosc) VALUES (1, 1, 2), (1, 2, 1); " &
             "INSERT INTO CDN.TraNag (TrN_TrNID, TrN_TypDokumentu, TrN_NumerPelny, TrN_NumerString, TrN_Bufor, TrN_MagZrdId, TrN_PodID, TrN_DataOpe) VALUES (1, 308, 'RO/1/2026', 'RO/1/2026', 0, 1, 1, '2026-12-01'), (2, 308, 'RO/2/2026', 'RO/2/2026', 0, 1, 2, '2026-12-02'); " &
             "INSERT INTO CDN.TraElem (TrE_TrEID, TrE_TrNId, TrE_Lp, TrE_TwrId, TrE_TwrKod, TrE_TwrNazwa, TrE_TwrEAN, TrE_IloscJM, TrE_Jm, TrE_Cena0WD) VALUES (1, 1, 1, 1, 'A', 'Towar A', '5900000000011', 4, 'szt.', 10), (2, 1, 2, 3, 'K', 'Komplet K', '', 1, 'kpl.', 50), (3, 1, 3, 4, 'KOSZT_WYSYLKI', 'Wysyłka', '', 1, 'szt.', 15), (4, 2, 1, 2, 'B', 'Towar B', '5900000000035', 1, 'szt.', 20)")
-        ' Nowy start programu: nowa forma i pusty kod operatora.
+        ' Nowy start programu: nowa forma, stan modułów jak po starcie (kod operatora, kolumny z ustawień).
         Forma("JK_Magazyn") = Nothing
         Global.JK_Magazyn.Module_JK_Magazyn.__Operator_Kod = ""
+        Global.JK_Magazyn.Module_JK_Magazyn.Kol_Dok = ""
+        Global.JK_Magazyn.Module_JK_Magazyn.Kol_Elem = ""
+        ' Program startowany z własnego folderu (logowanie do ERP przenosi katalog bieżący do folderu ERP).
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
         Dim _Forma As Global.JK_Magazyn.JK_Magazyn = Forma("JK_Magazyn")
         ' Parametry dodatkowe programu z ich wartościami domyślnymi, jak po zapisie opcji programu.
         For Each _Parametr As String() In JK_Module1.DGV_Par_Dodatkowe
             If IsNothing(JK_Rejestry.Rejestr_Odczytaj(_Parametr(0))) Then JK_Rejestry.Rejestr_Zapisz(_Parametr(0), _Parametr(1), False)
         Next
-        If _Licencja Then Module_JK_Licencja._Czy_Wersja_Demo = False
+        Module_JK_Licencja._Czy_Wersja_Demo = Not _Licencja
         _Forma.Show()
         Application.DoEvents()
         Sql(_Firma, "DELETE FROM dbo.JK_Magazyn; DELETE FROM dbo.JK_Magazyn_Elem; DELETE FROM dbo.JK_Magazyn_Blokada; DELETE FROM dbo.JK_Magazyn_Pom; INSERT INTO dbo.JK_Magazyn_Blokada (JK_Mag_Blk_DokID, JK_Mag_Blk_Blokada) VALUES (2, 1)")
