@@ -390,6 +390,14 @@ Public Module Module_JK_Tabele
             End If
         End If
 
+        ' The programs' older list of additional parameters (name, default value), which nothing read:
+        ' registered like MyApp_Par_Dodatkowe, so their defaults reach the registry and the options.
+        If Not IsNothing(DGV_Par_Dodatkowe) Then
+            For Each _Par As String() In DGV_Par_Dodatkowe
+                MyApp_Par_Dodatkowe.AddNew(_Par(0), _Par(1))
+            Next
+        End If
+
         Dim Wersja_Aplikacji_Nowa As String = My.Application.Info.Version.ToString
 
         Dim T_WersjaNown As String() = Wersja_Aplikacji_Nowa.Split(".")
