@@ -27,10 +27,6 @@ Public Class Form1_Tests
         Return _Forma
     End Function
 
-    Private Shared Function Kontrolka(Of T As Control)(_Forma As Form, _Nazwa As String) As T
-        Return CType(_Forma.Controls.Find(_Nazwa, True)(0), T)
-    End Function
-
     Private Shared Sub Kliknij_Zaznacz(_DGV As DataGridView, _Wiersz As Integer)
         GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(_DGV, {New DataGridViewCellEventArgs(0, _Wiersz)})
     End Sub

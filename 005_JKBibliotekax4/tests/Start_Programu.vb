@@ -39,6 +39,11 @@ Public Module Start_Programu
         End Using
     End Sub
 
+    ''' <summary>Kontrolka formatki po nazwie (także w kontenerach).</summary>
+    Public Function Kontrolka(Of T As Control)(_Forma As Form, _Nazwa As String) As T
+        Return CType(_Forma.Controls.Find(_Nazwa, True)(0), T)
+    End Function
+
     Public Sub Sql(_Baza As String, _Polecenie As String)
         Using _Con = CDNBase.Application.Polaczenie(_Baza), _Cmd As New SqlCommand(_Polecenie, _Con)
             _Cmd.ExecuteNonQuery()

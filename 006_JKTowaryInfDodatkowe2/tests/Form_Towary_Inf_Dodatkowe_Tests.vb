@@ -26,10 +26,6 @@ Public Class Form_Towary_Inf_Dodatkowe_Tests
         Return _Forma
     End Function
 
-    Private Shared Function Kontrolka(Of T As Control)(_Forma As Form, _Nazwa As String) As T
-        Return CType(_Forma.Controls.Find(_Nazwa, True)(0), T)
-    End Function
-
     ''' <summary>A row as the import adds it: the OK image first, then the values.</summary>
     Private Shared Sub Dodaj(_Forma As Form, _Siatka As String, ParamArray _Wartosci() As Object)
         Dim _Obraz As Object = GetType(Form_Towary_Inf_Dodatkowe).Assembly.GetType("JK_Towary_Inf_Dodatkowe2.My.Resources.Resources").GetProperty("ZAPISZ_OK_16x16", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)

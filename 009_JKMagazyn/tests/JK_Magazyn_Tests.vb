@@ -65,10 +65,6 @@ Public Class JK_Magazyn_Tests
         Return _Forma
     End Function
 
-    Private Shared Function Kontrolka(Of T As Control)(_Forma As Form, _Nazwa As String) As T
-        Return CType(_Forma.Controls.Find(_Nazwa, True)(0), T)
-    End Function
-
     ''' <summary>Wpisuje tekst w kontrolkę klawisz po klawiszu (KeyPress), jak czytnik kodów.</summary>
     Private Shared Sub Wpisz(_Kontrolka As Control, _Tekst As String)
         Dim _Metoda = GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic)

@@ -62,10 +62,6 @@ Public Class Form1_Tests
         Throw New TimeoutException("Zadanie " & _ID & " nie zostało wykonane.")
     End Function
 
-    Private Shared Function Kontrolka(Of T As Control)(_Forma As Form, _Nazwa As String) As T
-        Return CType(_Forma.Controls.Find(_Nazwa, True)(0), T)
-    End Function
-
     <Fact>
     Public Sub Lista_zadan_filtry_usuwanie_podglad_i_zasobnik()
         Using _Okna As New Okna_Dialogowe, _Forma As Form1 = Uruchom("600")
