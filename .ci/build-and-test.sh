@@ -17,7 +17,12 @@ sql_pid=$!
 export SMTP_STANDIN_PORT="${SMTP_STANDIN_PORT:-2525}" SMTP_LOG="$HOME/smtp.log"
 /usr/bin/python3 -u -W ignore -m smtpd -n -c DebuggingServer "127.0.0.1:$SMTP_STANDIN_PORT" > "$SMTP_LOG" 2>&1 &
 smtp_pid=$!
-trap 'kill $sql_pid $smtp_pid 2>/dev/null || true' EXIT
+# A local FTP server (Debian's python3-pyftpdlib; user jk, password haslo) for 004's upload.
+export FTP_STANDIN_PORT="${FTP_STANDIN_PORT:-2121}" FTP_DIR="$HOME/ftp"
+mkdir -p "$FTP_DIR"
+/usr/bin/python3 -m pyftpdlib -i 127.0.0.1 -p "$FTP_STANDIN_PORT" -w -d "$FTP_DIR" -u jk -P haslo > "$HOME/ftp.log" 2>&1 &
+ftp_pid=$!
+trap 'kill $sql_pid $smtp_pid $ftp_pid 2>/dev/null || true' EXIT
 for _ in $(seq 50); do (echo > "/dev/tcp/127.0.0.1/$SQL_STANDIN_PORT") 2>/dev/null && break; sleep 0.2; done
 status=0
 n=0

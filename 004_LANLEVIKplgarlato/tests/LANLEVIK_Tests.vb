@@ -16,6 +16,9 @@ Public Class LANLEVIK_Tests
     ''' <summary>Ustawienia programu _Aplikacja (bez wysyłki, z kompresją), faktura 5 w bazie firmy i w ERP.</summary>
     Private Shared Sub Przygotuj(_Aplikacja As String)
         Directory.CreateDirectory(_Wydruki)
+        ' Folder wydruków z "\" na końcu (ścieżka z Windows, z której 005 wysyła na FTP) to pod Mono
+        ' osobna nazwa: dowiązanie do folderu wydruków.
+        Process.Start("ln", "-sfn WYDRUKI '" & _Wydruki & "\'").WaitForExit()
         ' Ścieżka wydruku względem katalogu ERP (program przechodzi do niego przy logowaniu): program
         ' zamienia w niej "/" na "_" i zmienia ją na wielkie litery, jak w Windows.
         Ustawienia(_Firma, "Firma_L", New Dictionary(Of String, String) From {
@@ -25,7 +28,8 @@ Public Class LANLEVIK_Tests
             {"Pełna ścieżka określająca gdzie zapisać plik wynikowy PDF", "WYDRUKI"}, {"Ścieżka do Optimy", _Katalog}, {"Pełna ścieżka określająca gdzie zapisać plik LOG z wysyłki", _Katalog},
             {"Zapytanie SQL zawracające w jednym polu (kolumnie) domyślną nazwę generowanego pliku wraz z rozszerzeniem", "SELECT 'Faktura_' + TrN_NumerPelny + '.pdf' FROM CDN.TraNag WHERE TrN_TrNID = @@TRNID@@"},
             {"Zapytanie SQL zwracające hasło do archiwum", "SELECT 'tajne'"},
-            {"Czy wysyłać plik na FTP <Tak/Nie/TakZip>", "Nie"},
+            {"Czy wysyłać plik na FTP <Tak/Nie/TakZip>", "Tak"}, {"Adres FTP", "ftp://127.0.0.1:" & If(Environment.GetEnvironmentVariable("FTP_STANDIN_PORT"), "2121")},
+            {"Użytkownik FTP", "jk"}, {"Hasło FTP", "haslo"},
             {"Czy wydruk wysyłać pocztą <Tak/Nie/TakZip>", "Tak"}, {"SMTP_Wylaczone", "False"}, {"SMTP_Host", "127.0.0.1"},
             {"SMTP_port", If(Environment.GetEnvironmentVariable("SMTP_STANDIN_PORT"), "2525")}, {"SMTP_Login", "biuro"}, {"SMTP_SSL", "NIE"}, {"SMTP_eMail", "biuro@firma.example"},
             {"Service Provider Name (SPN)", ""}, {"SMTP_uwierzytelnienia_klienta", "NIE"},
@@ -40,8 +44,9 @@ Public Class LANLEVIK_Tests
     End Sub
 
     ''' <summary>Uruchamia program z wierszem poleceń; oddaje kod wyjścia.</summary>
-    Private Shared Function Uruchom(_Program As String, _Argumenty As String) As Integer
+    Private Shared Function Uruchom(_Program As String, _Argumenty As String, Optional _Okno As String = Nothing) As Integer
         Dim _Start As New ProcessStartInfo("mono", """" & Path.Combine(_Bin, _Program) & """ """ & _Argumenty & """") With {.UseShellExecute = False, .WorkingDirectory = _Bin}
+        If _Okno IsNot Nothing Then _Start.EnvironmentVariables("LANLEVIK_OKNO") = _Okno
         _Start.EnvironmentVariables("LANLEVIK_OPCJE_LICENCJI") = "31" ' HA, LP, PIT/IMIR, PS i wydruki dodatkowe
         Using _Proces = Process.Start(_Start)
             If Not _Proces.WaitForExit(120000) Then _Proces.Kill()
@@ -106,6 +111,8 @@ Public Class LANLEVIK_Tests
         Assert.Equal(0, Uruchom("LANLEVIK_Start.exe", Wiersz_Polecen(_Filtr, _Typ, _Typ & ".pdf")))
         Assert.Contains(_Zmienna, File.ReadAllText(Path.Combine(_Wydruki, _Typ & ".PDF")))
         Assert.Equal({_Typ, "OK"}, {Wydruki.Rows.Cast(Of DataRow).Last()(0), Wydruki.Rows.Cast(Of DataRow).Last()(2)})
+        ' Wysłany na lokalny serwer FTP.
+        Assert.Equal(File.ReadAllText(Path.Combine(_Wydruki, _Typ & ".PDF")), File.ReadAllText(Path.Combine(Environment.GetEnvironmentVariable("FTP_DIR"), _Typ & ".PDF")))
     End Sub
 
     <Fact>
@@ -116,6 +123,25 @@ Public Class LANLEVIK_Tests
         Assert.Equal("TrN_TrNID = 999", _Wiersz(1))
         Assert.NotEqual("OK", _Wiersz(2).ToString)
         Assert.Contains("999", _Wiersz(2).ToString)
+    End Sub
+
+    <Fact>
+    Public Sub KonfiguracjaSMTP_i_Konfiguracja_zapisuja_ustawienia_nastepnego_wydruku()
+        Przygotuj("LANLEVIK_Start")
+        Using _Klucz = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("GarlaTo\LANLEVIK_Start")
+            _Klucz.SetValue("SMTP_port", "1")
+        End Using
+        Dim _Port As String = If(Environment.GetEnvironmentVariable("SMTP_STANDIN_PORT"), "2525")
+        Assert.Equal(0, Uruchom("LANLEVIK_Start.exe", "KonfiguracjaSMTP", "NumericUpDown1=" & _Port & ";Button_OK"))
+        Assert.Equal(0, Uruchom("LANLEVIK_Start.exe", Wiersz_Polecen("TrN_TrNID = 5")))
+        Assert.Equal("OK", Wydruki.Rows.Cast(Of DataRow).Last()(5))
+
+        ' Okno połączenia: inna baza firmy, w której tej faktury nie ma; wydruk zapisuje tam błąd.
+        Assert.Equal(0, Uruchom("LANLEVIK_Start.exe", "Konfiguracja", "TextBox_Baza=CDN_Firma_L2;Button_OK"))
+        Assert.Equal(1, Uruchom("LANLEVIK_Start.exe", Wiersz_Polecen("TrN_TrNID = 5")))
+        Dim _Wiersz As DataRow = Wiersze("CDN_Firma_L2", "SELECT OPT2PDF_Filtr, OPT2PDF_Wydr_Status FROM dbo.LANLEVIK").Rows(0)
+        Assert.Equal("TrN_TrNID = 5", _Wiersz(0))
+        Assert.NotEqual("OK", _Wiersz(1).ToString)
     End Sub
 
     <Fact>
