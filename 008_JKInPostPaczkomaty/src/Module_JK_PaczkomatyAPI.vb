@@ -794,12 +794,12 @@ Public Module Module_JK_PaczkomatyAPI
             pom_rText_klient.Add(Mid(pom_data, 1, InStr(pom_data, "</email>") - 1))
 
             pom_data = p_Wszystko
-            pom_data = Mid(pom_data, InStr(pom_data, "<preferedBoxMachineName>>") + "<preferedBoxMachineName>>".Length)
-            pom_rText_klient.Add(Mid(pom_data, 1, InStr(pom_data, "</preferedBoxMachineName>>") - 1))
+            pom_data = Mid(pom_data, InStr(pom_data, "<preferedBoxMachineName>") + "<preferedBoxMachineName>".Length)
+            pom_rText_klient.Add(Mid(pom_data, 1, InStr(pom_data, "</preferedBoxMachineName>") - 1))
 
             pom_data = p_Wszystko
-            pom_data = Mid(pom_data, InStr(pom_data, "<alternativeBoxMachineName>>>") + "<alternativeBoxMachineName>>>".Length)
-            pom_rText_klient.Add(Mid(pom_data, 1, InStr(pom_data, "</alternativeBoxMachineName>>>") - 1))
+            pom_data = Mid(pom_data, InStr(pom_data, "<alternativeBoxMachineName>") + "<alternativeBoxMachineName>".Length)
+            pom_rText_klient.Add(Mid(pom_data, 1, InStr(pom_data, "</alternativeBoxMachineName>") - 1))
 
             Return pom_rText_klient
         Else
@@ -903,6 +903,7 @@ Public Module Module_JK_PaczkomatyAPI
         pom_rData = JK_PaczkomatyAPI_Wyslij_Dane(_Urls & "?do=change_packsize", "email=" & JK_PaczkomatyAPI_Url(_User) & "&password=" & JK_PaczkomatyAPI_Url(_Pass) & "&packcode=" & JK_PaczkomatyAPI_Url(_KodPaczki) & "&packsize=" & JK_PaczkomatyAPI_Url(_Wielkosc), pom_statusCode)
 
         Try
+            pom_rData = Encoding.UTF8.GetString(pom_rData)
             ' 49 is the character code of the digit "1".
             If Asc(pom_rData) = 49 Then  'Może rzucić wyjątkiem - zmiana dozwolona
                 p_Wszystko = "OK"
@@ -920,15 +921,16 @@ Public Module Module_JK_PaczkomatyAPI
     Public Function JK_Paczkomaty_Oddaj_Potw_Nadania(_KodPaczki As String)
         JK_PaczkomatyAPI_Ustaw_DEMO()
         ' The parameter is reused to hold the XML payload.
-        _KodPaczki = "<paczkomaty> <pack> <packcode>" & JK_PaczkomatyAPI_Xml(_KodPaczki) & "</packcode> </pack> <paczkomaty>"
+        _KodPaczki = "<paczkomaty> <pack> <packcode>" & JK_PaczkomatyAPI_Xml(_KodPaczki) & "</packcode> </pack> </paczkomaty>"
         Dim p_Wszystko, pom_rData As Object
         Dim pom_statusCode As HttpStatusCode = HttpStatusCode.ExpectationFailed
 
         pom_rData = JK_PaczkomatyAPI_Wyslij_Dane(_Urls & "?do=getconfirmprintout", "email=" & JK_PaczkomatyAPI_Url(_User) & "&password=" & JK_PaczkomatyAPI_Url(_Pass) & "&content=" & JK_PaczkomatyAPI_Url(_KodPaczki), pom_statusCode)
 
-        If InStr(pom_rData, "<error key=") = 0 Then
+        If InStr(Encoding.UTF8.GetString(pom_rData), "<error key=") = 0 Then
             p_Wszystko = pom_rData
         Else
+            pom_rData = Encoding.UTF8.GetString(pom_rData)
             Form_Status_Dodaj_Opis("#CBłąd JK_Paczkomaty_Oddaj_Potw_Nadania => " & pom_rData)
             p_Wszystko = Oddaj_Blad(pom_rData)
         End If
@@ -1053,25 +1055,25 @@ Public Module Module_JK_PaczkomatyAPI
                                     Form_Status_Dodaj_Opis("      Kurier zamówiony do paczki: " & PaczkaTransports(1) & " => " & TestKurier(2))
                                     Form_Status_Dodaj_Opis("Zamówienie : " & Numer_Referencyjny & " zostało wygenerowane.")
                                 Else
-                                    Form_Status_Dodaj_Opis("#CBłąd zamawiania kuriera do paczki: " & PaczkaTransports & " => " & TestKurier)
+                                    Form_Status_Dodaj_Opis("#CBłąd zamawiania kuriera do paczki: " & PaczkaTransports(1) & " => " & Join(TestKurier))
                                 End If
                             Else
                                 Form_Status_Dodaj_Opis("Paczka do zamówienie : " & Numer_Referencyjny & " została wygenerowana.")
                             End If
                         Else
-                            Form_Status_Dodaj_Opis("#CBłąd - status paczki: " & PaczkaTransports & " => " & PaczkaStatus)
+                            Form_Status_Dodaj_Opis("#CBłąd - status paczki: " & PaczkaTransports(1) & " => " & Join(PaczkaStatus))
                             Return
                         End If
                     Else
-                        Form_Status_Dodaj_Opis("#CBłąd wydruku etykiety: " & PaczkaTransports & " => " & PaczkaEtykieta)
+                        Form_Status_Dodaj_Opis("#CBłąd wydruku etykiety: " & PaczkaTransports(1) & " => " & If(TypeOf PaczkaEtykieta Is String, PaczkaEtykieta, Join(PaczkaEtykieta)))
                         Return
                     End If
                 Else
-                    Form_Status_Dodaj_Opis("#CBłąd opłacenia paczki: " & PaczkaTransports & " => " & PaczkaOplacona)
+                    Form_Status_Dodaj_Opis("#CBłąd opłacenia paczki: " & PaczkaTransports(1) & " => " & Join(PaczkaOplacona))
                     Return
                 End If
             Else
-                Form_Status_Dodaj_Opis("#CBłąd generowania paczki: " & Numer_Referencyjny & " => " & PaczkaTransports)
+                Form_Status_Dodaj_Opis("#CBłąd generowania paczki: " & Numer_Referencyjny & " => " & If(TypeOf PaczkaTransports Is String, PaczkaTransports, Join(PaczkaTransports)))
                 Return
             End If
         Else
