@@ -68,6 +68,8 @@ Partial Public Class JK_Magazyn
         DGV_Par_Dodatkowe.Add(New String() {"Czy zamawiać kuriera InPost <Tak/Nie>", "Nie"})
 
         DGV_Par_Dodatkowe.Add(New String() {"Wersja testowa InPost <Tak/Nie>", "TAK"})
+        DGV_Par_Dodatkowe.Add(New String() {"Adres API InPost", "http://api.paczkomaty.pl/"})
+        DGV_Par_Dodatkowe.Add(New String() {"Adres API InPost (https)", "https://api.paczkomaty.pl/"})
 
         DGV_Par_Dodatkowe.Add(New String() {"Czy wysyłka przez Paczkomat <Tak/Nie>", "Nie"})
         DGV_Par_Dodatkowe.Add(New String() {"Kod Paczkomatu", "brak"})

@@ -71,8 +71,10 @@ Module Module_InPost
                     dane._województwo_odbiorcy = Doc.OdbAdres.Wojewodztwo
                     dane._numer_telefonu_odbiorcy = JK_Paczkomaty_Formatuj_Telefon(Doc.OdbTelefon.ToString.Trim)
 
-                    _User = JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Login InPost", False).ToString.Trim
-                    _Pass = JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Hasło InPost", False).ToString.Trim
+                    _User = JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("1 konto - Login InPost", False).ToString.Trim
+                    _Pass = JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("1 konto - Hasło InPost", False).ToString.Trim
+                    _Url = JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Adres API InPost", False).ToString.Trim
+                    _Urls = JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Adres API InPost (https)", False).ToString.Trim
 
                     Dim pPacz As Boolean = JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Czy wysyłka przez Paczkomat <Tak/Nie>", False).ToString.Trim.ToUpper = "TAK"
 
