@@ -76,9 +76,9 @@ Module Module_GLS
 
                                 If DT.Rows(0).Item("Waga") > CInt(_Waga_paczki_kg) Or pl.Rows.Count > 1 Then
 
-                                    Si = Ilosc
+                                    JK_Magazyn._pom_ilosc_paczek = Ilosc
                                     Ilosc_Paczek.ShowDialog()
-                                    Ilosc = Si
+                                    Ilosc = JK_Magazyn._pom_ilosc_paczek
 
                                 End If
                                 Zawartosc = Zawartosc & "giLiczbaPaczek = " & Ilosc & vbNewLine
