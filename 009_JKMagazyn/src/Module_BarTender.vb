@@ -32,6 +32,15 @@ Module Module_BarTender
             Exit Sub
         End If
 
+        ' BarTender works once its application object could be started.
+        If _Czy_BarTender_Dziala = False Then
+            Try
+                btApp = New BarTender.ApplicationClass()
+                _Czy_BarTender_Dziala = True
+            Catch ex As Exception
+            End Try
+        End If
+
         If _Czy_BarTender_Dziala = False Then
             Komunikat1.Label_Nazwa_Z_EAN.Text = "UWAGA !!!"
             Komunikat1.Label_Opis.Text = "BarTender NIE działa!"

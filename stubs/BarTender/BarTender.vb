@@ -1,6 +1,7 @@
 ' Stand-in for the BarTender label designer's automation library (the real program can't be had
-' here): only the types and members 009 calls. Opening a format needs its .btw file; Print
-' appends the format's file name and its named values to "BarTender_Wydruki.txt" beside it.
+' here): only the types and members 009 calls. Opening a format needs its .btw file; a named
+' field keeps the last value set; Print appends the format's file name and its named fields with
+' their values to "BarTender_Wydruki.txt" beside it.
 Namespace BarTender
 
     Public Enum BtSaveOptions
@@ -45,13 +46,13 @@ Namespace BarTender
     Public Class FormatClass
         Implements Format
         Friend Plik As String = ""
-        Private ReadOnly _Wartosci As New List(Of String)
+        Private ReadOnly _Wartosci As New Dictionary(Of String, String)
         Public Sub SetNamedSubStringValue(SubStringName As String, Value As String) Implements Format.SetNamedSubStringValue
-            _Wartosci.Add(SubStringName & "=" & Value)
+            _Wartosci(SubStringName) = Value
         End Sub
         Public Function Print(PrintJobName As String, WaitForSpoolJobToComplete As Boolean, TimeoutMs As Integer, ByRef Messages As Messages) As Integer Implements Format.Print
             IO.File.AppendAllText(IO.Path.Combine(IO.Path.GetDirectoryName(IO.Path.GetFullPath(Plik)), "BarTender_Wydruki.txt"),
-                                  IO.Path.GetFileName(Plik) & "; " & String.Join("; ", _Wartosci) & Environment.NewLine)
+                                  IO.Path.GetFileName(Plik) & "; " & String.Join("; ", _Wartosci.Select(Function(w) w.Key & "=" & w.Value)) & Environment.NewLine)
             Return 0
         End Function
         Public Sub Close(SaveChanges As BtSaveOptions) Implements Format.Close
