@@ -39,7 +39,7 @@ Public Module Module_JK_Funkcje
         If _Czekaj Then _Odtwarzacz.PlaySync() Else _Odtwarzacz.Play()
     End Sub
 
-    Public Function JK_MAX(ByVal _A As Integer, ByVal _B As Integer) As Integer
+    Public Function JK_MAX(ByVal _A As Double, ByVal _B As Double) As Double
         Return IIf(_A > _B, _A, _B)
     End Function
 
