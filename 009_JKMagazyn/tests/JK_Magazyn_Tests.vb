@@ -6,7 +6,7 @@ Imports JK_Bibliotekax_4
 ''' SQL Server i zastępniku ERP: operator Jan Kowalski (kod "JanKow"), towary z EAN-ami i jednostkami,
 ''' dokument RO/1/2026 z elementami.
 ''' </summary>
-Public Class JK_Magazyn_Tests
+Partial Public Class JK_Magazyn_Tests
 
     Private Const _Firma As String = "CDN_Firma_Magazyn"
 

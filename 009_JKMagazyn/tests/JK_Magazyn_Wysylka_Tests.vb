@@ -1,0 +1,158 @@
+Imports System.Reflection
+Imports JK_Bibliotekax_4
+
+''' <summary>
+''' Wysyłka i wydruki 009: plik kuriera GLS, etykiety EAN na drukarce etykiet (przez zastępnik
+''' "cmd" z stubs/cmd na PATH, wydruki w katalogu WYDRUKI_STANDIN_DIR), generowanie brakującego EAN,
+''' etykiety BarTender (stubs/BarTender).
+''' </summary>
+Partial Public Class JK_Magazyn_Tests
+
+    Private Shared ReadOnly _Repozytorium As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
+
+    ''' <summary>Katalog "drukarek" zastępników (pusty) z zastępnikami programów drukujących na PATH.</summary>
+    Private Shared Function Drukarki() As String
+        Dim _Katalog As String = IO.Path.Combine(IO.Path.GetTempPath, "jk_wydruki_" & Guid.NewGuid.ToString("N"))
+        IO.Directory.CreateDirectory(_Katalog)
+        Environment.SetEnvironmentVariable("WYDRUKI_STANDIN_DIR", _Katalog)
+        Dim _Sciezka As String = Environment.GetEnvironmentVariable("PATH")
+        For Each _Zastepnik In {"cmd", "AcroRd32"}
+            Dim _Folder As String = IO.Path.Combine(_Repozytorium, "stubs", _Zastepnik)
+            If Not _Sciezka.StartsWith(_Folder & IO.Path.PathSeparator) AndAlso Not _Sciezka.Contains(IO.Path.PathSeparator & _Folder & IO.Path.PathSeparator) Then _Sciezka = _Folder & IO.Path.PathSeparator & _Sciezka
+        Next
+        Environment.SetEnvironmentVariable("PATH", _Sciezka)
+        Return _Katalog
+    End Function
+
+    ''' <summary>Wybiera w tabeli pozycji wiersz towaru i klika przycisk wydruku etykiety EAN.</summary>
+    Private Shared Sub Drukuj_Etykiete(_Forma As Global.JK_Magazyn.JK_Magazyn, _Elementy As DataGridView, _TwrID As Integer, Optional _Przycisk As String = "Button_Drukuj_EAN")
+        _Elementy.ClearSelection()
+        _Elementy.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("DGV_WZ_ELEM_TwrID").Value) = _TwrID).Selected = True
+        Application.DoEvents()
+        Dim _Button = Kontrolka(Of Button)(_Forma, _Przycisk)
+        Assert.True(_Button.Enabled)
+        _Button.PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Dokument RO/1 z odbiorcą, formą płatności i atrybutami dostawy (Allegro).</summary>
+    Private Shared Sub Dane_Wysylki(_Paczkomat As String)
+        Sql(_Firma, "DELETE FROM CDN.FormyPlatnosci; INSERT INTO CDN.FormyPlatnosci (FPl_FPlId, FPl_Nazwa) VALUES (1, 'przelew'); " &
+            "UPDATE CDN.TraNag SET TrN_OdbNazwa1 = 'Jan Żółkiewski', TrN_OdbUlica = 'Długa', TrN_OdbNrDomu = '5', TrN_OdbNrLokalu = '3', TrN_OdbKodPocztowy = '90-001', TrN_OdbMiasto = 'Łódź', " &
+            "TrN_OdbTelefon = '+48 600-100-200', TrN_OdbEmail = 'jan@example.com', TrN_NumerObcy = 'ALG-77', TrN_FPlId = 1, TrN_RazemBruttoWal = 115.5, TrN_DataDok = '2026-12-01' WHERE TrN_TrNID = 1; " &
+            "UPDATE CDN.Towary SET Twr_WagaKG = 7 WHERE Twr_TwrId = 1; " &
+            "INSERT INTO CDN.DokAtrybuty (DAt_TrNID, DAt_Kod, DAt_WartoscTxt) VALUES (1, 'Allegro_Paczkomat', '" & _Paczkomat & "'), (1, 'ALLEGRO_IDFORMPLAT', 'F-1'), " &
+            "(1, 'Allegro_Dostawa', 'Przesyłka kurierska GLS'), (1, 'Allegro_FPL_Gotowka', 'pobranie')")
+    End Sub
+
+    ''' <summary>Zbiera RO/1, zapisuje i zamyka dokument (przy obsłudze wysyłek po nim idzie wysyłka).</summary>
+    Private Shared Sub Zbierz_I_Zamknij(_Forma As Global.JK_Magazyn.JK_Magazyn)
+        Dim _Elementy = Otworz(_Forma, 0)
+        Wpisz(_Elementy, "5900000000011;4" & vbCr)
+        Kontrolka(Of Button)(_Forma, "Button_Zapis_Dokumentu").PerformClick()
+        Application.DoEvents()
+        Kontrolka(Of Button)(_Forma, "Button_Zamknij_Dokument").PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    <Theory>
+    <InlineData("Windows-1250 <Tak/Nie>")>
+    <InlineData("UTF-8 + Base64 <Tak/Nie>")>
+    Public Sub Zamkniecie_dokumentu_z_dostawa_kurierska_zapisuje_plik_GLS_z_iloscia_paczek(_Kodowanie As String)
+        Dim _Katalog As String = IO.Path.Combine(IO.Path.GetTempPath, "jk_gls_" & Guid.NewGuid.ToString("N"))
+        IO.Directory.CreateDirectory(_Katalog)
+        Using _Okna As New Okna_Dialogowe, _Forma = Zaloguj(Uruchom(True, New Dictionary(Of String, String) From {{"Czy jest obsługa wysyłek <Tak/Nie>", "Tak"}, {"Czy używamy InPost <Tak/Nie>", "Tak"},
+                {"Scieżka do folderu eksportu plików GLS", _Katalog}, {"Stała ilość Paczek GLS (1 paczka) <Tak/Nie>", "Nie"}, {"Waga paczki [kg]", "10"},
+                {_Kodowanie, "Tak"}}))
+            Dane_Wysylki("Kurier GLS")
+            ' Okno ilości paczek: proponuje ilość z wagi (4 x 7 kg po 10 kg = 3), operator wybiera 5.
+            Dim _Proponowana As Decimal = 0
+            Forma("Ilosc_Paczek") = Nothing
+            Dim _Okno = Forma("Ilosc_Paczek")
+            AddHandler _Okno.Shown, Sub()
+                                        Dim _Ilosc = _Okno.Controls.OfType(Of NumericUpDown).First
+                                        _Proponowana = _Ilosc.Value
+                                        _Ilosc.Value = 5
+                                        CType(_Okno.AcceptButton, Button).PerformClick()
+                                    End Sub
+            Zbierz_I_Zamknij(_Forma)
+            Assert.Equal(3D, _Proponowana)
+            Dim _Plik As String = IO.Path.Combine(_Katalog, "ALG-77.txt")
+            Dim _Tekst As String = If(_Kodowanie.StartsWith("Windows"), IO.File.ReadAllText(_Plik, Text.Encoding.GetEncoding(1250)), Text.Encoding.UTF8.GetString(Convert.FromBase64String(IO.File.ReadAllText(_Plik))))
+            Assert.Equal("[1]|giNazwa=Jan Żółkiewski|giKontakt=jan@example.com|giTelefon=+48 600-100-200|giAdres=Długa 5 / 3|giKod =90-001|giMiasto =Łódź|giKraj =PL|giReferencje=Zam: ALG-77|giLiczbaPaczek = 5|giCODKwota =115.5",
+                         _Tekst.Replace(vbCrLf, "|").Replace(vbLf, "|").Replace(".50", ".5"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Etykieta_EAN_na_drukarce_etykiet_z_szablonu_generuje_brakujacy_EAN_w_towarze_EAN_towaru_i_pozycji()
+        Dim _Wydruki As String = Drukarki()
+        Using _Okna As New Okna_Dialogowe, _Forma = Zaloguj(Uruchom(False, New Dictionary(Of String, String) From {{"Wydruk etykiet na ZEBRA <Tak/Nie>", "Tak"},
+                {"Ścieżka do etykiet", IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "etykiety")}, {"Nazwa etykiet", "Etykieta1.txt"}, {"Ścieżka do drukarki ZEBRA", "zebra"},
+                {"Czy ogonki", "Nie"}, {"Czekaj między etykietami (w milisekundach)", "10"}}))
+            ' Towar C bez EAN na RO/1; najwyższy EAN wewnętrzny (zaczynający się od 2) to 2000000000046.
+            Sql(_Firma, "INSERT INTO CDN.Towary (Twr_TwrId, Twr_Kod, Twr_Nazwa, Twr_EAN, Twr_JM, Twr_Typ, Twr_Produkt, Twr_Kategoria, Twr_Opis, Twr_SWW) VALUES (5, 'C', 'Żółta łódź gęśla', '', 'szt.', 1, 0, 'KAT', 'Opis', ''); " &
+                "INSERT INTO CDN.TwrEan (TwE_TwrID, TwE_EAN, TwE_JM) VALUES (2, '2000000000046', 'szt.'); " &
+                "INSERT INTO CDN.TraElem (TrE_TrEID, TrE_TrNId, TrE_Lp, TrE_TwrId, TrE_TwrKod, TrE_TwrNazwa, TrE_TwrEAN, TrE_IloscJM, TrE_Jm) VALUES (5, 1, 4, 5, 'C', 'Żółta łódź gęśla', '', 1, 'szt.')")
+            Drukuj_Etykiete(_Forma, Otworz(_Forma, 0), 5)
+            Assert.Equal({"2000000000053"}, Wiersze(_Firma, "SELECT Twr_EAN FROM CDN.Towary WHERE Twr_TwrId = 5").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray)
+            Assert.Equal({"2000000000053:1:szt."}, Wiersze(_Firma, "SELECT TwE_EAN, TwE_Domyslny, TwE_JM FROM CDN.TwrEan WHERE TwE_TwrID = 5").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1) & ":" & r(2)).ToArray)
+            Assert.Equal({"2000000000053"}, Wiersze(_Firma, "SELECT TrE_TwrEAN FROM CDN.TraElem WHERE TrE_TwrId = 5").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray)
+            ' Wydruk: szablon wypełniony, polskie litery zamienione na łacińskie, kod kreskowy nowego EAN.
+            Dim _Etykieta As String = IO.File.ReadAllText(IO.Path.Combine(_Wydruki, "zebra"))
+            Assert.Contains("^FD Zolta lodz gesla^FS", _Etykieta)
+            Assert.Contains("^FDC KAT^FS", _Etykieta)
+            Assert.Contains("^FD2000000000053^FS", _Etykieta)
+            Assert.DoesNotContain("@@", _Etykieta)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Szablon: nazwa łamana na trzy wiersze po słowach i wyśrodkowana, opis cięty co szerokość
+    ''' wiersza, atrybuty towaru wstawione, nieznane usunięte, polskie litery w kodzie drukarki;
+    ''' towar z EAN drukuje jedną etykietę z tym EAN.
+    ''' </summary>
+    <Fact>
+    Public Sub Szablon_etykiety_wypelniony_nazwa_w_wierszach_opis_atrybuty_i_polskie_litery()
+        Dim _Wydruki As String = Drukarki()
+        Dim _Szablony As String = IO.Path.Combine(_Wydruki, "szablony")
+        IO.Directory.CreateDirectory(_Szablony)
+        IO.File.WriteAllText(IO.Path.Combine(_Szablony, "T.txt"), "[@@n@@|@@n2@@|@@n3@@][@@o@@|@@o2@@|@@o3@@][@@T_ATR_KOLOR_ATR_T@@][@@T_ATR_BRAK_ATR_T@@][1234567890128]")
+        Using _Okna As New Okna_Dialogowe, _Forma = Zaloguj(Uruchom(False, New Dictionary(Of String, String) From {{"Wydruk etykiet na ZEBRA <Tak/Nie>", "Tak"},
+                {"Ścieżka do etykiet", _Szablony}, {"Nazwa etykiet", "T.txt"}, {"Ścieżka do drukarki ZEBRA", "zebra"}, {"Czy ogonki", "Tak"}, {"Ile znaków w lini", "10"}, {"Czekaj między etykietami (w milisekundach)", "10"}}))
+            Sql(_Firma, "UPDATE CDN.Towary SET Twr_Nazwa = 'Ąb Łódź wielka skrzynia', Twr_Opis = 'abcdefghijABCDEFGHIJxyz', Twr_SWW = '' WHERE Twr_TwrId = 1; " &
+                "INSERT INTO CDN.DefAtrybuty (DeA_DeAId, DeA_Kod, DeA_Typ, DeA_Format) VALUES (1, 'KOLOR', 1, 1); INSERT INTO CDN.TwrAtrybuty (TwA_TwrId, TwA_DeAId, TwA_WartoscTxt) VALUES (1, 1, 'czerwony')")
+            Dim _Elementy = Otworz(_Forma, 0)
+            Drukuj_Etykiete(_Forma, _Elementy, 1)
+            Dim _Etykieta As String = IO.File.ReadAllText(IO.Path.Combine(_Wydruki, "zebra"))
+            Assert.Equal("[ " & ChrW(377) & "b " & ChrW(347) & ChrW(728) & "d" & ChrW(166) & "|  wielka| skrzynia][abcdefghij|ABCDEFGHIJ|xyz][czerwony][][5900000000011]", _Etykieta)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Etykieta_BarTender_z_wybranego_szablonu_z_polami_nazwanymi()
+        Dim _Szablon As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "etykieta_1.btw")
+        Dim _Wydruki As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "BarTender_Wydruki.txt")
+        IO.File.WriteAllText(_Szablon, "")
+        IO.File.Delete(_Wydruki)
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(False, New Dictionary(Of String, String) From {{"Wydruk etykiet na ZEBRA <Tak/Nie>", "Nie"}, {"Adres na etykiecie", "Firma Łódź"},
+                {"Dokument 1 maska", "WZ%"}, {"Dokument 2 maska", "WZ%"}})
+            Sql(_Firma, "UPDATE CDN.TraNag SET TrN_NumerPelny = 'WZ/1/2026', TrN_NumerString = 'WZ/1/2026' WHERE TrN_TrNID = 1")
+            Zaloguj(_Forma)
+            ' Otwarcie dokumentu WZ wybiera szablon (bez atrybutu rodzaju etykiety: etykieta_1 z numerem artykułu).
+            Drukuj_Etykiete(_Forma, Otworz(_Forma, 0), 1)
+            Assert.Equal({"etykieta_1.btw; nr_art=NR ART. ; adres=Firma Łódź; ean=5900000000011; nazwa=Towar A; kod=A"}, IO.File.ReadAllLines(_Wydruki))
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData("200000000001", "2000000000015")>
+    <InlineData("590123412345", "5901234123457")>
+    <InlineData("978020137962", "9780201379624")>
+    <InlineData("400638133393", "4006381333931")>
+    Public Sub Cyfra_kontrolna_EAN13(_Cyfry As String, _EAN As String)
+        Dim _Modul As Type = GetType(Global.JK_Magazyn.JK_Magazyn).Assembly.GetType("JK_Magazyn.Module_ZEBRA")
+        Assert.Equal(_EAN, _Modul.GetMethod("JK_Generuj_EAN", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, {_Cyfry}))
+    End Sub
+
+End Class
