@@ -54,9 +54,9 @@ Partial Public Class JK_Magazyn_Tests
         ' Program startowany z własnego folderu (logowanie do ERP przenosi katalog bieżący do folderu ERP).
         Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
         Dim _Forma As Global.JK_Magazyn.JK_Magazyn = Forma("JK_Magazyn")
-        ' Parametry dodatkowe programu z ich wartościami domyślnymi, jak po zapisie opcji programu.
+        ' Parametry dodatkowe programu z ich wartościami domyślnymi (poza ustawionymi wyżej), jak po zapisie opcji programu.
         For Each _Parametr As String() In JK_Module1.DGV_Par_Dodatkowe
-            If IsNothing(JK_Rejestry.Rejestr_Odczytaj(_Parametr(0))) Then JK_Rejestry.Rejestr_Zapisz(_Parametr(0), _Parametr(1), False)
+            If Not _Ustawienia.ContainsKey(_Parametr(0)) Then JK_Rejestry.Rejestr_Zapisz(_Parametr(0), _Parametr(1), False)
         Next
         Module_JK_Licencja._Czy_Wersja_Demo = Not _Licencja
         _Forma.Show()

@@ -55,6 +55,58 @@ Partial Public Class JK_Magazyn_Tests
         Application.DoEvents()
     End Sub
 
+    ''' <summary>
+    ''' Zamknięcie dokumentu z paczkomatem w atrybucie RO wysyła paczkę przez 008 do zastępnika API InPost
+    ''' (stubs/InPost, uruchamianego tu na porcie INPOST_STANDIN_PORT): utworzona, opłacona, etykieta
+    ''' zapisana i wydrukowana (zastępnik cmd), status odczytany; nieznany paczkomat albo złe
+    ''' hasło są zgłoszone w oknie statusu, bez paczki.
+    ''' </summary>
+    <Theory>
+    <InlineData("WAW22A", "HASLO_API", "")>
+    <InlineData("XXX99", "HASLO_API", "Błąd generowania paczki: 20261200000 => BŁĄD BoxMachineNotFound")>
+    <InlineData("WAW22A", "zle", "Błąd generowania paczki: 20261200000 => BŁĄD InvalidLogin")>
+    Public Sub Zamkniecie_dokumentu_z_paczkomatem_wysyla_paczke_InPost(_Paczkomat As String, _Haslo As String, _Blad As String)
+        Dim _Wydruki As String = Drukarki()
+        Dim _Optima As String = IO.Path.Combine(_Wydruki, "optima")
+        IO.Directory.CreateDirectory(IO.Path.Combine(_Optima, "ETYKIETY"))
+        Dim _Port As String = If(Environment.GetEnvironmentVariable("INPOST_STANDIN_PORT"), "18091")
+        Dim _InPost As Process = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(_Repozytorium, "stubs", "InPost", "bin", "Release", "net48", "InPost.exe") & """ " & _Port & " """ & _Wydruki & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Try
+            _InPost.StandardOutput.ReadLine()
+            Using _Okna As New Okna_Dialogowe, _Forma = Zaloguj(Uruchom(True, New Dictionary(Of String, String) From {{"Ścieżka do Optimy", _Optima},
+                    {"Czy jest obsługa wysyłek <Tak/Nie>", "Tak"}, {"Czy używamy InPost <Tak/Nie>", "Tak"}, {"Wersja testowa InPost <Tak/Nie>", "Nie"},
+                    {"Adres API InPost", "http://127.0.0.1:" & _Port & "/"}, {"Adres API InPost (https)", "http://127.0.0.1:" & _Port & "/"},
+                    {"Login:hasło:IDsprzedającego; dla InPost (BRAK = dane z 1 konto)", "BRAK"}, {"1 konto - Login InPost", "user@example.com"}, {"1 konto - Hasło InPost", _Haslo},
+                    {"1 konto - Identyfikator Allegro dla InPost", ""}, {"Czy generować tylko paczkę InPost <Tak/Nie>", "Nie"}, {"Pozostawiaj okno statusu zawsze otwarte <Tak/Nie>", "Tak"},
+                    {"Etykieta Format Pliku <PDF / Epl2>", "Epl2"}, {"Scieżka do folderu wydruków", "ETYKIETY"}, {"Drukarka dla etykiet InPost", "ZEBRA\\"}}))
+                Dane_Wysylki("Paczkomat " & _Paczkomat)
+                ' Folder wydruków jest względny: w folderze Optimy, bieżącym po zalogowaniu do niej.
+                Environment.CurrentDirectory = _Optima
+                Zbierz_I_Zamknij(_Forma)
+                Dim _Statusy As String() = Wiersze(_Firma, "SELECT STAT_Komunikat FROM JK_STAT ORDER BY STAT_ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).ToArray
+                Dim _Dane As New Xml.XmlDocument
+                _Dane.Load(IO.Path.Combine(_Wydruki, "paczkomaty.xml"))
+                Dim _Paczki = _Dane.SelectNodes("//pack").Cast(Of Xml.XmlElement).ToArray
+                If _Blad <> "" Then
+                    Assert.Empty(_Paczki)
+                    Assert.Contains(_Statusy, Function(t) t.StartsWith(_Blad))
+                Else
+                    Dim _Paczka = Assert.Single(_Paczki)
+                    Dim _Kod As String = _Paczka("packcode").InnerText
+                    Assert.Equal({"WAW22A", "A", "jan@example.com", "600100200", "20261200000", "1", "Prepared"}, {"boxMachineName", "packType", "addresseeEmail", "phoneNum", "customerRef", "paid", "status"}.Select(Function(n) _Paczka(n).InnerText).ToArray)
+                    ' Etykieta EPL2 zapisana w folderze wydruków i skopiowana na drukarkę etykiet.
+                    Dim _Etykieta As String = IO.File.ReadAllText(IO.Path.Combine(_Optima, "ETYKIETY", _Kod & ".Epl2"))
+                    Assert.Contains(_Kod, _Etykieta)
+                    Assert.Equal(_Etykieta, IO.File.ReadAllText(IO.Path.Combine(_Wydruki, "ZEBRA")))
+                    Assert.Contains("Status paczki: " & _Kod & " => Gotowa do wysyłki", _Statusy)
+                    Assert.Contains("Paczka do zamówienie : 20261200000 została wygenerowana.", _Statusy)
+                End If
+            End Using
+        Finally
+            _InPost.Kill()
+        End Try
+    End Sub
+
     <Theory>
     <InlineData("Windows-1250 <Tak/Nie>")>
     <InlineData("UTF-8 + Base64 <Tak/Nie>")>
