@@ -183,9 +183,7 @@ Partial Public Class JK_Magazyn_Tests
 
     <Fact>
     Public Sub Etykieta_BarTender_z_wybranego_szablonu_z_polami_nazwanymi()
-        Dim _Szablon As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "etykieta_1.btw")
         Dim _Wydruki As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "BarTender_Wydruki.txt")
-        IO.File.WriteAllText(_Szablon, "")
         IO.File.Delete(_Wydruki)
         Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(False, New Dictionary(Of String, String) From {{"Wydruk etykiet na ZEBRA <Tak/Nie>", "Nie"}, {"Adres na etykiecie", "Firma Łódź"},
                 {"Dokument 1 maska", "WZ%"}, {"Dokument 2 maska", "WZ%"}})

@@ -1,7 +1,7 @@
 ' Stand-in for the BarTender label designer's automation library (the real program can't be had
-' here): only the types and members 009 calls. Opening a format needs its .btw file; a named
-' field keeps the last value set; Print appends the format's file name and its named fields with
-' their values to "BarTender_Wydruki.txt" beside it.
+' here): only the types and members 009 calls. A format is named by its .btw path (its design is
+' not read); a named field keeps the last value set; Print appends the format's file name and its
+' named fields with their values to "BarTender_Wydruki.txt" in the format's folder.
 Namespace BarTender
 
     Public Enum BtSaveOptions
@@ -32,7 +32,6 @@ Namespace BarTender
 
     Public Class Formats
         Public Function Open(FileName As String, CloseOutFirstFormat As Boolean, UsePrinter As String) As Format
-            If Not IO.File.Exists(FileName) Then Throw New IO.FileNotFoundException("BarTender: brak formatu etykiety", FileName)
             Return New FormatClass With {.Plik = FileName}
         End Function
     End Class
