@@ -8,6 +8,8 @@ runner_dir="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: 
 mapfile -t assemblies < <(find . -path '*/tests/bin/Release/net48/*.Tests.dll' | sort)
 # A fresh HOME gives each run an empty Mono registry (~/.mono/registry), as on a new machine.
 export HOME="$(mktemp -d)"
+# No sound card here: ALSA's null device plays 009's voice messages (Mono's SoundPlayer waits for a device).
+echo 'pcm.!default { type null }' > "$HOME/.asoundrc"
 # The SQL Server stand-in (stubs/SqlServer) for the tests, with its data folder in that HOME.
 export SQL_STANDIN_PORT="${SQL_STANDIN_PORT:-14330}"
 mkdir -p "$HOME/sql"

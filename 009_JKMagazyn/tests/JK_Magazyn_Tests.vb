@@ -126,6 +126,14 @@ Partial Public Class JK_Magazyn_Tests
         Using _Okna As New Okna_Dialogowe, _Forma = Zaloguj(Uruchom())
             Dim _DGV = Kontrolka(Of DataGridView)(_Forma, "DGV_WZ")
             Assert.Equal({"RO/1/2026", "RO/2/2026"}, _DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(2).Value.ToString).ToArray)
+            ' Nowy dokument pojawia się na liście po odświeżeniu zegarem (domyślnie co 10 s).
+            Sql(_Firma, "INSERT INTO CDN.TraNag (TrN_TrNID, TrN_TypDokumentu, TrN_NumerPelny, TrN_NumerString, TrN_Bufor, TrN_MagZrdId, TrN_PodID, TrN_DataOpe) VALUES (3, 308, 'RO/3/2026', 'RO/3/2026', 0, 1, 2, '2026-12-03')")
+            Dim _Koniec As Date = Now.AddSeconds(15)
+            While _DGV.Rows.Count < 3 AndAlso Now < _Koniec
+                Application.DoEvents()
+                Threading.Thread.Sleep(50)
+            End While
+            Assert.Equal("RO/3/2026", _DGV.Rows(2).Cells(2).Value.ToString)
             ' RO/1 ma wiersz blokady ze zdjętą blokadą (0): otwiera się; RO/2 zablokowany: odmowa.
             Sql(_Firma, "INSERT INTO dbo.JK_Magazyn_Blokada (JK_Mag_Blk_DokID, JK_Mag_Blk_Blokada) VALUES (1, 0)")
             Otworz(_Forma, 1)
@@ -146,7 +154,8 @@ Partial Public Class JK_Magazyn_Tests
 
     <Fact>
     Public Sub Skanowanie_EAN_z_przeliczeniem_jednostki_nadwyzka_skladnik_receptury_i_nieznany_kod()
-        Using _Okna As New Okna_Dialogowe, _Forma = Zaloguj(Uruchom())
+        ' Z komunikatami głosowymi: nieznany kod jest też powiedziany.
+        Using _Okna As New Okna_Dialogowe, _Forma = Zaloguj(Uruchom(False, New Dictionary(Of String, String) From {{"Komunikaty_Głosowe", "True"}}))
             Dim _Elementy = Otworz(_Forma, 0)
             Wpisz(_Elementy, "5900000000011" & vbCr)
             Assert.Equal("1+0", Skan(1, 1))
