@@ -51,7 +51,7 @@ Module BL_Kontrahent
                 Catch ex1 As Exception
                     ' If the last code's suffix is not a number, the message is shown and creation
                     ' goes on with the fallback code from above.
-                    JK_Komunikat(_Tlo._niebieski, _Ikona.Expression, "", "||Kontrahent: " & oRSa.Rows(0)("Knt_kod").ToString & "||powoduje błąd autonumeracji.|Proszę skorygować w konfiguracji przedrostek kontrahentów!||albo uznać go za archiwalnego.")
+                    JK_Komunikat(_Tlo.Niebieski, _Ikona.ICO_Uwaga, "", "||Kontrahent: " & oRSa.Rows(0)("Knt_kod").ToString & "||powoduje błąd autonumeracji.|Proszę skorygować w konfiguracji przedrostek kontrahentów!||albo uznać go za archiwalnego.")
                 End Try
             End If
 

@@ -28,6 +28,7 @@ Partial Public Class Form1
 
         Try
             _Baselinker_token = Rejestr_Odczytaj("Token z programu Baselinker", False).ToString.Trim
+            _Urls = Rejestr_Odczytaj("Adres API Baselinkera", False).ToString.Trim
             Domyslny_KodDostawy = Rejestr_Odczytaj("Kod dostawy w Optimie (stały)", False).ToString.Trim
             Pobierac_KodDostawy = Rejestr_Odczytaj("Czy pobierać Kod dostawy z Baselinkera <Tak/Nie>", False).ToString.Trim.ToUpper = "TAK"
             ' The license number picks the import path: 0 or 1 enables FS, 2 enables RO and its
@@ -39,7 +40,7 @@ Partial Public Class Form1
             ' designer setting.
             If CheckBox_Auto_RO.Enabled = False Then Timer_Odswiez_RO.Enabled = False
         Catch ex As Exception
-            _Bledy_Obsluga_Komunikatow_Catch("Błąd LOAD(1)", ex, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Tlo.Czerwone, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Ikona.Blad)
+            _Bledy_Obsluga_Komunikatow_Catch("Błąd LOAD(1)", ex, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Tlo.Czerwony, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Ikona.ICO_Uwaga)
         End Try
 
         Try
@@ -73,7 +74,7 @@ Partial Public Class Form1
             ' including empty, gives False.
             pytac_o_kod = Rejestr_Odczytaj("Pytać o kod towaru jak nie znalazłem EAN-u <Tak/Nie>", False).ToString.Trim.ToUpper = "TAK"
         Catch ex As Exception
-            _Bledy_Obsluga_Komunikatow_Catch("Błąd LOAD(2)", ex, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Tlo.Czerwone, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Ikona.Blad)
+            _Bledy_Obsluga_Komunikatow_Catch("Błąd LOAD(2)", ex, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Tlo.Czerwony, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Ikona.ICO_Uwaga)
         End Try
 
 
@@ -81,7 +82,7 @@ Partial Public Class Form1
             Call Wczytaj_Statusy()          'pobranie statusów z Baselinkera i zapis w rejestry ->    "Nr Statusu Optima=Nazwa statusu w Baselinkerze"     wiersze w Rejestry jako Tekst
             Call Wczytaj_Magazyny()         'pobranie magazynów z Baselinkera i zapis w rejestry ->    "Nazwa magazyny=kod magazynu"     wiersze w Rejestry jako Tekst
         Catch ex As Exception
-            _Bledy_Obsluga_Komunikatow_Catch("Błąd LOAD(3)", ex, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Tlo.Czerwone, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Ikona.Blad)
+            _Bledy_Obsluga_Komunikatow_Catch("Błąd LOAD(3)", ex, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Tlo.Czerwony, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Ikona.ICO_Uwaga)
         End Try
 
         Try
@@ -89,20 +90,20 @@ Partial Public Class Form1
             Odszukiwanie_OPT2 = Rejestr_Odczytaj("Łączenie towarów Optima <=> Baselinker - w Optime użyj (2 poziom wyszukiwania): ", False).ToString
             Odszukiwanie_BL = Rejestr_Odczytaj("Łączenie towarów Optima <=> Baselinker - w Baselinkerze użyj: ", False).ToString
         Catch ex As Exception
-            _Bledy_Obsluga_Komunikatow_Catch("Błąd LOAD(4)", ex, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Tlo.Czerwone, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Ikona.Blad)
+            _Bledy_Obsluga_Komunikatow_Catch("Błąd LOAD(4)", ex, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Tlo.Czerwony, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Ikona.ICO_Uwaga)
         End Try
         Try
             ' Only the exact text "eMail", after trimming, selects e-mail matching; any other
             ' value, including empty, selects NIP.
             If Rejestr_Odczytaj("Odszukuj kontrahentów po < eMail / NIP-ie >", False).ToString.Trim = "eMail" Then RB_eMail.Checked = True Else RB_NIP.Checked = True
         Catch ex As Exception
-            _Bledy_Obsluga_Komunikatow_Catch("Błąd LOAD(5)", ex, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Tlo.Czerwone, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Ikona.Blad)
+            _Bledy_Obsluga_Komunikatow_Catch("Błąd LOAD(5)", ex, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Tlo.Czerwony, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Ikona.ICO_Uwaga)
         End Try
 
         Try
             _RozliczamPodatekWOSS = Rejestr_Odczytaj("Rozliczam podatek w OSS <Tak/Nie>", False).ToString.Trim.ToUpper = "TAK"
         Catch ex As Exception
-            _Bledy_Obsluga_Komunikatow_Catch("Błąd LOAD(6)", ex, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Tlo.Czerwone, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Ikona.Blad)
+            _Bledy_Obsluga_Komunikatow_Catch("Błąd LOAD(6)", ex, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Tlo.Czerwony, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Ikona.ICO_Uwaga)
         End Try
 
         _Czas_Sek = 0

@@ -376,7 +376,7 @@ Partial Public Class Form1
                     Next
                 End If
             Catch ex As Exception
-                _Bledy_Obsluga_Komunikatow_Catch("#CBłąd związany z PAYU: ", ex, _Tlo._CZERWONY, _Ikona._Bledziki)
+                _Bledy_Obsluga_Komunikatow_Catch("#CBłąd związany z PAYU: ", ex, _Tlo.Czerwony, _Ikona.ICO_Uwaga)
             End Try
 
 
@@ -406,7 +406,7 @@ Partial Public Class Form1
                     DokumentHA.FormaPlatnosci = Sesja.CreateObject("CDN.FormyPlatnosci").Item("FPl_Nazwa = '" & IIf(_1 = True, "gotówka", pom_FP) & "'")
                 End If
             Catch ex As Exception
-                _Bledy_Obsluga_Komunikatow_Catch("Map fpl w ro:", ex, _Tlo._CZERWONY, _Ikona._Bledziki)
+                _Bledy_Obsluga_Komunikatow_Catch("Map fpl w ro:", ex, _Tlo.Czerwony, _Ikona.ICO_Uwaga)
 
             End Try
 
@@ -421,14 +421,14 @@ Partial Public Class Form1
             ' The decimal point is swapped for a comma, so "12.99" becomes "12,99".
             Dodaj_Dostawe(eee1(eee.IndexOf("delivery_price")).ToString.Replace(".", ","), eee1(eee.IndexOf("delivery_method")).ToString.Trim, ElementHa, DokumentHA, DokumentyHA)
         Catch ex As Exception
-            _Bledy_Obsluga_Komunikatow_Catch("#CBłąd!: ", ex, _Tlo._CZERWONY, _Ikona._Bledziki)
+            _Bledy_Obsluga_Komunikatow_Catch("#CBłąd!: ", ex, _Tlo.Czerwony, _Ikona.ICO_Uwaga)
         End Try
 
         If _Dodaj_Pozycje = True Then
             ' Nothing is saved when the licence limit is already exceeded.
             If JK_Komunikacja._Czy_Wersja_Ograniczona_Przekroczona(True, Nothing) = False Then
                 Form_Status_Dodaj_Opis("             Zapisuję dokument RO...", False, "", False, False)
-                Form_StatusTree_Opis_AddNew(JK_TreeView._TN_Status.Zaczynam, "             Zapisuję dokument RO...", JK_TreeView._TN_Poziom.Poziom_Status_Main, -1, _TN_Image._17, False, _Tlo.Bez_Tla)
+                Form_StatusTree_Opis_AddNew(JK_TreeView._TN_Status.Normalny, "             Zapisuję dokument RO...", JK_TreeView._TN_Poziom.Top_of_Top, -1, _TN_Image.Informacja, False, _Tlo.Bialy)
                 Sesja.Save()
                 Form_Status_Dodaj_Opis("#Z             Zapisano dokument RO.", False, "", False, False)
                 JK_Komunikacja_Zapisz_Zmiany_Licencja_Ile_Pozycji_DEMO(1, 1)

@@ -222,12 +222,12 @@ Partial Public Class Form1
 
                     ' Button1 ("Tak") offers to create a new mapping. Any other answer falls back
                     ' to the default delivery code.
-                    If JK_Komunikat(_Tlo.Tlo_6, _Ikona.Ikona_Informacja_16, "Uwaga!", "|Brak usługi dostawy w Optimie o kodzie: " & _delivery_method & "||Czy chcesz dodać mapowanie dostawy z Baselinkera do Optimy?",
-                        "Tak", _Button_Ikona.Brak_Ikony, "Nie - użyj kodu: " & Domyslny_KodDostawy, _Button_Ikona.Brak_Ikony,
+                    If JK_Komunikat(_Tlo.Szary, _Ikona.ICO_Informacja, "Uwaga!", "|Brak usługi dostawy w Optimie o kodzie: " & _delivery_method & "||Czy chcesz dodać mapowanie dostawy z Baselinkera do Optimy?",
+                        "Tak", _Button_Ikona.ICO_Brak, "Nie - użyj kodu: " & Domyslny_KodDostawy, _Button_Ikona.ICO_Brak,
                         False, -1,
                         DialogResult.OK, -1, "",
-                        _Button_Ikona.Brak_Ikony,
-                        Nothing) = JK_Komunikat_DialogResult_Enum.Button1 Then
+                        _Button_Ikona.ICO_Brak,
+                        Nothing) = JK_Komunikat_DialogResult_Enum.Tak Then
 
                         Dim Wprowadz As New JK_Form_Wprowadz
                         Wprowadz.TopMost = True

@@ -22,9 +22,9 @@ Partial Public Class Form1
             ' loaded in a new session, and the caller then holds those.
             Dim _dokumentHA_ID As Integer = dokumentHA.ID
             Form_Status_Dodaj_Opis("             Generuję dokument " & IIf(przeksztalc_do = Przeksztalc_do_HA_Enum.Paragon, "PA", "FA") & " dla dokumentu: " & dokumentHA.NumerPelny & " ...")
-            Form_StatusTree_Opis_AddNew(JK_TreeView._TN_Status.OK,
+            Form_StatusTree_Opis_AddNew(JK_TreeView._TN_Status.Normalny,
                                        "             Generuję dokument " & IIf(przeksztalc_do = Przeksztalc_do_HA_Enum.Paragon, "PA", "FA") & " dla dokumentu: " & dokumentHA.NumerPelny & " ...",
-                                       JK_TreeView._TN_Poziom.Poz4, -1, JK_Funkcje_Graficzne._TN_Image.Magia)
+                                       JK_TreeView._TN_Poziom.Current_Node, -1, JK_Funkcje_Graficzne._TN_Image.Zapisz)
 
 
             Sesja = OPT_Login.CreateSession
@@ -53,9 +53,9 @@ Partial Public Class Form1
             SerwisHM.AgregujDokumenty2(308, OPT_rs, 0, przeksztalc_do, _ilosc, _wynik, _dokumentHA_ID_docelowe)
 
             Form_Status_Dodaj_Opis("             Zapisuję dokument " & IIf(przeksztalc_do = Przeksztalc_do_HA_Enum.Paragon, "PA", "FA") & "...")
-            Form_StatusTree_Opis_AddNew(JK_TreeView._TN_Status.OK,
+            Form_StatusTree_Opis_AddNew(JK_TreeView._TN_Status.Normalny,
                                        "             Zapisuję dokument " & IIf(przeksztalc_do = Przeksztalc_do_HA_Enum.Paragon, "PA", "FA") & "...",
-                                       JK_TreeView._TN_Poziom.Poz4, -1, JK_Funkcje_Graficzne._TN_Image.Magia)
+                                       JK_TreeView._TN_Poziom.Current_Node, -1, JK_Funkcje_Graficzne._TN_Image.Zapisz)
 
             Sesja.Save()
 
@@ -116,7 +116,7 @@ Partial Public Class Form1
             If pom_DataTable.Rows.Count > 0 Then
                 ' The +1 keeps the last stored order from being fetched again. With no stored row
                 ' the start ID stays Nothing.
-                _Ostatnie_ID = pom_DataTable(0)("JK_Baselinker2OPT2_LastID") + 1
+                _Ostatnie_ID = pom_DataTable.Rows(0)("JK_Baselinker2OPT2_LastID") + 1
             End If
         Else
             Dim pom As String = JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Pobieraj do RO z ID statusu (statusy rozdzielane przecinkami)(BRAK - pomijaj status)").ToString.Trim()

@@ -25,7 +25,7 @@ Partial Public Class Form1
         If Tabela.Rows.Count > 0 Then
             ' Resumes one past the last saved invoice ID. With no 'FS' row, last stays Nothing and
             ' only the start date limits the fetch.
-            last = Tabela(0)("JK_Baselinker2OPT2_LastID") + 1
+            last = Tabela.Rows(0)("JK_Baselinker2OPT2_LastID") + 1
         End If
 
         Dim date_from As Long = Module_JK_Funkcje.JK_DateTime_to_UnixTimestamp(CDate(CStr(JK_Rejestry.Rejestr_Odczytaj("Importuj dokumenty od daty (yyyy-mm-dd)")).Trim))
@@ -187,7 +187,7 @@ Partial Public Class Form1
                                         Next
                                     End If
                                 Catch ex As Exception
-                                    Call JK_Module1._Bledy_Obsluga_Komunikatow_Catch("#CBłąd związany z payments__external_payment_id: ", ex, JK_Funkcje_Graficzne._Tlo._Czerwone, JK_Funkcje_Graficzne._Ikona._ERROR)
+                                    Call JK_Module1._Bledy_Obsluga_Komunikatow_Catch("#CBłąd związany z payments__external_payment_id: ", ex, JK_Funkcje_Graficzne._Tlo.Czerwony, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga)
                                 End Try
 
                             ' The type is not acted on, so proformas and the other types are
@@ -349,7 +349,7 @@ Partial Public Class Form1
                                         vat.FormaPlatnosci = Sesja.CreateObject("CDN.FormyPlatnosci").Item("FPl_Nazwa = 'przelew'")
                                     End If
                                 Catch ex As Exception
-                                    Call JK_Module1._Bledy_Obsluga_Komunikatow_Catch("#CBłąd (invoices__payment): ", ex.Message & "; " & If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ""), JK_Funkcje_Graficzne._Tlo._Czerwone, JK_Funkcje_Graficzne._Ikona._ERROR)
+                                    Call JK_Module1._Bledy_Obsluga_Komunikatow_Catch("#CBłąd (invoices__payment): ", ex.Message & "; " & If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ""), JK_Funkcje_Graficzne._Tlo.Czerwony, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga)
                                 End Try
                                 JK_Bibliotekax_4.Module_JK_Funkcje.oo()
                             Case "invoices__correcting_to_invoice_id"
@@ -533,7 +533,7 @@ Partial Public Class Form1
                     ' _Dane_Linii_Numer names the field and value being read when the error hit.
                     ' An error ends the import; invoices already saved stay saved, and LastID
                     ' points at the last of them.
-                    Call JK_Module1._Bledy_Obsluga_Komunikatow_Catch("#CBłąd: ( " & _Dane_Linii_Numer & " ) ", ex, JK_Funkcje_Graficzne._Tlo._Czerwone, JK_Funkcje_Graficzne._Ikona._ERROR)
+                    Call JK_Module1._Bledy_Obsluga_Komunikatow_Catch("#CBłąd: ( " & _Dane_Linii_Numer & " ) ", ex, JK_Funkcje_Graficzne._Tlo.Czerwony, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga)
                 End Try
             End If
 

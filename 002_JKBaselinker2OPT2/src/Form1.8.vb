@@ -280,7 +280,7 @@ Dalej_01:
 
         Next
 
-        JK_Bibliotekax_4.JK_Komunikat(JK_Bibliotekax_4.JK_Funkcje_Graficzne._Tlo.Informacja, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Ikona.Info, "", Info, "", JK_Bibliotekax_4.JK_Funkcje_Graficzne._Button_Ikona.OK, "", JK_Bibliotekax_4.JK_Funkcje_Graficzne._Button_Ikona.Brak, False, -1, DialogResult.OK, 60, "", JK_Bibliotekax_4.JK_Funkcje_Graficzne._Button_Ikona.Brak, Nothing)
+        JK_Bibliotekax_4.JK_Komunikat(JK_Bibliotekax_4.JK_Funkcje_Graficzne._Tlo.Niebieski, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Ikona.ICO_Informacja, "", Info, "", JK_Bibliotekax_4.JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Bibliotekax_4.JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, False, -1, DialogResult.OK, 60, "", JK_Bibliotekax_4.JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Nothing)
 
     End Sub
 
@@ -297,7 +297,7 @@ Dalej_01:
 
         Next
 
-        JK_Bibliotekax_4.JK_Komunikat(JK_Bibliotekax_4.JK_Funkcje_Graficzne._Tlo.Informacja, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Ikona.Info, "", Info, "", JK_Bibliotekax_4.JK_Funkcje_Graficzne._Button_Ikona.OK, "", JK_Bibliotekax_4.JK_Funkcje_Graficzne._Button_Ikona.Brak, False, -1, DialogResult.OK, 60, "", JK_Bibliotekax_4.JK_Funkcje_Graficzne._Button_Ikona.Brak, Nothing)
+        JK_Bibliotekax_4.JK_Komunikat(JK_Bibliotekax_4.JK_Funkcje_Graficzne._Tlo.Niebieski, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Ikona.ICO_Informacja, "", Info, "", JK_Bibliotekax_4.JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Bibliotekax_4.JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, False, -1, DialogResult.OK, 60, "", JK_Bibliotekax_4.JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Nothing)
 
     End Sub
 

@@ -91,6 +91,7 @@ Partial Public Class Form1
         MyApp_Par_Dodatkowe.AddNew(False, "Daty dokumentów pobierać z Baselinkera", "Tak", "Wspólne RO / FA", MyApp_Par_Dodatkowe_Class.Par_Dodatkowy.MyApp_Par_Dodatkowe_Enum_Typ_Elementow.ComboBox, New String() {"Tak", "Nie"})
         MyApp_Par_Dodatkowe.AddNew(False, "Odszukuj kontrahentów po < eMail / NIP-ie >", "eMail", "Wspólne RO / FA", MyApp_Par_Dodatkowe_Class.Par_Dodatkowy.MyApp_Par_Dodatkowe_Enum_Typ_Elementow.ComboBox, New String() {"eMail", "NIP-ie"})
         MyApp_Par_Dodatkowe.AddNew(False, "Token z programu Baselinker", "xxxxx", "Wspólne RO / FA")
+        MyApp_Par_Dodatkowe.AddNew(False, "Adres API Baselinkera", _Urls, "Wspólne RO / FA")
         MyApp_Par_Dodatkowe.AddNew(False, "Podrejestr VAT z Optimy (FS/PA)", "Sprzedaż", "Import FA do VAT")
         MyApp_Par_Dodatkowe.AddNew(False, "Fragment nazwy po której rozpoznaje usługi (FS/PA)", "Przesyłka:", "Import FA do VAT")
         MyApp_Par_Dodatkowe.AddNew(False, "Importuj dokumenty od daty (yyyy-mm-dd)", "2019-07-01", "Wspólne RO / FA")

@@ -167,7 +167,7 @@ Module JK_BaselinkerAPI
     Private Function JK_BaselinkerAPI_Wyslij_Dane(_Baselinker_token As String, method As String, Optional parameters As String = Nothing) As String
         If _Loguj_komendy_API = True Then
             JK_Bibliotekax_4.Form_Status_Dodaj_Opis("#S JK_BaselinkerAPI_Wyslij_Dane(token=*** method=" & method & " parameters=" & parameters & ")", False, "", False, False)
-            Form_StatusTree_Opis_AddNew(_TN_Status.Start, " JK_BaselinkerAPI_Wyslij_Dane(token=*** method=" & method & " parameters=" & parameters & ")", _TN_Poziom.Poziom_4, -1, _TN_Image.Brak, False, _Tlo.Kolor_niebieskie, _TN_Poziom.Poziom_0)
+            Form_StatusTree_Opis_AddNew(_TN_Status.Normalny, " JK_BaselinkerAPI_Wyslij_Dane(token=*** method=" & method & " parameters=" & parameters & ")", _TN_Poziom.Current_Node, -1, _TN_Image.Puste, False, _Tlo.Niebieski, _TN_Poziom.Top_of_Top)
         End If
 
         'Tworzenie zapytania do odpowiedniej strony
@@ -213,7 +213,7 @@ Module JK_BaselinkerAPI
             ' Pobieranie danych wyjściowych strony z odpowiedzi.
             JK_BaselinkerAPI_Wyslij_Dane = objStreamReader.ReadToEnd
         Catch ex As Exception
-            _Bledy_Obsluga_Komunikatow_Catch("#CBłąd JK_BaselinkerAPI_Wyslij_Dane => ", ex, _Tlo.Kolor_czerwone, _Ikona.Brak)
+            _Bledy_Obsluga_Komunikatow_Catch("#CBłąd JK_BaselinkerAPI_Wyslij_Dane => ", ex, _Tlo.Czerwony, _Ikona.ICO_Brak)
             Return_Blad("#CBłąd JK_BaselinkerAPI_Wyslij_Dane => " & ex.Message)
         Finally
             ' Closing the response also releases its stream, even when reading failed.
@@ -221,7 +221,7 @@ Module JK_BaselinkerAPI
         End Try
         If _Loguj_komendy_API = True Then
             Form_Status_Dodaj_Opis("#P JK_BaselinkerAPI_Wyslij_Dane => " & JK_BaselinkerAPI_Wyslij_Dane, False, "", False, False)
-            Form_StatusTree_Opis_AddNew(_TN_Status.Bład, " JK_BaselinkerAPI_Wyslij_Dane => " & JK_BaselinkerAPI_Wyslij_Dane, _TN_Poziom.Poziom_4, -1, _TN_Image.Brak, False, _Tlo.Kolor_czerwone, _TN_Poziom.Poziom_0)
+            Form_StatusTree_Opis_AddNew(_TN_Status.Blad, " JK_BaselinkerAPI_Wyslij_Dane => " & JK_BaselinkerAPI_Wyslij_Dane, _TN_Poziom.Current_Node, -1, _TN_Image.Puste, False, _Tlo.Czerwony, _TN_Poziom.Top_of_Top)
         End If
     End Function
 
@@ -260,7 +260,7 @@ Module JK_BaselinkerAPI
             Return response
         Else
             Form_Status_Dodaj_Opis("#CBłąd JK_BaselinkerAPI_getOrders => " & Return_Blad("response is nothing."), False, "", False, False)
-            Form_StatusTree_Opis_AddNew(_TN_Status.Bład, "Błąd JK_BaselinkerAPI_getOrders => " & Return_Blad("response is nothing."), _TN_Poziom.Poziom_4, -1, _TN_Image.Brak, False, _Tlo.Kolor_czerwone, _TN_Poziom.Poziom_2)
+            Form_StatusTree_Opis_AddNew(_TN_Status.Blad, "Błąd JK_BaselinkerAPI_getOrders => " & Return_Blad("response is nothing."), _TN_Poziom.Current_Node, -1, _TN_Image.Puste, False, _Tlo.Czerwony, _TN_Poziom.Top_of_current)
             Return Return_Blad("#CBłąd JK_BaselinkerAPI_getOrders => response is nothing.")
         End If
     End Function
@@ -282,7 +282,7 @@ Module JK_BaselinkerAPI
             Return response
         Else
             Form_Status_Dodaj_Opis("#CBłąd JK_BaselinkerAPI_getOrderPaymentsHistory => " & Return_Blad("response is nothing."), False, "", False, False)
-            Form_StatusTree_Opis_AddNew(_TN_Status.Bład, "Błąd JK_BaselinkerAPI_getOrderPaymentsHistory => " & Return_Blad("response is nothing."), _TN_Poziom.Poziom_4, -1, _TN_Image.Brak, False, _Tlo.Kolor_czerwone, _TN_Poziom.Poziom_2)
+            Form_StatusTree_Opis_AddNew(_TN_Status.Blad, "Błąd JK_BaselinkerAPI_getOrderPaymentsHistory => " & Return_Blad("response is nothing."), _TN_Poziom.Current_Node, -1, _TN_Image.Puste, False, _Tlo.Czerwony, _TN_Poziom.Top_of_current)
             Return Return_Blad("#CBłąd JK_BaselinkerAPI_getOrderPaymentsHistory => response is nothing.")
         End If
     End Function
@@ -313,7 +313,7 @@ Module JK_BaselinkerAPI
             Return dekoduj_dane(response)
         Else
             Form_Status_Dodaj_Opis("#CBłąd JK_BaselinkerAPI_getInvoices => " & Return_Blad("response is nothing."), False, "", False, False)
-            Form_StatusTree_Opis_AddNew(_TN_Status.Bład, "Błąd JK_BaselinkerAPI_getInvoices => " & Return_Blad("response is nothing."), _TN_Poziom.Poziom_4, -1, _TN_Image.Brak, False, _Tlo.Kolor_czerwone, _TN_Poziom.Poziom_2)
+            Form_StatusTree_Opis_AddNew(_TN_Status.Blad, "Błąd JK_BaselinkerAPI_getInvoices => " & Return_Blad("response is nothing."), _TN_Poziom.Current_Node, -1, _TN_Image.Puste, False, _Tlo.Czerwony, _TN_Poziom.Top_of_current)
             Return Return_Blad("#CBłąd JK_BaselinkerAPI_getInvoices => response is nothing.")
         End If
     End Function
@@ -328,7 +328,7 @@ Module JK_BaselinkerAPI
             Return dekoduj_dane(response)
         Else
             Form_Status_Dodaj_Opis("#CBłąd JK_BaselinkerAPI_getCategories => " & Return_Blad("response is nothing."), False, "", False, False)
-            Form_StatusTree_Opis_AddNew(_TN_Status.Bład, "Błąd JK_BaselinkerAPI_getCategories => " & Return_Blad("response is nothing."), _TN_Poziom.Poziom_4, -1, _TN_Image.Brak, False, _Tlo.Kolor_czerwone, _TN_Poziom.Poziom_2)
+            Form_StatusTree_Opis_AddNew(_TN_Status.Blad, "Błąd JK_BaselinkerAPI_getCategories => " & Return_Blad("response is nothing."), _TN_Poziom.Current_Node, -1, _TN_Image.Puste, False, _Tlo.Czerwony, _TN_Poziom.Top_of_current)
             Return Return_Blad("#CBłąd JK_BaselinkerAPI_getCategories => response is nothing.")
         End If
     End Function
@@ -343,7 +343,7 @@ Module JK_BaselinkerAPI
             Return response
         Else
             Form_Status_Dodaj_Opis("#CBłąd JK_BaselinkerAPI_getStoragesList => " & Return_Blad("response is nothing."), False, "", False, False)
-            Form_StatusTree_Opis_AddNew(_TN_Status.Bład, "Błąd JK_BaselinkerAPI_getStoragesList => " & Return_Blad("response is nothing."), _TN_Poziom.Poziom_4, -1, _TN_Image.Brak, False, _Tlo.Kolor_czerwone, _TN_Poziom.Poziom_2)
+            Form_StatusTree_Opis_AddNew(_TN_Status.Blad, "Błąd JK_BaselinkerAPI_getStoragesList => " & Return_Blad("response is nothing."), _TN_Poziom.Current_Node, -1, _TN_Image.Puste, False, _Tlo.Czerwony, _TN_Poziom.Top_of_current)
             Return Return_Blad("#CBłąd JK_BaselinkerAPI_getStoragesList => response is nothing.")
         End If
     End Function
@@ -358,7 +358,7 @@ Module JK_BaselinkerAPI
             Return response
         Else
             Form_Status_Dodaj_Opis("#CBłąd JK_BaselinkerAPI_getOrderStatusList => " & Return_Blad("response is nothing."), False, "", False, False)
-            Form_StatusTree_Opis_AddNew(_TN_Status.Bład, "Błąd JK_BaselinkerAPI_getOrderStatusList => " & Return_Blad("response is nothing."), _TN_Poziom.Poziom_4, -1, _TN_Image.Brak, False, _Tlo.Kolor_czerwone, _TN_Poziom.Poziom_2)
+            Form_StatusTree_Opis_AddNew(_TN_Status.Blad, "Błąd JK_BaselinkerAPI_getOrderStatusList => " & Return_Blad("response is nothing."), _TN_Poziom.Current_Node, -1, _TN_Image.Puste, False, _Tlo.Czerwony, _TN_Poziom.Top_of_current)
             Return Return_Blad("#CBłąd JK_BaselinkerAPI_getOrderStatusList => response is nothing.")
         End If
     End Function
@@ -373,7 +373,7 @@ Module JK_BaselinkerAPI
             Return dekoduj_dane(response)
         Else
             Form_Status_Dodaj_Opis("#CBłąd JK_BaselinkerAPI_getNewReceipts => " & Return_Blad("response is nothing."), False, "", False, False)
-            Form_StatusTree_Opis_AddNew(_TN_Status.Bład, "Błąd JK_BaselinkerAPI_getNewReceipts => " & Return_Blad("response is nothing."), _TN_Poziom.Poziom_4, -1, _TN_Image.Brak, False, _Tlo.Kolor_czerwone, _TN_Poziom.Poziom_2)
+            Form_StatusTree_Opis_AddNew(_TN_Status.Blad, "Błąd JK_BaselinkerAPI_getNewReceipts => " & Return_Blad("response is nothing."), _TN_Poziom.Current_Node, -1, _TN_Image.Puste, False, _Tlo.Czerwony, _TN_Poziom.Top_of_current)
             Return Return_Blad("#CBłąd JK_BaselinkerAPI_getNewReceipts => response is nothing.")
         End If
     End Function
@@ -389,7 +389,7 @@ Module JK_BaselinkerAPI
             Return dekoduj_dane(response)
         Else
             Form_Status_Dodaj_Opis("#CBłąd JK_BaselinkerAPI_setOrderReceipt => " & Return_Blad("response is nothing."), False, "", False, False)
-            Form_StatusTree_Opis_AddNew(_TN_Status.Bład, "Błąd JK_BaselinkerAPI_setOrderReceipt => " & Return_Blad("response is nothing."), _TN_Poziom.Poziom_4, -1, _TN_Image.Brak, False, _Tlo.Kolor_czerwone, _TN_Poziom.Poziom_2)
+            Form_StatusTree_Opis_AddNew(_TN_Status.Blad, "Błąd JK_BaselinkerAPI_setOrderReceipt => " & Return_Blad("response is nothing."), _TN_Poziom.Current_Node, -1, _TN_Image.Puste, False, _Tlo.Czerwony, _TN_Poziom.Top_of_current)
             Return Return_Blad("#CBłąd JK_BaselinkerAPI_setOrderReceipt => response is nothing.")
         End If
     End Function
@@ -402,7 +402,7 @@ Module JK_BaselinkerAPI
             Return dekoduj_dane(response)
         Else
             Form_Status_Dodaj_Opis("#CBłąd JK_BaselinkerAPI_setOrderStatus => " & Return_Blad("response is nothing."), False, "", False, False)
-            Form_StatusTree_Opis_AddNew(_TN_Status.Bład, "Błąd JK_BaselinkerAPI_setOrderStatus => " & Return_Blad("response is nothing."), _TN_Poziom.Poziom_4, -1, _TN_Image.Brak, False, _Tlo.Kolor_czerwone, _TN_Poziom.Poziom_2)
+            Form_StatusTree_Opis_AddNew(_TN_Status.Blad, "Błąd JK_BaselinkerAPI_setOrderStatus => " & Return_Blad("response is nothing."), _TN_Poziom.Current_Node, -1, _TN_Image.Puste, False, _Tlo.Czerwony, _TN_Poziom.Top_of_current)
             Return Return_Blad("#CBłąd JK_BaselinkerAPI_setOrderStatus => response is nothing.")
         End If
     End Function

@@ -26,7 +26,7 @@ Module Module_JK_AllegroAPI
         Catch ex As Exception
             ' As in every function here, the exception is reported and swallowed, and callers only
             ' see the fallback return value.
-            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.Error, "Błąd", " => JK_AllegroAPI_Login_Allegro || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.OK, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, Nothing)
+            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Błąd", " => JK_AllegroAPI_Login_Allegro || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Nothing)
             Return ""
         End Try
     End Function
@@ -35,7 +35,7 @@ Module Module_JK_AllegroAPI
             Dim result As Object = __service.doGetSiteJournalDeals(sesja_Allegro, CLng(1), True)
             Return result
         Catch ex As Exception
-            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.Error, "Błąd", " => JK_AllegroAPI_doGetSiteJournalDeals || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.OK, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, Nothing)
+            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Błąd", " => JK_AllegroAPI_doGetSiteJournalDeals || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Nothing)
             Return Nothing
         End Try
     End Function
@@ -133,7 +133,7 @@ Module Module_JK_AllegroAPI
             Dim result As Object = __service.doGetTransactionsIDs(sesja_Allegro, lista_ID_Ofert, "seller", Nothing)
             Return result
         Catch ex As Exception
-            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.Error, "Błąd", " => JK_AllegroAPI_doGetTransactionsIDs || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.OK, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, Nothing)
+            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Błąd", " => JK_AllegroAPI_doGetTransactionsIDs || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Nothing)
             Return Nothing
         End Try
     End Function
@@ -146,7 +146,7 @@ Module Module_JK_AllegroAPI
             Dim result As pl.allegro.webapi.ShipmentDataStruct() = __service.doGetShipmentData(1, __key, ver(0).verKey)
             Return result
         Catch ex As Exception
-            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.Error, "Błąd", " => JK_AllegroAPI_doGetShipmentData || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.OK, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, Nothing)
+            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Błąd", " => JK_AllegroAPI_doGetShipmentData || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Nothing)
             Return Nothing
         End Try
     End Function
@@ -159,7 +159,7 @@ Module Module_JK_AllegroAPI
                 Dim result As pl.allegro.webapi.PostBuyFormDataStruct() = __service.doGetPostBuyFormsDataForSellers(sesja_Allegro, lista_ID_Ofert)
                 Return result
             Catch ex As Exception
-                JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.Error, "Błąd", " => JK_AllegroAPI_doGetPostBuyFormsDataForSellers || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.OK, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, Nothing)
+                JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Błąd", " => JK_AllegroAPI_doGetPostBuyFormsDataForSellers || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Nothing)
                 Return Nothing
             End Try
         Else
@@ -201,7 +201,7 @@ Module Module_JK_AllegroAPI
             Return result
 
         Catch ex As Exception
-            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.Error, "Błąd", " => JK_AllegroAPI_doGetPostBuyFormsIds || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.OK, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, Nothing)
+            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Błąd", " => JK_AllegroAPI_doGetPostBuyFormsIds || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Nothing)
             Return Nothing
         End Try
     End Function
@@ -244,7 +244,7 @@ Module Module_JK_AllegroAPI
             Next
             Return result_ArrayList
         Catch ex As Exception
-            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.Error, "Błąd", " => JK_AllegroAPI_Oddaj_ID_Ofert || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.OK, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, Nothing)
+            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Błąd", " => JK_AllegroAPI_Oddaj_ID_Ofert || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Nothing)
             ' Rows gathered before a failure are dropped, so the caller gets an empty list, not a
             ' partial one.
             Return New ArrayList
@@ -278,7 +278,7 @@ Module Module_JK_AllegroAPI
                 Next
             Next
         Catch ex As Exception
-            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.Error, "Błąd", " => JK_AllegroAPI_Oddaj_Kupujacych || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.OK, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, Nothing)
+            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Błąd", " => JK_AllegroAPI_Oddaj_Kupujacych || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Nothing)
         End Try
         Return NewObject
     End Function
@@ -297,7 +297,7 @@ Module Module_JK_AllegroAPI
             End If
             Return _UnixToDateTime
         Catch ex As Exception
-            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.Error, "Błąd", " => JK_UnixToDateTime || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.OK, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, Nothing)
+            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Błąd", " => JK_UnixToDateTime || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Nothing)
             ' A value outside the Date range makes DateAdd throw, and the current local time is
             ' returned in its place.
             Return Now
@@ -314,7 +314,7 @@ Module Module_JK_AllegroAPI
                 NewObject.Add(elem)
             Next
         Catch ex As Exception
-            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.Error, "Błąd", " => JK_AllegroAPI_Oddaj_Adres_Kupujacego || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.OK, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, Nothing)
+            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Błąd", " => JK_AllegroAPI_Oddaj_Adres_Kupujacego || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Nothing)
         End Try
         Return NewObject
     End Function
@@ -340,7 +340,7 @@ Module Module_JK_AllegroAPI
                 End If
             Next
         Catch ex As Exception
-            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.Error, "Błąd", " => JK_AllegroAPI_Oddaj_Kupujacego || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.OK, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, Nothing)
+            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Błąd", " => JK_AllegroAPI_Oddaj_Kupujacego || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Nothing)
         End Try
         Return NewObject
     End Function
@@ -354,7 +354,7 @@ Module Module_JK_AllegroAPI
             NewObject = __service.doGetUserID(1, KontoLogin, KontoEmail, __key)
             Dim _countryId As Object = 0
         Catch ex As Exception
-            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.Error, "Błąd", " => JK_AllegroAPI_Oddaj_UserID || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.OK, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, Nothing)
+            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Błąd", " => JK_AllegroAPI_Oddaj_UserID || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Nothing)
         End Try
         Return NewObject
     End Function
@@ -390,7 +390,7 @@ Module Module_JK_AllegroAPI
                 End If
             Next
         Catch ex As Exception
-            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.Error, "Błąd", " => JK_AllegroAPI_Oddaj_Info_Aukcji || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.OK, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.Brak, Nothing)
+            JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Błąd", " => JK_AllegroAPI_Oddaj_Info_Aukcji || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Nothing)
         End Try
         Return _zwrocobiekt
     End Function

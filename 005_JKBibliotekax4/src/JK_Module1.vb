@@ -41,7 +41,7 @@ Public Module JK_Module1
     ''' so any object with Message and InnerException works. Nothing passed skips the exception
     ''' text.
     ''' </summary>
-    Sub _Bledy_Obsluga_Komunikatow_Catch(ByVal _Komunikat As String, ByVal _ex As Object, Optional ByVal _Tlo As JK_Funkcje_Graficzne._Tlo = JK_Funkcje_Graficzne._Tlo.Czerwony, Optional ByVal _Ikona As JK_Funkcje_Graficzne._Ikona = JK_Funkcje_Graficzne._Ikona.ICO_Uwaga)
+    Sub _Bledy_Obsluga_Komunikatow_Catch(ByVal _Komunikat As String, Optional ByVal _ex As Object = Nothing, Optional ByVal _Tlo As JK_Funkcje_Graficzne._Tlo = JK_Funkcje_Graficzne._Tlo.Czerwony, Optional ByVal _Ikona As JK_Funkcje_Graficzne._Ikona = JK_Funkcje_Graficzne._Ikona.ICO_Uwaga)
         If Not IsNothing(_ex) Then
             If Not IsNothing(_ex.InnerException) Then
                 ' Only one inner level is appended. For example, "Zapis" with messages "A" and

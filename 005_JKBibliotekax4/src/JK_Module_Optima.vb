@@ -324,6 +324,17 @@ Public Module JK_Module_Optima
     End Function
 
 
+    ''' <summary>
+    ''' Logowanie jak JK_CDN_LogowanieAutomatyczne1; obiekt aplikacji i logowania Optimy trafia do
+    ''' zmiennych wołającego (_Aplikacja, _Login). Pozostałe opcje programy podają jako False/Nothing.
+    ''' </summary>
+    Public Function JK_CDN_Logowanie_OPT(ByVal _Moduly As String, ByVal _ComboBox_Bazy_Wielofirmowosc As ComboBox, ByRef _Aplikacja As Object, ByRef _Login As Object, Optional ByVal _Opcja_5 As Boolean = False, Optional ByVal _Opcja_6 As Object = Nothing, Optional ByVal _Opcja_7 As Boolean = False) As Boolean
+        If Not JK_CDN_LogowanieAutomatyczne1(_Moduly, _ComboBox_Bazy_Wielofirmowosc) Then Return False
+        _Aplikacja = JK_OPT_Aplikacja
+        _Login = JK_OPT_Login
+        Return True
+    End Function
+
     ''' <summary>The programs call it as Wylogowanie(Nothing, False); both options leave it as it is.</summary>
     Public Sub Wylogowanie(Optional ByVal _Opcja_1 As Object = Nothing, Optional ByVal _Opcja_2 As Boolean = False)
         Try
@@ -636,6 +647,11 @@ Public Module JK_Module_Optima
         Catch ex As Exception
             Return "#Błąd Dodaj_Atrybut_Dokumentu => " & ex.Message
         End Try
+    End Function
+
+    ''' <summary>Wywołanie programów z czwartą opcją (podają False): jak JK_OPT_Dodaj_Atrybut_DokumentuHA po kodzie.</summary>
+    Public Function JK_OPT_Dodaj_Atrybut_Dokumentu(ByRef dokumentHA As Object, kodAtr As String, wartoscATR As String, Optional _Opcja_4 As Boolean = False) As String
+        Return JK_OPT_Dodaj_Atrybut_DokumentuHA(dokumentHA, kodAtr, wartoscATR)
     End Function
 
     ''' <summary>

@@ -39,6 +39,46 @@ Public Module Module_JK_Funkcje
         If _Czekaj Then _Odtwarzacz.PlaySync() Else _Odtwarzacz.Play()
     End Sub
 
+    ''' <summary>
+    ''' Sygnalizuje pracę programu: True - kursor oczekiwania (np. na czas importu), False - zwykły kursor.
+    ''' </summary>
+    Public Sub JK_Powiedz(ByVal _Pracuje As Boolean)
+        Cursor.Current = If(_Pracuje, Cursors.WaitCursor, Cursors.Default)
+    End Sub
+
+    ''' <summary>
+    ''' Notatka programisty o miejscu do poprawienia; w programie tylko zapis do wyjścia diagnostycznego.
+    ''' </summary>
+    Public Sub JK_Stop(ByVal _Tekst As String)
+        Debug.WriteLine("JK_Stop: " & _Tekst)
+    End Sub
+
+    ''' <summary>
+    ''' True - okno statusu pokazuje także informacje techniczne (np. dane pobrane z serwisów).
+    ''' </summary>
+    Public Czy_w_statusie_pokazywac_informacje_techniczne As Boolean = False
+
+    ''' <summary>
+    ''' Data i czas lokalny ze znacznika czasu Unix (sekundy od 1970-01-01 UTC), np. 1700000000 daje 14.11.2023 23:13:20 w czasie polskim.
+    ''' </summary>
+    Public Function JK_UnixTimestamp_to_DateTime(ByVal _Znacznik As Object) As Date
+        Return New Date(1970, 1, 1, 0, 0, 0, DateTimeKind.Utc).AddSeconds(Val(_Znacznik & "")).ToLocalTime
+    End Function
+
+    ''' <summary>
+    ''' Znacznik czasu Unix (sekundy od 1970-01-01 UTC) dla daty i czasu lokalnego.
+    ''' </summary>
+    Public Function JK_DateTime_to_UnixTimestamp(ByVal _Data As Date) As Long
+        Return CLng((DateTime.SpecifyKind(_Data, DateTimeKind.Local).ToUniversalTime - New Date(1970, 1, 1, 0, 0, 0, DateTimeKind.Utc)).TotalSeconds)
+    End Function
+
+    ''' <summary>
+    ''' Zamienia znaki zapisane w tekście z serwisu jako sekwencje \uXXXX (np. "Wys\u0142ane") na znaki ("Wysłane").
+    ''' </summary>
+    Public Function JK_Konwertuj_znaki_UTF8_to_Win(ByVal _Tekst As String) As String
+        Return System.Text.RegularExpressions.Regex.Replace(_Tekst & "", "\\u([0-9a-fA-F]{4})", Function(m) ChrW(Convert.ToInt32(m.Groups(1).Value, 16)))
+    End Function
+
     Public Function JK_MAX(ByVal _A As Integer, ByVal _B As Integer) As Integer
         Return IIf(_A > _B, _A, _B)
     End Function

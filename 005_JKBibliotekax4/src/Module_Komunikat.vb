@@ -7,7 +7,8 @@ Public Module Module_Komunikat
         Tak = DialogResult.OK
     End Enum
 
-    Public Function JK_Komunikat(_Tlo As JK_Funkcje_Graficzne._Tlo, _Ikona As JK_Funkcje_Graficzne._Ikona, _Nazwa As String, _Tekst As String, Optional _Button_OK As String = "", Optional _Button_OK_ICO As JK_Funkcje_Graficzne._Button_Ikona = JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, Optional _Button_Cancel As String = "", Optional _Button_Cancel_ICO As JK_Funkcje_Graficzne._Button_Ikona = JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Optional _Czy_Koperta As Boolean = True, Optional _ID_Komunikatu As Integer = -1, Optional _Domyslna_Wartosc_DialogResult As DialogResult = DialogResult.OK, Optional _Czas_Wyswietlania As Integer = -1, Optional _Button_Inne As String = "", Optional _Button_Inne_ICO As JK_Funkcje_Graficzne._Button_Ikona = JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak) As System.Windows.Forms.DialogResult
+    ''' <summary>_Okno_Nadrzedne: okno, nad którym pokazać komunikat (Nothing - bieżące aktywne).</summary>
+    Public Function JK_Komunikat(_Tlo As JK_Funkcje_Graficzne._Tlo, _Ikona As JK_Funkcje_Graficzne._Ikona, _Nazwa As String, _Tekst As String, Optional _Button_OK As String = "", Optional _Button_OK_ICO As JK_Funkcje_Graficzne._Button_Ikona = JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, Optional _Button_Cancel As String = "", Optional _Button_Cancel_ICO As JK_Funkcje_Graficzne._Button_Ikona = JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Optional _Czy_Koperta As Boolean = True, Optional _ID_Komunikatu As Integer = -1, Optional _Domyslna_Wartosc_DialogResult As DialogResult = DialogResult.OK, Optional _Czas_Wyswietlania As Integer = -1, Optional _Button_Inne As String = "", Optional _Button_Inne_ICO As JK_Funkcje_Graficzne._Button_Ikona = JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Optional _Okno_Nadrzedne As IWin32Window = Nothing) As System.Windows.Forms.DialogResult
 
         ' Sprawdza czy wyświetlanie tego komunikatu nie zostało wstrzymane
         Dim Pomijaj_Komunikaty As String = Rejestr_Odczytaj_DopiszJakNieMa("Pomijaj komunikaty nr", "0").ToString.Trim()
@@ -142,7 +143,7 @@ Public Module Module_Komunikat
             ' DialogResult.None, not the user's choice.
             frm.Show()
         Else
-            Return frm.ShowDialog()
+            Return frm.ShowDialog(_Okno_Nadrzedne)
         End If
     End Function
 End Module

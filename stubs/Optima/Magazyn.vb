@@ -14,30 +14,43 @@ Namespace CDNHlmn
                 .Kraj = Tekst(_Prefiks & "Kraj"), .Dodatkowe = Tekst(_Prefiks & "Dodatkowe")}
         End Function
 
+        ''' <summary>The addresses as read from the row, kept (with what the caller sets) until the save.</summary>
+        Private _OdbAdres, _PodAdres As CDNHeal.Adres
         Public ReadOnly Property OdbAdres As CDNHeal.Adres
             Get
-                Return Adres_Z("TrN_Odb")
+                If IsNothing(_OdbAdres) Then _OdbAdres = Adres_Z("TrN_Odb")
+                Return _OdbAdres
             End Get
         End Property
         Public ReadOnly Property PodAdres As CDNHeal.Adres
             Get
-                Return Adres_Z("TrN_Pod")
+                If IsNothing(_PodAdres) Then _PodAdres = Adres_Z("TrN_Pod")
+                Return _PodAdres
             End Get
         End Property
-        Public ReadOnly Property OdbNazwa1 As String
+        Public Property OdbNazwa1 As String
             Get
                 Return Tekst("TrN_OdbNazwa1")
             End Get
+            Set(value As String)
+                Ustaw("TrN_OdbNazwa1", value)
+            End Set
         End Property
-        Public ReadOnly Property OdbTelefon As String
+        Public Property OdbTelefon As String
             Get
                 Return Tekst("TrN_OdbTelefon")
             End Get
+            Set(value As String)
+                Ustaw("TrN_OdbTelefon", value)
+            End Set
         End Property
-        Public ReadOnly Property OdbEmail As String
+        Public Property OdbEmail As String
             Get
                 Return Tekst("TrN_OdbEmail")
             End Get
+            Set(value As String)
+                Ustaw("TrN_OdbEmail", value)
+            End Set
         End Property
         Public ReadOnly Property NumerNr As Integer
             Get

@@ -436,6 +436,7 @@ Namespace CDNHlmn
             If TypeOf Podmiot Is Optima_Obiekt Then PodID = CType(Podmiot, Optima_Obiekt).ID
             If TypeOf Odbiorca Is Optima_Obiekt Then Ustaw("TrN_OdbID", CType(Odbiorca, Optima_Obiekt).ID)
             If TypeOf FormaPlatnosci Is Optima_Obiekt Then Ustaw("TrN_FPlId", CType(FormaPlatnosci, Optima_Obiekt).ID)
+            Przed_Zapisem_Dokumentu()
             MyBase.Przed_Zapisem()
         End Sub
 
@@ -444,6 +445,7 @@ Namespace CDNHlmn
                 _Element.Dokument_ID = ID
                 _Element.Zapisz(_Con)
             Next
+            Po_Zapisie_Dokumentu(_Con)
         End Sub
     End Class
 
@@ -451,7 +453,7 @@ Namespace CDNHlmn
         Friend ReadOnly Lista As New List(Of ElementHaMag)
 
         Public Function AddNew(Optional _Argument As Object = Nothing) As ElementHaMag
-            Dim _Element As New ElementHaMag With {.Nowy = True, .Lp = Lista.Count + 1}
+            Dim _Element As New ElementHaMagClass With {.Nowy = True, .Lp = Lista.Count + 1}
             Lista.Add(_Element)
             Return _Element
         End Function
