@@ -1,0 +1,184 @@
+Imports System.IO
+Imports System.Net
+Imports System.Reflection
+Imports System.Web.Script.Serialization
+Imports JK_Bibliotekax_4
+
+''' <summary>
+''' Program 002 od startu (domyślna instancja Form1 przez Ustal_Connection 005) przy zastępczym SQL
+''' Server, zastępniku ERP i zastępniku API Baselinkera (stubs/Baselinker, uruchamiany przez test
+''' na wolnym porcie z własnym plikiem danych): zamówienia, płatności, faktury i paragony w pliku,
+''' towary, kontrahenci, formy płatności i definicja RO w bazie firmy.
+''' </summary>
+Public Class Form1_Tests
+    Implements IDisposable
+
+    Private Const _Firma As String = "CDN_Firma_Baselinker"
+    Private Const _Token As String = "TOKEN-TESTU"
+    Private ReadOnly _Plik As String = Path.Combine(Path.GetTempPath, "baselinker_" & Guid.NewGuid.ToString("N").Substring(0, 8) & ".json")
+    Private ReadOnly _Serwer As Process
+    Private ReadOnly _Port As Integer
+
+    Private Shared ReadOnly _Formy As Object = GetType(Global.JK_Baselinker2OPT2.Form1).Assembly.GetType("JK_Baselinker2OPT2.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
+
+    ''' <summary>
+    ''' Zamówienia w statusie 1001 (do pobrania): 5001 (e-mail klienta z bazy, EAN towaru KUBEK, PayU z
+    ''' płatnością PAYU-777, kurier), 5002 (faktura na firmę z NIP-em, towar o kodzie równym EAN-owi,
+    ''' przelew, paczkomat), 5003 (EAN, którego nie ma w bazie); 5004 w innym statusie. Faktury: 7001
+    ''' krajowa, 7002 dla klienta z Niemiec bez NIP-u (OSS), 7003 korekta 7001. Paragon 1 bez numeru.
+    ''' </summary>
+    Private Const _Dane As String = "{""token"": ""TOKEN-TESTU"", " &
+        """statuses"": [{""id"": 1001, ""name"": ""Nowe zamówienia""}, {""id"": 1002, ""name"": ""Do wysłania""}, {""id"": 1003, ""name"": ""Zaimportowane""}], " &
+        """storages"": [{""storage_id"": ""bl_1"", ""name"": ""Magazyn główny""}], " &
+        """orders"": [" &
+        "{""order_id"": 5001, ""order_source"": ""allegro"", ""order_source_id"": 10, ""order_status_id"": 1001, ""confirmed"": true, ""date_add"": 1735725600, ""email"": ""jan.kowalski@example.com"", ""user_login"": ""jank"", ""phone"": ""600100200"", " &
+        """currency"": ""PLN"", ""payment_method"": ""PayU"", ""delivery_method"": ""Kurier"", ""delivery_price"": 12.5, ""delivery_fullname"": ""Jan Kowalski"", ""delivery_address"": ""Polna 1"", ""delivery_city"": ""Kraków"", ""delivery_postcode"": ""30-001"", ""delivery_country"": ""Polska"", ""want_invoice"": ""0"", " &
+        """products"": [{""name"": ""Kubek"", ""sku"": ""KUBEK"", ""ean"": ""5901234123457"", ""price_brutto"": 24.99, ""tax_rate"": 23, ""quantity"": 2}]}, " &
+        "{""order_id"": 5002, ""order_source"": ""shop"", ""order_source_id"": 0, ""order_status_id"": 1001, ""confirmed"": true, ""date_add"": 1735812000, ""email"": ""biuro@firma.example"", ""user_login"": ""firma"", ""user_comments"": ""Proszę o fakturę"", " &
+        """currency"": ""PLN"", ""payment_method"": ""Przelew"", ""delivery_method"": ""Paczkomat"", ""delivery_price"": 9.99, ""delivery_point_name"": ""KRA01M"", ""delivery_fullname"": ""Anna Nowak"", ""delivery_company"": ""Firma Sp. z o.o."", ""delivery_address"": ""Długa 5"", ""delivery_city"": ""Warszawa"", ""delivery_postcode"": ""00-001"", ""delivery_country"": ""Polska"", " &
+        """invoice_fullname"": ""Anna Nowak"", ""invoice_company"": ""Firma Sp. z o.o."", ""invoice_nip"": ""525-000-00-00"", ""invoice_address"": ""Długa 5"", ""invoice_city"": ""Warszawa"", ""invoice_postcode"": ""00-001"", ""invoice_country"": ""Polska"", ""want_invoice"": ""1"", " &
+        """products"": [{""name"": ""Talerz"", ""sku"": ""TALERZ"", ""ean"": ""5901234123464"", ""price_brutto"": 30, ""tax_rate"": 23, ""quantity"": 1}]}, " &
+        "{""order_id"": 5003, ""order_source_id"": 10, ""order_status_id"": 1001, ""confirmed"": true, ""date_add"": 1735900000, ""email"": ""x@example.com"", ""payment_method"": ""PayU"", ""delivery_country"": ""Polska"", ""want_invoice"": ""0"", " &
+        """products"": [{""name"": ""Nieznany"", ""ean"": ""5909999999999"", ""price_brutto"": 5, ""tax_rate"": 23, ""quantity"": 1}]}, " &
+        "{""order_id"": 5004, ""order_source_id"": 10, ""order_status_id"": 1002, ""confirmed"": true, ""date_add"": 1735900000, ""email"": ""y@example.com"", ""payment_method"": ""PayU"", ""delivery_country"": ""Polska"", ""want_invoice"": ""0"", " &
+        """products"": [{""name"": ""Kubek"", ""ean"": ""5901234123457"", ""price_brutto"": 24.99, ""tax_rate"": 23, ""quantity"": 1}]}], " &
+        """payments"": [{""order_id"": 5001, ""paid_before"": 0, ""paid_after"": 62.48, ""total_price"": 62.48, ""currency"": ""PLN"", ""external_payment_id"": ""PAYU-777"", ""date"": 1735725700}], " &
+        """invoices"": [" &
+        "{""invoice_id"": 7001, ""order_id"": 5002, ""number"": ""FV/1/01/2025"", ""month"": 1, ""year"": 2025, ""date_add"": 1735812500, ""date_sell"": 1735812000, ""date_pay_to"": 1736417300, ""currency"": ""PLN"", ""payment"": ""Przelew"", " &
+        """invoice_company"": ""Firma Sp. z o.o."", ""invoice_nip"": ""5250000000"", ""invoice_address"": ""Długa 5"", ""invoice_postcode"": ""00-001"", ""invoice_city"": ""Warszawa"", ""invoice_country"": ""Polska"", " &
+        """items"": [{""name"": ""Talerz"", ""price_brutto"": 30, ""price_netto"": 24.39, ""tax_rate"": 23, ""quantity"": 2}, {""name"": ""Przesyłka: kurier"", ""price_brutto"": 9.99, ""price_netto"": 8.12, ""tax_rate"": 23, ""quantity"": 1}]}, " &
+        "{""invoice_id"": 7002, ""order_id"": 5001, ""number"": ""FV/2/01/2025"", ""month"": 1, ""year"": 2025, ""date_add"": 1735900000, ""date_sell"": 1735900000, ""date_pay_to"": 1735900000, ""currency"": ""PLN"", ""payment"": ""PayU"", " &
+        """invoice_fullname"": ""Hans Müller"", ""invoice_nip"": """", ""invoice_address"": ""Hauptstraße 1"", ""invoice_postcode"": ""10115"", ""invoice_city"": ""Berlin"", ""invoice_country"": ""Niemcy"", " &
+        """items"": [{""name"": ""Kubek"", ""price_brutto"": 24.99, ""price_netto"": 21, ""tax_rate"": 19, ""quantity"": 1}]}, " &
+        "{""invoice_id"": 7003, ""order_id"": 5002, ""number"": ""FK/1/01/2025"", ""month"": 1, ""year"": 2025, ""date_add"": 1736000000, ""date_sell"": 1736000000, ""date_pay_to"": 1736000000, ""currency"": ""PLN"", ""payment"": ""Przelew"", " &
+        """invoice_company"": ""Firma Sp. z o.o."", ""invoice_nip"": ""5250000000"", ""invoice_country"": ""Polska"", ""correcting_to_invoice_id"": 7001, " &
+        """items"": [{""name"": ""Talerz"", ""price_brutto"": -30, ""price_netto"": -24.39, ""tax_rate"": 23, ""quantity"": 1}]}], " &
+        """receipts"": [{""invoice_id"": 1, ""order_id"": 5001, ""number"": ""PAR/1/01/2025"", ""date_add"": 1735725800, ""date_sell"": 1735725600, ""currency"": ""PLN"", ""payment"": ""gotówka"", ""receipt_nr"": """", " &
+        """items"": [{""name"": ""Kubek"", ""price_netto"": 20.32, ""tax_rate"": 23, ""quantity"": 2}]}]}"
+
+    Public Sub New()
+        Dim _Wolny As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        _Wolny.Start()
+        _Port = CType(_Wolny.LocalEndpoint, IPEndPoint).Port
+        _Wolny.Stop()
+        File.WriteAllText(_Plik, _Dane)
+        _Serwer = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Baselinker.exe") & """ " & _Port & " """ & _Plik & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        _Serwer.BeginOutputReadLine()
+        For i As Integer = 1 To 100
+            Try
+                Using _Proba As New Sockets.TcpClient("127.0.0.1", _Port)
+                End Using
+                Exit For
+            Catch ex As Exception
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not _Serwer.HasExited Then _Serwer.Kill()
+        _Serwer.WaitForExit()
+        File.Delete(_Plik)
+    End Sub
+
+    ''' <summary>
+    ''' Ustawienia programu (adres i token zastępnika API, statusy 1001 -> 1003, mapowania kont,
+    ''' dostaw i płatności), dane ERP, potem start domyślnej instancji Form1; z licencją (numer 99,
+    ''' RO i FS) ustawioną tu przed pokazaniem okna, bez niej jako DEMO.
+    ''' </summary>
+    Private Function Uruchom(Optional _Licencja As Boolean = True, Optional _Dodatkowe As Dictionary(Of String, String) = Nothing) As Global.JK_Baselinker2OPT2.Form1
+        Dim _Ustawienia As New Dictionary(Of String, String) From {{"Adres API Baselinkera", "http://127.0.0.1:" & _Port & "/"}, {"Token z programu Baselinker", _Token},
+            {"Pobieraj do RO z ID statusu (statusy rozdzielane przecinkami)(BRAK - pomijaj status)", "1001"}, {"Zmieniaj status pobranych RO na ID statusu (BRAK - pomijaj zmianę)", "1003"},
+            {"Importuj dokumenty od daty (yyyy-mm-dd)", "2024-12-01"}, {"Mapowanie ID konta Baselinkera do ID konta Allegro", "10^111;0^222;"}, {"Mapowanie NIK Allegro do ID konta Allegro", "10^SPRZEDAWCA;0^SKLEP;"},
+            {"Mapowanie dostawy Baselinkera do usługi w Optimie", "Kurier^KURIER;Paczkomat^PACZKOMAT;"}, {"Wszystkie RO z płatnością gotówka", "Nie"}, {"Wszystkie FA z płatnością gotówka", "Nie"},
+            {"Czy pytać o mapowanie form płatności dla FA <Tak/Nie>", "Nie"}, {"Zawsze zakładaj kontrahenta <Tak/Nie>", "Tak"}, {"Odszukuj kontrahentów po < eMail / NIP-ie >", "eMail"},
+            {"Automatycznie importuj RO <Tak/Nie>", "Nie"}, {"Licencja DEMO - zapisane pozycje", "0"}}
+        For Each _Para In If(_Dodatkowe, New Dictionary(Of String, String))
+            _Ustawienia(_Para.Key) = _Para.Value
+        Next
+        Ustawienia(_Firma, "Firma_Baselinker", _Ustawienia)
+        Sql(_Firma, "DELETE FROM CDN.Towary; DELETE FROM CDN.Kontrahenci; DELETE FROM CDN.Magazyny; DELETE FROM CDN.FormyPlatnosci; DELETE FROM CDN.DokDefinicje; DELETE FROM CDN.Firma; " &
+            "DELETE FROM CDN.TraNag; DELETE FROM CDN.TraElem; DELETE FROM CDN.DokAtrybuty; DELETE FROM CDN.VatNag; DELETE FROM CDN.VatTab; " &
+            "INSERT INTO CDN.Magazyny (Mag_MagId, Mag_Symbol) VALUES (1, 'MAGAZYN'); INSERT INTO CDN.DokDefinicje (DDf_Symbol, DDf_Numeracja) VALUES ('RO_BA', '@symbol/@numer/@brak/@rok'); " &
+            "INSERT INTO CDN.FormyPlatnosci (FPl_FPlId, FPl_Nazwa) VALUES (1, 'gotówka'), (2, 'przelew'), (3, 'przelew PayU'); INSERT INTO CDN.Firma (Fir_Numer, Fir_Wartosc) VALUES (2177, '0'); " &
+            "INSERT INTO CDN.Kontrahenci (Knt_KntId, Knt_Kod, Knt_Nip, Knt_Email) VALUES (1, '!NIEOKREŚLONY!', '', ''), (2, 'KLNT000007', '', 'jan.kowalski@example.com'), (3, 'FIRMA', '5250000000', 'ksiegowosc@firma.example'); " &
+            "INSERT INTO CDN.Towary (Twr_TwrId, Twr_Kod, Twr_Nazwa, Twr_EAN) VALUES (1, 'KUBEK', 'Kubek', '5901234123457'), (2, '5901234123464', 'Talerz', ''), (3, 'KURIER', 'Przesyłka kurierska', ''), (4, 'PACZKOMAT', 'Paczkomat', '')")
+        ' Nowy start programu: nowa domyślna instancja formy, z katalogu programu.
+        _Formy.GetType.GetProperty("Form1").SetValue(_Formy, Nothing)
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        Dim _Forma As Global.JK_Baselinker2OPT2.Form1 = _Formy.GetType.GetProperty("Form1").GetValue(_Formy)
+        Module_JK_Licencja._Czy_Wersja_Demo = Not _Licencja
+        Module_JK_Licencja._Licencja_WersjaNr = If(_Licencja, 99, 0)
+        _Forma.Show()
+        Application.DoEvents()
+        Sql(_Firma, "DELETE FROM dbo.JK_Baselinker2OPT2; DELETE FROM JK_STAT")
+        Return _Forma
+    End Function
+
+    Private Shared Function Status() As String()
+        Return Wiersze(_Firma, "SELECT STAT_Komunikat FROM JK_STAT ORDER BY STAT_ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).ToArray
+    End Function
+
+    Private Shared Function Kolumna(_Zapytanie As String) As String()
+        Return Wiersze(_Firma, _Zapytanie).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)))).ToArray
+    End Function
+
+    ''' <summary>Zapis zamówienia / paragonu w pliku zastępnika API.</summary>
+    Private Function W_Pliku(_Lista As String, _Pole_ID As String, _ID As Integer) As Dictionary(Of String, Object)
+        Dim _Json As Dictionary(Of String, Object) = New JavaScriptSerializer().Deserialize(Of Dictionary(Of String, Object))(File.ReadAllText(_Plik))
+        Return CType(_Json(_Lista), ArrayList).Cast(Of Dictionary(Of String, Object)).First(Function(o) CInt(o(_Pole_ID)) = _ID)
+    End Function
+
+    Private Shared Sub Kliknij_Ukryty(_Przycisk As Button)
+        GetType(Button).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(_Przycisk, {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    <Fact>
+    Public Sub Start_rejestruje_ustawienia_zaklada_tabele_i_czyta_statusy_oraz_magazyny_z_API()
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom()
+            Assert.Equal("RO_BA", JK_Rejestry.Rejestr_Odczytaj("Symbol dokumentu RO"))
+            Assert.Equal("Twr_EAN", JK_Rejestry.Rejestr_Odczytaj("Łączenie towarów Optima <=> Baselinker - w Optime użyj: "))
+            Assert.Equal("0", Wiersze(_Firma, "SELECT COUNT(*) FROM dbo.JK_Baselinker2OPT2").Rows(0)(0).ToString)
+            Dim _Modul As Type = _Forma.GetType.Assembly.GetType("JK_Baselinker2OPT2.Module_Funkcje")
+            Dim _Lista = Function(_Pole As String) CType(_Modul.GetField(_Pole).GetValue(Nothing), ArrayList).Cast(Of String()).Select(Function(s) s(0) & "=" & s(1)).ToArray
+            Assert.Equal({"1001=Nowe zamówienia", "1002=Do wysłania", "1003=Zaimportowane"}, _Lista("_Lista_Statusow"))
+            Assert.Equal({"bl_1=Magazyn główny"}, _Lista("_Lista_Magazynow"))
+            ' Z licencją numer 99 oba importy są dostępne.
+            Assert.True(Kontrolka(Of Button)(_Forma, "Button_RO").Enabled)
+            Assert.True(Kontrolka(Of Button)(_Forma, "Button_FS").Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Import_zamowien_tworzy_RO_z_pozycjami_dostawa_kontrahentem_platnoscia_i_atrybutami_a_status_wraca_do_API()
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom()
+            Kontrolka(Of Button)(_Forma, "Button_RO").PerformClick()
+            Application.DoEvents()
+            ' 5001 i 5002 zapisane, 5003 (EAN bez towaru) zgłoszone i pominięte, 5004 w innym statusie.
+            ' Numer obcy (id zamówienia) tylko przy fakturze z Baselinkera.
+            Assert.Equal({"308|RO_BA/1/2025||2|3", "308|RO_BA/2/2025|5002|4|2"}, Kolumna("SELECT TrN_TypDokumentu, TrN_NumerPelny, TrN_NumerObcy, TrN_PodID, TrN_FPlId FROM CDN.TraNag ORDER BY TrN_TrNID"))
+            Assert.Equal({"1|KUBEK|2|24.99", "1|KURIER|1|12.50", "2|5901234123464|1|30.00", "2|PACZKOMAT|1|9.99"},
+                         Kolumna("SELECT n.TrN_TrNID, e.TrE_TwrKod, e.TrE_IloscJM, e.TrE_Cena0WD FROM CDN.TraElem e JOIN CDN.TraNag n ON n.TrN_TrNID = e.TrE_TrNId ORDER BY e.TrE_TrEID"))
+            ' Kontrahent 5001 odszukany po e-mailu, dla 5002 (i 5003, zanim zabrakło towaru) założony z
+            ' kolejnym numerem, w osobnej sesji.
+            Assert.Equal({"4|KLNT000008|525-000-00-00|biuro@firma.example", "5|KLNT000009||x@example.com"}, Kolumna("SELECT Knt_KntId, Knt_Kod, Knt_Nip, Knt_Email FROM CDN.Kontrahenci WHERE Knt_KntId > 3"))
+            Dim _Atrybuty = Kolumna("SELECT n.TrN_TrNID, a.DAt_Kod, a.DAt_WartoscTxt FROM CDN.DokAtrybuty a JOIN CDN.TraNag n ON n.TrN_TrNID = a.DAt_TrNID")
+            Assert.Contains("1|BL_IDPAYU|PAYU-777", _Atrybuty)
+            Assert.Contains("1|BL_DOSTAWA|Kurier", _Atrybuty)
+            Assert.Contains("1|ALLEGRO_ID_SPRZED|111", _Atrybuty)
+            Assert.Contains("2|BL_FAKTURA|Tak", _Atrybuty)
+            Assert.Contains("2|BL_NRFAKTURY|FV/1/01/2025", _Atrybuty)
+            Assert.Contains("2|BL_PACZKOMAT|KRA01M", _Atrybuty)
+            Assert.Contains(Status(), Function(s) s.Contains("Nie znalazłem kodu dla towaru: Nieznany"))
+            Assert.Equal({1003, 1003, 1001, 1002}, {5001, 5002, 5003, 5004}.Select(Function(i) CInt(W_Pliku("orders", "order_id", i)("order_status_id"))).ToArray)
+            Assert.Equal({"RO|5002"}, Kolumna("SELECT JK_Baselinker2OPT2_Dokument, JK_Baselinker2OPT2_LastID FROM dbo.JK_Baselinker2OPT2"))
+
+            ' Drugi import: nic nowego (zamówienia są już w innym statusie).
+            Kontrolka(Of Button)(_Forma, "Button_RO").PerformClick()
+            Application.DoEvents()
+            Assert.Equal(2, Kolumna("SELECT TrN_TrNID FROM CDN.TraNag").Length)
+        End Using
+    End Sub
+
+End Class
