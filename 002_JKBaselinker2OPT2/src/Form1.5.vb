@@ -109,7 +109,7 @@ Partial Public Class Form1
         pom_FPL.AddRange(JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Formy płatności Baslinkera w RO jako gotówka").ToString.Split("^"))
 
         Dim _Ostatnie_ID As String = Nothing
-        Dim _ID_Status_Do_Pobrania As Object() = Nothing
+        Dim _ID_Status_Do_Pobrania As Object() = {Nothing}
         ' "BRAK" means no status filter, and fetching resumes from the stored last ID. Otherwise
         ' the setting is a comma-separated list of status IDs, each fetched separately.
         If JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Pobieraj do RO z ID statusu (statusy rozdzielane przecinkami)(BRAK - pomijaj status)").ToString.Trim.ToUpper = "BRAK" Then
@@ -138,8 +138,9 @@ Partial Public Class Form1
             _dokumentHA_Symbol_dokumentu = JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Symbol dokumentu RO").ToString.Trim.ToUpper
 
 
-            ' Each entry is converted to Integer here, so a non-numeric entry throws.
-            For Each _ID_Statusu_BL As Integer In _ID_Status_Do_Pobrania
+            ' With BRAK the list holds one Nothing, so the orders are fetched once without a status
+            ' filter; otherwise once per status ID.
+            For Each _ID_Statusu_BL As Object In _ID_Status_Do_Pobrania
                 Dim pom_Dokumenty As Object = JK_BaselinkerAPI.JK_BaselinkerAPI_getOrders(Nothing, _Z_daty, _Ostatnie_ID, _Pobieraj_Niepotwierdzone, _ID_Statusu_BL, Nothing)
                 If Czy_w_statusie_pokazywac_informacje_techniczne Then
                     JK_Bibliotekax_4.LOG_Zapisz_do_LOGu("Dane pobrane z BL: " & pom_Dokumenty)

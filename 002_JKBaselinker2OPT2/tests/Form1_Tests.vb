@@ -97,6 +97,7 @@ Public Class Form1_Tests
             _Ustawienia(_Para.Key) = _Para.Value
         Next
         Ustawienia(_Firma, "Firma_Baselinker", _Ustawienia)
+        File.WriteAllText(_Plik, _Dane)
         Sql(_Firma, "DELETE FROM CDN.Towary; DELETE FROM CDN.Kontrahenci; DELETE FROM CDN.Magazyny; DELETE FROM CDN.FormyPlatnosci; DELETE FROM CDN.DokDefinicje; DELETE FROM CDN.Firma; " &
             "DELETE FROM CDN.TraNag; DELETE FROM CDN.TraElem; DELETE FROM CDN.DokAtrybuty; DELETE FROM CDN.VatNag; DELETE FROM CDN.VatTab; " &
             "INSERT INTO CDN.Magazyny (Mag_MagId, Mag_Symbol) VALUES (1, 'MAGAZYN'); INSERT INTO CDN.DokDefinicje (DDf_Symbol, DDf_Numeracja) VALUES ('RO_BA', '@symbol/@numer/@brak/@rok'); " &
@@ -178,6 +179,189 @@ Public Class Form1_Tests
             Kontrolka(Of Button)(_Forma, "Button_RO").PerformClick()
             Application.DoEvents()
             Assert.Equal(2, Kolumna("SELECT TrN_TrNID FROM CDN.TraNag").Length)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RO_przeksztalcone_do_PA_bez_faktury_do_FA_z_faktura_a_potem_do_WZ()
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom()
+            For Each _Pole In {"CheckBox_RO_do_PA", "CheckBox_RO_do_FA", "CheckBox_RO_do_WZ"}
+                Kontrolka(Of CheckBox)(_Forma, _Pole).Checked = True
+            Next
+            Kontrolka(Of Button)(_Forma, "Button_RO").PerformClick()
+            Application.DoEvents()
+            ' RO 1 (bez faktury) -> PA 2 -> WZ 3; RO 4 (z fakturą) -> FA 5 -> WZ 6.
+            Assert.Equal({"308; 1; 0; 305; 2", "308; 2; 0; 306; 3", "308; 4; 0; 302; 5", "308; 5; 0; 306; 6"}, Dziennik(_Firma, "SerwisHaMag.AgregujDokumenty2"))
+            Assert.Equal({"1|308", "2|305", "3|306", "4|308", "5|302", "6|306"}, Kolumna("SELECT TrN_TrNID, TrN_TypDokumentu FROM CDN.TraNag ORDER BY TrN_TrNID"))
+            Assert.Equal({"KUBEK|2", "KURIER|1"}, Kolumna("SELECT TrE_TwrKod, CAST(TrE_IloscJM AS INT) FROM CDN.TraElem WHERE TrE_TrNId = 3 ORDER BY TrE_Lp"))
+        End Using
+    End Sub
+
+    ''' <summary>Kontrahent stały (bez zakładania) z danymi nabywcy z zamówienia; szukanie po NIP-ie.</summary>
+    <Fact>
+    Public Sub Kontrahent_domyslny_z_danymi_z_zamowienia_albo_odszukany_po_NIP()
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(_Dodatkowe:=New Dictionary(Of String, String) From {{"Zawsze zakładaj kontrahenta <Tak/Nie>", "Nie"}})
+            Kontrolka(Of Button)(_Forma, "Button_RO").PerformClick()
+            Application.DoEvents()
+            Assert.Equal({"1|Jan Kowalski|Polna 1|Kraków|0", "1|Anna Nowak|Długa 5|Warszawa|0"}, Kolumna("SELECT TrN_PodID, TrN_PodNazwa1, TrN_OdbUlica, TrN_OdbMiasto, TrN_Export FROM CDN.TraNag ORDER BY TrN_TrNID"))
+            Assert.Equal(3, Kolumna("SELECT Knt_KntId FROM CDN.Kontrahenci").Length)
+        End Using
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(_Dodatkowe:=New Dictionary(Of String, String) From {{"Odszukuj kontrahentów po < eMail / NIP-ie >", "NIP-ie"}})
+            Assert.True(Kontrolka(Of RadioButton)(_Forma, "RB_NIP").Checked)
+            Kontrolka(Of Button)(_Forma, "Button_RO").PerformClick()
+            Application.DoEvents()
+            Assert.Equal("3", Kolumna("SELECT TrN_PodID FROM CDN.TraNag WHERE TrN_NumerObcy = '5002'").Single)
+        End Using
+    End Sub
+
+    ''' <summary>Forma płatności RO: wszystkie gotówka, albo z mapowania / listy form gotówkowych / przelew.</summary>
+    <Theory>
+    <InlineData("Tak", "", "1|1")>
+    <InlineData("Nie", "PayU", "1|2")>
+    <InlineData("Nie", "blik", "3|2")>
+    Public Sub Forma_platnosci_RO_wg_ustawien(_Wszystkie_Gotowka As String, _Gotowkowe As String, _Formy As String)
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(_Dodatkowe:=New Dictionary(Of String, String) From {{"Wszystkie RO z płatnością gotówka", _Wszystkie_Gotowka}, {"Formy płatności Baslinkera w RO jako gotówka", _Gotowkowe}})
+            Kontrolka(Of Button)(_Forma, "Button_RO").PerformClick()
+            Application.DoEvents()
+            Assert.Equal(_Formy, String.Join("|", Kolumna("SELECT TrN_FPlId FROM CDN.TraNag ORDER BY TrN_TrNID")))
+        End Using
+    End Sub
+
+    ''' <summary>Bez filtra statusu (BRAK) import wznawia się od zapamiętanego ostatniego ID.</summary>
+    <Fact>
+    Public Sub Bez_statusu_import_od_ostatniego_ID_i_zapamietuje_nowe()
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(_Dodatkowe:=New Dictionary(Of String, String) From {{"Pobieraj do RO z ID statusu (statusy rozdzielane przecinkami)(BRAK - pomijaj status)", "BRAK"}})
+            Sql(_Firma, "INSERT INTO dbo.JK_Baselinker2OPT2 (JK_Baselinker2OPT2_Dokument, JK_Baselinker2OPT2_LastID) VALUES ('RO', 5001)")
+            Kontrolka(Of Button)(_Forma, "Button_RO").PerformClick()
+            Application.DoEvents()
+            Assert.Equal({"5002", ""}, Kolumna("SELECT TrN_NumerObcy FROM CDN.TraNag ORDER BY TrN_TrNID"))
+            Assert.Equal({"RO|5004"}, Kolumna("SELECT JK_Baselinker2OPT2_Dokument, JK_Baselinker2OPT2_LastID FROM dbo.JK_Baselinker2OPT2"))
+            Kontrolka(Of Button)(_Forma, "Button_RO").PerformClick()
+            Application.DoEvents()
+            Assert.Equal(2, Kolumna("SELECT TrN_TrNID FROM CDN.TraNag").Length)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Automatyczny_import_uruchamia_import_zamowien_po_czasie()
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(_Dodatkowe:=New Dictionary(Of String, String) From {{"Importuj RO automatycznie co ilość minut", "0"}})
+            Kontrolka(Of CheckBox)(_Forma, "CheckBox_Auto_RO").Checked = True
+            Assert.Equal("Tak", JK_Rejestry.Rejestr_Odczytaj("Automatycznie importuj RO <Tak/Nie>"))
+            Dim _Koniec As Date = Now.AddSeconds(20)
+            While Now < _Koniec AndAlso Kolumna("SELECT TrN_TrNID FROM CDN.TraNag").Length < 2
+                Application.DoEvents()
+                Threading.Thread.Sleep(50)
+            End While
+            Assert.Equal(2, Kolumna("SELECT TrN_TrNID FROM CDN.TraNag").Length)
+            Kontrolka(Of CheckBox)(_Forma, "CheckBox_Auto_RO").Checked = False
+            Assert.Equal("Nie", JK_Rejestry.Rejestr_Odczytaj("Automatycznie importuj RO <Tak/Nie>"))
+        End Using
+    End Sub
+
+    ''' <summary>Faktury (w DEMO, w limicie): krajowa z kontrahentem po NIP-ie, OSS, korekta; ostatnie ID.</summary>
+    <Fact>
+    Public Sub Import_faktur_do_rejestru_VAT_z_OSS_i_korekta_od_ostatniego_ID()
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(False)
+            Kliknij_Ukryty(Kontrolka(Of Button)(_Forma, "Button_FS"))
+            Assert.Equal({"FV/1/01/2025|3|0|PL|0||2|Sprzedaż", "FV/2/01/2025|1|10|DE|0||3|Sprzedaż", "FK/1/01/2025|3|0|PL|1|Korekta do faktury o ID: 7001|2|Sprzedaż"},
+                         Kolumna("SELECT VaN_Dokument, VaN_PodID, VaN_Export, VaN_KodKrajuOSS, VaN_Korekta, VaN_KorektaDo, VaN_FPlId, VaN_Rejestr FROM CDN.VatNag ORDER BY VaN_VaNID"))
+            ' Kwoty od brutto pozycji (cena x ilość); "Przesyłka:" na początku nazwy to usługa.
+            Assert.Equal({"Talerz|60.00|0", "Przesyłka: kurier|9.99|4"}, Kolumna("SELECT VaT_KatOpis, VaT_Brutto, VaT_RodzajZakupu FROM CDN.VatTab t JOIN CDN.VatNag n ON n.VaN_VaNID = t.VaT_VaNID WHERE n.VaN_Dokument = 'FV/1/01/2025' ORDER BY VaT_VaTID"))
+            Assert.Equal({"FS|7003"}, Kolumna("SELECT JK_Baselinker2OPT2_Dokument, JK_Baselinker2OPT2_LastID FROM dbo.JK_Baselinker2OPT2"))
+            Assert.Equal("3", JK_Rejestry.Rejestr_Odczytaj("Licencja DEMO - zapisane pozycje").ToString)
+            Kliknij_Ukryty(Kontrolka(Of Button)(_Forma, "Button_FS"))
+            Assert.Equal(3, Kolumna("SELECT VaN_VaNID FROM CDN.VatNag").Length)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Tylko_OSS_pomija_inne_faktury_a_ostatnie_ID_to_ostatnia_zapisana()
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom()
+            Kontrolka(Of CheckBox)(_Forma, "CheckBox_Importuj_Tylko_OSS").Checked = True
+            Kliknij_Ukryty(Kontrolka(Of Button)(_Forma, "Button_FS"))
+            Assert.Equal({"FV/2/01/2025|Hans Müller|DE"}, Kolumna("SELECT VaN_Dokument, VaN_KntNazwa1, VaN_KntNipKraj FROM CDN.VatNag"))
+            Assert.Equal({"FS|7002"}, Kolumna("SELECT JK_Baselinker2OPT2_Dokument, JK_Baselinker2OPT2_LastID FROM dbo.JK_Baselinker2OPT2"))
+            Assert.Contains(Status(), Function(s) s.Contains("Pominięto dokument: FK/1/01/2025 ponieważ NIE jest OSS."))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub W_wersji_DEMO_import_RO_niedostepny_a_po_limicie_faktury_nie_sa_zapisywane()
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(False, New Dictionary(Of String, String) From {{"Licencja DEMO - zapisane pozycje", "10"}})
+            Assert.False(Kontrolka(Of Button)(_Forma, "Button_RO").Enabled)
+            Assert.False(Kontrolka(Of CheckBox)(_Forma, "CheckBox_Auto_RO").Enabled)
+            Kliknij_Ukryty(Kontrolka(Of Button)(_Forma, "Button_FS"))
+            Assert.Empty(Kolumna("SELECT VaN_VaNID FROM CDN.VatNag"))
+            Assert.Contains(_Okna.Komunikaty, Function(k) k.Contains("Wersja DEMO zapisała już 10 pozycji"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Import_paragonow_do_VAT_a_PA_SET_oddaje_numer_paragonu_do_API()
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom()
+            Kliknij_Ukryty(Kontrolka(Of Button)(_Forma, "Button_PA"))
+            Assert.Equal({"PAR/1/01/2025|1|1|Zamowienie ID: 5001"}, Kolumna("SELECT VaN_Dokument, VaN_PodID, VaN_FPlId, VaN_KategoriaOpis FROM CDN.VatNag"))
+            Assert.Equal({"Kubek|40.64|23"}, Kolumna("SELECT VaT_KatOpis, VaT_Netto, VaT_Stawka FROM CDN.VatTab"))
+            Kliknij_Ukryty(Kontrolka(Of Button)(_Forma, "Button_PA_SET"))
+            Assert.Equal("PA/123/2016", W_Pliku("receipts", "invoice_id", 1)("receipt_nr"))
+            ' Paragon z numerem nie jest już nowy.
+            Kliknij_Ukryty(Kontrolka(Of Button)(_Forma, "Button_PA"))
+            Assert.Single(Kolumna("SELECT VaN_VaNID FROM CDN.VatNag"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Listy_statusow_i_magazynow_z_API_a_wybor_eMail_NIP_zapamietany()
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom()
+            Dim _Pokazane = Function(_Przycisk As String) As String
+                                Kontrolka(Of Button)(_Forma, _Przycisk).PerformClick()
+                                Application.DoEvents()
+                                Dim _Okno As Form = Application.OpenForms.Cast(Of Form).Last(Function(f) f.Name = "JK_Form_Komunikat")
+                                Dim _Tekst As String = _Okno.Controls.Find("Label1", True)(0).Text
+                                _Okno.Close()
+                                Return _Tekst
+                            End Function
+            Assert.Contains("1001 => Nowe zamówienia" & vbNewLine & "1002 => Do wysłania" & vbNewLine & "1003 => Zaimportowane", _Pokazane("Button_Statusy"))
+            Assert.Contains("bl_1 => Magazyn główny", _Pokazane("Button_Magazyny"))
+            Kontrolka(Of RadioButton)(_Forma, "RB_NIP").Checked = True
+            Assert.Equal("NIP-ie", JK_Rejestry.Rejestr_Odczytaj("Odszukuj kontrahentów po < eMail / NIP-ie >"))
+        End Using
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(_Dodatkowe:=New Dictionary(Of String, String) From {{"Odszukuj kontrahentów po < eMail / NIP-ie >", JK_Rejestry.Rejestr_Odczytaj("Odszukuj kontrahentów po < eMail / NIP-ie >")}})
+            Assert.True(Kontrolka(Of RadioButton)(_Forma, "RB_NIP").Checked)
+            Assert.False(Kontrolka(Of RadioButton)(_Forma, "RB_eMail").Checked)
+        End Using
+    End Sub
+
+    ''' <summary>Po imporcie z oryginalnym numerem okno mapowania pokazuje części numeracji definicji RO.</summary>
+    <Fact>
+    Public Sub Okno_mapowania_numeru_z_numeracja_definicji_dokumentu()
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(_Dodatkowe:=New Dictionary(Of String, String) From {{"Czy importować dokumenty z ORYGINALNYM numerem", "Tak"}, {"Pobieraj do RO z ID statusu (statusy rozdzielane przecinkami)(BRAK - pomijaj status)", "999"}})
+            Kontrolka(Of Button)(_Forma, "Button_RO").PerformClick()
+            ' Okno mapowania odczytane, gdy tylko czeka na użytkownika (zanim zamknie je Okna_Dialogowe).
+            Dim _Wiersze As String() = Nothing
+            Dim _Odczytaj As EventHandler = Sub()
+                                                Dim _Okno = Application.OpenForms.OfType(Of JK_Mapowanie).FirstOrDefault
+                                                If _Okno IsNot Nothing Then _Wiersze = _Okno.Mapowanie.Select(Function(m) m(0) & "=" & m(1)).ToArray
+                                            End Sub
+            AddHandler Application.Idle, _Odczytaj
+            Kliknij_Ukryty(Kontrolka(Of Button)(_Forma, "Button1"))
+            RemoveHandler Application.Idle, _Odczytaj
+            Assert.Contains(" | Mapowanie numeru dokumentu | ", _Okna.Komunikaty)
+            Assert.Equal({"@symbol=@symbol", "@numer=@numer", "@rok=@rok"}, _Wiersze)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Zly_token_blad_API_zgloszony_i_nic_nie_zaimportowane()
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(_Dodatkowe:=New Dictionary(Of String, String) From {{"Token z programu Baselinker", "ZLY-TOKEN"}})
+            Kontrolka(Of Button)(_Forma, "Button_RO").PerformClick()
+            Kliknij_Ukryty(Kontrolka(Of Button)(_Forma, "Button_FS"))
+            Assert.Contains("Błąd pobierania RO => ERROR_BAD_TOKEN", Status())
+            Assert.Contains("Brak danych do pobrania lub błąd pobieania z Baselinkera.", Status())
+            Assert.Empty(Kolumna("SELECT TrN_TrNID FROM CDN.TraNag"))
+            Assert.Empty(Kolumna("SELECT VaN_VaNID FROM CDN.VatNag"))
+            Dim _Statusy = CType(_Forma.GetType.Assembly.GetType("JK_Baselinker2OPT2.Module_Funkcje").GetField("_Lista_Statusow").GetValue(Nothing), ArrayList)
+            Assert.Empty(_Statusy)
         End Using
     End Sub
 
