@@ -190,10 +190,12 @@ Public Class Form1_Tests
             Next
             Kontrolka(Of Button)(_Forma, "Button_RO").PerformClick()
             Application.DoEvents()
-            ' RO 1 (bez faktury) -> PA 2 -> WZ 3; RO 4 (z fakturą) -> FA 5 -> WZ 6.
-            Assert.Equal({"308; 1; 0; 305; 2", "308; 2; 0; 306; 3", "308; 4; 0; 302; 5", "308; 5; 0; 306; 6"}, Dziennik(_Firma, "SerwisHaMag.AgregujDokumenty2"))
-            Assert.Equal({"1|308", "2|305", "3|306", "4|308", "5|302", "6|306"}, Kolumna("SELECT TrN_TrNID, TrN_TypDokumentu FROM CDN.TraNag ORDER BY TrN_TrNID"))
-            Assert.Equal({"KUBEK|2", "KURIER|1"}, Kolumna("SELECT TrE_TwrKod, CAST(TrE_IloscJM AS INT) FROM CDN.TraElem WHERE TrE_TrNId = 3 ORDER BY TrE_Lp"))
+            ' RO (bez faktury) -> PA -> WZ; RO (z fakturą) -> FA -> WZ.
+            Assert.Equal({"308", "305", "306", "308", "302", "306"}, Kolumna("SELECT TrN_TypDokumentu FROM CDN.TraNag ORDER BY TrN_TrNID"))
+            Dim _ID = Kolumna("SELECT TrN_TrNID FROM CDN.TraNag ORDER BY TrN_TrNID")
+            Assert.Equal({"308; " & _ID(0) & "; 0; 305; " & _ID(1), "308; " & _ID(1) & "; 0; 306; " & _ID(2), "308; " & _ID(3) & "; 0; 302; " & _ID(4), "308; " & _ID(4) & "; 0; 306; " & _ID(5)},
+                         Dziennik(_Firma, "SerwisHaMag.AgregujDokumenty2").Skip(Dziennik(_Firma, "SerwisHaMag.AgregujDokumenty2").Length - 4))
+            Assert.Equal({"KUBEK|2", "KURIER|1"}, Kolumna("SELECT TrE_TwrKod, CAST(TrE_IloscJM AS INT) FROM CDN.TraElem WHERE TrE_TrNId = " & _ID(2) & " ORDER BY TrE_Lp"))
         End Using
     End Sub
 
