@@ -267,6 +267,7 @@ Partial Public Class Form1
                     End If
                 End Try
             Else
+                pom_elem = CType(dokumentHA.Elementy.AddNew, ElementHaMagClass)
                 Form_Status_Dodaj_Opis("                          dodaję usługę transportu: " & Domyslny_KodDostawy & " cena: " & delivery_price1, False, "", False, False)
                 Form_StatusTree_Opis_AddNew(0, "                          dodaję usługę transportu: " & Domyslny_KodDostawy & " cena: " & delivery_price1, 4, -1, 17, False, 6, 0)
                 pom_elem.TowarKod = Domyslny_KodDostawy

@@ -216,6 +216,26 @@ Public Class Form1_Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Staly_kod_dostawy_to_osobna_pozycja_za_towarami()
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(_Dodatkowe:=New Dictionary(Of String, String) From {{"Czy pobierać Kod dostawy z Baselinkera <Tak/Nie>", "Nie"}})
+            Kontrolka(Of Button)(_Forma, "Button_RO").PerformClick()
+            Application.DoEvents()
+            Assert.Equal({"KUBEK|2", "DOSTAWA|1", "5901234123464|1", "DOSTAWA|1"}, Kolumna("SELECT TrE_TwrKod, CAST(TrE_IloscJM AS INT) FROM CDN.TraElem WHERE TrE_TrNId IN (SELECT TrN_TrNID FROM CDN.TraNag) ORDER BY TrE_TrEID"))
+        End Using
+    End Sub
+
+    ''' <summary>Towar bez EAN-u w bazie: z pytaniem o kod zamówienie przechodzi z kodem podanym przez użytkownika.</summary>
+    <Fact>
+    Public Sub Brak_towaru_po_EAN_i_kodzie_kod_podany_w_oknie()
+        Using _Okna As New Okna_Dialogowe With {.Wpisz = "KUBEK"}, _Forma = Uruchom(_Dodatkowe:=New Dictionary(Of String, String) From {{"Pytać o kod towaru jak nie znalazłem EAN-u <Tak/Nie>", "Tak"}})
+            Kontrolka(Of Button)(_Forma, "Button_RO").PerformClick()
+            Application.DoEvents()
+            Assert.Equal({"KUBEK|1|5"}, Kolumna("SELECT TrE_TwrKod, CAST(TrE_IloscJM AS INT), CAST(TrE_Cena0WD AS INT) FROM CDN.TraElem e JOIN CDN.TraNag n ON n.TrN_TrNID = e.TrE_TrNId WHERE n.TrN_PodID = 5"))
+            Assert.Contains("JK_Form_Wprowadz | Wprowadź | ", _Okna.Komunikaty)
+        End Using
+    End Sub
+
     ''' <summary>Forma płatności RO: wszystkie gotówka, albo z mapowania / listy form gotówkowych / przelew.</summary>
     <Theory>
     <InlineData("Tak", "", "1|1")>
