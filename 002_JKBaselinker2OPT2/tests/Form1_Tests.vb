@@ -92,7 +92,9 @@ Public Class Form1_Tests
             {"Importuj dokumenty od daty (yyyy-mm-dd)", "2024-12-01"}, {"Mapowanie ID konta Baselinkera do ID konta Allegro", "10^111;0^222;"}, {"Mapowanie NIK Allegro do ID konta Allegro", "10^SPRZEDAWCA;0^SKLEP;"},
             {"Mapowanie dostawy Baselinkera do usługi w Optimie", "Kurier^KURIER;Paczkomat^PACZKOMAT;"}, {"Wszystkie RO z płatnością gotówka", "Nie"}, {"Wszystkie FA z płatnością gotówka", "Nie"},
             {"Czy pytać o mapowanie form płatności dla FA <Tak/Nie>", "Nie"}, {"Zawsze zakładaj kontrahenta <Tak/Nie>", "Tak"}, {"Odszukuj kontrahentów po < eMail / NIP-ie >", "eMail"},
-            {"Automatycznie importuj RO <Tak/Nie>", "Nie"}, {"Licencja DEMO - zapisane pozycje", "0"}}
+            {"Automatycznie importuj RO <Tak/Nie>", "Nie"}, {"Licencja DEMO - zapisane pozycje", "0"}, {"Czy pobierać Kod dostawy z Baselinkera <Tak/Nie>", "Tak"},
+            {"Pytać o kod towaru jak nie znalazłem EAN-u <Tak/Nie>", "Nie"}, {"Formy płatności Baslinkera w RO jako gotówka", ""}, {"Czy importować dokumenty z ORYGINALNYM numerem", "Nie"},
+            {"Importuj RO automatycznie co ilość minut", "30"}}
         For Each _Para In If(_Dodatkowe, New Dictionary(Of String, String))
             _Ustawienia(_Para.Key) = _Para.Value
         Next
@@ -158,19 +160,20 @@ Public Class Form1_Tests
             Application.DoEvents()
             ' 5001 i 5002 zapisane, 5003 (EAN bez towaru) zgłoszone i pominięte, 5004 w innym statusie.
             ' Numer obcy (id zamówienia) tylko przy fakturze z Baselinkera.
-            Assert.Equal({"308|RO_BA/1/2025||2|3", "308|RO_BA/2/2025|5002|4|2"}, Kolumna("SELECT TrN_TypDokumentu, TrN_NumerPelny, TrN_NumerObcy, TrN_PodID, TrN_FPlId FROM CDN.TraNag ORDER BY TrN_TrNID"))
-            Assert.Equal({"1|KUBEK|2|24.99", "1|KURIER|1|12.50", "2|5901234123464|1|30.00", "2|PACZKOMAT|1|9.99"},
-                         Kolumna("SELECT n.TrN_TrNID, e.TrE_TwrKod, e.TrE_IloscJM, e.TrE_Cena0WD FROM CDN.TraElem e JOIN CDN.TraNag n ON n.TrN_TrNID = e.TrE_TrNId ORDER BY e.TrE_TrEID"))
+            Assert.Equal({"308|RO_BA/1/2025||KLNT000007|przelew PayU", "308|RO_BA/2/2025|5002|KLNT000008|przelew"},
+                         Kolumna("SELECT n.TrN_TypDokumentu, n.TrN_NumerPelny, n.TrN_NumerObcy, k.Knt_Kod, f.FPl_Nazwa FROM CDN.TraNag n JOIN CDN.Kontrahenci k ON k.Knt_KntId = n.TrN_PodID JOIN CDN.FormyPlatnosci f ON f.FPl_FPlId = n.TrN_FPlId ORDER BY n.TrN_TrNID"))
+            Assert.Equal({"RO_BA/1/2025|KUBEK|2|24.99", "RO_BA/1/2025|KURIER|1|12.50", "RO_BA/2/2025|5901234123464|1|30.00", "RO_BA/2/2025|PACZKOMAT|1|9.99"},
+                         Kolumna("SELECT n.TrN_NumerPelny, e.TrE_TwrKod, e.TrE_IloscJM, e.TrE_Cena0WD FROM CDN.TraElem e JOIN CDN.TraNag n ON n.TrN_TrNID = e.TrE_TrNId ORDER BY e.TrE_TrEID"))
             ' Kontrahent 5001 odszukany po e-mailu, dla 5002 (i 5003, zanim zabrakło towaru) założony z
             ' kolejnym numerem, w osobnej sesji.
-            Assert.Equal({"4|KLNT000008|525-000-00-00|biuro@firma.example", "5|KLNT000009||x@example.com"}, Kolumna("SELECT Knt_KntId, Knt_Kod, Knt_Nip, Knt_Email FROM CDN.Kontrahenci WHERE Knt_KntId > 3"))
-            Dim _Atrybuty = Kolumna("SELECT n.TrN_TrNID, a.DAt_Kod, a.DAt_WartoscTxt FROM CDN.DokAtrybuty a JOIN CDN.TraNag n ON n.TrN_TrNID = a.DAt_TrNID")
-            Assert.Contains("1|BL_IDPAYU|PAYU-777", _Atrybuty)
-            Assert.Contains("1|BL_DOSTAWA|Kurier", _Atrybuty)
-            Assert.Contains("1|ALLEGRO_ID_SPRZED|111", _Atrybuty)
-            Assert.Contains("2|BL_FAKTURA|Tak", _Atrybuty)
-            Assert.Contains("2|BL_NRFAKTURY|FV/1/01/2025", _Atrybuty)
-            Assert.Contains("2|BL_PACZKOMAT|KRA01M", _Atrybuty)
+            Assert.Equal({"KLNT000008|525-000-00-00|biuro@firma.example", "KLNT000009||x@example.com"}, Kolumna("SELECT Knt_Kod, Knt_Nip, Knt_Email FROM CDN.Kontrahenci WHERE Knt_KntId > 3 ORDER BY Knt_KntId"))
+            Dim _Atrybuty = Kolumna("SELECT n.TrN_NumerPelny, a.DAt_Kod, a.DAt_WartoscTxt FROM CDN.DokAtrybuty a JOIN CDN.TraNag n ON n.TrN_TrNID = a.DAt_TrNID")
+            Assert.Contains("RO_BA/1/2025|BL_IDPAYU|PAYU-777", _Atrybuty)
+            Assert.Contains("RO_BA/1/2025|BL_DOSTAWA|Kurier", _Atrybuty)
+            Assert.Contains("RO_BA/1/2025|ALLEGRO_ID_SPRZED|111", _Atrybuty)
+            Assert.Contains("RO_BA/2/2025|BL_FAKTURA|Tak", _Atrybuty)
+            Assert.Contains("RO_BA/2/2025|BL_NRFAKTURY|FV/1/01/2025", _Atrybuty)
+            Assert.Contains("RO_BA/2/2025|BL_PACZKOMAT|KRA01M", _Atrybuty)
             Assert.Contains(Status(), Function(s) s.Contains("Nie znalazłem kodu dla towaru: Nieznany"))
             Assert.Equal({1003, 1003, 1001, 1002}, {5001, 5002, 5003, 5004}.Select(Function(i) CInt(W_Pliku("orders", "order_id", i)("order_status_id"))).ToArray)
             Assert.Equal({"RO|5002"}, Kolumna("SELECT JK_Baselinker2OPT2_Dokument, JK_Baselinker2OPT2_LastID FROM dbo.JK_Baselinker2OPT2"))
@@ -231,7 +234,7 @@ Public Class Form1_Tests
         Using _Okna As New Okna_Dialogowe With {.Wpisz = "KUBEK"}, _Forma = Uruchom(_Dodatkowe:=New Dictionary(Of String, String) From {{"Pytać o kod towaru jak nie znalazłem EAN-u <Tak/Nie>", "Tak"}})
             Kontrolka(Of Button)(_Forma, "Button_RO").PerformClick()
             Application.DoEvents()
-            Assert.Equal({"KUBEK|1|5"}, Kolumna("SELECT TrE_TwrKod, CAST(TrE_IloscJM AS INT), CAST(TrE_Cena0WD AS INT) FROM CDN.TraElem e JOIN CDN.TraNag n ON n.TrN_TrNID = e.TrE_TrNId WHERE n.TrN_PodID = 5"))
+            Assert.Equal({"KUBEK|1|5"}, Kolumna("SELECT TrE_TwrKod, CAST(TrE_IloscJM AS INT), CAST(TrE_Cena0WD AS INT) FROM CDN.TraElem e JOIN CDN.TraNag n ON n.TrN_TrNID = e.TrE_TrNId JOIN CDN.Kontrahenci k ON k.Knt_KntId = n.TrN_PodID WHERE k.Knt_Email = 'x@example.com'"))
             Assert.Contains("JK_Form_Wprowadz | Wprowadź | ", _Okna.Komunikaty)
         End Using
     End Sub
