@@ -222,12 +222,12 @@ Partial Public Class Form1
 
                     ' Button1 ("Tak") offers to create a new mapping. Any other answer falls back
                     ' to the default delivery code.
-                    If JK_Komunikat(_Tlo.Tlo_6, _Ikona.Ikona_Informacja_16, "Uwaga!", "|Brak usługi dostawy w Optimie o kodzie: " & _delivery_method & "||Czy chcesz dodać mapowanie dostawy z Baselinkera do Optimy?",
-                        "Tak", _Button_Ikona.Brak_Ikony, "Nie - użyj kodu: " & Domyslny_KodDostawy, _Button_Ikona.Brak_Ikony,
+                    If JK_Komunikat(_Tlo.Szary, _Ikona.ICO_Informacja, "Uwaga!", "|Brak usługi dostawy w Optimie o kodzie: " & _delivery_method & "||Czy chcesz dodać mapowanie dostawy z Baselinkera do Optimy?",
+                        "Tak", _Button_Ikona.ICO_Brak, "Nie - użyj kodu: " & Domyslny_KodDostawy, _Button_Ikona.ICO_Brak,
                         False, -1,
                         DialogResult.OK, -1, "",
-                        _Button_Ikona.Brak_Ikony,
-                        Nothing) = JK_Komunikat_DialogResult_Enum.Button1 Then
+                        _Button_Ikona.ICO_Brak,
+                        Nothing) = JK_Komunikat_DialogResult_Enum.Tak Then
 
                         Dim Wprowadz As New JK_Form_Wprowadz
                         Wprowadz.TopMost = True
@@ -267,6 +267,7 @@ Partial Public Class Form1
                     End If
                 End Try
             Else
+                pom_elem = CType(dokumentHA.Elementy.AddNew, ElementHaMagClass)
                 Form_Status_Dodaj_Opis("                          dodaję usługę transportu: " & Domyslny_KodDostawy & " cena: " & delivery_price1, False, "", False, False)
                 Form_StatusTree_Opis_AddNew(0, "                          dodaję usługę transportu: " & Domyslny_KodDostawy & " cena: " & delivery_price1, 4, -1, 17, False, 6, 0)
                 pom_elem.TowarKod = Domyslny_KodDostawy

@@ -22,9 +22,9 @@ Partial Public Class Form1
             ' loaded in a new session, and the caller then holds those.
             Dim _dokumentHA_ID As Integer = dokumentHA.ID
             Form_Status_Dodaj_Opis("             Generuję dokument " & IIf(przeksztalc_do = Przeksztalc_do_HA_Enum.Paragon, "PA", "FA") & " dla dokumentu: " & dokumentHA.NumerPelny & " ...")
-            Form_StatusTree_Opis_AddNew(JK_TreeView._TN_Status.OK,
+            Form_StatusTree_Opis_AddNew(JK_TreeView._TN_Status.Normalny,
                                        "             Generuję dokument " & IIf(przeksztalc_do = Przeksztalc_do_HA_Enum.Paragon, "PA", "FA") & " dla dokumentu: " & dokumentHA.NumerPelny & " ...",
-                                       JK_TreeView._TN_Poziom.Poz4, -1, JK_Funkcje_Graficzne._TN_Image.Magia)
+                                       JK_TreeView._TN_Poziom.Current_Node, -1, JK_Funkcje_Graficzne._TN_Image.Zapisz)
 
 
             Sesja = OPT_Login.CreateSession
@@ -53,9 +53,9 @@ Partial Public Class Form1
             SerwisHM.AgregujDokumenty2(308, OPT_rs, 0, przeksztalc_do, _ilosc, _wynik, _dokumentHA_ID_docelowe)
 
             Form_Status_Dodaj_Opis("             Zapisuję dokument " & IIf(przeksztalc_do = Przeksztalc_do_HA_Enum.Paragon, "PA", "FA") & "...")
-            Form_StatusTree_Opis_AddNew(JK_TreeView._TN_Status.OK,
+            Form_StatusTree_Opis_AddNew(JK_TreeView._TN_Status.Normalny,
                                        "             Zapisuję dokument " & IIf(przeksztalc_do = Przeksztalc_do_HA_Enum.Paragon, "PA", "FA") & "...",
-                                       JK_TreeView._TN_Poziom.Poz4, -1, JK_Funkcje_Graficzne._TN_Image.Magia)
+                                       JK_TreeView._TN_Poziom.Current_Node, -1, JK_Funkcje_Graficzne._TN_Image.Zapisz)
 
             Sesja.Save()
 
@@ -109,14 +109,14 @@ Partial Public Class Form1
         pom_FPL.AddRange(JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Formy płatności Baslinkera w RO jako gotówka").ToString.Split("^"))
 
         Dim _Ostatnie_ID As String = Nothing
-        Dim _ID_Status_Do_Pobrania As Object() = Nothing
+        Dim _ID_Status_Do_Pobrania As Object() = {Nothing}
         ' "BRAK" means no status filter, and fetching resumes from the stored last ID. Otherwise
         ' the setting is a comma-separated list of status IDs, each fetched separately.
         If JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Pobieraj do RO z ID statusu (statusy rozdzielane przecinkami)(BRAK - pomijaj status)").ToString.Trim.ToUpper = "BRAK" Then
             If pom_DataTable.Rows.Count > 0 Then
                 ' The +1 keeps the last stored order from being fetched again. With no stored row
                 ' the start ID stays Nothing.
-                _Ostatnie_ID = pom_DataTable(0)("JK_Baselinker2OPT2_LastID") + 1
+                _Ostatnie_ID = pom_DataTable.Rows(0)("JK_Baselinker2OPT2_LastID") + 1
             End If
         Else
             Dim pom As String = JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Pobieraj do RO z ID statusu (statusy rozdzielane przecinkami)(BRAK - pomijaj status)").ToString.Trim()
@@ -138,8 +138,9 @@ Partial Public Class Form1
             _dokumentHA_Symbol_dokumentu = JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Symbol dokumentu RO").ToString.Trim.ToUpper
 
 
-            ' Each entry is converted to Integer here, so a non-numeric entry throws.
-            For Each _ID_Statusu_BL As Integer In _ID_Status_Do_Pobrania
+            ' With BRAK the list holds one Nothing, so the orders are fetched once without a status
+            ' filter; otherwise once per status ID.
+            For Each _ID_Statusu_BL As Object In _ID_Status_Do_Pobrania
                 Dim pom_Dokumenty As Object = JK_BaselinkerAPI.JK_BaselinkerAPI_getOrders(Nothing, _Z_daty, _Ostatnie_ID, _Pobieraj_Niepotwierdzone, _ID_Statusu_BL, Nothing)
                 If Czy_w_statusie_pokazywac_informacje_techniczne Then
                     JK_Bibliotekax_4.LOG_Zapisz_do_LOGu("Dane pobrane z BL: " & pom_Dokumenty)
