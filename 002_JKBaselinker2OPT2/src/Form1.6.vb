@@ -349,7 +349,7 @@ Partial Public Class Form1
                                         vat.FormaPlatnosci = Sesja.CreateObject("CDN.FormyPlatnosci").Item("FPl_Nazwa = 'przelew'")
                                     End If
                                 Catch ex As Exception
-                                    Call JK_Module1._Bledy_Obsluga_Komunikatow_Catch("#CBłąd (invoices__payment): ", ex.Message & "; " & If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ""), JK_Funkcje_Graficzne._Tlo.Czerwony, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga)
+                                    Call JK_Module1._Bledy_Obsluga_Komunikatow_Catch("#CBłąd (invoices__payment): ", ex, JK_Funkcje_Graficzne._Tlo.Czerwony, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga)
                                 End Try
                                 JK_Bibliotekax_4.Module_JK_Funkcje.oo()
                             Case "invoices__correcting_to_invoice_id"

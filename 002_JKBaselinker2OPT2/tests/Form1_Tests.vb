@@ -300,6 +300,15 @@ Public Class Form1_Tests
     End Sub
 
     <Fact>
+    Public Sub Forma_platnosci_faktury_nieznana_w_ERP_zgloszona_a_import_trwa()
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(True, New Dictionary(Of String, String) From {{"Mapowanie form płatności Baslinkera do  form płatności w Optimie", "Przelew^karta;"}})
+            Kliknij_Ukryty(Kontrolka(Of Button)(_Forma, "Button_FS"))
+            Assert.Contains(Status(), Function(s) s.Contains("Błąd (invoices__payment):") AndAlso s.Contains("FPl_Nazwa = 'karta'"))
+            Assert.Equal(3, Kolumna("SELECT VaN_VaNID FROM CDN.VatNag").Length)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Tylko_OSS_pomija_inne_faktury_a_ostatnie_ID_to_ostatnia_zapisana()
         Using _Okna As New Okna_Dialogowe, _Forma = Uruchom()
             Kontrolka(Of CheckBox)(_Forma, "CheckBox_Importuj_Tylko_OSS").Checked = True
