@@ -212,6 +212,8 @@ Public Module JK_Module_Optima
                 If _Serwer_HASP <> "" Then JK_OPT_Aplikacja.HASPServerCommandLine = _Serwer_HASP
             End If
 
+            ' The caller's modules are the setting's first value.
+            If Not Rejestr_Czy_jest("Wymagane moduły Optimy <KB;KB+;HA;HA+;KP;KH;KH+>") Then Rejestr_Zapisz("Wymagane moduły Optimy <KB;KB+;HA;HA+;KP;KH;KH+>", _Moduly & "")
             Try
                 ' The registry value name must match this text exactly, hint included. Codes are
                 ' upper-cased and split on ';' without trimming, so "KP; KH" does not match KH.

@@ -22,7 +22,10 @@ Public Class JK_Module_Optima_Tests
         JK_Rejestry.Rejestr_Zapisz("Nakladka_Haslo", Module_JK_Funkcje.JK_Kr("", True, ""), False)
         JK_Rejestry.Rejestr_Zapisz("Serwer_Baza_Akronim", "Firma_ERP", False)
         JK_Rejestry.Rejestr_Zapisz("Ścieżka do Optimy", IO.Path.GetTempPath, False)
-        JK_Rejestry.Rejestr_Zapisz("Wymagane moduły Optimy <KB;KB+;HA;HA+;KP;KH;KH+>", "KB;HA", False)
+        ' Bez ustawienia modułów: pierwsze logowanie zapisuje moduły podane przez program.
+        Using _Klucz = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("GarlaTo\" & Reflection.Assembly.GetEntryAssembly.GetName.Name)
+            _Klucz.DeleteValue("Wymagane moduły Optimy <KB;KB+;HA;HA+;KP;KH;KH+>", False)
+        End Using
     End Sub
 
     <Fact>
@@ -37,6 +40,7 @@ Public Class JK_Module_Optima_Tests
         Dane_ERP(_Okna, "ADMIN")
         Try
             Assert.True(JK_CDN_LogowanieAutomatyczne1("KB", Nothing))
+            Assert.Equal("KB", JK_Rejestry.Rejestr_Odczytaj("Wymagane moduły Optimy <KB;KB+;HA;HA+;KP;KH;KH+>", False))
         Finally
             Environment.CurrentDirectory = _Katalog
         End Try
