@@ -226,14 +226,10 @@ Module Module_Podstawowy
                             Polecenie.Parameters.AddWithValue("@EAN", _ZESKANOWANY_STRING)
                             Polecenie.ExecuteNonQuery()
 
-                            Dim Select_Wyliczanie_Ilosci As String
-                            ' After the insert, the grid is rebound to a per-product total for
-                            ' this operator and document, and the scan is searched again in it.
-                            Select_Wyliczanie_Ilosci = " MAX(TrE_TwrNazwa) AS TrE_TwrNazwa, MAX(TrE_TrEID) AS TrE_TrEID, TrE_TwrKod, MAX(TrE_TwrEAN) AS TrE_TwrEAN, SUM(TrE_IloscJM) AS TrE_IloscJM, MAX(JK_Mag_Elem_Operator) AS JK_Mag_Elem_Operator, SUM(JK_Mag_Elem_Ilosc_Skan) AS JK_Mag_Elem_Ilosc_Skan, MAX(eanZamiennika) AS eanZamiennika,  MAX(Nr_Art) AS Nr_Art, MAX(WZ_ELEM_visible) AS WZ_ELEM_visible, MAX(TrE_TwrEAN_X) AS TrE_TwrEAN_X, MAX(Expr1) AS Expr1, MAX(Expr2) AS Expr2,  MAX(TrE_Jm) AS TrE_Jm, MAX(TrE_Lp) AS TrE_Lp, Oper, max(Twr_TwrID) as Twr_TwrID, SUM(JK_Mag_Elem_Ilosc_Skan_Nadwyzka) AS JK_Mag_Elem_Ilosc_Skan_Nadwyzka"
-                            Dim select_wyliczanie_ilosci_where As String = "JK_Magazyn_pom GROUP BY TrE_TwrKod,   Oper , Dok_Id HAVING (Oper = '" & Tekst_SQL(__Operator_Kod) & "') and (Dok_Id=" & _pom_DokumentID & ")"
-
-                            Dim Wiersze_Operator_pom_dt As DataTable = Tabela_Select(Select_Wyliczanie_Ilosci, select_wyliczanie_ilosci_where, "", "")
-                            JK_Magazyn.DGV_WZ_ELEM.DataSource = Wiersze_Operator_pom_dt
+                            ' After the insert, the grid is reloaded from the document's tracking
+                            ' rows, which now hold this product, and the scan is searched again in it.
+                            Odswiez_Dane_WZ_Elem(False)
+                            Dim Wiersze_Operator_pom_dt As DataTable = JK_Magazyn.DGV_WZ_ELEM.DataSource
 
                             Wiersze = Wiersze_Operator_pom_dt.Select("TrE_TwrEAN like '" & Tekst_Filtr_Like(_ZESKANOWANY_STRING) & "' or TrE_TwrEAN_x like '%" & Tekst_Filtr_Like(_ZESKANOWANY_STRING) & "%'")
 

@@ -172,6 +172,35 @@ Partial Public Class JK_Magazyn_Tests
         End Using
     End Sub
 
+    ''' <summary>Towar C (EAN 5900000000042) jest w kartotece, ale na żadnej pozycji RO/1/2026.</summary>
+    <Fact>
+    Public Sub Towar_spoza_dokumentu_liczony_jako_nadwyzka_i_usuwany_przed_zapisem()
+        For Each _Zezwalaj In {"Tak", "Nie"}
+            Using _Okna As New Okna_Dialogowe, _Forma = Zaloguj(Uruchom(False, New Dictionary(Of String, String) From {{"Zezwalaj na dodanie towaru spoza dokumentu <Tak/Nie>", _Zezwalaj}}))
+                Sql(_Firma, "INSERT INTO CDN.Towary (Twr_TwrId, Twr_Kod, Twr_Nazwa, Twr_EAN, Twr_JM, Twr_Typ, Twr_Produkt) VALUES (5, 'C', 'Towar C', '5900000000042', 'szt.', 1, 0); INSERT INTO CDN.TwrEan (TwE_TwrID, TwE_EAN, TwE_JM, TwE_Domyslny) VALUES (5, '5900000000042', 'szt.', 1)")
+                Dim _Elementy = Otworz(_Forma, 0)
+                Wpisz(_Elementy, "5900000000011;2" & vbCr)
+                Wpisz(_Elementy, "5900000000042" & vbCr)
+                Wpisz(_Elementy, "5900000000042" & vbCr)
+                If _Zezwalaj = "Nie" Then
+                    Assert.Equal("Brak takiego towaru !", Kontrolka(Of Label)(Forma("Komunikat1"), "Label_Opis").Text)
+                    Assert.Equal("", Skan(-5, 5))
+                    Continue For
+                End If
+                ' Jeden wiersz towaru C (element -5) z dwoma skanami jako nadwyżka, widoczny w tabeli.
+                Assert.Equal("2+2", Skan(-5, 5))
+                Assert.Contains("C=0/2", Pozycje(_Elementy))
+                Assert.DoesNotContain(_Okna.Komunikaty, Function(k) k.StartsWith("Komunikat1"))
+                Kontrolka(Of Button)(_Forma, "Button_Zapis_Dokumentu").PerformClick()
+                Application.DoEvents()
+                Assert.Contains(_Okna.Komunikaty, Function(k) k.Contains("towary spoza dokumentu"))
+                Assert.Equal("", Skan(-5, 5))
+                Assert.Equal("2+0", Skan(1, 1))
+                Assert.True(Kontrolka(Of Panel)(_Forma, "Panel_Zapis_Dokumentu").Visible)
+            End Using
+        Next
+    End Sub
+
     Private Shared Function Dokumenty_Koncowe() As String()
         Return Wiersze(_Firma, "SELECT TrN_TypDokumentu, TrN_PodID FROM CDN.TraNag WHERE TrN_TypDokumentu <> 308 ORDER BY TrN_TrNID").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0) & ":" & r(1))).ToArray
     End Function
