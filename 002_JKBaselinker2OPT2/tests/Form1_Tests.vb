@@ -219,6 +219,21 @@ Public Class Form1_Tests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Domyślnie ("Pobieraj tylko adres odbiorcy założonego kontrahenta" = Tak) adresy RO bierze ERP
+    ''' z kontrahenta: klient 5001 z Niemiec bez NIP-u - OSS (10), założony klient 5002 z Polski - 0.
+    ''' </summary>
+    <Fact>
+    Public Sub Adres_RO_z_kontrahenta_a_klient_z_Niemiec_bez_NIP_to_OSS()
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom()
+            Sql(_Firma, "UPDATE CDN.Kontrahenci SET Knt_Ulica = 'Hauptstraße 1', Knt_KodPocztowy = '10115', Knt_Miasto = 'Berlin', Knt_Kraj = 'Niemcy' WHERE Knt_KntId = 2")
+            Kontrolka(Of Button)(_Forma, "Button_RO").PerformClick()
+            Application.DoEvents()
+            Assert.Equal({"10|Hauptstraße 1|10115|Berlin|Niemcy|Hauptstraße 1|Berlin|Niemcy", "0|Długa 5|00-001|Warszawa|Polska|Długa 5|Warszawa|Polska"},
+                         Kolumna("SELECT TrN_Export, TrN_OdbUlica, TrN_OdbKodPocztowy, TrN_OdbMiasto, TrN_OdbKraj, TrN_PodUlica, TrN_PodMiasto, TrN_PodKraj FROM CDN.TraNag ORDER BY TrN_TrNID"))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Staly_kod_dostawy_to_osobna_pozycja_za_towarami()
         Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(_Dodatkowe:=New Dictionary(Of String, String) From {{"Czy pobierać Kod dostawy z Baselinkera <Tak/Nie>", "Nie"}})

@@ -91,6 +91,34 @@ Namespace CDNHlmn
             End Set
         End Property
 
+        ''' <summary>
+        ''' A customer given as buyer fills the buyer's address from its own, and the recipient's
+        ''' too while no recipient is given; a customer given as recipient fills the recipient's.
+        ''' The caller may still change them before the save.
+        ''' </summary>
+        Private _Podmiot, _Odbiorca As Object
+        Public Property Podmiot As Object
+            Get
+                Return _Podmiot
+            End Get
+            Set(value As Object)
+                _Podmiot = value
+                If TypeOf value Is CDNHeal.Kontrahent Then
+                    PodAdres.Wpisz(CType(value, CDNHeal.Kontrahent).Adres.Wartosci)
+                    If IsNothing(_Odbiorca) Then OdbAdres.Wpisz(CType(value, CDNHeal.Kontrahent).Adres.Wartosci)
+                End If
+            End Set
+        End Property
+        Public Property Odbiorca As Object
+            Get
+                Return _Odbiorca
+            End Get
+            Set(value As Object)
+                _Odbiorca = value
+                If TypeOf value Is CDNHeal.Kontrahent Then OdbAdres.Wpisz(CType(value, CDNHeal.Kontrahent).Adres.Wartosci)
+            End Set
+        End Property
+
         Private Sub Przed_Zapisem_Dokumentu()
             Ustaw("TrN_DataWys", DataWys)
             For Each _Adres In {New With {.Prefiks = "TrN_Pod", .Adres = _PodAdres}, New With {.Prefiks = "TrN_Odb", .Adres = _OdbAdres}}

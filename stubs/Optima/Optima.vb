@@ -191,7 +191,7 @@ Public MustInherit Class Optima_Obiekt
     Protected Overridable ReadOnly Property Pola As String() = {}
 
     ''' <summary>Fields from the columns (after the row is read).</summary>
-    Friend Sub Przepisz_Z_Kolumn()
+    Friend Overridable Sub Przepisz_Z_Kolumn()
         For Each _Para In Pola.Select(Function(p) p.Split("="c))
             Dim _Pole = Me.GetType.GetField(_Para(0), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic)
             If Not IsNothing(Pole(_Para(1))) Then _Pole.SetValue(Me, Convert.ChangeType(Pole(_Para(1)), _Pole.FieldType))
@@ -305,6 +305,21 @@ Namespace CDNHeal
         Public Telefon As String
         Public ReadOnly Adres As New Adres
         Public ReadOnly NumerNIP As New NumerNIP(Me)
+        Private ReadOnly Property Kolumny_Adresu As String() = {"Knt_Ulica", "Knt_Miasto", "Knt_KodPocztowy", "Knt_Kraj"}
+
+        ''' <summary>The address is kept in the customer's row (Knt_Ulica, Knt_Miasto, Knt_KodPocztowy, Knt_Kraj).</summary>
+        Friend Overrides Sub Przepisz_Z_Kolumn()
+            MyBase.Przepisz_Z_Kolumn()
+            Adres.Wpisz(Kolumny_Adresu.Select(Function(k) CStr(Pole(k))).ToArray)
+        End Sub
+
+        Protected Overrides Sub Przed_Zapisem()
+            Dim _Wartosci As String() = Adres.Wartosci
+            For i As Integer = 0 To Kolumny_Adresu.Length - 1
+                If Not IsNothing(_Wartosci(i)) AndAlso _Wartosci(i) <> Pole(Kolumny_Adresu(i)) & "" Then Ustaw(Kolumny_Adresu(i), _Wartosci(i))
+            Next
+            MyBase.Przed_Zapisem()
+        End Sub
 
         Public Property Akronim As String
             Get
@@ -362,6 +377,20 @@ Namespace CDNHeal
         Public Miasto As String
         Public Kraj As String
         Public Dodatkowe As String
+
+        ''' <summary>Street, city, postcode and country, in that order.</summary>
+        Friend ReadOnly Property Wartosci As String()
+            Get
+                Return {Ulica, Miasto, KodPocztowyZKreska, Kraj}
+            End Get
+        End Property
+
+        Friend Sub Wpisz(_Wartosci As String())
+            Ulica = _Wartosci(0) & ""
+            Miasto = _Wartosci(1) & ""
+            KodPocztowyZKreska = _Wartosci(2) & ""
+            Kraj = _Wartosci(3) & ""
+        End Sub
     End Class
 
     Public Class NumerNIP
@@ -427,8 +456,6 @@ Namespace CDNHlmn
         Public NumerObcy As String
         Public TypNB As Integer
         Public WalutaSymbol As String
-        Public Podmiot As Object
-        Public Odbiorca As Object
         Public FormaPlatnosci As Object
         Public ReadOnly Elementy As New ElementyHaMag
 
