@@ -274,7 +274,7 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
                                         ' Only "" (insert succeeded) and "1" (update result) count
                                         ' as success. Any other result is logged as an error.
                                         If SQL = "" Or SQL = "1" Then
-                                            dodajopis("Dodano pozycję dla towaru: " & wiersz.Cells(3).Value)
+                                            dodajopis("Dodano pozycję dla towaru: " & wiersz.Cells(4).Value)
                                         Else
                                             dodajopis("#CBłąd! " & SQL)
                                         End If
@@ -284,7 +284,7 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
                                     End If
 
                                 Else
-                                    dodajopis("#CBrak towaru: " & wiersz.Cells(3).Value)
+                                    dodajopis("#CBrak towaru: " & wiersz.Cells(4).Value)
                                 End If
                             End If
 

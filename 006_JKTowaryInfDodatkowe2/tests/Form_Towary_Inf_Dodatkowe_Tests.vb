@@ -86,6 +86,8 @@ Public Class Form_Towary_Inf_Dodatkowe_Tests
             Assert.Equal({"1|3|2|<b>Mug</b>|<p>Mug</p>|", "1|0|3||||Becher|Ein Becher"},
                          Wartosci("SELECT TwrJ_TwrID, TwrJ_eSklepID, TwrJ_JezykID, TwrJ_NazwaHTML, TwrJ_OpisHTML, TwrJ_MetaTytul, TwrJ_Nazwa, TwrJ_Opis FROM CDN.TwrJezykObcy ORDER BY TwrJ_JezykID").Select(Function(s) If(s.EndsWith("||"), s.Substring(0, s.Length - 2), s)).ToArray)
             Assert.Equal({"16|1|-16|7|KUBEK|Kubek"}, Wartosci("SELECT TwG_GIDTyp, TwG_GIDNumer, TwG_GrOTyp, TwG_GrONumer, TwG_Kod, TwG_Nazwa FROM CDN.TwrGrupy WHERE TwG_GIDTyp = 16"))
+            ' Dziennik zapisu opisów podaje kod towaru, nie język.
+            Assert.DoesNotContain(Wartosci("SELECT STAT_Komunikat FROM JK_STAT"), Function(k) k.Contains("angielski"))
         End Using
     End Sub
 
