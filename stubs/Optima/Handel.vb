@@ -104,8 +104,8 @@ Namespace CDNHlmn
             Set(value As Object)
                 _Podmiot = value
                 If TypeOf value Is CDNHeal.Kontrahent Then
-                    PodAdres.Wpisz(CType(value, CDNHeal.Kontrahent).Adres.Wartosci)
-                    If IsNothing(_Odbiorca) Then OdbAdres.Wpisz(CType(value, CDNHeal.Kontrahent).Adres.Wartosci)
+                    PodAdres.Przepisz_Z(value.Adres)
+                    If IsNothing(_Odbiorca) Then OdbAdres.Przepisz_Z(value.Adres)
                 End If
             End Set
         End Property
@@ -115,7 +115,7 @@ Namespace CDNHlmn
             End Get
             Set(value As Object)
                 _Odbiorca = value
-                If TypeOf value Is CDNHeal.Kontrahent Then OdbAdres.Wpisz(CType(value, CDNHeal.Kontrahent).Adres.Wartosci)
+                If TypeOf value Is CDNHeal.Kontrahent Then OdbAdres.Przepisz_Z(value.Adres)
             End Set
         End Property
 

@@ -190,18 +190,30 @@ Public MustInherit Class Optima_Obiekt
     ''' <summary>Plain public fields kept in columns: "Field=Column" pairs.</summary>
     Protected Overridable ReadOnly Property Pola As String() = {}
 
+    ''' <summary>The object holding a field named "Field" or "Member.Field" (Adres.Ulica), and the field.</summary>
+    Private Function Pole_Obiektu(_Nazwa As String) As Tuple(Of Object, Reflection.FieldInfo)
+        Const _Dostep = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+        Dim _Czesci As String() = _Nazwa.Split("."c)
+        Dim _Wlasciciel As Object = Me
+        For Each _Czesc In _Czesci.Take(_Czesci.Length - 1)
+            _Wlasciciel = _Wlasciciel.GetType.GetField(_Czesc, _Dostep).GetValue(_Wlasciciel)
+        Next
+        Return Tuple.Create(_Wlasciciel, _Wlasciciel.GetType.GetField(_Czesci.Last, _Dostep))
+    End Function
+
     ''' <summary>Fields from the columns (after the row is read).</summary>
-    Friend Overridable Sub Przepisz_Z_Kolumn()
+    Friend Sub Przepisz_Z_Kolumn()
         For Each _Para In Pola.Select(Function(p) p.Split("="c))
-            Dim _Pole = Me.GetType.GetField(_Para(0), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic)
-            If Not IsNothing(Pole(_Para(1))) Then _Pole.SetValue(Me, Convert.ChangeType(Pole(_Para(1)), _Pole.FieldType))
+            Dim _Pole = Pole_Obiektu(_Para(0))
+            If Not IsNothing(Pole(_Para(1))) Then _Pole.Item2.SetValue(_Pole.Item1, Convert.ChangeType(Pole(_Para(1)), _Pole.Item2.FieldType))
         Next
     End Sub
 
     ''' <summary>Changed fields into their columns; objects give their own columns (Podmiot -> ID ...).</summary>
     Protected Overridable Sub Przed_Zapisem()
         For Each _Para In Pola.Select(Function(p) p.Split("="c))
-            Dim _Wartosc = Me.GetType.GetField(_Para(0), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(Me)
+            Dim _Pole = Pole_Obiektu(_Para(0))
+            Dim _Wartosc = _Pole.Item2.GetValue(_Pole.Item1)
             Dim _Stara = Pole(_Para(1))
             If IsNothing(_Wartosc) Then Continue For
             If IsNothing(_Stara) OrElse Not _Wartosc.Equals(Convert.ChangeType(_Stara, _Wartosc.GetType)) Then Ustaw(_Para(1), _Wartosc)
@@ -305,21 +317,8 @@ Namespace CDNHeal
         Public Telefon As String
         Public ReadOnly Adres As New Adres
         Public ReadOnly NumerNIP As New NumerNIP(Me)
-        Private ReadOnly Property Kolumny_Adresu As String() = {"Knt_Ulica", "Knt_Miasto", "Knt_KodPocztowy", "Knt_Kraj"}
-
-        ''' <summary>The address is kept in the customer's row (Knt_Ulica, Knt_Miasto, Knt_KodPocztowy, Knt_Kraj).</summary>
-        Friend Overrides Sub Przepisz_Z_Kolumn()
-            MyBase.Przepisz_Z_Kolumn()
-            Adres.Wpisz(Kolumny_Adresu.Select(Function(k) CStr(Pole(k))).ToArray)
-        End Sub
-
-        Protected Overrides Sub Przed_Zapisem()
-            Dim _Wartosci As String() = Adres.Wartosci
-            For i As Integer = 0 To Kolumny_Adresu.Length - 1
-                If Not IsNothing(_Wartosci(i)) AndAlso _Wartosci(i) <> Pole(Kolumny_Adresu(i)) & "" Then Ustaw(Kolumny_Adresu(i), _Wartosci(i))
-            Next
-            MyBase.Przed_Zapisem()
-        End Sub
+        ''' <summary>The address is kept in the customer's row.</summary>
+        Protected Overrides ReadOnly Property Pola As String() = {"Adres.Ulica=Knt_Ulica", "Adres.Miasto=Knt_Miasto", "Adres.KodPocztowyZKreska=Knt_KodPocztowy", "Adres.Kraj=Knt_Kraj"}
 
         Public Property Akronim As String
             Get
@@ -378,18 +377,12 @@ Namespace CDNHeal
         Public Kraj As String
         Public Dodatkowe As String
 
-        ''' <summary>Street, city, postcode and country, in that order.</summary>
-        Friend ReadOnly Property Wartosci As String()
-            Get
-                Return {Ulica, Miasto, KodPocztowyZKreska, Kraj}
-            End Get
-        End Property
-
-        Friend Sub Wpisz(_Wartosci As String())
-            Ulica = _Wartosci(0) & ""
-            Miasto = _Wartosci(1) & ""
-            KodPocztowyZKreska = _Wartosci(2) & ""
-            Kraj = _Wartosci(3) & ""
+        ''' <summary>Street, city, postcode and country taken from another address.</summary>
+        Friend Sub Przepisz_Z(_Adres As Adres)
+            Ulica = _Adres.Ulica & ""
+            Miasto = _Adres.Miasto & ""
+            KodPocztowyZKreska = _Adres.KodPocztowyZKreska & ""
+            Kraj = _Adres.Kraj & ""
         End Sub
     End Class
 
