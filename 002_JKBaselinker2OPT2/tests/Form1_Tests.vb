@@ -386,15 +386,12 @@ Public Class Form1_Tests
     Public Sub Okno_mapowania_numeru_z_numeracja_definicji_dokumentu()
         Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(_Dodatkowe:=New Dictionary(Of String, String) From {{"Czy importować dokumenty z ORYGINALNYM numerem", "Tak"}, {"Pobieraj do RO z ID statusu (statusy rozdzielane przecinkami)(BRAK - pomijaj status)", "999"}})
             Kontrolka(Of Button)(_Forma, "Button_RO").PerformClick()
-            ' Okno mapowania odczytane, gdy tylko czeka na użytkownika (zanim zamknie je Okna_Dialogowe).
+            ' Okno mapowania odczytane, zanim Okna_Dialogowe je zamknie.
             Dim _Wiersze As String() = Nothing
-            Dim _Odczytaj As EventHandler = Sub()
-                                                Dim _Okno = Application.OpenForms.OfType(Of JK_Mapowanie).FirstOrDefault
-                                                If _Okno IsNot Nothing Then _Wiersze = _Okno.Mapowanie.Select(Function(m) m(0) & "=" & m(1)).ToArray
-                                            End Sub
-            AddHandler Application.Idle, _Odczytaj
+            _Okna.Przed_Odpowiedzia = Sub(_Okno)
+                                          If TypeOf _Okno Is JK_Mapowanie Then _Wiersze = CType(_Okno, JK_Mapowanie).Mapowanie.Select(Function(m) m(0) & "=" & m(1)).ToArray
+                                      End Sub
             Kliknij_Ukryty(Kontrolka(Of Button)(_Forma, "Button1"))
-            RemoveHandler Application.Idle, _Odczytaj
             Assert.Contains(" | Mapowanie numeru dokumentu | ", _Okna.Komunikaty)
             Assert.Equal({"@symbol=@symbol", "@numer=@numer", "@rok=@rok"}, _Wiersze)
         End Using

@@ -12,6 +12,9 @@ Public Class Okna_Dialogowe
     Public Komunikaty As New List(Of String)
     Public Odpowiedz As DialogResult = DialogResult.OK
     Public Wpisz As String = Nothing
+    ''' <summary>Called with each message window just before it is answered (to read what it shows).</summary>
+    Public Przed_Odpowiedzia As Action(Of Form) = Sub(f)
+                                                   End Sub
     Private WithEvents _Timer As New Timer With {.Interval = 200}
 
     Public Sub New()
@@ -40,6 +43,7 @@ Public Class Okna_Dialogowe
                 Dim _Etykiety() As Control = _Okno.Controls.Find("Label1", True)
                 If Wpisz IsNot Nothing Then Array.ForEach(_Okno.Controls.Find("TextBox", True), Sub(t) t.Text = Wpisz)
                 Komunikaty.Add(_Okno.Name & " | " & _Okno.Text & " | " & If(_Etykiety.Length > 0, _Etykiety(0).Text, ""))
+                Przed_Odpowiedzia(_Okno)
                 _Okno.DialogResult = Odpowiedz
             End If
         Next
