@@ -424,8 +424,7 @@ namespace elmevio.ccw.server
             
             int count = ecols.Count + vcols.Count;
             int ncnt = 0;
-            // Sized for every elem, but skipped elems leave null slots at the end;
-            // GetParametersCount counts those slots too.
+            // Sized for every elem; the array is trimmed to the filled slots before returning.
             RSParam[] _params = new RSParam[count];
             
             foreach(XmlNode v in vcols)
@@ -455,6 +454,7 @@ namespace elmevio.ccw.server
                 ncnt ++;
             }
             
+            Array.Resize(ref _params, ncnt);
             return _params;
         }
         
