@@ -68,7 +68,9 @@ namespace elmevio.ccw.server
 
             process=p;
             // Commands go through the redirected standard input; stdout and stderr are redirected
-            // but never read here.
+            // and drained asynchronously here, their text is discarded.
+            p.BeginOutputReadLine();
+            p.BeginErrorReadLine();
             sw=process.StandardInput;
 
             wr("initProcess: created; pid="+p.Id+" inpath="+inpath);
@@ -106,8 +108,9 @@ namespace elmevio.ccw.server
 
         public static void outCCWCommand(CCWCommand cmd)
         {
-            // Substring throws when the command text is shorter than 30 characters.
-            wr("outCCWCommand "+cmd.getExec().ToString().Substring(0,30));
+            // Logs at most the first 30 characters of the command text.
+            string exec=cmd.getExec().ToString();
+            wr("outCCWCommand "+exec.Substring(0,Math.Min(30,exec.Length)));
 
             CCWCommandWriter.write(cmd, sw);
         }
