@@ -94,6 +94,12 @@ namespace elmevio.ccw.server.Tests
 			report.CloseApp();
 			wait(report);
 
+			// An elem without a key is skipped: it is neither counted nor left as an empty slot.
+			ElmeVioMainImpl skipped = open(copy(File.ReadAllText(GRS).Replace("<elem key=\"Kwota\">", "<elem>")));
+			Assert.Equal(3, skipped.ParametersCount);
+			skipped.GetParameterTypeByName("Kwota");
+			Assert.Equal("Podano nieistniejącą nazwę parametru: Kwota", skipped.LastError);
+
 			// An empty body gets the built-in listing key.
 			ElmeVioMainImpl empty = open(copy(""));
 			Assert.Equal("CDN_GUID", empty.GetParameterNameByIndex(0));
