@@ -1,8 +1,0 @@
-Namespace pl.allegro.webapi
-	
-	Partial Public Class serviceService
-		Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
-		
-    End Class
-	
-End Namespace
