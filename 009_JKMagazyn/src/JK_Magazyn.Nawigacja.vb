@@ -10,17 +10,17 @@ Partial Public Class JK_Magazyn
         Dim _wynik As Boolean = False
         ' Only operators whose description equals the access marker from the registry can log in.
         ' Quotes are doubled so the marker stays inside the SQL literal.
-        Dim dtXX_operator As DataTable = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("Ope_Nazwisko", "CDN.Operatorzy", "(Ope_Opis = '" & Replace(JK_Rejestry.Rejestr_Odczytaj("Znacznik dostępu do aplikacji w opisie na karcie operatora", False).ToString, "'", "''") & "')", "Ope_Nazwisko", True, 0)
-        If dtXX_operator.Rows.Count > 0 Then
-            For Each _Row_XX As DataRow In dtXX_operator.Rows
+        Dim dt_Operatorzy As DataTable = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("Ope_Nazwisko", "CDN.Operatorzy", "(Ope_Opis = '" & Replace(JK_Rejestry.Rejestr_Odczytaj("Znacznik dostępu do aplikacji w opisie na karcie operatora", False).ToString, "'", "''") & "')", "Ope_Nazwisko", True, 0)
+        If dt_Operatorzy.Rows.Count > 0 Then
+            For Each _Row_Operator As DataRow In dt_Operatorzy.Rows
                 ' Builds the login code from the surname field: the first 3 characters of the
                 ' first word plus the first 3 of the rest. "Jan Kowalski" gives "JanKow". With no
                 ' space, only the first 3 characters are used.
-                Dim _OL_XX As String = Mid(Mid(_Row_XX("Ope_Nazwisko"), 1, IIf(InStr(_Row_XX("Ope_Nazwisko"), " ") = 0, 3, InStr(_Row_XX("Ope_Nazwisko"), " "))).Trim, 1, 3)
-                If InStr(_Row_XX("Ope_Nazwisko"), " ") <> 0 Then _OL_XX = _OL_XX & Mid(Mid(_Row_XX("Ope_Nazwisko"), InStr(_Row_XX("Ope_Nazwisko"), " ")).Trim, 1, 3)
+                Dim _Kod_Operatora As String = Mid(Mid(_Row_Operator("Ope_Nazwisko"), 1, IIf(InStr(_Row_Operator("Ope_Nazwisko"), " ") = 0, 3, InStr(_Row_Operator("Ope_Nazwisko"), " "))).Trim, 1, 3)
+                If InStr(_Row_Operator("Ope_Nazwisko"), " ") <> 0 Then _Kod_Operatora = _Kod_Operatora & Mid(Mid(_Row_Operator("Ope_Nazwisko"), InStr(_Row_Operator("Ope_Nazwisko"), " ")).Trim, 1, 3)
                 ' The stored code must equal the built code exactly. The first matching operator
                 ' ends the search.
-                If __Operator_Kod = _OL_XX Then
+                If __Operator_Kod = _Kod_Operatora Then
                     _wynik = True
                     Exit For
                 End If
@@ -70,9 +70,9 @@ Partial Public Class JK_Magazyn
             _Czy_Wz = False
         End If
         ' A locked document is refused before any session row is written or label chosen.
-        Dim d As DataTable = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("*", "dbo.JK_Magazyn_Blokada", "JK_Mag_Blk_DokID=" & _pom_DokumentID, "", False, 0)
-        If d.Rows.Count > 0 Then
-            Dim _Blok As Boolean = d.Rows(0)("JK_Mag_Blk_Blokada")
+        Dim dt_Blokada As DataTable = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("*", "dbo.JK_Magazyn_Blokada", "JK_Mag_Blk_DokID=" & _pom_DokumentID, "", False, 0)
+        If dt_Blokada.Rows.Count > 0 Then
+            Dim _Blok As Boolean = dt_Blokada.Rows(0)("JK_Mag_Blk_Blokada")
             If _Blok = True Then
                 _Czy_Blokada = True
             End If
@@ -88,8 +88,8 @@ Partial Public Class JK_Magazyn
         _Sesja = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("top(1) getdate()", "cdn.tranag", "", "", False, 0).Rows(0)(0)
         ' At most one session row per document and operator is written here, so reopening the same
         ' document adds no duplicate.
-        Dim dtProcentTolerancji As DataTable = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("*", "dbo.JK_Magazyn", "JK_Mag_DokID=" & _pom_DokumentID & " and JK_Mag_Operator='" & Replace(__Operator_Kod, "'", "''") & "'", "", False, 0)
-        If dtProcentTolerancji.Rows.Count = 0 Then
+        Dim dt_Sesja_Operatora As DataTable = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("*", "dbo.JK_Magazyn", "JK_Mag_DokID=" & _pom_DokumentID & " and JK_Mag_Operator='" & Replace(__Operator_Kod, "'", "''") & "'", "", False, 0)
+        If dt_Sesja_Operatora.Rows.Count = 0 Then
             Dim Pola As String = "JK_Mag_DokID, JK_Mag_Operator, JK_Mag_Sesja"
             ' Needs a selected row in DGV_WZ. Its ID must be the same document as _pom_DokumentID
             ' used in the lookup above.
@@ -234,7 +234,7 @@ Partial Public Class JK_Magazyn
         End If
         If komunikat.Trim <> "" Then
             ' Only OK deletes surpluses and moves on to saving.
-            If JK_Bibliotekax_4.Module_Komunikat.JK_Komunikat(1, 16, "", komunikat, "Usuń nadwyżki i przejdź do zapisu dokumentu", 0, "Wróć do edycji dokumentu", 0, True, -1, Windows.Forms.DialogResult.OK, -1, "", 0) = Windows.Forms.DialogResult.OK Then
+            If JK_Bibliotekax_4.Module_Komunikat.JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Czerwony, JK_Funkcje_Graficzne._Ikona.ICO_Pytanie, "", komunikat, "Usuń nadwyżki i przejdź do zapisu dokumentu", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, "Wróć do edycji dokumentu", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, Windows.Forms.DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak) = Windows.Forms.DialogResult.OK Then
                 Kasowanie_Nadwyzek_Przed_Zapisem()
                 Pokaz_Panel_Zapis_Dokumentu()
             Else

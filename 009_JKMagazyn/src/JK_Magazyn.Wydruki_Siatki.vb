@@ -267,7 +267,7 @@ Partial Public Class JK_Magazyn
                            __Operator_Kod
                     TextBox_Logowanie.Text = ""
                     __Operator_Kod = ""
-                    Komunikat1.Label_Opis.Text = "Brak takiego operatora" & Chr(13) & Chr(10) & _
+                    Komunikat1.Label_Opis.Text = "Brak takiego operatora" & vbCrLf & _
                                                  "lub operator nie ma uprawnień!"
                     Komunikat1.ShowDialog(Me)
 

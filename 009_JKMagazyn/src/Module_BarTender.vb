@@ -106,13 +106,13 @@ Module Module_BarTender
             Exit Sub
         End If
 
-        Dim ttt As String
-        ttt = _Tabela_adr_patkiet.Rows(0).Item("KnA_WartoscTxt").ToString.ToUpper
+        Dim _Rodzaj_Etykiety As String
+        _Rodzaj_Etykiety = _Tabela_adr_patkiet.Rows(0).Item("KnA_WartoscTxt").ToString.ToUpper
 
         ' Attribute values and template file names are not numbered alike: ETYKIETA_2 opens
         ' etykieta_3.btw. Any other value opens nothing, so btFormat keeps the format that was
         ' open before and all flags stay False.
-        Select Case ttt
+        Select Case _Rodzaj_Etykiety
 
             Case "", "ETYKIETA_1"
                 btFormat = btApp.Formats.Open(My.Application.Info.DirectoryPath & "\etykieta_1.btw", False, "")

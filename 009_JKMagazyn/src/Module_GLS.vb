@@ -9,7 +9,7 @@ Module Module_GLS
         Dim Si As Integer = 1
         Dim SposobDostawy As Object
         Dim Zawartosc As String
-        Dim infoname As String
+        Dim Sciezka_Pliku_GLS As String
 
         If _Czytaj_z_atrybutow_Allegro = True Then
             Dim Doc As CDNHlmn.DokumentHaMag = GenerujDokumenty.InPost_Dokument_RO
@@ -24,7 +24,7 @@ Module Module_GLS
 
         ' This is a case-sensitive prefix match, so text may follow the method name.
         If Mid(SposobDostawy, 1, Len("Przesyłka kurierska")) = "Przesyłka kurierska" Then
-            If _Sciezka_do_folderu_eksportu_plikow_GLS.ToString.Trim <> "" Then
+            If _Sciezka_do_folderu_eksportu_plikow_GLS.Trim <> "" Then
                 Form_Status_Dodaj_Opis("Przygotowuję plik dla GLS...", False)
                 Try
 
@@ -72,9 +72,9 @@ Module Module_GLS
 
                                 ' Counts document lines whose Twr_Typ is 1; more than one such
                                 ' line, or a weight above one parcel, opens the count dialog.
-                                Dim pl As DataTable = Tabela_Select("CDN.TraElem.TrE_TrEID", "CDN.TraElem INNER JOIN CDN.Towary ON CDN.TraElem.TrE_TwrId = CDN.Towary.Twr_TwrId", "(CDN.Towary.Twr_Typ = 1) AND (CDN.TraElem.TrE_TrNId = " & _pom_DokumentID & ")", "", False, 0)
+                                Dim DT_Pozycje_Towarowe As DataTable = Tabela_Select("CDN.TraElem.TrE_TrEID", "CDN.TraElem INNER JOIN CDN.Towary ON CDN.TraElem.TrE_TwrId = CDN.Towary.Twr_TwrId", "(CDN.Towary.Twr_Typ = 1) AND (CDN.TraElem.TrE_TrNId = " & _pom_DokumentID & ")", "", False, 0)
 
-                                If DT.Rows(0).Item("Waga") > CInt(_Waga_paczki_kg) Or pl.Rows.Count > 1 Then
+                                If DT.Rows(0).Item("Waga") > CInt(_Waga_paczki_kg) Or DT_Pozycje_Towarowe.Rows.Count > 1 Then
 
                                     JK_Magazyn._pom_ilosc_paczek = Ilosc
                                     Ilosc_Paczek.ShowDialog()
@@ -125,12 +125,12 @@ Module Module_GLS
                         ' Uses the reference number, or the full document number when it is empty,
                         ' with "/" replaced by "_" for the file name ("FA/7/A" gives
                         ' "FA_7_A.txt"). An existing file of that name is overwritten.
-                        infoname = _Sciezka_do_folderu_eksportu_plikow_GLS & IIf(InStrRev(_Sciezka_do_folderu_eksportu_plikow_GLS, "\") = 1, "", "\") & IIf(DT.Rows(0).Item(_Pole_TraNag_z_NrRef).ToString.Trim <> "", DT.Rows(0).Item(_Pole_TraNag_z_NrRef).ToString.Trim, DT.Rows(0).Item("Trn_NumerPelny").ToString.Trim).ToString.Replace("/", "_") & ".txt"
+                        Sciezka_Pliku_GLS = _Sciezka_do_folderu_eksportu_plikow_GLS & IIf(InStrRev(_Sciezka_do_folderu_eksportu_plikow_GLS, "\") = 1, "", "\") & IIf(DT.Rows(0).Item(_Pole_TraNag_z_NrRef).ToString.Trim <> "", DT.Rows(0).Item(_Pole_TraNag_z_NrRef).ToString.Trim, DT.Rows(0).Item("Trn_NumerPelny").ToString.Trim).ToString.Replace("/", "_") & ".txt"
 
                         ' The encodings are exclusive and checked in order: Base64 of UTF-8 first,
                         ' then Windows-1250, then plain UTF-8.
                         If _UTF_8_Base64 = True Then
-                            Dim sw1 As New IO.StreamWriter(infoname) 'UTF-8 w base64
+                            Dim sw1 As New IO.StreamWriter(Sciezka_Pliku_GLS) 'UTF-8 w base64
 
                             Dim b1() As Byte = System.Text.Encoding.UTF8.GetBytes(Zawartosc)
                             Dim base64_1 As String = Convert.ToBase64String(b1)
@@ -139,7 +139,7 @@ Module Module_GLS
 
                         ElseIf _Windows_1250 = True Then
                             Dim Win1250_encoding As System.Text.Encoding = System.Text.Encoding.GetEncoding("Windows-1250") 'EKSPORT Comarch w windows-1250
-                            Dim sw2 As New IO.StreamWriter(infoname, False, Win1250_encoding)
+                            Dim sw2 As New IO.StreamWriter(Sciezka_Pliku_GLS, False, Win1250_encoding)
 
                             sw2.Write(Zawartosc)
                             sw2.Flush()
@@ -147,7 +147,7 @@ Module Module_GLS
 
                         Else
                             Dim objStream As IO.FileStream
-                            objStream = IO.File.Create(infoname)
+                            objStream = IO.File.Create(Sciezka_Pliku_GLS)
                             Dim data() As Byte
                             data = New System.Text.UTF8Encoding(IIf(_UTF_8_z_BOM = True, True, False)).GetBytes(Zawartosc)
 

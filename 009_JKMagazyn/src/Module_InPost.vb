@@ -12,7 +12,7 @@ Module Module_InPost
         ' Reset first so the flag from a previous document cannot carry over.
         GenerujDokumenty.Czy_InPost = False
 
-        Dim PP As String = ""
+        Dim _Opis_Paczkomatu As String = ""
 
         Dim Pob_Platnosc As String = ""
 
@@ -20,9 +20,9 @@ Module Module_InPost
             Dim Doc As CDNHlmn.DokumentHaMag = GenerujDokumenty.InPost_Dokument_RO
             Dim Atr As CDNTwrb1.DokAtrybut = Doc.Atrybuty("DAt_Kod = '" & Replace(JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z informacją o wybranym paczkomacie InPost", False).ToString.ToUpper.Trim, "'", "''") & "'")
 
-            ' Only the comparison is upper-cased; PP keeps the attribute value as entered.
+            ' Only the comparison is upper-cased; _Opis_Paczkomatu keeps the attribute value as entered.
             If Mid(Atr.Wartosc.ToUpper, 1, Len("PACZKOMAT")) = "PACZKOMAT" Then
-                PP = Atr.Wartosc
+                _Opis_Paczkomatu = Atr.Wartosc
                 GenerujDokumenty.Czy_InPost = True
             End If
 
@@ -31,13 +31,13 @@ Module Module_InPost
             Pob_Platnosc = Atr.Wartosc
         Else
 
-            PP = GenerujDokumenty.InPost_Dokument_RO.PodAdres.Dodatkowe
+            _Opis_Paczkomatu = GenerujDokumenty.InPost_Dokument_RO.PodAdres.Dodatkowe
 
             ' Both prefixes are needed because "InPost => Paczkomat" does not start with
             ' "Paczkomat". Unlike the attribute path, this check is case-sensitive.
-            If Mid(PP, 1, Len("InPost => Paczkomat")) = "InPost => Paczkomat" Then
+            If Mid(_Opis_Paczkomatu, 1, Len("InPost => Paczkomat")) = "InPost => Paczkomat" Then
                 GenerujDokumenty.Czy_InPost = True
-            ElseIf Mid(PP, 1, Len("Paczkomat")) = "Paczkomat" Then
+            ElseIf Mid(_Opis_Paczkomatu, 1, Len("Paczkomat")) = "Paczkomat" Then
                 GenerujDokumenty.Czy_InPost = True
 
             End If
@@ -161,7 +161,7 @@ Module Module_InPost
                     ' matched entry.
                     If BRAK_IDsprzedajacego = True Then
                         ' "Paczkomat KRA010" gives "KRA010"; the text before "Paczkomat" is kept.
-                        Dim Pa As String = PP.ToString.Trim.Replace("Paczkomat", "").Trim
+                        Dim _Kod_Paczkomatu As String = _Opis_Paczkomatu.Trim.Replace("Paczkomat", "").Trim
 
                         ' Test mode switches to the sandbox endpoints and replaces the customer's
                         ' locker with a fixed one.
@@ -169,7 +169,7 @@ Module Module_InPost
                             _Url = "http://sandbox-api.paczkomaty.pl"
                             _Urls = "https://sandbox-api.paczkomaty.pl/"
 
-                            Pa = "KRA010"
+                            _Kod_Paczkomatu = "KRA010"
 
                         End If
 
@@ -193,7 +193,7 @@ Module Module_InPost
                                                                     pOrderCourier,
                                                                     pPpunkt, pPpunktWysylki, "uwagi:",
                                                                     Year(Doc.DataDok).ToString & Month(Doc.DataDok).ToString & Format(Doc.NumerNr, "00000"),
-                                                                    dane, Pa, _Paczka_Gabaryt, _Etykieta_Format_Strony, _Eytkieta_Format_Pliku,
+                                                                    dane, _Kod_Paczkomatu, _Paczka_Gabaryt, _Etykieta_Format_Strony, _Eytkieta_Format_Pliku,
                                                                     JK_Bibliotekax_4.Module_JK_Funkcje.JK_LastChar(kierunek_eksportu, "\"),
                                                                     DukowanaDrukarka, Pob_Platnosc)
 

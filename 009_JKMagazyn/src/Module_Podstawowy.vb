@@ -149,8 +149,8 @@ Module Module_Podstawowy
                             ' A match found only through the EAN list means another unit was
                             ' scanned. Only non-default EANs that have a TwrJMZ conversion row
                             ' qualify; with none, the scan is rejected here.
-                            Dim pom_dt_Operator As DataTable = Tabela_Select("TwE_JM, TwE_TwrID, TwJZ_JMPrzelicznikL, TwJZ_JMPrzelicznikM", "CDN.TwrEan INNER JOIN CDN.TwrJMZ ON CDN.TwrEan.TwE_TwrID = CDN.TwrJMZ.TwJZ_TwrID AND CDN.TwrEan.TwE_JM = CDN.TwrJMZ.TwJZ_JM", "(CDN.TwrEan.TwE_EAN = '" & Tekst_SQL(_ZESKANOWANY_STRING) & "') AND (CDN.TwrEan.TwE_Domyslny = 0)", "")
-                            If pom_dt_Operator.Rows.Count = 0 Then
+                            Dim pom_dt_EAN As DataTable = Tabela_Select("TwE_JM, TwE_TwrID, TwJZ_JMPrzelicznikL, TwJZ_JMPrzelicznikM", "CDN.TwrEan INNER JOIN CDN.TwrJMZ ON CDN.TwrEan.TwE_TwrID = CDN.TwrJMZ.TwJZ_TwrID AND CDN.TwrEan.TwE_JM = CDN.TwrJMZ.TwJZ_JM", "(CDN.TwrEan.TwE_EAN = '" & Tekst_SQL(_ZESKANOWANY_STRING) & "') AND (CDN.TwrEan.TwE_Domyslny = 0)", "")
+                            If pom_dt_EAN.Rows.Count = 0 Then
                                 Komunikat1.Label_Nazwa_Z_EAN.Text = _ZESKANOWANY_STRING
                                 If _Czy_Kolektor Then
                                     Form_Status_Formatka.Focus()
@@ -166,13 +166,13 @@ Module Module_Podstawowy
                                 Exit Sub
                             End If
 
-                            Dim TwJZ_JM As String = pom_dt_Operator.Rows(0)("TwE_JM")
-                            Dim JMPrzelicznikL As Double = pom_dt_Operator.Rows(0)("TwJZ_JMPrzelicznikL")
-                            Dim JMPrzelicznikM As Double = pom_dt_Operator.Rows(0)("TwJZ_JMPrzelicznikM")
+                            Dim TwJZ_JM As String = pom_dt_EAN.Rows(0)("TwE_JM")
+                            Dim JMPrzelicznikL As Double = pom_dt_EAN.Rows(0)("TwJZ_JMPrzelicznikL")
+                            Dim JMPrzelicznikM As Double = pom_dt_EAN.Rows(0)("TwJZ_JMPrzelicznikM")
 
 
                             Dim pom_dt_BZ As DataTable
-                            pom_dt_BZ = Tabela_Select("Twr_JM, 1 as JMPrzelicznikL, 1 as JMPrzelicznikM", "CDN.Towary", "(Twr_TwrID = " & pom_dt_Operator.Rows(0)("TwE_TwrID") & ") " & " ")
+                            pom_dt_BZ = Tabela_Select("Twr_JM, 1 as JMPrzelicznikL, 1 as JMPrzelicznikM", "CDN.Towary", "(Twr_TwrID = " & pom_dt_EAN.Rows(0)("TwE_TwrID") & ") " & " ")
                             Dim JMZ_BZ As String = pom_dt_BZ.Rows(0)("Twr_JM")
                             Dim JMPrzelicznikL_BZ As Double = pom_dt_BZ.Rows(0)("JMPrzelicznikL")
                             Dim JMPrzelicznikM_BZ As Double = pom_dt_BZ.Rows(0)("JMPrzelicznikM")
@@ -191,7 +191,7 @@ Module Module_Podstawowy
                             Dim pom_dt_B1 As DataTable
                             ' Requires a TwrJMZ row for the unit of the document line. With none,
                             ' Rows(0) throws.
-                            pom_dt_B1 = Tabela_Select("TwJZ_JMPrzelicznikL, TwJZ_JMPrzelicznikM", "CDN.TwrJMZ", "(TwJZ_TwrID = " & pom_dt_Operator.Rows(0)("TwE_TwrID") & ") AND (TwJZ_JM = N'" & Tekst_SQL(_JM_Towar) & "')")
+                            pom_dt_B1 = Tabela_Select("TwJZ_JMPrzelicznikL, TwJZ_JMPrzelicznikM", "CDN.TwrJMZ", "(TwJZ_TwrID = " & pom_dt_EAN.Rows(0)("TwE_TwrID") & ") AND (TwJZ_JM = N'" & Tekst_SQL(_JM_Towar) & "')")
 
                             Dim JMPrzelicznikL_B1 As Double = pom_dt_B1.Rows(0)("TwJZ_JMPrzelicznikL")
                             Dim JMPrzelicznikM_B1 As Double = pom_dt_B1.Rows(0)("TwJZ_JMPrzelicznikM")
@@ -209,9 +209,9 @@ Module Module_Podstawowy
                     ' A code that is on no document line is accepted only when goods from outside
                     ' the document are allowed and the EAN exists in TwrEan.
                     If _Zezwalaj_Na_Towar_Spoza_Dokumentu Then
-                        Dim pom_dt_Operator As DataTable = Tabela_Select("TwE_JM, TwE_Domyslny, TwE_TwrID, TwJZ_JMPrzelicznikL, TwJZ_JMPrzelicznikM", "CDN.TwrEan LEFT OUTER JOIN CDN.TwrJMZ ON CDN.TwrEan.TwE_TwrID = CDN.TwrJMZ.TwJZ_TwrID AND CDN.TwrEan.TwE_JM = CDN.TwrJMZ.TwJZ_JM", "(CDN.TwrEan.TwE_EAN = '" & Tekst_SQL(_ZESKANOWANY_STRING) & "') ")
+                        Dim pom_dt_EAN As DataTable = Tabela_Select("TwE_JM, TwE_Domyslny, TwE_TwrID, TwJZ_JMPrzelicznikL, TwJZ_JMPrzelicznikM", "CDN.TwrEan LEFT OUTER JOIN CDN.TwrJMZ ON CDN.TwrEan.TwE_TwrID = CDN.TwrJMZ.TwJZ_TwrID AND CDN.TwrEan.TwE_JM = CDN.TwrJMZ.TwJZ_JM", "(CDN.TwrEan.TwE_EAN = '" & Tekst_SQL(_ZESKANOWANY_STRING) & "') ")
 
-                        If pom_dt_Operator.Rows.Count > 0 Then
+                        If pom_dt_EAN.Rows.Count > 0 Then
                             Dim Sql As String = ""
                             Sql &= " INSERT INTO JK_Magazyn_Elem " & vbNewLine
                             Sql &= " ( JK_Mag_Elem_Ilosc_Dok, JK_Mag_Elem_DokID, JK_Mag_Elem_ElemID, JK_Mag_Elem_Operator, JK_Mag_Elem_Ilosc_Skan, JK_Mag_Elem_Sesja, JK_Mag_Elem_Zapisane, JK_Mag_Elem_TwrID                                            , JK_Mag_Elem_Ilosc_Skan_Nadwyzka) " & vbNewLine
@@ -220,7 +220,7 @@ Module Module_Podstawowy
                             ' Goods from outside the document get a negative element ID (minus the goods ID): skipping changes removes them.
                             Dim Polecenie As New SqlClient.SqlCommand(Sql, Tabela_WykonajPolecenie_Baza_Command.Connection)
                             Polecenie.Parameters.AddWithValue("@DokID", _pom_DokumentID)
-                            Polecenie.Parameters.AddWithValue("@ID", -CInt(pom_dt_Operator.Rows(0)("TwE_TwrID")))
+                            Polecenie.Parameters.AddWithValue("@ID", -CInt(pom_dt_EAN.Rows(0)("TwE_TwrID")))
                             Polecenie.Parameters.AddWithValue("@Oper", __Operator_Kod)
                             Polecenie.Parameters.AddWithValue("@Sesja", _Sesja.ToString)
                             Polecenie.Parameters.AddWithValue("@EAN", _ZESKANOWANY_STRING)
@@ -1075,9 +1075,7 @@ Module Module_Podstawowy
         If pom_tabela.Rows.Count = 0 Then
             Dim Plik_SQl As System.IO.StreamReader
             Plik_SQl = New System.IO.StreamReader(JK_LastChar(My.Application.Info.DirectoryPath, "\") & "sql.txt")
-            Dim pom_string As String = ""
-            pom_string = Plik_SQl.ReadToEnd
-            Tabela_WykonajPolecenie(pom_string)
+            Tabela_WykonajPolecenie(Plik_SQl.ReadToEnd)
         End If
     End Sub
     ''' <summary>
@@ -1095,10 +1093,10 @@ Module Module_Podstawowy
         ElseIf CDbl(JK_Null(pom_row.Cells("DGV_WZ_ELEM_Ilosc_Skan").Value, 0)) >= CDbl(JK_Null(pom_row.Cells("DGV_WZ_ELEM_Ilosc").Value, 0)) _
             And Not CDbl(JK_Null(pom_row.Cells("DGV_WZ_ELEM_Ilosc_Skan").Value, 0)) = 0 Then
             pom_row.Cells(0).Value = My.Resources.META_CZERWONA_16x16
-        ElseIf Not pom_row.Cells("DGV_WZ_ELEM_OPER").Value.ToString.ToUpper = __Operator_Kod.ToString.ToUpper _
+        ElseIf Not pom_row.Cells("DGV_WZ_ELEM_OPER").Value.ToString.ToUpper = __Operator_Kod.ToUpper _
     And CDbl(JK_Null(pom_row.Cells("DGV_WZ_ELEM_Ilosc_Skan").Value, 0)) > 0 Then
             pom_row.Cells(0).Value = My.Resources.Resources.Operator_Logowanie_16x16
-        ElseIf pom_row.Cells("DGV_WZ_ELEM_OPER").Value.ToString.ToUpper = __Operator_Kod.ToString.ToUpper _
+        ElseIf pom_row.Cells("DGV_WZ_ELEM_OPER").Value.ToString.ToUpper = __Operator_Kod.ToUpper _
                  And CDbl(JK_Null(pom_row.Cells("DGV_WZ_ELEM_Ilosc_Skan").Value, 0)) > 0 Then
             pom_row.Cells(0).Value = My.Resources.FLAGA_NIEBIESKA_16x16
         ElseIf CDbl(JK_Null(pom_row.Cells("DGV_WZ_ELEM_Ilosc_Skan").Value, 0)) = 0 _

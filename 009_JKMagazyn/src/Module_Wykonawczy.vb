@@ -12,7 +12,7 @@ Module Module_Wykonawczy
 
     Public czy_dokument_w_realizacji As Boolean = False
 
-    Sub Dodaj_Ilosc(TwrID As Integer, _Ilosc_DBL As Double, _Czy_Kolektor As Boolean, pom_Cur_Selected_Row As Integer)
+    Sub Dodaj_Ilosc(TwrID As Integer, _Ilosc_DBL As Double, _Czy_Kolektor As Boolean, _Wybrane_ID As Integer)
 
         ' The decimal comma is swapped for a dot so the quantity is a valid SQL number literal.
         ' The surplus is the scanned total above the document quantity, never below 0: scanned 3,
@@ -30,7 +30,7 @@ Module Module_Wykonawczy
                 ' With an empty scan string the row is matched by the selected element ID.
                 ' Otherwise it is matched by an exact EAN or by the scan appearing inside EAN_x.
                 ' Only the first match is handled because of the Exit For below.
-                If (_ZESKANOWANY_STRING.Trim = "" And pom_Cur_Selected_Row = JK_Null(CellRow_.Cells("DGV_WZ_ELEM_ELEMID").Value, 0)) Or (Not _ZESKANOWANY_STRING.Trim = "" And (CellRow_.Cells("DGV_WZ_ELEM_EAN").Value = _ZESKANOWANY_STRING Or Not InStr(CellRow_.Cells("DGV_WZ_ELEM_EAN_x").Value, _ZESKANOWANY_STRING) = 0)) Then
+                If (_ZESKANOWANY_STRING.Trim = "" And _Wybrane_ID = JK_Null(CellRow_.Cells("DGV_WZ_ELEM_ELEMID").Value, 0)) Or (Not _ZESKANOWANY_STRING.Trim = "" And (CellRow_.Cells("DGV_WZ_ELEM_EAN").Value = _ZESKANOWANY_STRING Or Not InStr(CellRow_.Cells("DGV_WZ_ELEM_EAN_x").Value, _ZESKANOWANY_STRING) = 0)) Then
                     With CellRow_
                         .Selected = True
 

@@ -32,7 +32,7 @@ Module Module_ZEBRA
 
         Dim _Etykieta As String
         Dim objReader As New StreamReader(JK_LastChar(ZEBRA_sciezka_do_etykiet, "\") & ZEBRA_nazwa_etykiety_Karton)
-        Dim _ETY As String = objReader.ReadToEnd()
+        Dim _Wzor_Etykiety As String = objReader.ReadToEnd()
         Dim _ZCPoPrzecinku As Integer = 2
         Try
             _ZCPoPrzecinku = CInt(ZEBRA_ceny_cale_ile_po_przecinku)
@@ -45,10 +45,10 @@ Module Module_ZEBRA
         ' The template is loaded once and filled across all rows, and a single label is printed
         ' after the loop. A placeholder that an earlier row has already replaced is not filled
         ' again by later rows.
-        _Etykieta = _ETY
-        Dim __DT As DataTable = Tabela_Select("*", "JK_Magazyn_Elem", "JK_Mag_Elem_DokID = " & JK_Mag_Elem_DokID, "", False, 0)
+        _Etykieta = _Wzor_Etykiety
+        Dim _DT_Elementy As DataTable = Tabela_Select("*", "JK_Magazyn_Elem", "JK_Mag_Elem_DokID = " & JK_Mag_Elem_DokID, "", False, 0)
 
-        For Each r1 As DataRow In __DT.Rows
+        For Each r1 As DataRow In _DT_Elementy.Rows
             Dim _DT_Twrb As DataTable = Tabela_Select("*", "cdn.Towary", "Twr_TwrID = " & r1("Twr_TwrID"), "", False, 0)
             For Each JK_twrB_Row As DataRow In _DT_Twrb.Rows
                 Try
@@ -74,7 +74,7 @@ Module Module_ZEBRA
                                 ' message, and no label text is filled for it.
                                 If s_.Length > _ZZnakProd Then
                                     Flaga_Blad_w_nazwie_dluzszy_niz_dopuszczalny = True
-                                    JK_Komunikat(1, 20, "Błąd", "W towarze " & JK_twrB_Row("Twr_Kod") & " wyraz (" & s_ & ") jest dłuższy niż dopuszczalne " & _ZZnakProd & " znaków." & "|| Podziel wyraz w cenniku i podmień pozycję w dokumencie." & "||Etykieta nie będzie wydrukowana!", "", 1, "", 0, True, -1, DialogResult.OK, -1, "", 0)
+                                    JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Czerwony, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Błąd", "W towarze " & JK_twrB_Row("Twr_Kod") & " wyraz (" & s_ & ") jest dłuższy niż dopuszczalne " & _ZZnakProd & " znaków." & "|| Podziel wyraz w cenniku i podmień pozycję w dokumencie." & "||Etykieta nie będzie wydrukowana!", "", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak)
                                     Exit For
                                 End If
                             Next
@@ -82,7 +82,7 @@ Module Module_ZEBRA
                                 Dim i As Integer = 0
                                 Dim start As Integer = 0
                                 For i = 0 To tablica.Length - 1
-                                    If Flaga_1 = False And CStr((_linia1 & IIf(_linia1.Trim() <> "", " ", "") & tablica(i))).ToString.Trim.Length <= _ZZnakProd Then
+                                    If Flaga_1 = False And CStr((_linia1 & IIf(_linia1.Trim() <> "", " ", "") & tablica(i))).Trim.Length <= _ZZnakProd Then
                                         _linia1 = _linia1 & IIf(_linia1.Trim() <> "", " ", "") & tablica(i)
                                     Else
                                         Flaga_1 = True
@@ -96,7 +96,7 @@ Module Module_ZEBRA
                                 ' word starts the next line.
                                 start = i
                                 For i = start To tablica.Length - 1
-                                    If Flaga_2 = False And CStr((_linia2 & IIf(_linia2.Trim() <> "", " ", "") & tablica(i))).ToString.Trim.Length <= _ZZnakProd Then
+                                    If Flaga_2 = False And CStr((_linia2 & IIf(_linia2.Trim() <> "", " ", "") & tablica(i))).Trim.Length <= _ZZnakProd Then
                                         _linia2 = _linia2 & IIf(_linia2.Trim() <> "", " ", "") & tablica(i)
                                     Else
                                         Flaga_2 = True
@@ -109,7 +109,7 @@ Module Module_ZEBRA
                                 ' in three lines are not put on the label.
                                 start = i
                                 For i = start To tablica.Length - 1
-                                    If Flaga_3 = False And CStr((_linia3 & IIf(_linia3.Trim() <> "", " ", "") & tablica(i))).ToString.Trim.Length <= _ZZnakProd Then
+                                    If Flaga_3 = False And CStr((_linia3 & IIf(_linia3.Trim() <> "", " ", "") & tablica(i))).Trim.Length <= _ZZnakProd Then
                                         _linia3 = _linia3 & IIf(_linia3.Trim() <> "", " ", "") & tablica(i)
                                     Else
                                         Flaga_3 = True
@@ -254,7 +254,7 @@ Module Module_ZEBRA
 
                     End If
                 Catch ex As Exception
-                    JK_Komunikat(1, 20, "Błąd", ex.Message, "", 1, "", 0, True, -1, DialogResult.OK, -1, "", 0)
+                    JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Czerwony, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Błąd", ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak)
                 End Try
             Next
 
@@ -280,7 +280,7 @@ Module Module_ZEBRA
 
         Dim _Etykieta As String
         Dim objReader As New StreamReader(JK_LastChar(ZEBRA_sciezka_do_etykiet, "\") & ZEBRA_nazwa_etykiety)
-        Dim _ETY As String = objReader.ReadToEnd()
+        Dim _Wzor_Etykiety As String = objReader.ReadToEnd()
         Dim _ZCPoPrzecinku As Integer = 2
         Try
             _ZCPoPrzecinku = CInt(ZEBRA_ceny_cale_ile_po_przecinku)
@@ -293,7 +293,7 @@ Module Module_ZEBRA
         For Each JK_twrB_Row As DataRow In _DT_Twrb.Rows
             ' The template is reloaded for each product, so each label starts with all its
             ' placeholders intact.
-            _Etykieta = _ETY
+            _Etykieta = _Wzor_Etykiety
             Try
 
                 ' A count of 0 skips the product entirely: nothing is filled, saved or printed.
@@ -318,7 +318,7 @@ Module Module_ZEBRA
                         For Each s_ As String In tablica
                             If s_.Length > _ZZnakProd Then
                                 Flaga_Blad_w_nazwie_dluzszy_niz_dopuszczalny = True
-                                JK_Komunikat(1, 20, "Błąd", "W towarze " & JK_twrB_Row("Twr_Kod") & " wyraz (" & s_ & ") jest dłuższy niż dopuszczalne " & _ZZnakProd & " znaków." & "|| Podziel wyraz w cenniku i podmień pozycję w dokumencie." & "||Etykieta nie będzie wydrukowana!", "", 1, "", 0, True, -1, DialogResult.OK, -1, "", 0)
+                                JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Czerwony, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Błąd", "W towarze " & JK_twrB_Row("Twr_Kod") & " wyraz (" & s_ & ") jest dłuższy niż dopuszczalne " & _ZZnakProd & " znaków." & "|| Podziel wyraz w cenniku i podmień pozycję w dokumencie." & "||Etykieta nie będzie wydrukowana!", "", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak)
                                 Exit For
                             End If
                         Next
@@ -326,7 +326,7 @@ Module Module_ZEBRA
                             Dim i As Integer = 0
                             Dim start As Integer = 0
                             For i = 0 To tablica.Length - 1
-                                If Flaga_1 = False And CStr((_linia1 & IIf(_linia1.Trim() <> "", " ", "") & tablica(i))).ToString.Trim.Length <= _ZZnakProd Then
+                                If Flaga_1 = False And CStr((_linia1 & IIf(_linia1.Trim() <> "", " ", "") & tablica(i))).Trim.Length <= _ZZnakProd Then
                                     _linia1 = _linia1 & IIf(_linia1.Trim() <> "", " ", "") & tablica(i)
                                 Else
                                     Flaga_1 = True
@@ -336,7 +336,7 @@ Module Module_ZEBRA
 
                             start = i
                             For i = start To tablica.Length - 1
-                                If Flaga_2 = False And CStr((_linia2 & IIf(_linia2.Trim() <> "", " ", "") & tablica(i))).ToString.Trim.Length <= _ZZnakProd Then
+                                If Flaga_2 = False And CStr((_linia2 & IIf(_linia2.Trim() <> "", " ", "") & tablica(i))).Trim.Length <= _ZZnakProd Then
                                     _linia2 = _linia2 & IIf(_linia2.Trim() <> "", " ", "") & tablica(i)
                                 Else
                                     Flaga_2 = True
@@ -346,7 +346,7 @@ Module Module_ZEBRA
 
                             start = i
                             For i = start To tablica.Length - 1
-                                If Flaga_3 = False And CStr((_linia3 & IIf(_linia3.Trim() <> "", " ", "") & tablica(i))).ToString.Trim.Length <= _ZZnakProd Then
+                                If Flaga_3 = False And CStr((_linia3 & IIf(_linia3.Trim() <> "", " ", "") & tablica(i))).Trim.Length <= _ZZnakProd Then
                                     _linia3 = _linia3 & IIf(_linia3.Trim() <> "", " ", "") & tablica(i)
                                 Else
                                     Flaga_3 = True
@@ -470,7 +470,7 @@ Module Module_ZEBRA
 
                 End If
             Catch ex As Exception
-                JK_Komunikat(1, 20, "Błąd", ex.Message, "", 1, "", 0, True, -1, DialogResult.OK, -1, "", 0)
+                JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Czerwony, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Błąd", ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak)
             End Try
         Next
 
@@ -485,14 +485,14 @@ Module Module_ZEBRA
         ' Retries until the temp file can be created. The loop has no exit other than success.
         While Not SuccessfullySaved
             Try
-                Dim FileStream__ As FileStream
+                Dim _Plik_Etykiety As FileStream
 
 
-                FileStream__ = File.Create(_SciezkaTemp & "etykieta.txt")
+                _Plik_Etykiety = File.Create(_SciezkaTemp & "etykieta.txt")
 
                 Dim info = New UTF8Encoding(True).GetBytes(_etykieta)
-                FileStream__.Write(info, 0, info.Length)
-                FileStream__.Close()
+                _Plik_Etykiety.Write(info, 0, info.Length)
+                _Plik_Etykiety.Close()
                 SuccessfullySaved = True
             Catch ex As Exception
                 Module_JK_Funkcje.oo()
@@ -734,32 +734,29 @@ Module Module_ZEBRA
     ''' </summary>
     Private Function Generuj_EAN(_Twr_TwrID As Integer) As String
 
-        Dim Prefix As String = "2000000000008"
-        Dim Prefix_Bez_Sufixa As String = "2000000000008"
+        Dim Max_EAN_TwrEan As String = "2000000000008"
+        Dim Max_EAN_Towary As String = "2000000000008"
 
         ' The bounds are strict string comparisons, so "2000000000008" itself is never counted.
         ' Both tables are read because a generated barcode is written to each of them.
         Dim DT_twrB As DataTable = Tabela_Select("max(TwE_ean) as EAN", "cdn.TwrEAN", "TwE_Ean> '2000000000008' and TwE_Ean< '2999999999991'", "", False, 0)
         Dim DT_twr As DataTable = Tabela_Select("max(Twr_ean) as EAN", "cdn.towary", "Twr_Ean> '2000000000008' and Twr_Ean< '2999999999991'", "", False, 0)
         If DT_twrB.Rows.Count = 0 OrElse IsDBNull(DT_twrB.Rows(0)("EAN")) Then
-            Prefix = "2000000000008"
+            Max_EAN_TwrEan = "2000000000008"
         Else
-            Prefix = DT_twrB.Rows(0)("EAN")
+            Max_EAN_TwrEan = DT_twrB.Rows(0)("EAN")
         End If
         If DT_twr.Rows.Count = 0 OrElse IsDBNull(DT_twr.Rows(0)("EAN")) Then
-            Prefix_Bez_Sufixa = "2000000000008"
+            Max_EAN_Towary = "2000000000008"
         Else
-            Prefix_Bez_Sufixa = DT_twr.Rows(0)("EAN")
+            Max_EAN_Towary = DT_twr.Rows(0)("EAN")
         End If
 
 
         ' Drops the check digit from the highest barcode in each table, adds 1, keeps the larger
         ' number and appends a new check digit. With no earlier barcodes, "2000000000008" gives
         ' 200000000000 + 1 = "200000000001", which becomes "2000000000015".
-        Prefix = JK_Generuj_EAN(JK_MAX(Mid(Prefix, 1, 12) + 1, Mid(Prefix_Bez_Sufixa, 1, 12) + 1))
-
-
-        Return Prefix
+        Return JK_Generuj_EAN(JK_MAX(Mid(Max_EAN_TwrEan, 1, 12) + 1, Mid(Max_EAN_Towary, 1, 12) + 1))
 
     End Function
     ''' <summary>

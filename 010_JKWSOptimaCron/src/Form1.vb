@@ -177,7 +177,7 @@ Public Class Form1
                         Case "Ksieguj_dokument_do_VAT"
                             _odp = dok_do_VAT(CInt(_tmp_parameters(0)), _tmp_parameters(1), _tmp_parameters(2), _tmp_parameters(3))
                         Case "Ksieguj_HA_do_KH"
-                            _odp = JK_WS_Optima_Cron.GenerujDokumenty.ksieguj_HA_do_KH(CInt(_tmp_parameters(0)), CDate(_tmp_parameters(1)), CInt(_tmp_parameters(2)), CInt(_tmp_parameters(3)), CStr(_tmp_parameters(4)), _tmp_parameters(5))
+                            _odp = JK_WS_Optima_Cron.GenerujDokumenty.ksieguj_HA_do_KH(CInt(_tmp_parameters(0)), CDate(_tmp_parameters(1)), CInt(_tmp_parameters(2)), CInt(_tmp_parameters(3)), _tmp_parameters(4), _tmp_parameters(5))
                         Case "Generuj_AM_srodek_trwaly"
                             _odp = JK_WS_Optima_Cron.GenerujDokumenty.srodek_trwaly_generuj_am(CInt(_tmp_parameters(0)), CInt(_tmp_parameters(1)), CInt(_tmp_parameters(2)), CInt(_tmp_parameters(3)), CInt(_tmp_parameters(4)), CInt(_tmp_parameters(5)), _tmp_parameters(6), _tmp_parameters(7))
                         Case "Ksieguj_AM_srodek_trwaly_do_KPiR"
@@ -185,13 +185,13 @@ Public Class Form1
                         Case "Dodaj_dokumentHA"
                             _odp = JK_WS_Optima_Cron.GenerujDokumenty.dodaj_dokumentHA(_tmp_parameters(0), _tmp_parameters(1), _tmp_parameters(2), _tmp_parameters(3))
                         Case "JK_ksieguj_VAT_do_KH"
-                            _odp = JK_WS_Optima_Cron.GenerujDokumenty.ksieguj_VAT_do_KH(CInt(_tmp_parameters(0)), CDate(_tmp_parameters(1)), CInt(_tmp_parameters(2)), CInt(_tmp_parameters(3)), CStr(_tmp_parameters(4)), _tmp_parameters(5))
+                            _odp = JK_WS_Optima_Cron.GenerujDokumenty.ksieguj_VAT_do_KH(CInt(_tmp_parameters(0)), CDate(_tmp_parameters(1)), CInt(_tmp_parameters(2)), CInt(_tmp_parameters(3)), _tmp_parameters(4), _tmp_parameters(5))
                         Case "JK_generuj_deklaracje"
-                            _odp = JK_WS_Optima_Cron.GenerujDokumenty.generuj_deklaracje(CInt(_tmp_parameters(0)), CInt(_tmp_parameters(1)), CInt(_tmp_parameters(2)), CStr(_tmp_parameters(3)), _tmp_parameters(4))
+                            _odp = JK_WS_Optima_Cron.GenerujDokumenty.generuj_deklaracje(CInt(_tmp_parameters(0)), CInt(_tmp_parameters(1)), CInt(_tmp_parameters(2)), _tmp_parameters(3), _tmp_parameters(4))
                         Case "JK_generuj_deklaracje_per_pracownik"
-                            _odp = JK_WS_Optima_Cron.GenerujDokumenty.generuj_deklaracje_per_pracownik(CInt(_tmp_parameters(0)), CInt(_tmp_parameters(1)), CInt(_tmp_parameters(2)), CInt(_tmp_parameters(3)), CStr(_tmp_parameters(4)), _tmp_parameters(5))
+                            _odp = JK_WS_Optima_Cron.GenerujDokumenty.generuj_deklaracje_per_pracownik(CInt(_tmp_parameters(0)), CInt(_tmp_parameters(1)), CInt(_tmp_parameters(2)), CInt(_tmp_parameters(3)), _tmp_parameters(4), _tmp_parameters(5))
                         Case "JK_ksieguj_VAT_do_KPiR", "JK_ksieguj_liste_plac_do_KPiR"
-                            _odp = JK_WS_Optima_Cron.GenerujDokumenty.ksieguj_do_KPiR(CInt(_tmp_parameters(0)), CInt(_tmp_parameters(1)), CStr(_tmp_parameters(2)), _tmp_parameters(3))
+                            _odp = JK_WS_Optima_Cron.GenerujDokumenty.ksieguj_do_KPiR(CInt(_tmp_parameters(0)), CInt(_tmp_parameters(1)), _tmp_parameters(2), _tmp_parameters(3))
                         Case Else
 
                     End Select

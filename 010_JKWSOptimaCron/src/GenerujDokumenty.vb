@@ -44,14 +44,14 @@ Public Module GenerujDokumenty
     End Function
     Public Sub _writeFileLOG(ByVal _par As String)
         '       Write to the file.
-        writeFileLOG = New StreamWriter(("c:\JK_WS_Optima_Cron_" & Format(Now, "yyyy_MM_dd") & ".log").ToString(), True)
+        writeFileLOG = New StreamWriter("c:\JK_WS_Optima_Cron_" & Format(Now, "yyyy_MM_dd") & ".log", True)
         writeFileLOG.WriteLine("localhost ; " & Format(Now, "yyyy-MM-dd HH:mm:ss:fff") & " ; " & _par)
         writeFileLOG.Flush()
         writeFileLOG.Close()
     End Sub
     Public Function Return_Blad(ByVal _Tekst As String) As String
         _writeFileLOG("{""success"":false,""results"":{""error"":""" & _Tekst & """},""totalcount"":0}")
-        Return "{""success"":false,""results"":{""error"":""" & _Tekst.ToString.Replace("'", "\'").Replace("""", "\""") & """},""totalcount"":0}"
+        Return "{""success"":false,""results"":{""error"":""" & _Tekst.Replace("'", "\'").Replace("""", "\""") & """},""totalcount"":0}"
     End Function
     Public Function Return_OK_Tekst(ByVal _JSON As String) As String
         _writeFileLOG("{""success"":true,""results"":" & _JSON & ",""totalcount"":0}")
@@ -63,14 +63,14 @@ Public Module GenerujDokumenty
         pom_tbl = New ArrayList
         If jsonText.Trim <> "" Then
             Try
-                Dim Jsp As New Json.JsonTextParser()
-                Dim ttt As Json.JsonObject = Jsp.Parse(jsonText)
-                Dim otc As New Json.JsonObjectCollection
-                otc.Add(ttt)
-                Dim aaa As Object = otc(0)
-                If aaa.GetType.Name = "JsonArrayCollection" Then
+                Dim _Parser As New Json.JsonTextParser()
+                Dim _Obiekt_JSON As Json.JsonObject = _Parser.Parse(jsonText)
+                Dim _Kolekcja_JSON As New Json.JsonObjectCollection
+                _Kolekcja_JSON.Add(_Obiekt_JSON)
+                Dim _Element_Glowny As Object = _Kolekcja_JSON(0)
+                If _Element_Glowny.GetType.Name = "JsonArrayCollection" Then
                     Dim _poziom As Integer = 0
-                    For Each el In aaa
+                    For Each el In _Element_Glowny
                         _poziom += 1
                         _Last_Error = dekoduj_dane2(el, Format(_poziom, "000000") & "__", 0)
                         If _Last_Error <> _Odp_OK Then
@@ -78,7 +78,7 @@ Public Module GenerujDokumenty
                         End If
                     Next
                 Else
-                    _Last_Error = dekoduj_dane2(aaa, "", 0)
+                    _Last_Error = dekoduj_dane2(_Element_Glowny, "", 0)
                     If _Last_Error <> _Odp_OK Then
                         Return _Last_Error
                     End If
@@ -89,34 +89,34 @@ Public Module GenerujDokumenty
             End Try
         End If
     End Function
-    Private Function dekoduj_dane2(ByVal obj4 As Object, ByVal _name As String, ByVal _poziom As Integer) As String
+    Private Function dekoduj_dane2(ByVal _Kolekcja As Object, ByVal _name As String, ByVal _poziom As Integer) As String
         Try
-            For i As Integer = 0 To (obj4.count - 1)
-                Select Case obj4(i).GetType.Name
+            For i As Integer = 0 To (_Kolekcja.count - 1)
+                Select Case _Kolekcja(i).GetType.Name
                     Case "JsonStringValue"
-                        pom_tbl.Add({_poziom, _name & obj4(i).name, obj4(i).value})
+                        pom_tbl.Add({_poziom, _name & _Kolekcja(i).name, _Kolekcja(i).value})
                     Case "JsonBooleanValue"
-                        pom_tbl.Add({_poziom, _name & obj4(i).name, IIf(IsNothing(obj4(i).value), "", obj4(i).value)})
+                        pom_tbl.Add({_poziom, _name & _Kolekcja(i).name, IIf(IsNothing(_Kolekcja(i).value), "", _Kolekcja(i).value)})
                     Case "JsonNumericValue"
-                        pom_tbl.Add({_poziom, _name & obj4(i).name, obj4(i).value})
+                        pom_tbl.Add({_poziom, _name & _Kolekcja(i).name, _Kolekcja(i).value})
                     Case "JsonArrayCollection"
-                        If obj4(i).count > 0 Then
+                        If _Kolekcja(i).count > 0 Then
                             Dim _nameOLD = _name
-                            _name = _name & obj4(i).name
+                            _name = _name & _Kolekcja(i).name
                             If _name.Trim <> "" Then _name = _name & "_"
-                            _Last_Error = dekoduj_dane2(obj4(i), _name, _poziom + 1)
+                            _Last_Error = dekoduj_dane2(_Kolekcja(i), _name, _poziom + 1)
                             If _Last_Error <> _Odp_OK Then Return _Last_Error
                             _name = _nameOLD
                         End If
                     Case "JsonObjectCollection"
                         Dim _nameOLD = _name
-                        _name = _name & obj4(i).name
+                        _name = _name & _Kolekcja(i).name
                         If _name.Trim <> "" Then _name = _name & "_"
-                        _Last_Error = dekoduj_dane2(obj4(i), _name, _poziom + 1)
+                        _Last_Error = dekoduj_dane2(_Kolekcja(i), _name, _poziom + 1)
                         If _Last_Error <> _Odp_OK Then Return _Last_Error
                         _name = _nameOLD
                     Case Else
-                        Return Return_Blad("Nie obsługiwany typ danych: " & obj4(i).GetType.Name)
+                        Return Return_Blad("Nie obsługiwany typ danych: " & _Kolekcja(i).GetType.Name)
                 End Select
             Next
             Return _Odp_OK

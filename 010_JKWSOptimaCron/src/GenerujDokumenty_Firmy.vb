@@ -15,8 +15,8 @@ Partial Public Module GenerujDokumenty
                     Wylogowanie_Z_Optimy()
                     Return Return_Blad("Niepoprawna nazwa bazy: " & _NazaBazy)
                 End If
-                Dim _JK_Session As DataTable = Tabela_Select("*", "CDN.Bazy", "Baz_Nazwa='" & _NazaBazy & "'", "", True, 0)
-                If _JK_Session.Rows.Count = 0 Then
+                Dim _DT_Bazy As DataTable = Tabela_Select("*", "CDN.Bazy", "Baz_Nazwa='" & _NazaBazy & "'", "", True, 0)
+                If _DT_Bazy.Rows.Count = 0 Then
                     Dim strCon_CDN As String = "Data Source=" & _Serwer & ";" & "Initial Catalog=" & _Serwer_Baza & ";" & IIf(_Serwer_Integrated_Security, "Integrated Security=True", "user id=" & _Serwer_User & ";password=" & _Serwer_Haslo).ToString()
                     Dim cnJK As SqlConnection = New SqlConnection(strCon_CDN)
                     cnJK.Open()
@@ -114,8 +114,8 @@ Partial Public Module GenerujDokumenty
             If Not Nazwa_Bazy_Poprawna(_NazaBazy) Then
                 Return Return_Blad("Niepoprawna nazwa bazy: " & _NazaBazy)
             End If
-            Dim _JK_Session As DataTable = Tabela_Select("*", "CDN.Bazy", "Baz_Nazwa='" & _NazaBazy & "'", "", True, 0)
-            If _JK_Session.Rows.Count <> 0 Then
+            Dim _DT_Bazy As DataTable = Tabela_Select("*", "CDN.Bazy", "Baz_Nazwa='" & _NazaBazy & "'", "", True, 0)
+            If _DT_Bazy.Rows.Count <> 0 Then
                 Dim nazwa_poln As String = "BACKUP DATABASE CDN_" & _NazaBazy.Trim & " TO DISK = '" & JK_LastChar(JK_Rejestry.Rejestr_Odczytaj("Scieżka do kopii baz Optimy", False).ToString.Trim, "\") & _NazaBazy.Trim & "_" & Format(Now, "yyyyMMdd_HHmmss") & ".bac'"
                 Tabela_WykonajPolecenie(nazwa_poln, True, 0)
                 Return Return_OK()
@@ -131,8 +131,8 @@ Partial Public Module GenerujDokumenty
             If Not Nazwa_Bazy_Poprawna(_NazaBazy) Then
                 Return Return_Blad("Niepoprawna nazwa bazy: " & _NazaBazy)
             End If
-            Dim _JK_Session As DataTable = Tabela_Select("*", "CDN.Bazy", "Baz_Nazwa='" & _NazaBazy & "'", "", True, 0)
-            If _JK_Session.Rows.Count <> 0 Then
+            Dim _DT_Bazy As DataTable = Tabela_Select("*", "CDN.Bazy", "Baz_Nazwa='" & _NazaBazy & "'", "", True, 0)
+            If _DT_Bazy.Rows.Count <> 0 Then
                 Dim strCon_CDN As String = "Data Source=" & _Serwer & ";" & "Initial Catalog=" & _Serwer_Baza & ";" & IIf(_Serwer_Integrated_Security, "Integrated Security=True", "user id=" & _Serwer_User & ";password=" & _Serwer_Haslo).ToString()
                 Dim cnCC As SqlConnection = New SqlConnection(strCon_CDN)
                 cnCC.Open()
