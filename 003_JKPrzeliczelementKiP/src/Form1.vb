@@ -55,11 +55,11 @@ Public Class Form1
             ' The list is read from the key registered in the constructor. Each item between
             ' semicolons must equal a TWP_Nazwa exactly, and a trailing semicolon adds an empty
             ' item.
-            Dim katalogi() As String = Rejestr_Odczytaj("Lista elementów rozdzielona średnikiem", False).ToString.Split(";")
+            Dim Lista_Elementow() As String = Rejestr_Odczytaj("Lista elementów rozdzielona średnikiem", False).ToString.Split(";")
 
-            For Each TablicaZnakow As String In katalogi
+            For Each Nazwa_Elementu As String In Lista_Elementow
 
-                ComboBox_Dodatek.Items.Add(TablicaZnakow)
+                ComboBox_Dodatek.Items.Add(Nazwa_Elementu)
 
             Next
 
@@ -82,23 +82,19 @@ Public Class Form1
 
                 Try
 
-                    Dim WP_Przelicz As String = ""
-
-                    WP_Przelicz = "TWP_TwpId"
-
-                    Dim Dod As Data.DataTable = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select(WP_Przelicz, _
+                    Dim Dod As Data.DataTable = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("TWP_TwpId", _
                                      "CDN.TypWyplata", "TWP_Nazwa = '" & Replace(CStr(ComboBox_Dodatek.SelectedItem), "'", "''") & "'", "", False, 0)
                     If Dod.Rows.Count > 0 Then
 
-                        For Each lppl As DataGridViewRow In DGV_Listy.Rows
+                        For Each Wiersz_Listy As DataGridViewRow In DGV_Listy.Rows
 
                             ' A ticked row holds -1, not True. Ticking is done by the CellClick
                             ' handler, which toggles the value with Not.
-                            If lppl.Cells("DGV_Listy_check").Value = -1 Then
-                                Dim Listy_p As Data.DataTable = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("*", _
-                                                "cdn.Wyplaty", "WPL_LplId = " & lppl.Cells("DGV_Listy_ID_Wyplaty").Value, "", False, 0)
+                            If Wiersz_Listy.Cells("DGV_Listy_check").Value = -1 Then
+                                Dim Tabela_Wyplat As Data.DataTable = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("*", _
+                                                "cdn.Wyplaty", "WPL_LplId = " & Wiersz_Listy.Cells("DGV_Listy_ID_Wyplaty").Value, "", False, 0)
 
-                                For Each Listy As DataRow In Listy_p.Rows
+                                For Each Wiersz_Wyplaty As DataRow In Tabela_Wyplat.Rows
                                     JK_Redukuj_Pamiec()
                                     System.Windows.Forms.Application.DoEvents()
 
@@ -112,7 +108,7 @@ Public Class Form1
                                         _Session.CreateObject("CDNPlCfg.TypySkladnikow").Item("TWP_TwpId = " & Dod.Rows(0)("TWP_TwpId"))
 
                                     Dim _Listapłac As CDNWypb.ListaPlac = _
-                                        _Session.CreateObject("CDNWyplaty.ListyPlac").Item(lppl.Cells("DGV_Listy_ID_Wyplaty").Value.ToString)
+                                        _Session.CreateObject("CDNWyplaty.ListyPlac").Item(Wiersz_Listy.Cells("DGV_Listy_ID_Wyplaty").Value.ToString)
                                     Dim _Wyplaty As CDNWypb.Wyplaty = _Session.CreateObject("CDNWyplaty.Wyplaty")
                                     Dim W As CDNWypb.Wyplata
                                     Dim _Pracownicy As CDNPrac.Pracownicy = _Session.CreateObject("CDN.Pracownicy")
@@ -128,7 +124,7 @@ Public Class Form1
 
                                     Try
 
-                                        Pracownik = _Pracownicy.Item("PRA_PraId = '" & Listy("WPL_PraId") & "'")
+                                        Pracownik = _Pracownicy.Item("PRA_PraId = '" & Wiersz_Wyplaty("WPL_PraId") & "'")
 
                                         Form_Status_Dodaj_Opis("Przeliczam element dla : [" & Pracownik.Kod & "] " & Pracownik.NazwiskoImie, False, "", False, False)
 

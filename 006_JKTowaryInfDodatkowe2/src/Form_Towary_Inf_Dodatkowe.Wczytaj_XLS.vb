@@ -57,7 +57,7 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
                     Dim Kolumny() As String = Nothing
                     Dim Kolumna As String
 
-                    Dim Arkusz_Nazwa1() As String
+                    Dim Kolumna_Mapowanie() As String
 
                     Select Case Arkusz
 
@@ -100,9 +100,9 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
                         For Each Kolumna In Kolumny
 
-                            Arkusz_Nazwa1 = Kolumna.Split(";")
+                            Kolumna_Mapowanie = Kolumna.Split(";")
 
-                            Arkusz_Kolumny = Arkusz_Kolumny & IIf(Arkusz_Kolumny.Trim = "", "", " , ") & " [" & Arkusz_Nazwa1(0) & "] as [" & Arkusz_Nazwa1(1) & "] "
+                            Arkusz_Kolumny = Arkusz_Kolumny & IIf(Arkusz_Kolumny.Trim = "", "", " , ") & " [" & Kolumna_Mapowanie(0) & "] as [" & Kolumna_Mapowanie(1) & "] "
 
                         Next
 
@@ -128,7 +128,7 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
                                 dodajopis("Wczytuję jednostki miary...")
 
-                                Dim Tabela_Select As New DataTable
+                                Dim Tabela_Towaru As New DataTable
                                 Dim TwrKod As String = "!!! - "
                                 Dim TwrNazwa As String = "!!! Brak takiego towaru !!! - "
 
@@ -142,16 +142,16 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
                                         ' The code is trimmed and its single quotes doubled, so a
                                         ' code such as A'1 is sent as 'A''1' and stays one string
                                         ' literal.
-                                        Tabela_Select = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("Twr_Kod, Twr_Nazwa", "CDN.Towary", "Twr_Kod ='" & TR_1("Twr_Kod").ToString.Trim.Replace("'", "''") & "'", "", False, EnumConnectionParameters_Operation._null)
+                                        Tabela_Towaru = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("Twr_Kod, Twr_Nazwa", "CDN.Towary", "Twr_Kod ='" & TR_1("Twr_Kod").ToString.Trim.Replace("'", "''") & "'", "", False, EnumConnectionParameters_Operation._null)
 
                                         ' A found product takes its code and name as stored in the
                                         ' catalogue. Otherwise both get a "!!! - " or "!!!
                                         ' Brak..." prefix, and the first six characters "!!! - "
                                         ' are the marker every later check in this method tests.
-                                        If Tabela_Select.Rows.Count > 0 Then
+                                        If Tabela_Towaru.Rows.Count > 0 Then
 
-                                            TwrKod = Tabela_Select.Rows(0)("Twr_Kod")
-                                            TwrNazwa = Tabela_Select.Rows(0)("Twr_Nazwa")
+                                            TwrKod = Tabela_Towaru.Rows(0)("Twr_Kod")
+                                            TwrNazwa = Tabela_Towaru.Rows(0)("Twr_Nazwa")
 
                                         Else
 
@@ -200,7 +200,7 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
                                 dodajopis("Wczytuję kody kreskowe...")
 
-                                Dim Tabela_Select As New DataTable
+                                Dim Tabela_Towaru As New DataTable
                                 Dim TwrKod As String = "!!! - "
                                 Dim TwrNazwa As String = "!!! Brak takiego towaru !!! - "
 
@@ -208,12 +208,12 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
                                     If TR_1("Twr_Kod").ToString.Trim <> "" Then
 
-                                        Tabela_Select = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("Twr_Kod, Twr_Nazwa", "CDN.Towary", "Twr_Kod ='" & TR_1("Twr_Kod").ToString.Trim.Replace("'", "''") & "'", "", False, EnumConnectionParameters_Operation._null)
+                                        Tabela_Towaru = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("Twr_Kod, Twr_Nazwa", "CDN.Towary", "Twr_Kod ='" & TR_1("Twr_Kod").ToString.Trim.Replace("'", "''") & "'", "", False, EnumConnectionParameters_Operation._null)
 
-                                        If Tabela_Select.Rows.Count > 0 Then
+                                        If Tabela_Towaru.Rows.Count > 0 Then
 
-                                            TwrKod = Tabela_Select.Rows(0)("Twr_Kod")
-                                            TwrNazwa = Tabela_Select.Rows(0)("Twr_Nazwa")
+                                            TwrKod = Tabela_Towaru.Rows(0)("Twr_Kod")
+                                            TwrNazwa = Tabela_Towaru.Rows(0)("Twr_Nazwa")
 
                                         Else
 
@@ -256,7 +256,7 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
                                     dodajopis("Wczytuję atrybuty...")
 
-                                    Dim Tabela_Select As New DataTable
+                                    Dim Tabela_Towaru As New DataTable
                                     Dim TwrKod As String = "!!! - "
                                     Dim TwrNazwa As String = "!!! Brak takiego towaru !!! - "
 
@@ -264,12 +264,12 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
                                         If TR_1("Twr_Kod").ToString.Trim <> "" Then
 
-                                            Tabela_Select = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("Twr_Kod, Twr_Nazwa", "CDN.Towary", "Twr_Kod ='" & TR_1("Twr_Kod").ToString.Trim.Replace("'", "''") & "'", "", False, EnumConnectionParameters_Operation._null)
+                                            Tabela_Towaru = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("Twr_Kod, Twr_Nazwa", "CDN.Towary", "Twr_Kod ='" & TR_1("Twr_Kod").ToString.Trim.Replace("'", "''") & "'", "", False, EnumConnectionParameters_Operation._null)
 
-                                            If Tabela_Select.Rows.Count > 0 Then
+                                            If Tabela_Towaru.Rows.Count > 0 Then
 
-                                                TwrKod = Tabela_Select.Rows(0)("Twr_Kod")
-                                                TwrNazwa = Tabela_Select.Rows(0)("Twr_Nazwa")
+                                                TwrKod = Tabela_Towaru.Rows(0)("Twr_Kod")
+                                                TwrNazwa = Tabela_Towaru.Rows(0)("Twr_Nazwa")
 
                                             Else
 
@@ -308,7 +308,7 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
                                 dodajopis("Wczytuję opisy...")
 
-                                Dim Tabela_Select As New DataTable
+                                Dim Tabela_Towaru As New DataTable
                                 Dim TwrKod As String = "!!! - "
                                 Dim TwrNazwa As String = "!!! Brak takiego towaru !!! - "
 
@@ -316,12 +316,12 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
                                     If TR_1("Twr_Kod").ToString.Trim <> "" Then
 
-                                        Tabela_Select = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("Twr_Kod, Twr_Nazwa", "CDN.Towary", "Twr_Kod ='" & TR_1("Twr_Kod").ToString.Trim.Replace("'", "''") & "'", "", False, EnumConnectionParameters_Operation._null)
+                                        Tabela_Towaru = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("Twr_Kod, Twr_Nazwa", "CDN.Towary", "Twr_Kod ='" & TR_1("Twr_Kod").ToString.Trim.Replace("'", "''") & "'", "", False, EnumConnectionParameters_Operation._null)
 
-                                        If Tabela_Select.Rows.Count > 0 Then
+                                        If Tabela_Towaru.Rows.Count > 0 Then
 
-                                            TwrKod = Tabela_Select.Rows(0)("Twr_Kod")
-                                            TwrNazwa = Tabela_Select.Rows(0)("Twr_Nazwa")
+                                            TwrKod = Tabela_Towaru.Rows(0)("Twr_Kod")
+                                            TwrNazwa = Tabela_Towaru.Rows(0)("Twr_Nazwa")
 
                                         Else
 
@@ -362,7 +362,7 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
                                 dodajopis("Wczytuję pozycjonowanie...")
 
-                                Dim Tabela_Select As New DataTable
+                                Dim Tabela_Towaru As New DataTable
                                 Dim TwrKod As String = "!!! - "
                                 Dim TwrNazwa As String = "!!! Brak takiego towaru !!! - "
 
@@ -370,12 +370,12 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
                                     If TR_1("Twr_Kod").ToString.Trim <> "" Then
 
-                                        Tabela_Select = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("Twr_Kod, Twr_Nazwa", "CDN.Towary", "Twr_Kod ='" & TR_1("Twr_Kod").ToString.Trim.Replace("'", "''") & "'", "", False, EnumConnectionParameters_Operation._null)
+                                        Tabela_Towaru = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("Twr_Kod, Twr_Nazwa", "CDN.Towary", "Twr_Kod ='" & TR_1("Twr_Kod").ToString.Trim.Replace("'", "''") & "'", "", False, EnumConnectionParameters_Operation._null)
 
-                                        If Tabela_Select.Rows.Count > 0 Then
+                                        If Tabela_Towaru.Rows.Count > 0 Then
 
-                                            TwrKod = Tabela_Select.Rows(0)("Twr_Kod")
-                                            TwrNazwa = Tabela_Select.Rows(0)("Twr_Nazwa")
+                                            TwrKod = Tabela_Towaru.Rows(0)("Twr_Kod")
+                                            TwrNazwa = Tabela_Towaru.Rows(0)("Twr_Nazwa")
 
                                         Else
 
@@ -419,7 +419,7 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
                                 dodajopis("Wczytuję Języki (nazwy/opisy)...")
 
-                                Dim Tabela_Select As New DataTable
+                                Dim Tabela_Towaru As New DataTable
                                 Dim TwrKod As String = "!!! - "
                                 Dim TwrNazwa As String = "!!! Brak takiego towaru !!! - "
 
@@ -427,11 +427,11 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
                                     If TR_1("Twr_Kod").ToString.Trim <> "" Then
 
-                                        Tabela_Select = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("Twr_Kod, Twr_Nazwa", "CDN.Towary", "Twr_Kod ='" & TR_1("Twr_Kod").ToString.Trim.Replace("'", "''") & "'", "", False, EnumConnectionParameters_Operation._null)
+                                        Tabela_Towaru = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("Twr_Kod, Twr_Nazwa", "CDN.Towary", "Twr_Kod ='" & TR_1("Twr_Kod").ToString.Trim.Replace("'", "''") & "'", "", False, EnumConnectionParameters_Operation._null)
 
-                                        If Tabela_Select.Rows.Count > 0 Then
+                                        If Tabela_Towaru.Rows.Count > 0 Then
 
-                                            TwrKod = Tabela_Select.Rows(0)("Twr_Kod")
+                                            TwrKod = Tabela_Towaru.Rows(0)("Twr_Kod")
                                             ' For this sheet a matched product shows the name from
                                             ' the sheet's TwrJ_Nazwa column, not the catalogue
                                             ' name. Only the code comes from the catalogue.
@@ -471,7 +471,7 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
                                 dodajopis("Wczytuję Grupy...")
 
-                                Dim Tabela_Select As New DataTable
+                                Dim Tabela_Towaru As New DataTable
                                 Dim TwrKod As String = "!!! - "
                                 Dim TwrNazwa As String = "!!! Brak takiego towaru !!! - "
                                 Dim Grupa As String = "!!! Brak takiej grupy !!! - "
@@ -480,12 +480,12 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
                                     If TR_1("Twr_Kod").ToString.Trim <> "" Then
 
-                                        Tabela_Select = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("Twr_Kod, Twr_Nazwa", "CDN.Towary", "Twr_Kod ='" & TR_1("Twr_Kod").ToString.Trim.Replace("'", "''") & "'", "", False, EnumConnectionParameters_Operation._null)
+                                        Tabela_Towaru = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("Twr_Kod, Twr_Nazwa", "CDN.Towary", "Twr_Kod ='" & TR_1("Twr_Kod").ToString.Trim.Replace("'", "''") & "'", "", False, EnumConnectionParameters_Operation._null)
 
-                                        If Tabela_Select.Rows.Count > 0 Then
+                                        If Tabela_Towaru.Rows.Count > 0 Then
 
-                                            TwrKod = Tabela_Select.Rows(0)("Twr_Kod")
-                                            TwrNazwa = Tabela_Select.Rows(0)("Twr_Nazwa")
+                                            TwrKod = Tabela_Towaru.Rows(0)("Twr_Kod")
+                                            TwrNazwa = Tabela_Towaru.Rows(0)("Twr_Nazwa")
 
                                         Else
 

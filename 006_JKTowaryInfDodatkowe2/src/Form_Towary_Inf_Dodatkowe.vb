@@ -64,11 +64,11 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
                                     ' Conversion factors go through Liczba_SQL so the SQL literal
                                     ' always uses a dot. The shop ID, shop default flag and unit
                                     ' price are fixed at 0.
-                                    Dim SQL As String = Tabela_WykonajPolecenie_Message_Ex("insert into cdn.twrjmz (TwJZ_TwrID, TwJZ_JM, TwJZ_JMPrzelicznikL, TwJZ_JMPrzelicznikM, TwJZ_eSklepID, TwJZ_eSklepDomyslna, TwJZ_CenaJednostkowa) values (" & _Id & ",'" & wiersz.Cells(4).Value.ToString.Replace("'", "''") & "'," & Liczba_SQL(wiersz.Cells(5).Value) & "," & Liczba_SQL(wiersz.Cells(6).Value) & ",0,0,0)", False)
-                                    If SQL = "" Then
+                                    Dim Wynik As String = Tabela_WykonajPolecenie_Message_Ex("insert into cdn.twrjmz (TwJZ_TwrID, TwJZ_JM, TwJZ_JMPrzelicznikL, TwJZ_JMPrzelicznikM, TwJZ_eSklepID, TwJZ_eSklepDomyslna, TwJZ_CenaJednostkowa) values (" & _Id & ",'" & wiersz.Cells(4).Value.ToString.Replace("'", "''") & "'," & Liczba_SQL(wiersz.Cells(5).Value) & "," & Liczba_SQL(wiersz.Cells(6).Value) & ",0,0,0)", False)
+                                    If Wynik = "" Then
                                         dodajopis("Dodano pozycję dla towaru: " & wiersz.Cells(2).Value)
                                     Else
-                                        dodajopis("#CBłąd! " & SQL)
+                                        dodajopis("#CBłąd! " & Wynik)
                                     End If
                                 Else
                                     dodajopis("#CBrak towaru: " & wiersz.Cells(2).Value)
@@ -104,11 +104,11 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
                                     ' Convert.ToInt32 turns True into 1 and Nothing into 0 for the
                                     ' default-barcode flag.
-                                    Dim SQL As String = Tabela_WykonajPolecenie_Message_Ex("insert into cdn.TwrEan (TwE_TwrID, TwE_EAN, TwE_Opis, TwE_JM, TwE_Domyslny) values (" & _Id & ",N'" & wiersz.Cells(4).Value.ToString.Replace("'", "''") & "','',N'" & wiersz.Cells(5).Value.ToString.Replace("'", "''") & "'," & Convert.ToInt32(wiersz.Cells(6).Value) & ")", False)
-                                    If SQL = "" Then
+                                    Dim Wynik As String = Tabela_WykonajPolecenie_Message_Ex("insert into cdn.TwrEan (TwE_TwrID, TwE_EAN, TwE_Opis, TwE_JM, TwE_Domyslny) values (" & _Id & ",N'" & wiersz.Cells(4).Value.ToString.Replace("'", "''") & "','',N'" & wiersz.Cells(5).Value.ToString.Replace("'", "''") & "'," & Convert.ToInt32(wiersz.Cells(6).Value) & ")", False)
+                                    If Wynik = "" Then
                                         dodajopis("Dodano pozycję dla towaru: " & wiersz.Cells(2).Value)
                                     Else
-                                        dodajopis("#CBłąd! " & SQL)
+                                        dodajopis("#CBłąd! " & Wynik)
                                     End If
 
                                 Else
@@ -199,11 +199,11 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
                                             _SQL = _SQL & "0"
 
 
-                                            Dim SQL As String = Tabela_WykonajPolecenie_Message_Ex("insert into cdn.TwrAtrybuty (TwA_DeAId, TwA_TwrId, TwA_SrUId, TwA_SrRId, TwA_SrZId, TwA_Zalezny, TwA_ESklep, TwA_WartoscTxt, TwA_CzyKopiowac, TwA_CzyKod, TwA_CzyPrzenosic, TwA_CzyDrukowac, TwA_DABID, TwA_CzyObowiazkowySerwis, TwA_CzyObowiazkowyDostawy, TwA_CzyPrzenosicNaDostawy, TwA_RodzajId,  TwA_UrzId, TwA_SourceId, TwA_JezykId, TwA_Lp, TwA_AtrybutGrupujacyFantom) values (" & _SQL & ")", False)
-                                            If SQL = "" Then
+                                            Dim Wynik As String = Tabela_WykonajPolecenie_Message_Ex("insert into cdn.TwrAtrybuty (TwA_DeAId, TwA_TwrId, TwA_SrUId, TwA_SrRId, TwA_SrZId, TwA_Zalezny, TwA_ESklep, TwA_WartoscTxt, TwA_CzyKopiowac, TwA_CzyKod, TwA_CzyPrzenosic, TwA_CzyDrukowac, TwA_DABID, TwA_CzyObowiazkowySerwis, TwA_CzyObowiazkowyDostawy, TwA_CzyPrzenosicNaDostawy, TwA_RodzajId,  TwA_UrzId, TwA_SourceId, TwA_JezykId, TwA_Lp, TwA_AtrybutGrupujacyFantom) values (" & _SQL & ")", False)
+                                            If Wynik = "" Then
                                                 dodajopis("Dodano pozycję dla towaru: " & wiersz.Cells(2).Value)
                                             Else
-                                                dodajopis("#CBłąd! " & SQL)
+                                                dodajopis("#CBłąd! " & Wynik)
                                             End If
 
                                         Else
@@ -248,18 +248,18 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
                                     _Id = tmp_table.Rows(0).Item("twr_twrid")
                                     ' The shop is matched by its trimmed name, and only among
                                     ' shops with ESS_Nieaktywny = 0.
-                                    tmp_table_sklep = Tabela_Select("ESS_ESSId", "cdn.eSklepStanowiska", "ESS_Nazwa = '" & (wiersz.Cells(2).Value.ToString.Replace("'", "''") & "").ToString.Trim & "' and ESS_Nieaktywny = 0 ", "", False, 0)
+                                    tmp_table_sklep = Tabela_Select("ESS_ESSId", "cdn.eSklepStanowiska", "ESS_Nazwa = '" & wiersz.Cells(2).Value.ToString.Replace("'", "''").Trim & "' and ESS_Nieaktywny = 0 ", "", False, 0)
 
                                     If tmp_table_sklep.Rows.Count > 0 Then
 
                                         _Id_Sklepu = tmp_table_sklep.Rows(0).Item("ESS_ESSId")
-                                        Dim SQL As String = Tabela_WykonajPolecenie("Update cdn.TwrJezykObcy set TwrJ_NazwaHTML = N'" & wiersz.Cells(6).Value.ToString.Replace("'", "''") & "' , TwrJ_OpisHTML = N'" & wiersz.Cells(7).Value.ToString.Replace("'", "''") & "' where TwrJ_TwrID = " & _Id & " and TwrJ_eSklepID = " & _Id_Sklepu & " and TwrJ_JezykID = " & _Id_Jezyka, False, 0)
+                                        Dim Wynik As String = Tabela_WykonajPolecenie("Update cdn.TwrJezykObcy set TwrJ_NazwaHTML = N'" & wiersz.Cells(6).Value.ToString.Replace("'", "''") & "' , TwrJ_OpisHTML = N'" & wiersz.Cells(7).Value.ToString.Replace("'", "''") & "' where TwrJ_TwrID = " & _Id & " and TwrJ_eSklepID = " & _Id_Sklepu & " and TwrJ_JezykID = " & _Id_Jezyka, False, 0)
 
                                         ' A result of "0" is taken to mean no row matched the
                                         ' product, shop and language, so the row is inserted
                                         ' instead. The update runs first, which keeps repeated
                                         ' saves from adding duplicate rows.
-                                        If SQL = "0" Then
+                                        If Wynik = "0" Then
                                             'nie ma rekordu - należy dodać
                                             _SQL = _Id & "," & _Id_Sklepu & "," & _Id_Jezyka & ","
                                             _SQL = _SQL & "'',"
@@ -268,15 +268,15 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
                                             _SQL = _SQL & "N'" & wiersz.Cells(7).Value.ToString.Replace("'", "''") & "',"
                                             _SQL = _SQL & "'','','','','',''"
 
-                                            SQL = Tabela_WykonajPolecenie_Message_Ex("insert into cdn.TwrJezykObcy (TwrJ_TwrID, TwrJ_eSklepID, TwrJ_JezykID, TwrJ_Nazwa, TwrJ_NazwaHTML, TwrJ_Opis, TwrJ_OpisHTML, TwrJ_OpisKrotki, TwrJ_MetaTytul, TwrJ_MetaSlowaKluczowe, TwrJ_MetaOpis, TwrJ_Link, TwrJ_Szukaj) values (" & _SQL & ")", False)
+                                            Wynik = Tabela_WykonajPolecenie_Message_Ex("insert into cdn.TwrJezykObcy (TwrJ_TwrID, TwrJ_eSklepID, TwrJ_JezykID, TwrJ_Nazwa, TwrJ_NazwaHTML, TwrJ_Opis, TwrJ_OpisHTML, TwrJ_OpisKrotki, TwrJ_MetaTytul, TwrJ_MetaSlowaKluczowe, TwrJ_MetaOpis, TwrJ_Link, TwrJ_Szukaj) values (" & _SQL & ")", False)
                                         End If
 
                                         ' Only "" (insert succeeded) and "1" (update result) count
                                         ' as success. Any other result is logged as an error.
-                                        If SQL = "" Or SQL = "1" Then
+                                        If Wynik = "" Or Wynik = "1" Then
                                             dodajopis("Dodano pozycję dla towaru: " & wiersz.Cells(4).Value)
                                         Else
-                                            dodajopis("#CBłąd! " & SQL)
+                                            dodajopis("#CBłąd! " & Wynik)
                                         End If
                                     Else
                                         Form_Status_Dodaj_Opis("#CBłąd odszukania sklepu po nazwie: " & wiersz.Cells(2).Value & " , ustawiam sklep o ESSId = 1 ", False, "", False, False)
@@ -315,14 +315,14 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
                                 If tmp_table.Rows.Count > 0 Then
                                     _Id = tmp_table.Rows(0).Item("twr_twrid")
-                                    tmp_table_sklep = Tabela_Select("ESS_ESSId", "cdn.eSklepStanowiska", "ESS_Nazwa = '" & (wiersz.Cells(2).Value.ToString.Replace("'", "''") & "").ToString.Trim & "' and ESS_Nieaktywny = 0 ", "", False, 0)
+                                    tmp_table_sklep = Tabela_Select("ESS_ESSId", "cdn.eSklepStanowiska", "ESS_Nazwa = '" & wiersz.Cells(2).Value.ToString.Replace("'", "''").Trim & "' and ESS_Nieaktywny = 0 ", "", False, 0)
 
                                     If tmp_table_sklep.Rows.Count > 0 Then
 
                                         _Id_Sklepu = tmp_table_sklep.Rows(0).Item("ESS_ESSId")
-                                        Dim SQL As String = Tabela_WykonajPolecenie("Update cdn.TwrJezykObcy set  TwrJ_MetaTytul = N'" & wiersz.Cells(6).Value.ToString.Replace("'", "''") & "', TwrJ_Link= N'" & wiersz.Cells(7).Value.ToString.Replace("'", "''") & "', TwrJ_MetaSlowaKluczowe= N'" & wiersz.Cells(8).Value.ToString.Replace("'", "''") & "', TwrJ_MetaOpis = N'" & wiersz.Cells(9).Value.ToString.Replace("'", "''") & "', TwrJ_OpisKrotki = N'" & wiersz.Cells(10).Value.ToString.Replace("'", "''") & "', TwrJ_Szukaj = N'" & wiersz.Cells(11).Value.ToString.Replace("'", "''") & "' where TwrJ_TwrID = " & _Id & " and TwrJ_eSklepID = " & _Id_Sklepu & " and TwrJ_JezykID = " & _Id_Jezyka, False, 0)
+                                        Dim Wynik As String = Tabela_WykonajPolecenie("Update cdn.TwrJezykObcy set  TwrJ_MetaTytul = N'" & wiersz.Cells(6).Value.ToString.Replace("'", "''") & "', TwrJ_Link= N'" & wiersz.Cells(7).Value.ToString.Replace("'", "''") & "', TwrJ_MetaSlowaKluczowe= N'" & wiersz.Cells(8).Value.ToString.Replace("'", "''") & "', TwrJ_MetaOpis = N'" & wiersz.Cells(9).Value.ToString.Replace("'", "''") & "', TwrJ_OpisKrotki = N'" & wiersz.Cells(10).Value.ToString.Replace("'", "''") & "', TwrJ_Szukaj = N'" & wiersz.Cells(11).Value.ToString.Replace("'", "''") & "' where TwrJ_TwrID = " & _Id & " and TwrJ_eSklepID = " & _Id_Sklepu & " and TwrJ_JezykID = " & _Id_Jezyka, False, 0)
 
-                                        If SQL = "0" Then
+                                        If Wynik = "0" Then
                                             'nie ma rekordu - należy dodać
                                             _SQL = _Id & "," & _Id_Sklepu & "," & _Id_Jezyka & ","
                                             _SQL = _SQL & "'',"
@@ -346,13 +346,13 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
                                             _SQL = _SQL & "N'" & wiersz.Cells(7).Value.ToString.Replace("'", "''") & "',"
                                             _SQL = _SQL & "N'" & wiersz.Cells(11).Value.ToString.Replace("'", "''") & "'"
 
-                                            SQL = Tabela_WykonajPolecenie_Message_Ex("insert into cdn.TwrJezykObcy (TwrJ_TwrID, TwrJ_eSklepID, TwrJ_JezykID, TwrJ_Nazwa, TwrJ_NazwaHTML, TwrJ_Opis, TwrJ_OpisHTML, TwrJ_OpisKrotki, TwrJ_MetaTytul, TwrJ_MetaSlowaKluczowe, TwrJ_MetaOpis, TwrJ_Link, TwrJ_Szukaj) values (" & _SQL & ")", False)
+                                            Wynik = Tabela_WykonajPolecenie_Message_Ex("insert into cdn.TwrJezykObcy (TwrJ_TwrID, TwrJ_eSklepID, TwrJ_JezykID, TwrJ_Nazwa, TwrJ_NazwaHTML, TwrJ_Opis, TwrJ_OpisHTML, TwrJ_OpisKrotki, TwrJ_MetaTytul, TwrJ_MetaSlowaKluczowe, TwrJ_MetaOpis, TwrJ_Link, TwrJ_Szukaj) values (" & _SQL & ")", False)
                                         End If
 
-                                        If SQL = "" Or SQL = "1" Then
+                                        If Wynik = "" Or Wynik = "1" Then
                                             dodajopis("Dodano pozycję dla towaru: " & wiersz.Cells(4).Value)
                                         Else
-                                            dodajopis("#CBłąd! " & SQL)
+                                            dodajopis("#CBłąd! " & Wynik)
                                         End If
                                     Else
                                         Form_Status_Dodaj_Opis("#CBłąd odszukania sklepu po nazwie: " & wiersz.Cells(2).Value & " , ustawiam sklep o ESSId = 1 ", False, "", False, False)
@@ -392,9 +392,9 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
                                 If tmp_table.Rows.Count > 0 Then
                                     _Id = tmp_table.Rows(0).Item("twr_twrid")
-                                    Dim SQL As String = Tabela_WykonajPolecenie("Update cdn.TwrJezykObcy set  TwrJ_Nazwa = N'" & wiersz.Cells(4).Value.ToString.Replace("'", "''") & "', TwrJ_Opis = N'" & wiersz.Cells(5).Value.ToString.Replace("'", "''") & "' where TwrJ_TwrID = " & _Id & " and TwrJ_eSklepID = " & _Id_Sklepu & " and TwrJ_JezykID = " & _Id_Jezyka, False, 0)
+                                    Dim Wynik As String = Tabela_WykonajPolecenie("Update cdn.TwrJezykObcy set  TwrJ_Nazwa = N'" & wiersz.Cells(4).Value.ToString.Replace("'", "''") & "', TwrJ_Opis = N'" & wiersz.Cells(5).Value.ToString.Replace("'", "''") & "' where TwrJ_TwrID = " & _Id & " and TwrJ_eSklepID = " & _Id_Sklepu & " and TwrJ_JezykID = " & _Id_Jezyka, False, 0)
 
-                                    If SQL = "0" Then
+                                    If Wynik = "0" Then
                                         _SQL = _Id & "," & _Id_Sklepu & "," & _Id_Jezyka & ","
                                         _SQL = _SQL & "N'" & wiersz.Cells(4).Value.ToString.Replace("'", "''") & "',"
                                         _SQL = _SQL & "N'',"
@@ -407,14 +407,14 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
                                         _SQL = _SQL & "N'',"
                                         _SQL = _SQL & "N''"
 
-                                        SQL = Tabela_WykonajPolecenie_Message_Ex("insert into cdn.TwrJezykObcy (TwrJ_TwrID, TwrJ_eSklepID, TwrJ_JezykID, TwrJ_Nazwa, TwrJ_NazwaHTML, TwrJ_Opis, TwrJ_OpisHTML, TwrJ_OpisKrotki, TwrJ_MetaTytul, TwrJ_MetaSlowaKluczowe, TwrJ_MetaOpis, TwrJ_Link, TwrJ_Szukaj) values (" & _SQL & ")", False)
+                                        Wynik = Tabela_WykonajPolecenie_Message_Ex("insert into cdn.TwrJezykObcy (TwrJ_TwrID, TwrJ_eSklepID, TwrJ_JezykID, TwrJ_Nazwa, TwrJ_NazwaHTML, TwrJ_Opis, TwrJ_OpisHTML, TwrJ_OpisKrotki, TwrJ_MetaTytul, TwrJ_MetaSlowaKluczowe, TwrJ_MetaOpis, TwrJ_Link, TwrJ_Szukaj) values (" & _SQL & ")", False)
                                     End If
 
 
-                                    If SQL = "" Or SQL = "1" Then
+                                    If Wynik = "" Or Wynik = "1" Then
                                         dodajopis("Dodano pozycję dla towaru: " & wiersz.Cells(3).Value)
                                     Else
-                                        dodajopis("#CBłąd! " & SQL)
+                                        dodajopis("#CBłąd! " & Wynik)
                                     End If
                                 Else
                                     dodajopis("#CBrak towaru: " & wiersz.Cells(3).Value)
@@ -443,7 +443,7 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
                                 Dim _towar As CDNTwrb1.Towar = JK_OPT_Sesja.CreateObject("CDN.Towary").Item("twr_kod='" & Convert.ToString(wiersz.Cells(3).Value).Replace("'", "''") & "'")
                                 Dim GrupyT As CDNTwrb1.TwrGrupy = JK_OPT_Sesja.CreateObject("CDN.TwrGrupy")
-                                Dim grupaa As CDNTwrb1.TwrGrupaClass
+                                Dim grupa As CDNTwrb1.TwrGrupaClass
                                 ' The group number comes from cell 1. The same cell is assigned
                                 ' again to GRONumer when the link is added.
                                 Dim _GrONumer As Integer = Convert.ToInt32(wiersz.Cells(1).Value)
@@ -453,17 +453,17 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
                                     ' is not in the group yet, and the link is created in the
                                     ' Catch below. An unrelated lookup failure therefore also
                                     ' leads to an add attempt.
-                                    grupaa = GrupyT(" TwG_GIDTyp = 16 and TwG_GrOTyp = -16 and TwG_GIDNumer = " & _towar.ID & " and TwG_GrONumer = " & _GrONumer)
+                                    grupa = GrupyT(" TwG_GIDTyp = 16 and TwG_GrOTyp = -16 and TwG_GIDNumer = " & _towar.ID & " and TwG_GrONumer = " & _GrONumer)
                                     dodajopis("#PDo towaru: " & wiersz.Cells(3).Value & " już przypisano grupę: " & wiersz.Cells(2).Value & "")
 
                                 Catch ex As Exception
                                     ' The new link copies the product's ID, code and name.
-                                    grupaa = GrupyT.AddNew
-                                    grupaa.GIDTyp = 16
-                                    grupaa.GIDNumer = _towar.ID
-                                    grupaa.Kod = _towar.Kod
-                                    grupaa.Nazwa = _towar.Nazwa
-                                    grupaa.GRONumer = wiersz.Cells(1).Value
+                                    grupa = GrupyT.AddNew
+                                    grupa.GIDTyp = 16
+                                    grupa.GIDNumer = _towar.ID
+                                    grupa.Kod = _towar.Kod
+                                    grupa.Nazwa = _towar.Nazwa
+                                    grupa.GRONumer = wiersz.Cells(1).Value
                                     JK_OPT_Sesja.save()
 
                                     dodajopis("Dodano grupę dla towaru " & wiersz.Cells(3).Value & ": " & wiersz.Cells(2).Value)

@@ -95,23 +95,23 @@ Public Class Form1
             DGV_Dok.DataSource = Nothing
             DGV_Dok.Rows.Clear()
 
-            Dim A As Integer
+            Dim numer_Wiersza As Integer
 
-            Dim tb As JK_JPK_VAT3.JK_JPK_VAT3_Pozycja
-            For Each tb In _jpk_vat_dok.JK_JPK_VAT3_Pozycje
-                JK_Progres.Label.Text = "Wyświetlanie danych: " & tb.Dokument
+            Dim pozycja As JK_JPK_VAT3.JK_JPK_VAT3_Pozycja
+            For Each pozycja In _jpk_vat_dok.JK_JPK_VAT3_Pozycje
+                JK_Progres.Label.Text = "Wyświetlanie danych: " & pozycja.Dokument
                 Application.DoEvents()
-                A = DGV_Dok.Rows.Add(1)
-                DGV_Dok.Rows(A).Cells("DGV_Dok_NumerPelny").Value = tb.Dokument
-                DGV_Dok.Rows(A).Cells("DGV_Dok_DataDok").Value = tb.Data_Sprzedazy
-                DGV_Dok.Rows(A).Cells("DGV_Dok_NIP").Value = tb.NIP
-                DGV_Dok.Rows(A).Cells("DGV_Dok_Kontrahent").Value = tb.Nazwa
+                numer_Wiersza = DGV_Dok.Rows.Add(1)
+                DGV_Dok.Rows(numer_Wiersza).Cells("DGV_Dok_NumerPelny").Value = pozycja.Dokument
+                DGV_Dok.Rows(numer_Wiersza).Cells("DGV_Dok_DataDok").Value = pozycja.Data_Sprzedazy
+                DGV_Dok.Rows(numer_Wiersza).Cells("DGV_Dok_NIP").Value = pozycja.NIP
+                DGV_Dok.Rows(numer_Wiersza).Cells("DGV_Dok_Kontrahent").Value = pozycja.Nazwa
                 ' Netto adds the net columns for all rates plus purchases; K_13 is the 0% net and
                 ' has no VAT partner. For example, a 23% line of 100 net gives K_19 = 100 and K_20
                 ' = 23, so Brutto shows 123.
-                DGV_Dok.Rows(A).Cells("DGV_Dok_Netto").Value = (tb.K_13 + tb.K_15 + tb.K_17 + tb.K_19 + tb.K_45)
-                DGV_Dok.Rows(A).Cells("DGV_Dok_VAT").Value = (tb.K_16 + tb.K_18 + tb.K_20 + tb.K_46)
-                DGV_Dok.Rows(A).Cells("DGV_Dok_Brutto").Value = (tb.K_13 + tb.K_15 + tb.K_17 + tb.K_19 + tb.K_45) + (tb.K_16 + tb.K_18 + tb.K_20 + tb.K_46)
+                DGV_Dok.Rows(numer_Wiersza).Cells("DGV_Dok_Netto").Value = (pozycja.K_13 + pozycja.K_15 + pozycja.K_17 + pozycja.K_19 + pozycja.K_45)
+                DGV_Dok.Rows(numer_Wiersza).Cells("DGV_Dok_VAT").Value = (pozycja.K_16 + pozycja.K_18 + pozycja.K_20 + pozycja.K_46)
+                DGV_Dok.Rows(numer_Wiersza).Cells("DGV_Dok_Brutto").Value = (pozycja.K_13 + pozycja.K_15 + pozycja.K_17 + pozycja.K_19 + pozycja.K_45) + (pozycja.K_16 + pozycja.K_18 + pozycja.K_20 + pozycja.K_46)
                 oo()
             Next
             Application.DoEvents()
@@ -160,16 +160,16 @@ Public Class Form1
         ' The invoice list is cleared before the dialog, so even a cancel leaves nothing to
         ' export.
         tbl_Faktury = New ArrayList
-        Dim tbl_FAKER_TYP_DOKUMENTU As New ArrayList
-        tbl_FAKER_TYP_DOKUMENTU.AddRange({"FS", "RS", "PA", "FZ", "KFS"})
+        Dim tbl_Typy_Dokumentow As New ArrayList
+        tbl_Typy_Dokumentow.AddRange({"FS", "RS", "PA", "FZ", "KFS"})
         If Not OpenFileDialog1.FileName = "*.epp" Then
             Dim Enc As System.Text.Encoding
             Dim sr As StreamReader
             Dim sw As StreamWriter
             Dim tresc_pliku As String
-            Dim plik As String
+            Dim sekcja_INFO As String
             Dim wiersz As String
-            Dim wiersze() As String
+            Dim pola() As String
             Dim tresc() As String
             Dim tresc_info() As String
             Dim czy_nagłówek As Boolean
@@ -177,11 +177,11 @@ Public Class Form1
             Dim i As Integer
             Dim pok_fak As ArrayList
             Dim Towary As ArrayList
-            Dim pok_towary As ArrayList
-            Dim jj_j As Integer
+            Dim pozycje_bloku As ArrayList
+            Dim nr_pola As Integer
             Dim tab As String()
             Dim wiersz_tmp As String
-            Dim cc As String
+            Dim fragment As String
             pierwotna_nazwa_Pliku = OpenFileDialog1.SafeFileName
             module_jk_progres.JK_Progres_Pokaz_Center_Form(Me, JK_Progres)
             Try
@@ -192,7 +192,7 @@ Public Class Form1
                 czy_nagłówek = False
                 Towary = New ArrayList
                 pok_fak = New ArrayList
-                pok_towary = New ArrayList
+                pozycje_bloku = New ArrayList
                 tresc_pliku = sr.ReadToEnd
                 ' The file must contain an [INFO] marker, and the INFO part needs at least 11
                 ' comma fields. Otherwise the index error is reported by the outer Catch.
@@ -200,13 +200,13 @@ Public Class Form1
                 tresc_info = tresc(1).Split({"[NAGLOWEK]"}, StringSplitOptions.None)
                 ' CR is dropped and LF becomes a space so that the INFO section splits as one
                 ' comma list.
-                plik = tresc_info(0).Trim.Replace(Chr(13), "").Replace(Chr(10), " ")
-                wiersze = plik.ToString.Split(CChar(","))
-                typ_pliku_EPP = {wiersze(3).Replace("""", ""), wiersze(0).Replace("""", ""), wiersze(1).Replace("""", "")}
+                sekcja_INFO = tresc_info(0).Trim.Replace(Chr(13), "").Replace(Chr(10), " ")
+                pola = sekcja_INFO.ToString.Split(CChar(","))
+                typ_pliku_EPP = {pola(3).Replace("""", ""), pola(0).Replace("""", ""), pola(1).Replace("""", "")}
                 ' Field 10, with spaces, dashes and quotes removed, must equal the licensed tax
                 ' number. Otherwise loading stops before the temp file exists.
-                If wiersze(10).Trim.Replace(" ", "").Replace("-", "").Replace("""", "") <> _Licencja_NIP Then
-                    JK_Komunikat(_Tlo.Bialy, _Ikona.ICO_Informacja, "", "||Nie posiadasz licencji na import z tej firmy (NIP: " & wiersze(10).Trim.Replace(" ", "").Replace("-", "").Replace("""", "") & " )!||Przerywam wczytywanie danych!", "", _Button_Ikona.ICO_Brak, "", _Button_Ikona.ICO_OK, True, -1, DialogResult.OK)
+                If pola(10).Trim.Replace(" ", "").Replace("-", "").Replace("""", "") <> _Licencja_NIP Then
+                    JK_Komunikat(_Tlo.Bialy, _Ikona.ICO_Informacja, "", "||Nie posiadasz licencji na import z tej firmy (NIP: " & pola(10).Trim.Replace(" ", "").Replace("-", "").Replace("""", "") & " )!||Przerywam wczytywanie danych!", "", _Button_Ikona.ICO_Brak, "", _Button_Ikona.ICO_OK, True, -1, DialogResult.OK)
                     module_jk_progres.JK_Progres_Ukryj(JK_Progres)
                     sr.Close()
                     Exit Function
@@ -223,16 +223,16 @@ Public Class Form1
                     Try
                         ' Only documents whose first header field is FS, RS, PA, FZ or KFS are
                         ' copied; all other blocks are dropped.
-                        If tbl_FAKER_TYP_DOKUMENTU.IndexOf(tresc_info(0).Replace("""", "").Split(CChar(","))(0).Trim) > -1 Then
+                        If tbl_Typy_Dokumentow.IndexOf(tresc_info(0).Replace("""", "").Split(CChar(","))(0).Trim) > -1 Then
                             ' The header is forced onto one line because the second pass reads it
                             ' with a single ReadLine.
                             sw.WriteLine(vbNewLine & "[NAGLOWEK]" & vbNewLine & tresc_info(0).Replace(Chr(13) & Chr(10), " ").Replace(Chr(13), "").Replace(Chr(10), ""))
                             tab = tresc_info(1).Trim.Split(CChar(",")) ' Linia zawartości
-                            For jj_j = 0 To tab.Length - 1
+                            For nr_pola = 0 To tab.Length - 1
                                 ' Only pieces holding both a line feed and a quote are folded onto
                                 ' one line. A piece with a line feed and no quote keeps it, so
                                 ' breaks between unquoted values still separate rows.
-                                If InStr(tab(jj_j), Chr(10)) > 0 And InStr(tab(jj_j), """") > 0 Then tab(jj_j) = tab(jj_j).Replace(Chr(13), "").Replace(Chr(10), " ")
+                                If InStr(tab(nr_pola), Chr(10)) > 0 And InStr(tab(nr_pola), """") > 0 Then tab(nr_pola) = tab(nr_pola).Replace(Chr(13), "").Replace(Chr(10), " ")
                             Next
                             wiersz_tmp = Join(tab, ",")
                             ' The trailing empty line closes the content block. The second pass
@@ -254,9 +254,9 @@ Public Class Form1
                     If IsNothing(wiersz) Then Exit While
                     If wiersz = "[NAGLOWEK]" Then
                         wiersz = sr.ReadLine()
-                        ' The raw comma split is kept in wiersze for the TOWARY test below, before
+                        ' The raw comma split is kept in pola for the TOWARY test below, before
                         ' the header is rewritten.
-                        wiersze = wiersz.ToString.Split(CChar(","))
+                        pola = wiersz.ToString.Split(CChar(","))
                         wiersz = wiersz.ToString.Replace(",""," & Chr(34), """" & "," & Chr(34))
                         ' Quote–comma boundaries become '#', commas inside quoted pieces become
                         ' spaces, and then the quotes are stripped. For example, "FS",1,"A, B",5
@@ -265,9 +265,9 @@ Public Class Form1
                         wiersz = wiersz.ToString.Replace(Chr(34) & ",", Chr(34) & "#").Replace("," & Chr(34), "#" & Chr(34))
                         temp = wiersz.ToString.Split(CChar("#"))
                         wiersz = ""
-                        For Each cc In temp
-                            If InStr(cc, Chr(34)) > 0 And InStr(cc, ",") > 0 Then cc = cc.Replace(",", " ")
-                            wiersz = wiersz & cc & ","
+                        For Each fragment In temp
+                            If InStr(fragment, Chr(34)) > 0 And InStr(fragment, ",") > 0 Then fragment = fragment.Replace(",", " ")
+                            wiersz = wiersz & fragment & ","
                         Next
                         wiersz = wiersz.ToString.Replace(Chr(34), "")
                         pok_fak.Add({wiersz, New ArrayList})
@@ -284,12 +284,12 @@ Public Class Form1
                                     wiersz = sr.ReadLine()
                                     If IsNothing(wiersz) Then Exit While
                                     If wiersz <> "" Then
-                                        pok_towary.Add(wiersz)
+                                        pozycje_bloku.Add(wiersz)
                                     Else
-                                        pok_fak(pok_fak.Count - 1)(1) = pok_towary
+                                        pok_fak(pok_fak.Count - 1)(1) = pozycje_bloku
                                         ' A new list is started so that the next invoice does not
                                         ' share rows with this one.
-                                        pok_towary = New ArrayList
+                                        pozycje_bloku = New ArrayList
                                         Exit While
                                     End If
                                 End While
@@ -297,7 +297,7 @@ Public Class Form1
                             If wiersz = "" Then Exit While
                         End While
 
-                        If wiersze(0).Replace("""", "") = "TOWARY" Then
+                        If pola(0).Replace("""", "") = "TOWARY" Then
                             Towary.Add({wiersz, New ArrayList})
 
                             wiersz = sr.ReadLine()
@@ -312,10 +312,10 @@ Public Class Form1
                                         wiersz = sr.ReadLine()
                                         If IsNothing(wiersz) Then Exit While
                                         If wiersz <> "" Then
-                                            pok_towary.Add(wiersz)
+                                            pozycje_bloku.Add(wiersz)
                                         Else
-                                            Towary(Towary.Count - 1)(1) = pok_towary
-                                            pok_towary = New ArrayList
+                                            Towary(Towary.Count - 1)(1) = pozycje_bloku
+                                            pozycje_bloku = New ArrayList
                                             Exit While
                                         End If
                                     End While
@@ -518,8 +518,8 @@ Public Class Form1
 
                     For Each Pozyc As String In faktura(1)
                         temp2 = Pozyc.ToString.Split(CChar(","))
-                        For wrtosz = 0 To temp2.Length - 1
-                            temp2(wrtosz) = temp2(wrtosz).Replace("""", "")
+                        For nr_pola = 0 To temp2.Length - 1
+                            temp2(nr_pola) = temp2(nr_pola).Replace("""", "")
                         Next
                         pozycja_pz_odwrotnie = {28, 29}
 
@@ -550,7 +550,7 @@ Public Class Form1
                                     ' a culture with a comma separator. CInt rounds "23,00" to 23.
                                     ' A non-numeric rate throws, and the outer Catch logs the
                                     ' invoice while keeping the sums gathered so far.
-                                    Dim V_tmp As Integer = Math.Abs(CInt(VAt_tmp.ToString.ToUpper.Replace(".", ",")))
+                                    Dim V_tmp As Integer = Math.Abs(CInt(VAt_tmp.Replace(".", ",")))
                                     ' 0% fills only net K_13; 3% and 5% share K_15 and K_16; 8%
                                     ' goes to K_17 and K_18; 23% goes to K_19 and K_20. Any other
                                     ' rate adds nothing to the columns.
@@ -578,7 +578,7 @@ Public Class Form1
                                 End If
                             Else
                                 Dim VAt_tmp As String = temp2(pozycja_pz(0)).ToString.ToUpper()
-                                Dim V_tmp As Integer = Math.Abs(CInt(VAt_tmp.ToString.ToUpper.Replace(".", ",")))
+                                Dim V_tmp As Integer = Math.Abs(CInt(VAt_tmp.Replace(".", ",")))
 
                                 Select Case V_tmp.ToString
                                     Case "0"

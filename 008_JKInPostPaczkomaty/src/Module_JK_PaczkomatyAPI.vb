@@ -195,8 +195,7 @@ Public Module Module_JK_PaczkomatyAPI
         pom_rData = JK_PaczkomatyAPI_Wyslij_Dane(_Urls & "?do=deletedispatchpoint", "email=" & JK_PaczkomatyAPI_Url(_User) & "&password=" & JK_PaczkomatyAPI_Url(_Pass) & "&content=" & JK_PaczkomatyAPI_Url(pom_doXML), pom_statusCode)
 
         If pom_rData IsNot Nothing Then
-            Dim pom_rText As String = Encoding.UTF8.GetString(pom_rData)
-            Return pom_rText
+            Return Encoding.UTF8.GetString(pom_rData)
         Else
             Form_Status_Dodaj_Opis("#CBłąd JK_Paczkomaty_Punkt_Nadawczy_Usun")
             ' A transport failure gives this literal string. An API error comes back as the
@@ -238,8 +237,7 @@ Public Module Module_JK_PaczkomatyAPI
         pom_rData = JK_PaczkomatyAPI_Wyslij_Dane(_Urls & "?do=createdispatchpoint", "email=" & JK_PaczkomatyAPI_Url(_User) & "&password=" & JK_PaczkomatyAPI_Url(_Pass) & "&content=" & JK_PaczkomatyAPI_Url(pom_doXML), pom_statusCode)
 
         If pom_rData IsNot Nothing Then
-            Dim pom_rText As String = Encoding.UTF8.GetString(pom_rData)
-            Return pom_rText
+            Return Encoding.UTF8.GetString(pom_rData)
         Else
             Form_Status_Dodaj_Opis("#CBłąd JK_Paczkomaty_Punkt_Nadawczy_Dodaj")
             Return "Błąd! "
@@ -281,8 +279,7 @@ Public Module Module_JK_PaczkomatyAPI
         pom_rData = JK_PaczkomatyAPI_Wyslij_Dane(_Urls & "?do=updatedispatchpoint", "email=" & JK_PaczkomatyAPI_Url(_User) & "&password=" & JK_PaczkomatyAPI_Url(_Pass) & "&content=" & JK_PaczkomatyAPI_Url(pom_doXML), pom_statusCode)
 
         If pom_rData IsNot Nothing Then
-            Dim pom_rText As String = Encoding.UTF8.GetString(pom_rData)
-            Return pom_rText
+            Return Encoding.UTF8.GetString(pom_rData)
         Else
             Form_Status_Dodaj_Opis("#CBłąd JK_Paczkomaty_Punkt_Nadawczy_Edytuj")
             Return "Błąd! "
@@ -306,8 +303,7 @@ Public Module Module_JK_PaczkomatyAPI
         pom_rData = JK_PaczkomatyAPI_Wyslij_Dane(_Urls & "?do=getdispatchpoints", "email=" & JK_PaczkomatyAPI_Url(_User) & "&password=" & JK_PaczkomatyAPI_Url(_Pass) & "&content=" & JK_PaczkomatyAPI_Url(pom_doXML), pom_statusCode)
 
         If pom_rData IsNot Nothing Then
-            Dim pom_rText As String = Encoding.UTF8.GetString(pom_rData)
-            Return pom_rText
+            Return Encoding.UTF8.GetString(pom_rData)
         Else
             Form_Status_Dodaj_Opis("#CBłąd JK_Paczkomaty_Punkt_Nadawczy_Lista")
             Return "Błąd! "
@@ -367,8 +363,7 @@ Public Module Module_JK_PaczkomatyAPI
         pom_rData = JK_PaczkomatyAPI_Wyslij_Dane(_Urls & "?do=getdispatchorders", "email=" & JK_PaczkomatyAPI_Url(_User) & "&password=" & JK_PaczkomatyAPI_Url(_Pass) & "&content=" & JK_PaczkomatyAPI_Url(pom_doXML), pom_statusCode)
 
         If pom_rData IsNot Nothing Then
-            Dim pom_rText As String = Encoding.UTF8.GetString(pom_rData)
-            Return pom_rText
+            Return Encoding.UTF8.GetString(pom_rData)
         Else
             Form_Status_Dodaj_Opis("#CBłąd JK_Paczkomaty_Zlecenie_Zamowienia_Kuriera_Lista")
             Return "Błąd! "
@@ -387,8 +382,7 @@ Public Module Module_JK_PaczkomatyAPI
         pom_rData = JK_PaczkomatyAPI_Wyslij_Dane(_Urls & "?do=canceldispatchorder", "email=" & JK_PaczkomatyAPI_Url(_User) & "&password=" & JK_PaczkomatyAPI_Url(_Pass) & "&content=" & JK_PaczkomatyAPI_Url(pom_doXML), pom_statusCode)
 
         If pom_rData IsNot Nothing Then
-            Dim pom_rText As String = Encoding.UTF8.GetString(pom_rData)
-            Return pom_rText
+            Return Encoding.UTF8.GetString(pom_rData)
         Else
             Form_Status_Dodaj_Opis("#CBłąd JK_Paczkomaty_Zlecenie_Zamowienia_Kuriera_Usun")
             Return "Błąd! "
@@ -406,8 +400,7 @@ Public Module Module_JK_PaczkomatyAPI
         pom_rData = JK_PaczkomatyAPI_Wyslij_Dane(_Urls & "?do=getdispatchorderprint", "email=" & JK_PaczkomatyAPI_Url(_User) & "&password=" & JK_PaczkomatyAPI_Url(_Pass) & "&content=" & JK_PaczkomatyAPI_Url(pom_doXML), pom_statusCode)
 
         If pom_rData IsNot Nothing Then
-            Dim pom_rText As String = Encoding.UTF8.GetString(pom_rData)
-            Return pom_rText
+            Return Encoding.UTF8.GetString(pom_rData)
         Else
             Form_Status_Dodaj_Opis("#CBłąd JK_Paczkomaty_Paczka_Potwierdzenie_Odbioru")
             Return "Błąd! "
@@ -631,8 +624,7 @@ Public Module Module_JK_PaczkomatyAPI
         pom_rData = JK_PaczkomatyAPI_Wyslij_Dane(_Urls & "?do=createdeliveryletters", "email=" & JK_PaczkomatyAPI_Url(_User) & "&password=" & JK_PaczkomatyAPI_Url(_Pass) & "&content=" & JK_PaczkomatyAPI_Url(pom_doXML) & "&autoLabels=0&id=321123", pom_statusCode)
 
         If pom_rData IsNot Nothing Then
-            Dim pom_rText As String = Encoding.UTF8.GetString(pom_rData)
-            Return pom_rText
+            Return Encoding.UTF8.GetString(pom_rData)
         Else
             Form_Status_Dodaj_Opis("#CBłąd JK_Paczkomaty_Polecony_Dodaj")
             Return "Błąd! "
@@ -840,13 +832,13 @@ Public Module Module_JK_PaczkomatyAPI
         Dim pom_statusCode As HttpStatusCode = HttpStatusCode.ExpectationFailed
 
         pom_rData = JK_PaczkomatyAPI_Wyslij_Dane(_Urls & "?do=getsticker", "email=" & JK_PaczkomatyAPI_Url(_User) & "&password=" & JK_PaczkomatyAPI_Url(_Pass) & "&packcode=" & JK_PaczkomatyAPI_Url(_KodPaczki) & "&labelType=" & JK_PaczkomatyAPI_Url(_A4_A6P) & "&labelFormat=" & JK_PaczkomatyAPI_Url(_PDF_EPL2), pom_statusCode)
-        Dim pom_AsciiStr As Object
+        Dim pom_rText As Object
 
-        pom_AsciiStr = Encoding.UTF8.GetString(pom_rData, 0, pom_rData.Length)
+        pom_rText = Encoding.UTF8.GetString(pom_rData, 0, pom_rData.Length)
         Try
-            If InStr(pom_AsciiStr, "<error key=") <> 0 Then
-                Form_Status_Dodaj_Opis("#CBłąd JK_Paczkomaty_Oddaj_Etykiety => " & pom_AsciiStr)
-                p_Wszystko = Oddaj_Blad(pom_AsciiStr)
+            If InStr(pom_rText, "<error key=") <> 0 Then
+                Form_Status_Dodaj_Opis("#CBłąd JK_Paczkomaty_Oddaj_Etykiety => " & pom_rText)
+                p_Wszystko = Oddaj_Blad(pom_rText)
             Else
                 File.WriteAllBytes(JK_LastChar(_sciezka, "\") + _KodPaczki + "." + _PDF_EPL2, pom_rData)
                 p_Wszystko = {"OK"}
@@ -861,37 +853,37 @@ Public Module Module_JK_PaczkomatyAPI
     End Function
     Public Function JK_Paczkomaty_Ustaw_Opis(_KodPaczki As String, _Opis As String)
         JK_PaczkomatyAPI_Ustaw_DEMO()
-        Dim p_Wszystko, pom_AsciiStr As Object
+        Dim p_Wszystko, pom_rText As Object
         Dim pom_rData As Object
         Dim pom_statusCode As HttpStatusCode = HttpStatusCode.ExpectationFailed
 
         pom_rData = JK_PaczkomatyAPI_Wyslij_Dane(_Urls & "?do=setcustomerref", "email=" & JK_PaczkomatyAPI_Url(_User) & "&password=" & JK_PaczkomatyAPI_Url(_Pass) & "&packcode=" & JK_PaczkomatyAPI_Url(_KodPaczki) & "&customerref=" & JK_PaczkomatyAPI_Url(_Opis), pom_statusCode)
-        pom_AsciiStr = Encoding.UTF8.GetString(pom_rData, 0, pom_rData.Length)
+        pom_rText = Encoding.UTF8.GetString(pom_rData, 0, pom_rData.Length)
 
         ' Only a reply containing <status>Set</status> counts as success. Anything else goes
         ' through Oddaj_Blad.
-        If InStr(pom_AsciiStr, "<status>Set</status>") <> 0 Then
+        If InStr(pom_rText, "<status>Set</status>") <> 0 Then
             p_Wszystko = "OK"
         Else
-            Form_Status_Dodaj_Opis("#CBłąd JK_Paczkomaty_Ustaw_Opis => " & pom_AsciiStr)
-            p_Wszystko = Oddaj_Blad(pom_AsciiStr)
+            Form_Status_Dodaj_Opis("#CBłąd JK_Paczkomaty_Ustaw_Opis => " & pom_rText)
+            p_Wszystko = Oddaj_Blad(pom_rText)
         End If
         Return p_Wszystko
     End Function
     Public Function JK_Paczkomaty_Usun_Paczke(_KodPaczki As String)
         JK_PaczkomatyAPI_Ustaw_DEMO()
-        Dim p_Wszystko, pom_AsciiStr As Object
+        Dim p_Wszystko, pom_rText As Object
         Dim pom_rData As Object
         Dim pom_statusCode As HttpStatusCode = HttpStatusCode.ExpectationFailed
 
         pom_rData = JK_PaczkomatyAPI_Wyslij_Dane(_Urls & "?do=cancelpack", "email=" & JK_PaczkomatyAPI_Url(_User) & "&password=" & JK_PaczkomatyAPI_Url(_Pass) & "&packcode=" & JK_PaczkomatyAPI_Url(_KodPaczki), pom_statusCode)
-        pom_AsciiStr = Encoding.UTF8.GetString(pom_rData, 0, pom_rData.Length)
+        pom_rText = Encoding.UTF8.GetString(pom_rData, 0, pom_rData.Length)
 
-        If InStr(pom_AsciiStr, "<status>Set</status>") <> 0 Then
+        If InStr(pom_rText, "<status>Set</status>") <> 0 Then
             p_Wszystko = "OK"
         Else
-            Form_Status_Dodaj_Opis("#CBłąd JK_Paczkomaty_Usun_Paczke => " & pom_AsciiStr)
-            p_Wszystko = Oddaj_Blad(pom_AsciiStr)
+            Form_Status_Dodaj_Opis("#CBłąd JK_Paczkomaty_Usun_Paczke => " & pom_rText)
+            p_Wszystko = Oddaj_Blad(pom_rText)
         End If
         Return p_Wszystko
     End Function
@@ -939,23 +931,23 @@ Public Module Module_JK_PaczkomatyAPI
     End Function
     Public Function JK_Paczkomaty_Oplac_Paczke(_KodPaczki As String)
         JK_PaczkomatyAPI_Ustaw_DEMO()
-        Dim p_Wszystko, pom_AsciiStr As Object
+        Dim p_Wszystko, pom_rText As Object
         Dim pom_rData As Object
         Dim pom_statusCode As HttpStatusCode = HttpStatusCode.ExpectationFailed
 
         pom_rData = JK_PaczkomatyAPI_Wyslij_Dane(_Urls & "?do=payforpack", "email=" & JK_PaczkomatyAPI_Url(_User) & "&password=" & JK_PaczkomatyAPI_Url(_Pass) & "&packcode=" & JK_PaczkomatyAPI_Url(_KodPaczki), pom_statusCode)
-        pom_AsciiStr = Encoding.UTF8.GetString(pom_rData, 0, pom_rData.Length)
+        pom_rText = Encoding.UTF8.GetString(pom_rData, 0, pom_rData.Length)
 
         ' The server may confirm payment either with a Set status or with a bare "1". Both give
         ' {"OK"}.
-        If InStr(pom_AsciiStr, "<status>Set</status>") <> 0 Then
+        If InStr(pom_rText, "<status>Set</status>") <> 0 Then
             Return {"OK"}
         Else
-            If pom_AsciiStr = "1" Then
+            If pom_rText = "1" Then
                 Return {"OK"}
             Else
-                Form_Status_Dodaj_Opis("#CBłąd JK_Paczkomaty_Oplac_Paczke => " & pom_AsciiStr)
-                p_Wszystko = Oddaj_Blad(pom_AsciiStr)
+                Form_Status_Dodaj_Opis("#CBłąd JK_Paczkomaty_Oplac_Paczke => " & pom_rText)
+                p_Wszystko = Oddaj_Blad(pom_rText)
             End If
         End If
         Return p_Wszystko
@@ -972,7 +964,7 @@ Public Module Module_JK_PaczkomatyAPI
 
         Form_Status_Dodaj_Opis("Generuję paczkę dla zamówienia: " & Numer_Referencyjny)
         'Generuj paczkę.
-        Dim PaczkaTransports As Object = JK_Paczkomaty_Paczka_Dodaj(_tymczasowy_identyfikator_paczki:=Numer_Referencyjny,
+        Dim PaczkaDodana As Object = JK_Paczkomaty_Paczka_Dodaj(_tymczasowy_identyfikator_paczki:=Numer_Referencyjny,
                                                                     _nadawanie_w_paczkomacie:=Wysylka_Przez_Paczkomat,
                                                                     _oznaczenie_paczkomatu_nadawczego:=Wysylka_Kod_Paczkomatu,
                                                                     _adres_email_odbiorcy:=Adres_Odbiorcy._adres_email_odbiorcy,
@@ -987,18 +979,18 @@ Public Module Module_JK_PaczkomatyAPI
                                                                     _nazwa_punktu_nadawczego:=Nothing,
                                                                     _indetyfikator_formatki_platnosci_użytkownika_w_serwisie_allegro:=Identyfikator_FormatkiPlatnosci)
         If Not Tylko_Generuj_Paczke Then
-            If PaczkaTransports(0) = "OK" Then
-                Form_Status_Dodaj_Opis("      Paczka: " & PaczkaTransports(1) & " została zapisana w InPost.")
+            If PaczkaDodana(0) = "OK" Then
+                Form_Status_Dodaj_Opis("      Paczka: " & PaczkaDodana(1) & " została zapisana w InPost.")
 
                 'Paczka została opłacona.
-                Dim PaczkaOplacona As Object = JK_Paczkomaty_Oplac_Paczke(PaczkaTransports(1))
+                Dim PaczkaOplacona As Object = JK_Paczkomaty_Oplac_Paczke(PaczkaDodana(1))
                 If PaczkaOplacona(0) = "OK" Then
-                    Form_Status_Dodaj_Opis("      Paczka: " & PaczkaTransports(1) & " została opłacona.")
+                    Form_Status_Dodaj_Opis("      Paczka: " & PaczkaDodana(1) & " została opłacona.")
 
                     'Sciągnij etykietę dla pacziki.
-                    Dim PaczkaEtykieta As Object = JK_Paczkomaty_Oddaj_Etykiety(PaczkaTransports(1), Etykieta_Format_Strony.ToString, Etykieta_Format_Pliku.ToString, JK_LastChar(Etykieta_Sciezka, "\"))
+                    Dim PaczkaEtykieta As Object = JK_Paczkomaty_Oddaj_Etykiety(PaczkaDodana(1), Etykieta_Format_Strony.ToString, Etykieta_Format_Pliku.ToString, JK_LastChar(Etykieta_Sciezka, "\"))
                     If PaczkaEtykieta(0) = "OK" Then
-                        Form_Status_Dodaj_Opis("      Etykieta dla paczki: " & PaczkaTransports(1) & " została pobrana.")
+                        Form_Status_Dodaj_Opis("      Etykieta dla paczki: " & PaczkaDodana(1) & " została pobrana.")
 
                         If Etykieta_Drukarka.Trim <> "" Then
                             Form_Status_Dodaj_Opis("      drukowanie etykieta...")
@@ -1009,7 +1001,7 @@ Public Module Module_JK_PaczkomatyAPI
                                 ' reader to go idle and then closes its window.
                                 If Etykieta_Format_Pliku = Eytkieta_Format_Pliku.PDF Then
                                     Dim myProcess As New Process()
-                                    Dim myProcessStartInfo As New ProcessStartInfo("AcroRd32.exe", "  /t " & Chr(34) & JK_LastChar(Etykieta_Sciezka, "\") & PaczkaTransports(1) & "." & Etykieta_Format_Pliku.ToString & Chr(34) & "  " & Etykieta_Drukarka)
+                                    Dim myProcessStartInfo As New ProcessStartInfo("AcroRd32.exe", "  /t " & Chr(34) & JK_LastChar(Etykieta_Sciezka, "\") & PaczkaDodana(1) & "." & Etykieta_Format_Pliku.ToString & Chr(34) & "  " & Etykieta_Drukarka)
                                     myProcessStartInfo.CreateNoWindow = True
                                     myProcess.StartInfo = myProcessStartInfo
                                     myProcess.Start()
@@ -1020,12 +1012,12 @@ Public Module Module_JK_PaczkomatyAPI
                                     ' cmd /c command line. Any character that cmd treats specially
                                     ' is refused before the command is built. The double quote is
                                     ' refused too, because the file path is wrapped in quotes.
-                                    If CStr(PaczkaTransports(1) & Etykieta_Sciezka & Etykieta_Drukarka).IndexOfAny({Chr(34), "&"c, "|"c, "<"c, ">"c, "^"c, "%"c}) >= 0 Then
+                                    If CStr(PaczkaDodana(1) & Etykieta_Sciezka & Etykieta_Drukarka).IndexOfAny({Chr(34), "&"c, "|"c, "<"c, ">"c, "^"c, "%"c}) >= 0 Then
                                         Throw New ArgumentException("Niedozwolone znaki w ścieżce etykiety lub nazwie drukarki.")
                                     End If
                                     ' EPL2 labels are copied byte for byte to the printer name
                                     ' given.
-                                    Dim myProcessStartInfo As New ProcessStartInfo("cmd", "/c   copy " & Chr(34) & JK_LastChar(Etykieta_Sciezka, "\") & PaczkaTransports(1) & "." & Etykieta_Format_Pliku.ToString & Chr(34) & "  " & JK_LastChar(Etykieta_Drukarka, "\"))
+                                    Dim myProcessStartInfo As New ProcessStartInfo("cmd", "/c   copy " & Chr(34) & JK_LastChar(Etykieta_Sciezka, "\") & PaczkaDodana(1) & "." & Etykieta_Format_Pliku.ToString & Chr(34) & "  " & JK_LastChar(Etykieta_Drukarka, "\"))
                                     myProcessStartInfo.RedirectStandardOutput = True
                                     myProcessStartInfo.UseShellExecute = False
                                     myProcessStartInfo.CreateNoWindow = True
@@ -1044,43 +1036,43 @@ Public Module Module_JK_PaczkomatyAPI
                         End If
 
                         'Pobierz statusy przesyłki.
-                        Dim PaczkaStatus As Object = JK_Paczkomaty_Status_Przesylki(PaczkaTransports(1))
+                        Dim PaczkaStatus As Object = JK_Paczkomaty_Status_Przesylki(PaczkaDodana(1))
                         If PaczkaStatus(0) = "OK" Then
-                            Form_Status_Dodaj_Opis("      Status paczki: " & PaczkaTransports(1) & " => " & PaczkaStatus(1))
+                            Form_Status_Dodaj_Opis("      Status paczki: " & PaczkaDodana(1) & " => " & PaczkaStatus(1))
 
                             'Zamawianie kuriera
                             If Not Wysylka_Przez_Paczkomat AndAlso Zamawiac_Kuriera Then
-                                Dim TestKurier As Object = JK_Paczkomaty_Zlecenie_Zamowienia_Kuriera_Dodaj(Wysylka_Kod_Punktu_Wysylki, Wysylka_Punktu_Wysylki_Uwagi, {PaczkaTransports(1)})
-                                If TestKurier(0) = "OK" Then
-                                    Form_Status_Dodaj_Opis("      Kurier zamówiony do paczki: " & PaczkaTransports(1) & " => " & TestKurier(2))
+                                Dim ZamowienieKuriera As Object = JK_Paczkomaty_Zlecenie_Zamowienia_Kuriera_Dodaj(Wysylka_Kod_Punktu_Wysylki, Wysylka_Punktu_Wysylki_Uwagi, {PaczkaDodana(1)})
+                                If ZamowienieKuriera(0) = "OK" Then
+                                    Form_Status_Dodaj_Opis("      Kurier zamówiony do paczki: " & PaczkaDodana(1) & " => " & ZamowienieKuriera(2))
                                     Form_Status_Dodaj_Opis("Zamówienie : " & Numer_Referencyjny & " zostało wygenerowane.")
                                 Else
-                                    Form_Status_Dodaj_Opis("#CBłąd zamawiania kuriera do paczki: " & PaczkaTransports(1) & " => " & Join(TestKurier))
+                                    Form_Status_Dodaj_Opis("#CBłąd zamawiania kuriera do paczki: " & PaczkaDodana(1) & " => " & Join(ZamowienieKuriera))
                                 End If
                             Else
                                 Form_Status_Dodaj_Opis("Paczka do zamówienie : " & Numer_Referencyjny & " została wygenerowana.")
                             End If
                         Else
-                            Form_Status_Dodaj_Opis("#CBłąd - status paczki: " & PaczkaTransports(1) & " => " & Join(PaczkaStatus))
+                            Form_Status_Dodaj_Opis("#CBłąd - status paczki: " & PaczkaDodana(1) & " => " & Join(PaczkaStatus))
                             Return
                         End If
                     Else
-                        Form_Status_Dodaj_Opis("#CBłąd wydruku etykiety: " & PaczkaTransports(1) & " => " & If(TypeOf PaczkaEtykieta Is String, PaczkaEtykieta, Join(PaczkaEtykieta)))
+                        Form_Status_Dodaj_Opis("#CBłąd wydruku etykiety: " & PaczkaDodana(1) & " => " & If(TypeOf PaczkaEtykieta Is String, PaczkaEtykieta, Join(PaczkaEtykieta)))
                         Return
                     End If
                 Else
-                    Form_Status_Dodaj_Opis("#CBłąd opłacenia paczki: " & PaczkaTransports(1) & " => " & Join(PaczkaOplacona))
+                    Form_Status_Dodaj_Opis("#CBłąd opłacenia paczki: " & PaczkaDodana(1) & " => " & Join(PaczkaOplacona))
                     Return
                 End If
             Else
-                Form_Status_Dodaj_Opis("#CBłąd generowania paczki: " & Numer_Referencyjny & " => " & If(TypeOf PaczkaTransports Is String, PaczkaTransports, Join(PaczkaTransports)))
+                Form_Status_Dodaj_Opis("#CBłąd generowania paczki: " & Numer_Referencyjny & " => " & If(TypeOf PaczkaDodana Is String, PaczkaDodana, Join(PaczkaDodana)))
                 Return
             End If
         Else
-            If PaczkaTransports(0) = "OK" Then
+            If PaczkaDodana(0) = "OK" Then
                 Form_Status_Dodaj_Opis("Zamówienie : " & Numer_Referencyjny & " zostało wygenerowane (tylko paczka).")
             Else
-                Form_Status_Dodaj_Opis("#CBłąd generowania paczki: " & Numer_Referencyjny & " => " & PaczkaTransports(2))
+                Form_Status_Dodaj_Opis("#CBłąd generowania paczki: " & Numer_Referencyjny & " => " & PaczkaDodana(2))
                 Return
             End If
         End If

@@ -339,7 +339,7 @@ Public Class LANLEVIK
 
                         If _Wolno_drukowac_PKM Then
                             Dim _Tablica_Danych_Licencji_Aplikacji_Sieciowej As String()
-                            Dim _dff As DataTable = Tabela_Select("Fir_Wartosc", "CDN.Firma", "(Fir_Numer = 1101)")
+                            Dim _dt_Firma As DataTable = Tabela_Select("Fir_Wartosc", "CDN.Firma", "(Fir_Numer = 1101)")
                             Dim _Sprawdz_licencje_sieciowa As Boolean = True
                             If JK_Rejestry.Rejestr_Czy_jest("Parametry" & Format(_dt.Rows(0).Item("Baz_BazID"), "00000"), False) Then
                                 Dim _Licencja_z_Rejestru As String = JK_Kr(JK_Rejestry.Rejestr_Odczytaj("Parametry" & Format(_dt.Rows(0).Item("Baz_BazID"), "00000"), False), False, "DLL")
@@ -351,7 +351,7 @@ Public Class LANLEVIK
                             End If
                             If _Sprawdz_licencje_sieciowa Then
 
-                                Dim Licencja_Aplikacji As String = FTP_Odczytaj_Licencje_Aplikacji(_dff.Rows(0).Item("Fir_Wartosc").ToString.Replace(" ", "").Replace("-", ""), Global.LANLEVIK.pl.garlato.My.Application.Info.AssemblyName)
+                                Dim Licencja_Aplikacji As String = FTP_Odczytaj_Licencje_Aplikacji(_dt_Firma.Rows(0).Item("Fir_Wartosc").ToString.Replace(" ", "").Replace("-", ""), Global.LANLEVIK.pl.garlato.My.Application.Info.AssemblyName)
                                 JK_Rejestry.Rejestr_Zapisz("Parametry" & Format(_dt.Rows(0).Item("Baz_BazID"), "00000"), JK_Kr(JK_Data_to_Data_Clarion(CDate(Format(Now, "yyyy-MM-dd"))) & "^" & Licencja_Aplikacji.Split(vbCrLf)(0).Trim, True, "DLL"), False)
                                 _Tablica_Danych_Licencji_Aplikacji_Sieciowej = Przetlumacz_Licencje_Tablica_Danych(Licencja_Aplikacji)
                             End If
@@ -375,13 +375,13 @@ Public Class LANLEVIK
                     And (_Licencja_Wystawiona) Then
 
                     If _Filtr_Wiele_Pozycji.ToUpper = "TAK" Then
-                        Dim _dt_delPliki As DataTable = Tabela_WykonajPolecenie_ExecuteReader(_CommandArray(1).Trim)
+                        Dim _dt_Filtry As DataTable = Tabela_WykonajPolecenie_ExecuteReader(_CommandArray(1).Trim)
                         Dim _page As Integer = 0
-                        For Each _row As DataRow In _dt_delPliki.Rows
+                        For Each _row As DataRow In _dt_Filtry.Rows
                             _CommandArray(1) = _row(0).ToString.Trim
                             _page += 1
                             _Pliki_Wynikowe = New ArrayList
-                            _Rezultat_wydruku = Generuj(_CommandArray, _dt_delPliki.Rows.Count, _page)
+                            _Rezultat_wydruku = Generuj(_CommandArray, _dt_Filtry.Rows.Count, _page)
                         Next
                     Else
                         ' tylko jedna praca/podmiot
@@ -451,8 +451,8 @@ Public Class LANLEVIK
                     _NumerPelny = _dt_Nag.Rows(0).Item("Trn_NumerPelny")
 
                     If _dt_Nag.Rows(0).Item("TrN_Opis").ToString.Trim <> "" Then
-                        Dim Opisss As String() = _dt_Nag.Rows(0).Item("TrN_Opis").ToString.Split(vbCrLf)
-                        _NumerZamowienia = Opisss(Opisss.Length - 1).Trim.Replace(vbCr, "").Replace(vbLf, "")
+                        Dim Wiersze_Opisu As String() = _dt_Nag.Rows(0).Item("TrN_Opis").ToString.Split(vbCrLf)
+                        _NumerZamowienia = Wiersze_Opisu(Wiersze_Opisu.Length - 1).Trim.Replace(vbCr, "").Replace(vbLf, "")
                         _Uwagi = _NumerZamowienia
                     End If
                 End If
@@ -473,8 +473,8 @@ Public Class LANLEVIK
 
                     _NumerPelny = _dt_Nag.Rows(0).Item("BDN_NumerPelny")
                     If _dt_Nag.Rows(0).Item("BDN_Uwagi").ToString.Trim <> "" Then
-                        Dim Opisss As String() = _dt_Nag.Rows(0).Item("BDN_Uwagi").ToString.Split(vbCrLf)
-                        _Uwagi = Opisss(Opisss.Length - 1).Trim.Replace(vbCr, "").Replace(vbLf, "")
+                        Dim Wiersze_Opisu As String() = _dt_Nag.Rows(0).Item("BDN_Uwagi").ToString.Split(vbCrLf)
+                        _Uwagi = Wiersze_Opisu(Wiersze_Opisu.Length - 1).Trim.Replace(vbCr, "").Replace(vbLf, "")
                     End If
                 End If
             Case Else
@@ -493,8 +493,7 @@ Public Class LANLEVIK
 
         Pokaz_Balon("#NDane wejściowe (" & _rekord_lp & " z " & _Ile_Rekordow & ") :")
         Pokaz_Balon("baza: " & _OPT_Firma & " operator: " & _OPT_Operator & IIf(_Filtr_Wiele_Pozycji.Trim <> "TAK", " filtr: " & param(1).trim, ""))
-        Dim _Tablica_3_spr As String = "'" & IIf(param(10).Trim <> "", param(10).trim.ToUpper, _Domyslny_Rodzaj_Wydruku.Trim) & "','"
-        _Filtr_dokumentu_wydruku = _Tablica_3_spr & param(1).ToString.Trim.Replace("'", "''") & "', convert( nvarchar(20), getdate() , 120), '','','',''"
+        _Filtr_dokumentu_wydruku = "'" & IIf(param(10).Trim <> "", param(10).trim.ToUpper, _Domyslny_Rodzaj_Wydruku.Trim) & "','" & param(1).ToString.Trim.Replace("'", "''") & "', convert( nvarchar(20), getdate() , 120), '','','',''"
 
         Tabela_WykonajPolecenie("update dbo.LANLEVIK set OPT2PDF_Archiwalny = 1 where OPT2PDF_Wydr_Typ = '" & IIf(param(10).Trim <> "", param(10).trim.ToUpper, _Domyslny_Rodzaj_Wydruku.Trim) & "' and OPT2PDF_Filtr = '" & param(1).ToString.Trim.Replace("'", "''") & "'")
         _Id_dokudemntu_Opt2PDF = Tabela_Insert("dbo.LANLEVIK", "OPT2PDF_Wydr_Typ, OPT2PDF_Filtr, OPT2PDF_Wydr_Data, OPT2PDF_Wydr_Status, OPT2PDF_eMail_Data, OPT2PDF_eMail_eMail, OPT2PDF_eMail_Status", _Filtr_dokumentu_wydruku, "OPT2PDF_ID", "OPT2PDF_ID")
@@ -518,13 +517,13 @@ Public Class LANLEVIK
 
             If _Wynik = "OK" Then
                 ' kompresja ZIP
-                Dim _tmp_Daj_Licencje As String = IIf(param(11).trim <> "", param(11).trim, _Domylnie_Kompresowac.Trim).ToString.Trim.ToUpper
-                If _tmp_Daj_Licencje = "TAK" Then
+                Dim _tmp_Kompresowac As String = IIf(param(11).trim <> "", param(11).trim, _Domylnie_Kompresowac.Trim).ToString.Trim.ToUpper
+                If _tmp_Kompresowac = "TAK" Then
                     Dim _haslo_do_zipa As String = ""
                     If param(12).trim <> "" Then
                         Try
-                            Dim _zz As Object = Tabela_WykonajPolecenie_ExecuteReader(param(12).trim.ToUpper.Replace("@@PRAID@@", _PRAID).Replace("@@PODID@@", _PODID).Replace("@@TRNID@@", _TrnID))
-                            _haslo_do_zipa = IIf(param(12).trim <> "", _zz.rows(0).item(0).ToString.Trim, "")
+                            Dim _dt_Haslo As Object = Tabela_WykonajPolecenie_ExecuteReader(param(12).trim.ToUpper.Replace("@@PRAID@@", _PRAID).Replace("@@PODID@@", _PODID).Replace("@@TRNID@@", _TrnID))
+                            _haslo_do_zipa = IIf(param(12).trim <> "", _dt_Haslo.rows(0).item(0).ToString.Trim, "")
                         Catch ex As Exception
                             Pokaz_Balon("#CBłąd ustalania hasła, uzyję hasła domyślnego!")
                             _haslo_do_zipa = ""
@@ -532,15 +531,14 @@ Public Class LANLEVIK
 
                     End If
                     If _haslo_do_zipa.Trim = "" Then
-                        Dim __zz As Object = Tabela_WykonajPolecenie_ExecuteReader(_Domyslne_Haslo_Zip.Trim.ToUpper.Replace("@@PRAID@@", _PRAID).Replace("@@PODID@@", _PODID).Replace("@@TRNID@@", _TrnID))
-                        _haslo_do_zipa = __zz.rows(0).item(0)
+                        Dim _dt_Haslo_Domyslne As Object = Tabela_WykonajPolecenie_ExecuteReader(_Domyslne_Haslo_Zip.Trim.ToUpper.Replace("@@PRAID@@", _PRAID).Replace("@@PODID@@", _PODID).Replace("@@TRNID@@", _TrnID))
+                        _haslo_do_zipa = _dt_Haslo_Domyslne.rows(0).item(0)
                     End If
 
                     Try
                         Dim _Zip_Plik As New Ionic.Zip.ZipFile
                         If _haslo_do_zipa.Trim <> "" Then
-                            Dim _Zip_Hasla As String = _haslo_do_zipa
-                            _Zip_Plik.Password = _Zip_Hasla
+                            _Zip_Plik.Password = _haslo_do_zipa
                         End If
 
                         For Each _plik_wynikowy As String In _Pliki_Wynikowe
@@ -565,13 +563,13 @@ Public Class LANLEVIK
 
                 Dim _tmp_WysylacPoczta As String = IIf(param(13).trim <> "", param(13).trim, _Domyslnie_Wysylac).ToString.ToUpper
                 If _tmp_WysylacPoczta.Trim.ToUpper = "TAKZIP" Or _tmp_WysylacPoczta.Trim.ToUpper = "TAK" Then
-                    Dim _tmp_adres_do As Object = Tabela_WykonajPolecenie_ExecuteReader(_Domyslny_OD.Replace("@@PRAID@@", _PRAID).Replace("@@PODID@@", _PODID).Replace("@@TRNID@@", _TrnID), True)
+                    Dim _tmp_adres_od As Object = Tabela_WykonajPolecenie_ExecuteReader(_Domyslny_OD.Replace("@@PRAID@@", _PRAID).Replace("@@PODID@@", _PODID).Replace("@@TRNID@@", _TrnID), True)
 
-                    Dim _Adres_skrzynki_nadajacej As String = _tmp_adres_do.rows(0).item(0)
+                    Dim _Adres_skrzynki_nadajacej As String = _tmp_adres_od.rows(0).item(0)
                     Dim _Temat_Poczty As Object = Tabela_WykonajPolecenie_ExecuteReader(_Domyslny_Temat.Replace("@@PRAID@@", _PRAID).Replace("@@PODID@@", _PODID).Replace("@@TRNID@@", _TrnID), True)
                     Dim _Tytul_poczty As String = _Temat_Poczty.rows(0).item(0)
-                    Dim _Temat_Wiadomosci As Object = Tabela_WykonajPolecenie_ExecuteReader(_Domyslna_Wiadomosc.Replace("@@PRAID@@", _PRAID).Replace("@@PODID@@", _PODID).Replace("@@TRNID@@", _TrnID), True)
-                    Dim _Jaka_Wiadomosc As String = _Temat_Wiadomosci.rows(0).item(0)
+                    Dim _Tresc_Wiadomosci As Object = Tabela_WykonajPolecenie_ExecuteReader(_Domyslna_Wiadomosc.Replace("@@PRAID@@", _PRAID).Replace("@@PODID@@", _PODID).Replace("@@TRNID@@", _TrnID), True)
+                    Dim _Jaka_Wiadomosc As String = _Tresc_Wiadomosci.rows(0).item(0)
 
                     Dim _ADres As String = ""
                     Dim _Udo_Adres As String = ""
@@ -588,14 +586,14 @@ Public Class LANLEVIK
                             _Jaka_Wiadomosc = _Jaka_Wiadomosc.Replace("@@NUMERPELNY@@", _NumerPelny).Replace("@@NABYWCA@@", _Nabywca).Replace("@@ODBIORCA@@", _Odbiorca).Replace("@@NUMERZAMOWIENIA@@", _NumerZamowienia).Replace("@@UWAGI@@", _Uwagi)
                     End Select
 
-                    Dim __A As Object = Tabela_WykonajPolecenie_ExecuteReader(IIf(param(14).trim <> "", param(14).trim, _Domyslny_Aders_DO.Replace("@@PRAID@@", _PRAID).Replace("@@PODID@@", _PODID).Replace("@@TRNID@@", _TrnID)))
-                    _ADres = __A.rows(0).item(0)
-                    Dim __U As Object = Tabela_WykonajPolecenie_ExecuteReader(IIf(param(15).trim <> "", param(15).trim, _Domyslny_Aders_UDO.Replace("@@PRAID@@", _PRAID).Replace("@@PODID@@", _PODID).Replace("@@TRNID@@", _TrnID)))
-                    _Udo_Adres = __U.rows(0).item(0)
+                    Dim _dt_Adres_DO As Object = Tabela_WykonajPolecenie_ExecuteReader(IIf(param(14).trim <> "", param(14).trim, _Domyslny_Aders_DO.Replace("@@PRAID@@", _PRAID).Replace("@@PODID@@", _PODID).Replace("@@TRNID@@", _TrnID)))
+                    _ADres = _dt_Adres_DO.rows(0).item(0)
+                    Dim _dt_Adres_UDO As Object = Tabela_WykonajPolecenie_ExecuteReader(IIf(param(15).trim <> "", param(15).trim, _Domyslny_Aders_UDO.Replace("@@PRAID@@", _PRAID).Replace("@@PODID@@", _PODID).Replace("@@TRNID@@", _TrnID)))
+                    _Udo_Adres = _dt_Adres_UDO.rows(0).item(0)
                     Tabela_WykonajPolecenie("update dbo.LANLEVIK set OPT2PDF_eMail_Data = convert( nvarchar(20), getdate() , 120), OPT2PDF_eMail_eMail = N'" & _ADres.Replace("'", "''") & "' where OPT2PDF_ID = " & _Id_dokudemntu_Opt2PDF)
                     Dim _Attachments As New ArrayList
                     If _tmp_WysylacPoczta = "TAKZIP" Then
-                        If _tmp_Daj_Licencje.Trim.ToUpper = "TAK" And _Wynik = "OK" Then
+                        If _tmp_Kompresowac.Trim.ToUpper = "TAK" And _Wynik = "OK" Then
                             Pokaz_Balon("Załączam plik do poczty (Wysyłać:TAKZIP): " & _Pliki_Wynikowe(0) & ".zip")
                             _Attachments.Add(_Pliki_Wynikowe(0) & ".zip")
                             Pokaz_Balon("Załączono plik do poczty (Wysyłać:TAKZIP): " & _Pliki_Wynikowe(0) & ".zip")
@@ -638,11 +636,11 @@ Public Class LANLEVIK
                 System.Windows.Forms.Application.DoEvents()
                 Threading.Thread.Sleep(500)
 
-                Dim _Rtb As NotifyIcon
+                Dim _NotifyIcon As NotifyIcon
                 If _Domyslne_Okno_Postepu.ToUpper.Trim = "TAK" Then
-                    _Rtb = Nothing
+                    _NotifyIcon = Nothing
                 Else
-                    _Rtb = NotifyIcon1
+                    _NotifyIcon = NotifyIcon1
                 End If
                 Dim _tmp_Wysylac_FTP As String = IIf(param(18).trim <> "", param(18).trim, _Czy_wysylac_plik_na_FTP).ToString.ToUpper
                 If _tmp_Wysylac_FTP = "TAKZIP" Then
@@ -650,23 +648,22 @@ Public Class LANLEVIK
                     Dim _tmp_Daj_Haslo_Archiwum As String = ""
                     If param(12).trim <> "" Then
                         Try
-                            Dim _zz As Object = Tabela_WykonajPolecenie_ExecuteReader(param(12).trim.ToUpper.Replace("@@PRAID@@", _PRAID).Replace("@@PODID@@", _PODID).Replace("@@TRNID@@", _TrnID))
-                            _tmp_Daj_Haslo_Archiwum = IIf(param(12).trim <> "", _zz.rows(0).item(0).ToString.Trim, "")
+                            Dim _dt_Haslo As Object = Tabela_WykonajPolecenie_ExecuteReader(param(12).trim.ToUpper.Replace("@@PRAID@@", _PRAID).Replace("@@PODID@@", _PODID).Replace("@@TRNID@@", _TrnID))
+                            _tmp_Daj_Haslo_Archiwum = IIf(param(12).trim <> "", _dt_Haslo.rows(0).item(0).ToString.Trim, "")
                         Catch ex As Exception
                             Pokaz_Balon("#CBłąd ustalania hasła, uzyję hasła domyślnego!")
                             _tmp_Daj_Haslo_Archiwum = ""
                         End Try
                     End If
                     If _tmp_Daj_Haslo_Archiwum.Trim = "" Then
-                        Dim __zz As Object = Tabela_WykonajPolecenie_ExecuteReader(_Domyslne_Haslo_Zip.Trim.ToUpper.Replace("@@PRAID@@", _PRAID).Replace("@@PODID@@", _PODID).Replace("@@TRNID@@", _TrnID))
-                        _tmp_Daj_Haslo_Archiwum = __zz.rows(0).item(0)
+                        Dim _dt_Haslo_Domyslne As Object = Tabela_WykonajPolecenie_ExecuteReader(_Domyslne_Haslo_Zip.Trim.ToUpper.Replace("@@PRAID@@", _PRAID).Replace("@@PODID@@", _PODID).Replace("@@TRNID@@", _TrnID))
+                        _tmp_Daj_Haslo_Archiwum = _dt_Haslo_Domyslne.rows(0).item(0)
                     End If
                     Try ' kompresja
-                        If _tmp_Daj_Licencje <> "TAK" Then
+                        If _tmp_Kompresowac <> "TAK" Then
                             Dim _Zip_Plik As New Ionic.Zip.ZipFile
                             If _tmp_Daj_Haslo_Archiwum.Trim <> "" Then
-                                Dim _Zip_Haslo As String = _tmp_Daj_Haslo_Archiwum
-                                _Zip_Plik.Password = _Zip_Haslo
+                                _Zip_Plik.Password = _tmp_Daj_Haslo_Archiwum
                             End If
                             For Each _plik_wynikowy As String In _Pliki_Wynikowe
                                 _Zip_Plik.AddFile(_plik_wynikowy, "")
@@ -684,7 +681,7 @@ Public Class LANLEVIK
                         System.Threading.Thread.Sleep(500)
                         System.Windows.Forms.Application.DoEvents()
                         Pokaz_Balon("#ZZakończono generowanie archiwum wydruku.")
-                        _Wynik = JK_FTP_Wyslij_Plik(Mid(_Pliki_Wynikowe(0), InStrRev(_Pliki_Wynikowe(0), "\") + 1) & ".zip", Mid(_Pliki_Wynikowe(0), 1, InStrRev(_Pliki_Wynikowe(0), "\")), _Rtb, IsNothing(_Rtb), "", _Sciezka_Pliku_LOG)
+                        _Wynik = JK_FTP_Wyslij_Plik(Mid(_Pliki_Wynikowe(0), InStrRev(_Pliki_Wynikowe(0), "\") + 1) & ".zip", Mid(_Pliki_Wynikowe(0), 1, InStrRev(_Pliki_Wynikowe(0), "\")), _NotifyIcon, IsNothing(_NotifyIcon), "", _Sciezka_Pliku_LOG)
                         If Mid(_Wynik, 1, 2).Trim.ToUpper = "#C" Then
                             Tabela_WykonajPolecenie("update dbo.LANLEVIK set  OPT2PDF_FTP_Data = convert( nvarchar(20), getdate() , 120), OPT2PDF_FTP_Status = N'" & Replace(_Wynik, "'", "''") & "' where OPT2PDF_ID = " & _Id_dokudemntu_Opt2PDF)
                         Else
@@ -705,7 +702,7 @@ Public Class LANLEVIK
                         Else
                             _Plik_tmp_Nazwa_Pliku = _Plik_Tablica(0)
                         End If
-                        _Wynik = JK_FTP_Wyslij_Plik(_Plik_tmp_Nazwa_Pliku, _Domyslna_Sciezka_PDF, _Rtb, IsNothing(_Rtb), "", _Sciezka_Pliku_LOG)
+                        _Wynik = JK_FTP_Wyslij_Plik(_Plik_tmp_Nazwa_Pliku, _Domyslna_Sciezka_PDF, _NotifyIcon, IsNothing(_NotifyIcon), "", _Sciezka_Pliku_LOG)
                         If Mid(_Wynik, 1, 2).Trim.ToUpper = "#C" Then
                             Tabela_WykonajPolecenie("update dbo.LANLEVIK set  OPT2PDF_FTP_Data = convert( nvarchar(20), getdate() , 120), OPT2PDF_FTP_Status = N'" & Replace(_Wynik, "'", "''") & "' where OPT2PDF_ID = " & _Id_dokudemntu_Opt2PDF)
                         Else
@@ -724,7 +721,7 @@ Public Class LANLEVIK
                             Else
                                 _Plik_tmp_Nazwa_Pliku = _Plik_Tablica(0)
                             End If
-                            _Wynik = JK_FTP_Wyslij_Plik(_Plik_tmp_Nazwa_Pliku, Mid(_row(0), 1, InStrRev(_row(0), "\")), _Rtb, IsNothing(_Rtb), "", _Sciezka_Pliku_LOG)
+                            _Wynik = JK_FTP_Wyslij_Plik(_Plik_tmp_Nazwa_Pliku, Mid(_row(0), 1, InStrRev(_row(0), "\")), _NotifyIcon, IsNothing(_NotifyIcon), "", _Sciezka_Pliku_LOG)
                             If Mid(_Wynik, 1, 2).Trim.ToUpper = "#C" Then
                                 Tabela_WykonajPolecenie("update dbo.LANLEVIK set  OPT2PDF_FTP_Data = convert( nvarchar(20), getdate() , 120), OPT2PDF_FTP_Status = N'" & Replace(_Wynik, "'", "''") & "' where OPT2PDF_ID = " & _Id_dokudemntu_Opt2PDF)
                             Else
@@ -767,9 +764,9 @@ Public Class LANLEVIK
             If _Rodzaj_Dokumentu <> Rodzaj_Dokumentu.Nieokreslony Then
                 Select Case _Rodzaj_Dokumentu
                     Case Rodzaj_Dokumentu.PS
-                        Dim _hh As Object
-                        _hh = Sesja.CreateObject("CDN.DokumentyKK")
-                        Obiekt = _hh.Item(" " & FiltrTPS & " ")
+                        Dim _Kolekcja As Object
+                        _Kolekcja = Sesja.CreateObject("CDN.DokumentyKK")
+                        Obiekt = _Kolekcja.Item(" " & FiltrTPS & " ")
                         _PODID = Obiekt.PodmiotID
                         _TrnID = Obiekt.id
                         ObiektPodmiotuBiezacego.OptimaObjectTypeInfo = Obiekt
@@ -779,9 +776,9 @@ Public Class LANLEVIK
                         ZmiennaDyn.Wartosc = Obiekt.ID
                         Filtry.Add(ZmiennaDyn.Nazwa, ZmiennaDyn)
                     Case Rodzaj_Dokumentu.Handlowy
-                        Dim _hh As Object
-                        _hh = Sesja.CreateObject("CDN.DokumentyHaMag")
-                        Obiekt = _hh.Item(" " & FiltrTPS & " ")
+                        Dim _Kolekcja As Object
+                        _Kolekcja = Sesja.CreateObject("CDN.DokumentyHaMag")
+                        Obiekt = _Kolekcja.Item(" " & FiltrTPS & " ")
                         _PODID = Obiekt.PodID
                         _TrnID = Obiekt.id
                         ObiektPodmiotuBiezacego.OptimaObjectTypeInfo = Obiekt
@@ -805,7 +802,7 @@ Public Class LANLEVIK
                         Try
                             Dim _Param As String() = Param
                             '" Select MiesOd=1, RokOd=2020, MiesDo=12, RokDo=2020" 
-                            Dim _dta As DataTable = Tabela_WykonajPolecenie_ExecuteReader(CType(_Param(20), String))
+                            Dim _dta As DataTable = Tabela_WykonajPolecenie_ExecuteReader(_Param(20))
                             If _dta.Rows.Count > 0 Then
                                 Miesod = _dta.Rows(0).Item("MiesOd")
                                 RokOd = _dta.Rows(0).Item("RokOd")
@@ -831,10 +828,10 @@ Public Class LANLEVIK
                             End Try
                         End Try
 
-                        Dim _hh As Object
-                        _hh = Sesja.CreateObject("CDN.Pracownicy")
+                        Dim _Kolekcja As Object
+                        _Kolekcja = Sesja.CreateObject("CDN.Pracownicy")
                         Dim _Pracownik As CDNPrac.Pracownik
-                        _Pracownik = _hh.Item(" " & FiltrTPS & " ")
+                        _Pracownik = _Kolekcja.Item(" " & FiltrTPS & " ")
                         ObiektPodmiotuBiezacego.OptimaObjectTypeInfo = _Pracownik
                         ObiektPodmiotuBiezacego.DokumentID = _Pracownik.ID
                         ObiektPodmiotuBiezacego.WatekID = _Pracownik.ID
@@ -868,20 +865,20 @@ Public Class LANLEVIK
                         Filtry.Add(ZmiennaROKDO.Nazwa, ZmiennaROKDO)
 
                     Case Rodzaj_Dokumentu.PIT
-                        Dim _hh As Object
-                        _hh = Sesja.CreateObject("CDNDeklaracje.Deklaracje")
+                        Dim _Kolekcja As Object
+                        _Kolekcja = Sesja.CreateObject("CDNDeklaracje.Deklaracje")
                         Dim _d As CDNDeklaracje.DeklaracjaClass
-                        _d = _hh.Item(" " & FiltrTPS & " ")
+                        _d = _Kolekcja.Item(" " & FiltrTPS & " ")
                         _PRAID = _d.Pracownik.ID
                         ZmiennaDyn.Nazwa = "Identyfikator"
                         ZmiennaDyn.Wartosc = FiltrTPS
                         Filtry.Add(ZmiennaDyn.Nazwa, ZmiennaDyn)
                     Case Rodzaj_Dokumentu.LP
                         Try
-                            Dim _hh As Object
-                            _hh = Sesja.CreateObject("CDNWyplaty.Wyplaty")
+                            Dim _Kolekcja As Object
+                            _Kolekcja = Sesja.CreateObject("CDNWyplaty.Wyplaty")
                             Dim _w As CDNWypb.WyplataClass
-                            _w = _hh.Item(" " & FiltrTPS & " ")
+                            _w = _Kolekcja.Item(" " & FiltrTPS & " ")
                             ObiektPodmiotuBiezacego.OptimaObjectTypeInfo = _w
                             oo()
                             Dim ZmiennaCZASP As Object
@@ -968,19 +965,19 @@ Public Class LANLEVIK
             End If
 
 
-            Dim _fff As String = ""
+            Dim _Nazwa_Pliku As String = ""
 
             Try
                 If _Plik_Wynikowy_Nazwa.Trim <> "" Then
                     If InStr(_Plik_Wynikowy_Nazwa.ToUpper, "SELECT") > 0 Then
-                        Dim _zz As Object = Tabela_WykonajPolecenie_ExecuteReader(_Plik_Wynikowy_Nazwa.Trim.ToUpper.Replace("@@PODID@@", _PODID).Replace("@@PRAID@@", _PRAID).Replace("@@TRNID@@", _TrnID))
-                        _fff = _zz.rows(0).item(0)
+                        Dim _dt_Nazwa_Pliku As Object = Tabela_WykonajPolecenie_ExecuteReader(_Plik_Wynikowy_Nazwa.Trim.ToUpper.Replace("@@PODID@@", _PODID).Replace("@@PRAID@@", _PRAID).Replace("@@TRNID@@", _TrnID))
+                        _Nazwa_Pliku = _dt_Nazwa_Pliku.rows(0).item(0)
                     Else
-                        _fff = _Plik_Wynikowy_Nazwa.Trim
+                        _Nazwa_Pliku = _Plik_Wynikowy_Nazwa.Trim
                     End If
                 Else
-                    Dim _zz As Object = Tabela_WykonajPolecenie_ExecuteReader(_Domyslna_Nazwa_Pliku.Trim.ToUpper.Replace("@@PODID@@", _PODID).Replace("@@PRAID@@", _PRAID).Replace("@@TRNID@@", _TrnID))
-                    _fff = _zz.rows(0).item(0)
+                    Dim _dt_Nazwa_Pliku As Object = Tabela_WykonajPolecenie_ExecuteReader(_Domyslna_Nazwa_Pliku.Trim.ToUpper.Replace("@@PODID@@", _PODID).Replace("@@PRAID@@", _PRAID).Replace("@@TRNID@@", _TrnID))
+                    _Nazwa_Pliku = _dt_Nazwa_Pliku.rows(0).item(0)
                 End If
             Catch ex As Exception
                 Pokaz_Balon("#CBłąd wydruku: (Ustalenie_Nazwy_Pliku) " & ex.Message)
@@ -989,15 +986,15 @@ Public Class LANLEVIK
                 Return _Wynik
             End Try
 
-            Dim _Pelna_Nazwa_Pliku_wynikowego As String = (_Sciezka_Plku_Wydruk & _fff).ToString.Replace("/", "_")
+            Dim _Pelna_Nazwa_Pliku_wynikowego As String = (_Sciezka_Plku_Wydruk & _Nazwa_Pliku).Replace("/", "_")
 
             If InStrRev(_Pelna_Nazwa_Pliku_wynikowego, ".") > 0 Then
                 _Pelna_Nazwa_Pliku_wynikowego = Mid(_Pelna_Nazwa_Pliku_wynikowego, 1, InStrRev(_Pelna_Nazwa_Pliku_wynikowego, ".") - 1) & IIf(_Pliki_Wynikowe.Count + 1 > 1, "_" & Chr(64 + _Pliki_Wynikowe.Count + 1), "") & Mid(_Pelna_Nazwa_Pliku_wynikowego, InStrRev(_Pelna_Nazwa_Pliku_wynikowego, "."))
             Else
                 _Pelna_Nazwa_Pliku_wynikowego = _Pelna_Nazwa_Pliku_wynikowego & IIf(_Pliki_Wynikowe.Count + 1 > 1, "_" & Chr(64 + _Pliki_Wynikowe.Count + 1), "")
             End If
-            _Pliki_Wynikowe.Add(_Pelna_Nazwa_Pliku_wynikowego.ToString.Replace("/", "_"))
-            ObiektPodmiotuBiezacego.PlikDocelowy = _Pelna_Nazwa_Pliku_wynikowego.ToString.Replace("/", "_")
+            _Pliki_Wynikowe.Add(_Pelna_Nazwa_Pliku_wynikowego.Replace("/", "_"))
+            ObiektPodmiotuBiezacego.PlikDocelowy = _Pelna_Nazwa_Pliku_wynikowego.Replace("/", "_")
             Pokaz_Balon("Generowanie wydruku...")
 
             ObiektPodmiotuBiezacego.Wykonaj(Filtry)
