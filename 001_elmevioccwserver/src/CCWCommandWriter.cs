@@ -13,8 +13,7 @@ public class CCWCommandWriter	{
 	  * @throws IOException Signals that I/O has failed.
 	  */
 	public static void write(	CCWCommand cmd, TextWriter sw) {
-		string s = cmd.getStringXml();
-		out_s(sw, s);
+		out_s(sw, cmd.getStringXml());
 	}
 	/** Converts object Context to an file which could be used as input.
 	  * @throws IOException Signals that I/O has failed.

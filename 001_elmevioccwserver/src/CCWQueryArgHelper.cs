@@ -133,7 +133,7 @@ internal class CCWQueryArgHelper	{
 			if (day > 29) return false;
 			// February 29 passes only in years divisible by 4 and not by 100 unless also by 400,
 			// so 2000 passes and 1900 fails.
-			if (!isEvenYear(year) && day == 29) return false;
+			if (!isLeapYear(year) && day == 29) return false;
 		}
 		// Hour, minute and second need no lower bound, because the mask has already required
 		// digits there.
@@ -158,7 +158,7 @@ internal class CCWQueryArgHelper	{
 		return (month < 8) ? (month % 2 == 1) : (month % 2 == 0);
 	}
 
-	private static bool isEvenYear(int year) {
+	private static bool isLeapYear(int year) {
 		return (year % 4 == 0) && (year % 100 != 0 || year % 400 == 0);
 	}
 }

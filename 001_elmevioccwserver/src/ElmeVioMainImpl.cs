@@ -602,9 +602,7 @@ namespace elmevio.ccw.server
 		// [GetProperty]	ViewInProgress	As Long 
 		public int ViewInProgress {
 			get {
-				int pp = getProcessProgress();
-				int vip = (pp == 0) ? 0 : 1;
-				return vip;
+				return (getProcessProgress() == 0) ? 0 : 1;
 			}
 		}
 

@@ -197,14 +197,12 @@ namespace elmevio.ccw.server
         /// </summary>
         public string GetParameterValueByIndex(long _ndx)
         {
-            string name = getParam(_ndx).name;
-            return getParamValue(name);
+            return getParamValue(getParam(_ndx).name);
         }
         
         public string GetParameterValueByName(string _name)
         {
-            string name = findParam(_name).name;
-            return getParamValue(name);
+            return getParamValue(findParam(_name).name);
         }
         
         //===================================================================
@@ -389,15 +387,15 @@ namespace elmevio.ccw.server
                     //zarejestruj error a potem to co zrobiłeś
                     Err.info("Argument "+name+" posiada więcej niż jedną wartość");
                     
-                    CCWValues arrayList=CCWValues.EMPTY;
+                    CCWValues values=CCWValues.EMPTY;
                     foreach(XmlNode dv in datavalues)
                     {
-                        arrayList=arrayList.add(dv.InnerText);
+                        values=values.add(dv.InnerText);
                     }
                     
                     // Multi-valued arguments keep an empty single value and carry all texts in the
                     // values list, e.g. three DataValue tags give a list of three.
-                    ps=ps.add(CCWParam.create(name, "", arrayList));
+                    ps=ps.add(CCWParam.create(name, "", values));
                 }
             }
             
@@ -443,11 +441,11 @@ namespace elmevio.ccw.server
             foreach(XmlNode e in ecols)
             {
                 string key=tryGetAttributeValue(e, "key");
-                XmlNode ref_and_null=e.SelectSingleNode("ref");
+                XmlNode refOrNull=e.SelectSingleNode("ref");
                 
-                if(key == null || ref_and_null == null)continue;
+                if(key == null || refOrNull == null)continue;
                 
-                string entity = tryGetAttributeValue(ref_and_null, "entityName");
+                string entity = tryGetAttributeValue(refOrNull, "entityName");
                 
                 string keyType = tryGetEntityKeyType(entity, mappingsOrNull);
                 _params[ncnt] = new RSParam(ncnt, key, keyType, true);
