@@ -12,11 +12,12 @@ Imports JK_Bibliotekax_4.JK_Module_Optima
 Module BL_Kontrahent
 
     ''' <summary>
-    ''' Maps one order to its sales document: eee holds the field names and eee1 the values at the
-    ''' same positions. A name missing from eee gives IndexOf -1, so reading eee1 throws. The
-    ''' parameter is ByVal, so the ISO code set inside never reaches the caller.
+    ''' Maps one order to its sales document: Pola_Zamowienia holds the field names and
+    ''' Wartosci_Zamowienia the values at the same positions. A name missing from Pola_Zamowienia
+    ''' gives IndexOf -1, so reading Wartosci_Zamowienia throws. The parameter is ByVal, so the ISO
+    ''' code set inside never reaches the caller.
     ''' </summary>
-    Public Function Zakladaj_Kontrahenta(eee As ArrayList, eee1 As ArrayList, dokumentHA As DokumentHaMag, OPT_Login As Object, Sesja As Object, _JK_OSS_oddaj_Kraj_ISO As String)
+    Public Function Zakladaj_Kontrahenta(Pola_Zamowienia As ArrayList, Wartosci_Zamowienia As ArrayList, dokumentHA As DokumentHaMag, OPT_Login As Object, Sesja As Object, _Kraj_OSS_ISO As String)
 
         ' Only "TAK", after trimming and ignoring case, limits the search to active customers; any
         ' other value searches all customers.
@@ -26,11 +27,11 @@ Module BL_Kontrahent
         ' keeps the found customer and creates nothing.
         Try
             If Form1.RB_eMail.Checked Then
-                dokumentHA.Podmiot = Sesja.CreateObject("CDN.Kontrahenci").Item(IIf(_Odszukuj_tylko_aktywnych = True, " Knt_Nieaktywny = 0 and ", "") & " Knt_Email = '" & Replace(CStr(eee1(eee.IndexOf("email"))), "'", "''") & "'")
+                dokumentHA.Podmiot = Sesja.CreateObject("CDN.Kontrahenci").Item(IIf(_Odszukuj_tylko_aktywnych = True, " Knt_Nieaktywny = 0 and ", "") & " Knt_Email = '" & Replace(CStr(Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("email"))), "'", "''") & "'")
             Else
                 ' The tax ID is put through JK_NIP_usun_znaki before matching, and quotes are
                 ' doubled so the value stays inside the SQL literal.
-                dokumentHA.Podmiot = Sesja.CreateObject("CDN.Kontrahenci").Item(IIf(_Odszukuj_tylko_aktywnych = True, " Knt_Nieaktywny = 0 and ", "") & " Knt_Nip = '" & Replace(JK_NIP_usun_znaki(eee1(eee.IndexOf("invoice_nip")).ToString), "'", "''") & "'")
+                dokumentHA.Podmiot = Sesja.CreateObject("CDN.Kontrahenci").Item(IIf(_Odszukuj_tylko_aktywnych = True, " Knt_Nieaktywny = 0 and ", "") & " Knt_Nip = '" & Replace(JK_NIP_usun_znaki(Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("invoice_nip")).ToString), "'", "''") & "'")
             End If
 
         Catch ex As Exception
@@ -60,11 +61,11 @@ Module BL_Kontrahent
 
             Kontrahent.Akronim = _numer_kontrahenta_akronim
 
-            Kontrahent.NipE = eee1(eee.IndexOf("invoice_nip"))
+            Kontrahent.NipE = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("invoice_nip"))
 
             ' A buyer with a tax ID is stored as a business, and one without as a final consumer.
             ' PodatekVAT is 0 in both cases.
-            If eee1(eee.IndexOf("invoice_nip")).ToString.Trim <> "" Then
+            If Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("invoice_nip")).ToString.Trim <> "" Then
                 Kontrahent.Finalny = 0
                 Kontrahent.PodatekVAT = 0
             Else
@@ -81,34 +82,34 @@ Module BL_Kontrahent
                 Kontrahent.OpiekunTyp = 8
             End If
 
-            Kontrahent.Nazwa1 = eee1(eee.IndexOf("delivery_fullname"))
-            Kontrahent.Nazwa2 = eee1(eee.IndexOf("delivery_company"))
+            Kontrahent.Nazwa1 = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_fullname"))
+            Kontrahent.Nazwa2 = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_company"))
 
-            Kontrahent.Adres.Ulica = eee1(eee.IndexOf("delivery_address"))
-            Kontrahent.Adres.Miasto = eee1(eee.IndexOf("delivery_city"))
-            Kontrahent.Adres.KodPocztowyZKreska = eee1(eee.IndexOf("delivery_postcode"))
-            Kontrahent.Adres.Kraj = eee1(eee.IndexOf("delivery_country"))
+            Kontrahent.Adres.Ulica = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_address"))
+            Kontrahent.Adres.Miasto = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_city"))
+            Kontrahent.Adres.KodPocztowyZKreska = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_postcode"))
+            Kontrahent.Adres.Kraj = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_country"))
             Kontrahent.NumerNIP.NIPKraj = JK_Oddaj_Kraj_UE_ISO(Kontrahent.Adres.Kraj)
 
-            Kontrahent.Telefon = eee1(eee.IndexOf("phone"))
-            Kontrahent.Email = eee1(eee.IndexOf("email"))
+            Kontrahent.Telefon = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("phone"))
+            Kontrahent.Email = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("email"))
 
-            _JK_OSS_oddaj_Kraj_ISO = JK_OSS_oddaj_Kraj_ISO(Kontrahent.NipE, Kontrahent.Adres.Kraj)
+            _Kraj_OSS_ISO = JK_OSS_oddaj_Kraj_ISO(Kontrahent.NipE, Kontrahent.Adres.Kraj)
             ' Poland is recognised only as "POLSKA" or "PL". A foreign buyer with a tax ID gets
             ' Export 3 or 6, depending on whether an OSS ISO code was found. A foreign buyer
             ' without a tax ID gets 10 if a code was found. A foreign buyer with neither keeps the
             ' default Export.
-            If Kontrahent.Adres.Kraj.Trim.ToUpper <> "POLSKA" AndAlso Kontrahent.Adres.Kraj.Trim.ToUpper <> "PL" AndAlso Kontrahent.NipE.Trim <> "" AndAlso _JK_OSS_oddaj_Kraj_ISO <> "" Then
+            If Kontrahent.Adres.Kraj.Trim.ToUpper <> "POLSKA" AndAlso Kontrahent.Adres.Kraj.Trim.ToUpper <> "PL" AndAlso Kontrahent.NipE.Trim <> "" AndAlso _Kraj_OSS_ISO <> "" Then
                 Kontrahent.Export = 3
-            ElseIf Kontrahent.Adres.Kraj.Trim.ToUpper <> "POLSKA" AndAlso Kontrahent.Adres.Kraj.Trim.ToUpper <> "PL" AndAlso Kontrahent.NipE.Trim <> "" AndAlso _JK_OSS_oddaj_Kraj_ISO = "" Then
+            ElseIf Kontrahent.Adres.Kraj.Trim.ToUpper <> "POLSKA" AndAlso Kontrahent.Adres.Kraj.Trim.ToUpper <> "PL" AndAlso Kontrahent.NipE.Trim <> "" AndAlso _Kraj_OSS_ISO = "" Then
                 Kontrahent.Export = 6
-            ElseIf Kontrahent.Adres.Kraj.Trim.ToUpper <> "POLSKA" AndAlso Kontrahent.Adres.Kraj.Trim.ToUpper <> "PL" AndAlso Kontrahent.NipE.Trim = "" AndAlso _JK_OSS_oddaj_Kraj_ISO <> "" Then
+            ElseIf Kontrahent.Adres.Kraj.Trim.ToUpper <> "POLSKA" AndAlso Kontrahent.Adres.Kraj.Trim.ToUpper <> "PL" AndAlso Kontrahent.NipE.Trim = "" AndAlso _Kraj_OSS_ISO <> "" Then
                 Kontrahent.Export = 10
             ElseIf Kontrahent.Adres.Kraj.Trim.ToUpper = "POLSKA" OrElse Kontrahent.Adres.Kraj.Trim.ToUpper = "PL" Then
                 Kontrahent.Export = 0
             End If
-            Kontrahent.NumerNIP.NIPKraj = _JK_OSS_oddaj_Kraj_ISO
-            Kontrahent.KrajISO = _JK_OSS_oddaj_Kraj_ISO
+            Kontrahent.NumerNIP.NIPKraj = _Kraj_OSS_ISO
+            Kontrahent.KrajISO = _Kraj_OSS_ISO
 
             oConn.Save()
 
@@ -120,7 +121,7 @@ Module BL_Kontrahent
         ' With "TAK", the buyer and recipient data come from the customer record. Only the VAT
         ' flag and the invoice attribute are set here.
         If JK_Rejestry.Rejestr_Odczytaj("Pobieraj tylko adres odbiorcy założonego kontrahenta <Tak/Nie>", False).ToString.Trim.ToUpper = "TAK" Then
-            If eee1(eee.IndexOf("want_invoice")) = "1" Then
+            If Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("want_invoice")) = "1" Then
                 dokumentHA.PodatekVat = 1
                 dokumentHA.Finalny = 0
                 Form_Status_Dodaj_Opis(JK_OPT_Dodaj_Atrybut_Dokumentu(dokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu oznaczający czy kupujący chce fakturę", False).ToString.Trim.ToUpper, "Tak", False), False, "", False, False)
@@ -131,49 +132,49 @@ Module BL_Kontrahent
         Else
             ' When an invoice is wanted, the buyer comes from the invoice fields and the recipient
             ' from the delivery fields. Otherwise both come from the delivery fields.
-            If eee1(eee.IndexOf("want_invoice")) = "1" Then
-                dokumentHA.PodNazwa1 = eee1(eee.IndexOf("invoice_fullname"))
-                dokumentHA.PodNazwa2 = eee1(eee.IndexOf("invoice_company"))
-                dokumentHA.PodNipE = eee1(eee.IndexOf("invoice_nip"))
-                dokumentHA.PodAdres.Ulica = eee1(eee.IndexOf("invoice_address"))
-                dokumentHA.PodAdres.Miasto = eee1(eee.IndexOf("invoice_city"))
-                dokumentHA.PodAdres.KodPocztowyZKreska = eee1(eee.IndexOf("invoice_postcode"))
-                dokumentHA.PodAdres.Kraj = eee1(eee.IndexOf("invoice_country"))
+            If Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("want_invoice")) = "1" Then
+                dokumentHA.PodNazwa1 = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("invoice_fullname"))
+                dokumentHA.PodNazwa2 = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("invoice_company"))
+                dokumentHA.PodNipE = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("invoice_nip"))
+                dokumentHA.PodAdres.Ulica = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("invoice_address"))
+                dokumentHA.PodAdres.Miasto = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("invoice_city"))
+                dokumentHA.PodAdres.KodPocztowyZKreska = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("invoice_postcode"))
+                dokumentHA.PodAdres.Kraj = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("invoice_country"))
                 ' The country code is filled only when the document has none, so an existing code
                 ' is kept.
-                If dokumentHA.PodNipKraj.Trim = "" Then dokumentHA.PodNipKraj = JK_Oddaj_Kraj_UE_ISO(eee1(eee.IndexOf("invoice_country")))
+                If dokumentHA.PodNipKraj.Trim = "" Then dokumentHA.PodNipKraj = JK_Oddaj_Kraj_UE_ISO(Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("invoice_country")))
 
-                dokumentHA.OdbNazwa1 = eee1(eee.IndexOf("delivery_fullname"))
-                dokumentHA.OdbNazwa2 = eee1(eee.IndexOf("delivery_company"))
-                dokumentHA.OdbAdres.Ulica = eee1(eee.IndexOf("delivery_address"))
-                dokumentHA.OdbAdres.Miasto = eee1(eee.IndexOf("delivery_city"))
-                dokumentHA.OdbAdres.KodPocztowyZKreska = eee1(eee.IndexOf("delivery_postcode"))
-                dokumentHA.OdbAdres.Kraj = eee1(eee.IndexOf("delivery_country"))
-                If dokumentHA.OdbNipKraj.Trim = "" Then dokumentHA.OdbNipKraj = JK_Oddaj_Kraj_UE_ISO(eee1(eee.IndexOf("delivery_country")))
-                dokumentHA.OdbTelefon = eee1(eee.IndexOf("phone"))
-                dokumentHA.OdbEmail = eee1(eee.IndexOf("email"))
+                dokumentHA.OdbNazwa1 = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_fullname"))
+                dokumentHA.OdbNazwa2 = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_company"))
+                dokumentHA.OdbAdres.Ulica = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_address"))
+                dokumentHA.OdbAdres.Miasto = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_city"))
+                dokumentHA.OdbAdres.KodPocztowyZKreska = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_postcode"))
+                dokumentHA.OdbAdres.Kraj = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_country"))
+                If dokumentHA.OdbNipKraj.Trim = "" Then dokumentHA.OdbNipKraj = JK_Oddaj_Kraj_UE_ISO(Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_country")))
+                dokumentHA.OdbTelefon = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("phone"))
+                dokumentHA.OdbEmail = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("email"))
 
                 dokumentHA.PodatekVat = 1
                 dokumentHA.Finalny = 0
                 Form_Status_Dodaj_Opis(JK_OPT_Dodaj_Atrybut_Dokumentu(dokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu oznaczający czy kupujący chce fakturę", False).ToString.Trim.ToUpper, "Tak", False), False, "", False, False)
             Else
-                dokumentHA.PodNazwa1 = eee1(eee.IndexOf("delivery_fullname"))
-                dokumentHA.PodNazwa2 = eee1(eee.IndexOf("delivery_company"))
-                dokumentHA.PodAdres.Ulica = eee1(eee.IndexOf("delivery_address"))
-                dokumentHA.PodAdres.Miasto = eee1(eee.IndexOf("delivery_city"))
-                dokumentHA.PodAdres.KodPocztowyZKreska = eee1(eee.IndexOf("delivery_postcode"))
-                dokumentHA.PodAdres.Kraj = eee1(eee.IndexOf("delivery_country"))
-                If dokumentHA.PodNipKraj.Trim = "" Then dokumentHA.PodNipKraj = JK_Oddaj_Kraj_UE_ISO(eee1(eee.IndexOf("delivery_country")))
+                dokumentHA.PodNazwa1 = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_fullname"))
+                dokumentHA.PodNazwa2 = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_company"))
+                dokumentHA.PodAdres.Ulica = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_address"))
+                dokumentHA.PodAdres.Miasto = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_city"))
+                dokumentHA.PodAdres.KodPocztowyZKreska = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_postcode"))
+                dokumentHA.PodAdres.Kraj = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_country"))
+                If dokumentHA.PodNipKraj.Trim = "" Then dokumentHA.PodNipKraj = JK_Oddaj_Kraj_UE_ISO(Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_country")))
 
-                dokumentHA.OdbNazwa1 = eee1(eee.IndexOf("delivery_fullname"))
-                dokumentHA.OdbNazwa2 = eee1(eee.IndexOf("delivery_company"))
-                dokumentHA.OdbAdres.Ulica = eee1(eee.IndexOf("delivery_address"))
-                dokumentHA.OdbAdres.Miasto = eee1(eee.IndexOf("delivery_city"))
-                dokumentHA.OdbAdres.KodPocztowyZKreska = eee1(eee.IndexOf("delivery_postcode"))
-                dokumentHA.OdbAdres.Kraj = eee1(eee.IndexOf("delivery_country"))
-                If dokumentHA.OdbNipKraj.Trim = "" Then dokumentHA.OdbNipKraj = JK_Oddaj_Kraj_UE_ISO(eee1(eee.IndexOf("delivery_country")))
-                dokumentHA.OdbTelefon = eee1(eee.IndexOf("phone"))
-                dokumentHA.OdbEmail = eee1(eee.IndexOf("email"))
+                dokumentHA.OdbNazwa1 = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_fullname"))
+                dokumentHA.OdbNazwa2 = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_company"))
+                dokumentHA.OdbAdres.Ulica = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_address"))
+                dokumentHA.OdbAdres.Miasto = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_city"))
+                dokumentHA.OdbAdres.KodPocztowyZKreska = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_postcode"))
+                dokumentHA.OdbAdres.Kraj = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_country"))
+                If dokumentHA.OdbNipKraj.Trim = "" Then dokumentHA.OdbNipKraj = JK_Oddaj_Kraj_UE_ISO(Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_country")))
+                dokumentHA.OdbTelefon = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("phone"))
+                dokumentHA.OdbEmail = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("email"))
 
                 Form_Status_Dodaj_Opis(JK_OPT_Dodaj_Atrybut_Dokumentu(dokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu oznaczający czy kupujący chce fakturę", False).ToString.Trim.ToUpper, "Nie", False), False, "", False, False)
             End If

@@ -12,11 +12,11 @@ Partial Public Class Form1
     Inherits Form_Pusta
 
     ''' <summary>
-    ''' eee and eee1 are parallel lists: eee(i) names a section and eee1(i) holds its key/value
-    ''' pairs. Any unresolved item sets czy_zapisac_sesje to False, so the caller can avoid saving a
-    ''' partial document.
+    ''' Pola_Zamowienia and Wartosci_Zamowienia are parallel lists: Pola_Zamowienia(i) names a
+    ''' section and Wartosci_Zamowienia(i) holds its key/value pairs. Any unresolved item sets
+    ''' czy_zapisac_sesje to False, so the caller can avoid saving a partial document.
     ''' </summary>
-    Private Sub Dodaj_Pozycje(ByRef eee As ArrayList, ByRef eee1 As ArrayList,
+    Private Sub Dodaj_Pozycje(ByRef Pola_Zamowienia As ArrayList, ByRef Wartosci_Zamowienia As ArrayList,
                               ByRef czy_zapisac_sesje As Boolean,
                               ByRef pom_elem As ElementHaMagClass,
                               ByRef dokumentHA As DokumentHaMag,
@@ -25,8 +25,8 @@ Partial Public Class Form1
 
         Dim TwrB As CDNTwrb1.Towary
         TwrB = Sesja.CreateObject("CDN.Towary")
-        For i As Integer = 0 To eee.Count - 1
-            If eee(i) = "pozycje" Then
+        For i As Integer = 0 To Pola_Zamowienia.Count - 1
+            If Pola_Zamowienia(i) = "pozycje" Then
 
                 Dim price_brutto As String = "price_brutto"
                 Dim quantity As String = "quantity"
@@ -44,7 +44,7 @@ Partial Public Class Form1
                 ' Pairs are read in order, and an item is recorded only when its quantity key
                 ' arrives. Code, price and name must therefore come before quantity. A missing one
                 ' keeps the previous item's value.
-                For Each pozycja As Object In eee1(i)
+                For Each pozycja As Object In Wartosci_Zamowienia(i)
                     If pozycja(0).ToString = Odszukiwanie_BL Then
                         ' One document line is added for each occurrence of the code key, not for
                         ' each recorded item.
@@ -139,7 +139,7 @@ Partial Public Class Form1
 
                                         Catch ex1 As Exception
                                             Form_Status_Dodaj_Opis("#CBłąd!: Nie znalazłem KOD-u: " & Wprowadz.TextBox.Text, False, "", False, False)
-                                            Form_StatusTree_Opis_AddNew(1, "Błąd!: Nie znalazłem KOD-u: " & Wprowadz.TextBox.Text, 4, -1, 20, False, 1, 2)
+                                            Form_StatusTree_Opis_AddNew(JK_TreeView._TN_Status.Blad, "Błąd!: Nie znalazłem KOD-u: " & Wprowadz.TextBox.Text, JK_TreeView._TN_Poziom.Current_Node, -1, _TN_Image.Uwaga, False, _Tlo.Czerwony, JK_TreeView._TN_Poziom.Top_of_current)
                                             czy_zapisac_sesje = False
                                             ' Exit For leaves the kl loop, so the remaining items
                                             ' of this order get no document lines.
@@ -149,7 +149,7 @@ Partial Public Class Form1
                                     Else
 
                                         Form_Status_Dodaj_Opis("#CBłąd!: Nie znalazłem kodu dla towaru: " & Lista_pozycje(kl)(3).ToString, False, "", False, False)
-                                        Form_StatusTree_Opis_AddNew(1, "Błąd!: Nie znalazłem kodu dla towaru: " & Lista_pozycje(kl)(3).ToString, 4, -1, 20, False, 1, 2)
+                                        Form_StatusTree_Opis_AddNew(JK_TreeView._TN_Status.Blad, "Błąd!: Nie znalazłem kodu dla towaru: " & Lista_pozycje(kl)(3).ToString, JK_TreeView._TN_Poziom.Current_Node, -1, _TN_Image.Uwaga, False, _Tlo.Czerwony, JK_TreeView._TN_Poziom.Top_of_current)
                                         czy_zapisac_sesje = False
                                         Exit For
 
@@ -157,7 +157,7 @@ Partial Public Class Form1
                                 Else
 
                                     Form_Status_Dodaj_Opis("#CBłąd!: Nie znalazłem kodu dla towaru: " & Lista_pozycje(kl)(3).ToString & " , a nie zezwolono na pytanie o kod w Optimie!", False, "", False, False)
-                                    Form_StatusTree_Opis_AddNew(1, "Błąd!: Nie znalazłem kodu dla towaru: " & Lista_pozycje(kl)(3).ToString & " , a nie zezwolono na pytanie o kod w Optimie!", 4, -1, 20, False, 1, 2)
+                                    Form_StatusTree_Opis_AddNew(JK_TreeView._TN_Status.Blad, "Błąd!: Nie znalazłem kodu dla towaru: " & Lista_pozycje(kl)(3).ToString & " , a nie zezwolono na pytanie o kod w Optimie!", JK_TreeView._TN_Poziom.Current_Node, -1, _TN_Image.Uwaga, False, _Tlo.Czerwony, JK_TreeView._TN_Poziom.Top_of_current)
                                     czy_zapisac_sesje = False
                                     Exit For
 
@@ -170,7 +170,7 @@ Partial Public Class Form1
                         ' Catches errors not handled by the nested lookups. The loop then
                         ' continues with the next item, but the session is still marked as not to
                         ' be saved.
-                        _Bledy_Obsluga_Komunikatow_Catch("#CBłąd!: ", ex, 1, 20)
+                        _Bledy_Obsluga_Komunikatow_Catch("#CBłąd!: ", ex, _Tlo.Czerwony, _Ikona.ICO_Uwaga)
                         czy_zapisac_sesje = False
                     End Try
 
@@ -213,11 +213,11 @@ Partial Public Class Form1
                     Dim Twr = CType(Sesja.CreateObject("CDN.Towary").item("Twr_Kod = '" & As_kod_dostawy.Replace("'", "''") & "'"), CDNTwrb1.Towar)
 
                     Form_Status_Dodaj_Opis("                          dodaję usługę transportu: " & _delivery_method & " cena: " & delivery_price1, False, "", False, False)
-                    Form_StatusTree_Opis_AddNew(0, "                          dodaję usługę transportu: " & _delivery_method & " cena: " & delivery_price1, 4, -1, 17, False, 6, 0)
+                    Form_StatusTree_Opis_AddNew(JK_TreeView._TN_Status.Normalny, "                          dodaję usługę transportu: " & _delivery_method & " cena: " & delivery_price1, JK_TreeView._TN_Poziom.Current_Node, -1, _TN_Image.Informacja, False, _Tlo.Szary, JK_TreeView._TN_Poziom.Top_of_Top)
                     pom_elem.TowarKod = Twr.Kod
                 Catch ex As Exception
                     Form_Status_Dodaj_Opis("#C                          brak usługi dostawy w Optimie o kodzie: " & _delivery_method, False, "", False, False)
-                    Form_StatusTree_Opis_AddNew(1, "                          brak usługi dostawy w Optimie o kodzie: " & _delivery_method, 4, -1, 20, False, 1, 0)
+                    Form_StatusTree_Opis_AddNew(JK_TreeView._TN_Status.Blad, "                          brak usługi dostawy w Optimie o kodzie: " & _delivery_method, JK_TreeView._TN_Poziom.Current_Node, -1, _TN_Image.Uwaga, False, _Tlo.Czerwony, JK_TreeView._TN_Poziom.Top_of_Top)
 
 
                     ' Button1 ("Tak") offers to create a new mapping. Any other answer falls back
@@ -247,21 +247,21 @@ Partial Public Class Form1
 
 
                             Form_Status_Dodaj_Opis("                          dodaję usługę transportu: " & _delivery_method & " cena: " & delivery_price1, False, "", False, False)
-                            Form_StatusTree_Opis_AddNew(0, "                          dodaję usługę transportu: " & Domyslny_KodDostawy & " cena: " & delivery_price1, 4, -1, 17, False, 6, 0)
+                            Form_StatusTree_Opis_AddNew(JK_TreeView._TN_Status.Normalny, "                          dodaję usługę transportu: " & Domyslny_KodDostawy & " cena: " & delivery_price1, JK_TreeView._TN_Poziom.Current_Node, -1, _TN_Image.Informacja, False, _Tlo.Szary, JK_TreeView._TN_Poziom.Top_of_Top)
                             pom_elem.TowarKod = Wprowadz.TextBox.Text.Trim
 
 
                         Else
 
                             Form_Status_Dodaj_Opis("#P                          dodaję usługę transportu: " & Domyslny_KodDostawy & " cena: " & delivery_price1, False, "", False, False)
-                            Form_StatusTree_Opis_AddNew(2, "                          dodaję usługę transportu: " & Domyslny_KodDostawy & " cena: " & delivery_price1, 4, -1, 17, False, 2, 0)
+                            Form_StatusTree_Opis_AddNew(JK_TreeView._TN_Status.Ostrzezenie, "                          dodaję usługę transportu: " & Domyslny_KodDostawy & " cena: " & delivery_price1, JK_TreeView._TN_Poziom.Current_Node, -1, _TN_Image.Informacja, False, _Tlo.Pomaranczowy, JK_TreeView._TN_Poziom.Top_of_Top)
                             pom_elem.TowarKod = Domyslny_KodDostawy
 
                         End If
                     Else
 
                         Form_Status_Dodaj_Opis("#P                          dodaję usługę transportu: " & Domyslny_KodDostawy & " cena: " & delivery_price1, False, "", False, False)
-                        Form_StatusTree_Opis_AddNew(2, "                          dodaję usługę transportu: " & Domyslny_KodDostawy & " cena: " & delivery_price1, 4, -1, 17, False, 2, 0)
+                        Form_StatusTree_Opis_AddNew(JK_TreeView._TN_Status.Ostrzezenie, "                          dodaję usługę transportu: " & Domyslny_KodDostawy & " cena: " & delivery_price1, JK_TreeView._TN_Poziom.Current_Node, -1, _TN_Image.Informacja, False, _Tlo.Pomaranczowy, JK_TreeView._TN_Poziom.Top_of_Top)
                         pom_elem.TowarKod = Domyslny_KodDostawy
 
                     End If
@@ -269,7 +269,7 @@ Partial Public Class Form1
             Else
                 pom_elem = CType(dokumentHA.Elementy.AddNew, ElementHaMagClass)
                 Form_Status_Dodaj_Opis("                          dodaję usługę transportu: " & Domyslny_KodDostawy & " cena: " & delivery_price1, False, "", False, False)
-                Form_StatusTree_Opis_AddNew(0, "                          dodaję usługę transportu: " & Domyslny_KodDostawy & " cena: " & delivery_price1, 4, -1, 17, False, 6, 0)
+                Form_StatusTree_Opis_AddNew(JK_TreeView._TN_Status.Normalny, "                          dodaję usługę transportu: " & Domyslny_KodDostawy & " cena: " & delivery_price1, JK_TreeView._TN_Poziom.Current_Node, -1, _TN_Image.Informacja, False, _Tlo.Szary, JK_TreeView._TN_Poziom.Top_of_Top)
                 pom_elem.TowarKod = Domyslny_KodDostawy
             End If
             ' A delivery is always a single unit priced at the full delivery charge.

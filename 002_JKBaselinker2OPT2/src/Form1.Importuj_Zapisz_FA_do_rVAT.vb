@@ -333,7 +333,7 @@ Partial Public Class Form1
 
                                             ' A payment name found in this '^'-separated list
                                             ' overrides the mapped form with "gotówka".
-                                            pom_FPL.AddRange(CStr(JK_Rejestry.Rejestr_Odczytaj("Formy płatności Baslinkera w RO jako gotówka")).ToString.Split("^"))
+                                            pom_FPL.AddRange(CStr(JK_Rejestry.Rejestr_Odczytaj("Formy płatności Baslinkera w RO jako gotówka")).Split("^"))
                                             Dim xPayment As Boolean = pom_FPL.IndexOf(Wiersz(2)) > -1
 
                                             If default_Forma_Platnosci.Trim = "" Then
@@ -385,12 +385,12 @@ Partial Public Class Form1
                                 '2024.11.05
                                 If _Waluta_Nazwa <> "" And _Waluta_Nazwa.Trim.ToUpper <> "PLN" Then
                                     Call Module_Form_Status.Form_Status_Dodaj_Opis("     kurs wal (invoices__exchange_rate): " & Wiersz(2))
-                                    If CStr(Wiersz(2)).ToString.Trim <> "" Then
+                                    If CStr(Wiersz(2)).Trim <> "" Then
                                         ' CDbl follows the current culture. The dot is swapped for
                                         ' a comma, so a rate such as "4.2715" is read as 4,2715
                                         ' where the comma is the decimal separator.
-                                        vat.KursL = CDbl(CStr(Wiersz(2)).ToString.Trim.Replace(".", ","))
-                                        vat.KursLDoVAT = CDbl(CStr(Wiersz(2)).ToString.Trim.Replace(".", ","))
+                                        vat.KursL = CDbl(CStr(Wiersz(2)).Trim.Replace(".", ","))
+                                        vat.KursLDoVAT = CDbl(CStr(Wiersz(2)).Trim.Replace(".", ","))
                                     Else
                                         Call Module_Form_Status.Form_Status_Dodaj_Opis("#P     kurs wal (invoices__exchange_rate): BRAK wartości!")
                                     End If
@@ -402,7 +402,7 @@ Partial Public Class Form1
 
                                 If _Waluta_Nazwa <> "" And _Waluta_Nazwa.Trim.ToUpper <> "PLN" Then
                                     Call Module_Form_Status.Form_Status_Dodaj_Opis("     data kursu (invoices__exchange_date): " & Wiersz(2))
-                                    If CStr(Wiersz(2)).ToString.Trim <> "" Then
+                                    If CStr(Wiersz(2)).Trim <> "" Then
                                         vat.DataKur = Wiersz(2)
                                         vat.DataKurDoVAT = Wiersz(2)
                                     Else

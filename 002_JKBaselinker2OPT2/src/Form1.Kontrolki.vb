@@ -52,7 +52,7 @@ Partial Public Class Form1
                 Dim Form_Mapowanie_NazwyDokumentu As New JK_Mapowanie("Mapowanie numeru dokumentu", "Mapowanie numeru dokumentu", "Elementy z BL", numerDokumentuLista, "", "Elementy z OPT", numerDokumentuLista, "")
                 Form_Mapowanie_NazwyDokumentu.ShowDialog(Me)
             Else
-                JK_Bibliotekax_4.JK_Komunikat(1, 20, "", "||Brak w Optimie definicji dokumentu: " & _dokumentHA_Symbol_dokumentu & "||Popraw konfigurację aplikacji (Symbol dokumentu RO)!", "", 1, "", 0, True, -1, DialogResult.OK, -1, "", 0, Nothing)
+                JK_Bibliotekax_4.JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Czerwony, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "", "||Brak w Optimie definicji dokumentu: " & _dokumentHA_Symbol_dokumentu & "||Popraw konfigurację aplikacji (Symbol dokumentu RO)!", "", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Nothing)
             End If
         End If
     End Sub

@@ -47,27 +47,27 @@ Partial Public Class Form1
             ' Format is entries split by ";" and fields split by "^", with blank entries skipped.
             ' For example "A^B;C^D" adds {"A","B"} and {"C","D"}.
             dostawa1 = Rejestr_Odczytaj("Mapowanie dostawy Baselinkera do usługi w Optimie", False).ToString.Trim.Split(";")
-            Dim ArrayList3 As String()
+            Dim Para_Dostawy As String()
             For Each x As String In dostawa1
                 If x.Trim <> "" Then
-                    ArrayList3 = x.ToString.Split("^")
-                    dostawa_mapowanie.Add(ArrayList3)
+                    Para_Dostawy = x.Split("^")
+                    dostawa_mapowanie.Add(Para_Dostawy)
                 End If
             Next
             ' Same ";" and "^" format as the delivery mapping.
             ID_SP_mapowanie1 = Rejestr_Odczytaj("Mapowanie ID konta Baselinkera do ID konta Allegro", False).ToString.Trim.Split(";")
-            Dim ArrayList2 As String()
+            Dim Para_Mapowania As String()
             For Each x As String In ID_SP_mapowanie1
                 If x.Trim <> "" Then
-                    ArrayList2 = x.ToString.Split("^")
-                    ID_SP_mapowanie.Add(ArrayList2)
+                    Para_Mapowania = x.Split("^")
+                    ID_SP_mapowanie.Add(Para_Mapowania)
                 End If
             Next
             NIK_SP_mapowanie1 = Rejestr_Odczytaj("Mapowanie NIK Allegro do ID konta Allegro", False).ToString.Trim.Split(";")
             For Each x As String In NIK_SP_mapowanie1
                 If x.Trim <> "" Then
-                    ArrayList2 = x.ToString.Split("^")
-                    NIK_SP_mapowanie.Add(ArrayList2)
+                    Para_Mapowania = x.Split("^")
+                    NIK_SP_mapowanie.Add(Para_Mapowania)
                 End If
             Next
             ' Tak/Nie settings give True only for "TAK" in any letter case; anything else,
@@ -113,7 +113,7 @@ Partial Public Class Form1
 
         ' A missing setting is saved as "Nie", so auto import stays off until it is switched on,
         ' and it can only start when the license allows RO.
-        If CheckBox_Auto_RO.Enabled = True Then Timer_Odswiez_RO.Enabled = Rejestr_Odczytaj_DopiszJakNieMa("Automatycznie importuj RO <Tak/Nie>", CType("Nie", Object)).ToString.Trim.ToUpper = "TAK" Else Timer_Odswiez_RO.Enabled = False
+        If CheckBox_Auto_RO.Enabled = True Then Timer_Odswiez_RO.Enabled = Rejestr_Odczytaj_DopiszJakNieMa("Automatycznie importuj RO <Tak/Nie>", "Nie").ToString.Trim.ToUpper = "TAK" Else Timer_Odswiez_RO.Enabled = False
 
 
         _Load = False

@@ -119,8 +119,7 @@ Partial Public Class Form1
                 _Ostatnie_ID = pom_DataTable.Rows(0)("JK_Baselinker2OPT2_LastID") + 1
             End If
         Else
-            Dim pom As String = JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Pobieraj do RO z ID statusu (statusy rozdzielane przecinkami)(BRAK - pomijaj status)").ToString.Trim()
-            _ID_Status_Do_Pobrania = pom.Split(",")
+            _ID_Status_Do_Pobrania = JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Pobieraj do RO z ID statusu (statusy rozdzielane przecinkami)(BRAK - pomijaj status)").ToString.Trim().Split(",")
         End If
 
         Dim _ID_Statusu_rvat As Object = JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Zmieniaj status pobranych RO na ID statusu (BRAK - pomijaj zmianę)")
@@ -161,13 +160,13 @@ Partial Public Class Form1
                         ' throws and control goes to the Catch below.
                         Dim _BL_Document As String = Mid(pom_Dokumenty, InStr(pom_Dokumenty, """orders"":[", CompareMethod.Binary))
                         Dim _Document_json As String = Mid(_BL_Document, 1, InStrRev(_BL_Document, "]", -1, CompareMethod.Binary))
-                        Dim dict As Object = JK_BaselinkerAPI.dekoduj_dane("{" & _Document_json & "}")
+                        Dim Dane_JSON As Object = JK_BaselinkerAPI.dekoduj_dane("{" & _Document_json & "}")
 
                         Dim pom_field As New ArrayList
                         Dim pom_value As New ArrayList
                         Dim pom_positions As New ArrayList
 
-                        Dim pom_br As Boolean = False
+                        Dim pom_sa_pozycje As Boolean = False
                         Dim pom_i As Integer = 0
 
 
@@ -175,9 +174,9 @@ Partial Public Class Form1
                         ' 4 a product field. A level-2 entry after products means the next order
                         ' has begun, so the collected order is saved first. An order's own fields
                         ' must therefore come before its products.
-                        For Each jsonObject As Object In dict
+                        For Each jsonObject As Object In Dane_JSON
                             If jsonObject(0) = 2 Then
-                                If pom_br Then
+                                If pom_sa_pozycje Then
                                     pom_field.Add("pozycje")
                                     pom_value.Add(pom_positions)
                                     ' Checked before each save. Exit For ends the remaining orders
@@ -187,7 +186,7 @@ Partial Public Class Form1
                                     End If
                                     zapisz_RO(pom_field, pom_value, _ID_Statusu_rvat)
                                     pom_i = pom_i + 1
-                                    pom_br = False
+                                    pom_sa_pozycje = False
                                     pom_field = New ArrayList
                                     pom_value = New ArrayList
                                     pom_positions = New ArrayList
@@ -196,7 +195,7 @@ Partial Public Class Form1
                                 pom_value.Add(jsonObject(2))
                             End If
                             If jsonObject(0) = 4 Then
-                                pom_br = True
+                                pom_sa_pozycje = True
                                 pom_positions.Add(New Object() {jsonObject(1).ToString.Replace("orders__products__", ""), jsonObject(2)})
                             End If
                             ' After more than 10 saved orders, memory is reduced and the count
@@ -209,7 +208,7 @@ Partial Public Class Form1
 
                         ' The last order has no following level-2 entry to trigger its save, so it
                         ' is saved here.
-                        If pom_br Then
+                        If pom_sa_pozycje Then
                             pom_field.Add("pozycje")
                             pom_value.Add(pom_positions)
                             If JK_Bibliotekax_4.JK_Komunikacja._Czy_Wersja_Ograniczona_Przekroczona(True, Nothing) Then

@@ -26,8 +26,8 @@ Partial Public Class Form1
 
             If JK_Bibliotekax_4.JK_Module_Optima.JK_CDN_Logowanie_OPT("KB;HA", Nothing, OPT_Application, OPT_Login, False, Nothing, False) Then
 
-                ' Fv is True while a register entry is filled but not yet saved.
-                Dim Fv As Boolean = False
+                ' Nowa_Pozycja_VAT is True while a register entry is filled but not yet saved.
+                Dim Nowa_Pozycja_VAT As Boolean = False
                 Dim VATClass As New VATClass
                 Dim Wiersz As VATElement = New VATElement
                 Dim Ilosc As Double
@@ -48,7 +48,7 @@ Partial Public Class Form1
                             ' The previous receipt is saved before the next one is opened. If the
                             ' limited-version cap is reached, the loop stops and later receipts
                             ' are not read.
-                            If Fv = True Then
+                            If Nowa_Pozycja_VAT = True Then
                                 If JK_Bibliotekax_4.JK_Komunikacja._Czy_Wersja_Ograniczona_Przekroczona(True, Nothing) Then Exit For
                                 Sesja.Save()
                                 JK_Bibliotekax_4.Form_Status_Dodaj_Opis("#ZDodano zapis VAT.", False, "", False, False)
@@ -76,7 +76,7 @@ Partial Public Class Form1
                             ' previous receipt does not bring its rate into this one.
                             Waluta = ""
 
-                            Fv = True
+                            Nowa_Pozycja_VAT = True
 
                         Case "invoices__order_id"
 
@@ -230,7 +230,7 @@ Dalej_01:
 
                 ' The last receipt has no following invoice id to trigger its save, so it is saved
                 ' here.
-                If Fv = True Then
+                If Nowa_Pozycja_VAT = True Then
 
                     If JK_Bibliotekax_4.JK_Komunikacja._Czy_Wersja_Ograniczona_Przekroczona(True, Nothing) = False Then
 
@@ -311,25 +311,25 @@ Dalej_01:
         ' The list is cleared first, so a failed or non-SUCCESS response leaves it empty.
         _Lista_Statusow.Clear()
 
-        Dim tmp As Object = JK_BaselinkerAPI.JK_BaselinkerAPI_getOrderStatusList
+        Dim Odpowiedz As Object = JK_BaselinkerAPI.JK_BaselinkerAPI_getOrderStatusList
 
         ' The JSON is flattened by text replacement.
         ' `{"status":"SUCCESS","statuses":[{"id":1,"name":"Nowe"}]}` becomes `1,Nowe`, and
         ' statuses are separated by "^". Only the text up to the first comma after the id is kept
         ' as the name.
-        If Mid(tmp, 1, "{""status"":""SUCCESS"",""statuses"":[".Length) = "{""status"":""SUCCESS"",""statuses"":[" Then
+        If Mid(Odpowiedz, 1, "{""status"":""SUCCESS"",""statuses"":[".Length) = "{""status"":""SUCCESS"",""statuses"":[" Then
 
-            tmp = tmp.ToString().Replace("{""status"":""SUCCESS"",""statuses"":[", "{").Replace("]", "").Replace(""":", """,").Replace("},{", "^").Replace("{", "").Replace("}", "").Replace("""id"",", "").Replace("""name"",", "").Replace("""", "")
+            Odpowiedz = Odpowiedz.ToString().Replace("{""status"":""SUCCESS"",""statuses"":[", "{").Replace("]", "").Replace(""":", """,").Replace("},{", "^").Replace("{", "").Replace("}", "").Replace("""id"",", "").Replace("""name"",", "").Replace("""", "")
 
-            Dim Tmp0() As String = tmp.ToString.Split("^")
+            Dim Wpisy() As String = Odpowiedz.ToString.Split("^")
 
-            Dim Tmp1() As String
+            Dim Pola() As String
 
-            For Each Item As String In Tmp0
+            For Each Item As String In Wpisy
 
-                Tmp1 = Item.Split(",")
+                Pola = Item.Split(",")
 
-                _Lista_Statusow.Add(New String() {Tmp1(0), JK_Bibliotekax_4.JK_Konwertuj_znaki_UTF8_to_Win(Tmp1(1))})
+                _Lista_Statusow.Add(New String() {Pola(0), JK_Bibliotekax_4.JK_Konwertuj_znaki_UTF8_to_Win(Pola(1))})
 
             Next
 
@@ -341,23 +341,23 @@ Dalej_01:
 
         _Lista_Magazynow.Clear()
 
-        Dim tmp As Object = JK_BaselinkerAPI.JK_BaselinkerAPI_getStoragesList
+        Dim Odpowiedz As Object = JK_BaselinkerAPI.JK_BaselinkerAPI_getStoragesList
 
         ' Only the status part of the prefix is checked here; the replacements expect "storages"
         ' and "storage_id" keys.
-        If Mid(tmp, 1, "{""status"":""SUCCESS""".Length) = "{""status"":""SUCCESS""" Then
+        If Mid(Odpowiedz, 1, "{""status"":""SUCCESS""".Length) = "{""status"":""SUCCESS""" Then
 
-            tmp = tmp.ToString().Replace("{""status"":""SUCCESS"",""storages"":[", "{").Replace("]", "").Replace(""":", """,").Replace("},{", "^").Replace("{", "").Replace("}", "").Replace("""storage_id"",", "").Replace("""name"",", "").Replace("""", "")
+            Odpowiedz = Odpowiedz.ToString().Replace("{""status"":""SUCCESS"",""storages"":[", "{").Replace("]", "").Replace(""":", """,").Replace("},{", "^").Replace("{", "").Replace("}", "").Replace("""storage_id"",", "").Replace("""name"",", "").Replace("""", "")
 
-            Dim Tmp0() As String = tmp.ToString.Split("^")
+            Dim Wpisy() As String = Odpowiedz.ToString.Split("^")
 
-            Dim Tmp1() As String
+            Dim Pola() As String
 
-            For Each Item As String In Tmp0
+            For Each Item As String In Wpisy
 
-                Tmp1 = Item.Split(",")
+                Pola = Item.Split(",")
 
-                _Lista_Magazynow.Add(New String() {Tmp1(0), JK_Bibliotekax_4.JK_Konwertuj_znaki_UTF8_to_Win(Tmp1(1))})
+                _Lista_Magazynow.Add(New String() {Pola(0), JK_Bibliotekax_4.JK_Konwertuj_znaki_UTF8_to_Win(Pola(1))})
 
             Next
 

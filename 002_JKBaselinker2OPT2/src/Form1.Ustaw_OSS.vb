@@ -66,9 +66,9 @@ Partial Public Class Form1
             _rVAT.Podmiot = knt
             Exit Sub
         ElseIf JK_Rejestry.Rejestr_Odczytaj("Zakładaj kontrahentów bez NIP-u <Tak/Nie>", False).ToString.Trim.ToUpper = "TAK" Then
-            Dim Doane As DataTable = Tabela_Select("Fir_Wartosc", "cdn.firma", "Fir_Numer = 2177", "", False, 0)
+            Dim Dane_Firmy As DataTable = Tabela_Select("Fir_Wartosc", "cdn.firma", "Fir_Numer = 2177", "", False, 0)
             ' This expects at least one row for Fir_Numer 2177.
-            If Doane.Rows(0)("Fir_Wartosc") = 1 Then
+            If Dane_Firmy.Rows(0)("Fir_Wartosc") = 1 Then
                 Dim knta As CDNHeal.Kontrahent = New CDNHeal.KontrahentClass
                 Try
                     Dim sys As CDNBase.AdoSession

@@ -16,20 +16,21 @@ Partial Public Class Form1
 
 #Region "Zapis RO"
     ''' <summary>
-    ''' Saves one order as an RO document. eee holds the order's field names and eee1 the values at
-    ''' the same positions, so each value is read as eee1(eee.IndexOf(name)). eee1(0) is order_id
-    ''' and eee1(9) is a Unix timestamp used for dates. The document is saved only when the header
-    ''' and items were built without an exception. After saving, the order status changes unless
-    ''' status_id_NEW is "BRAK".
+    ''' Saves one order as an RO document. Pola_Zamowienia holds the order's field names and
+    ''' Wartosci_Zamowienia the values at the same positions, so each value is read as
+    ''' Wartosci_Zamowienia(Pola_Zamowienia.IndexOf(name)). Wartosci_Zamowienia(0) is order_id and
+    ''' Wartosci_Zamowienia(9) is a Unix timestamp used for dates. The document is saved only when
+    ''' the header and items were built without an exception. After saving, the order status changes
+    ''' unless status_id_NEW is "BRAK".
     ''' </summary>
-    Private Sub zapisz_RO(eee As ArrayList, eee1 As ArrayList, status_id_NEW As Object)
+    Private Sub zapisz_RO(Pola_Zamowienia As ArrayList, Wartosci_Zamowienia As ArrayList, status_id_NEW As Object)
         Sesja = OPT_Login.CreateSession
         Dim DokumentyHA As DokumentyHaMag
         Dim DokumentHA As DokumentHaMag
         Dim ElementHa As ElementHaMagClass = New ElementHaMagClass
-        Dim _Dodaj_Pozycje As Boolean = False
-        Form_Status_Dodaj_Opis("Dodaję dokument RO " & vbCrLf & "       (order_id: " & eee1(0) & " external_order_id: " & eee1(1) &
-                               " order_source: " & eee1(2) & " email: " & eee1(10) & ") ...", False, "", False, False)
+        Dim _Czy_Zapisac_Sesje As Boolean = False
+        Form_Status_Dodaj_Opis("Dodaję dokument RO " & vbCrLf & "       (order_id: " & Wartosci_Zamowienia(0) & " external_order_id: " & Wartosci_Zamowienia(1) &
+                               " order_source: " & Wartosci_Zamowienia(2) & " email: " & Wartosci_Zamowienia(10) & ") ...", False, "", False, False)
 
         DokumentyHA = Sesja.CreateObject("CDN.DokumentyHaMag")
         DokumentHA = DokumentyHA.AddNew
@@ -46,8 +47,8 @@ Partial Public Class Form1
         Dim _Daty_z_BL = JK_Rejestry.Rejestr_Odczytaj("Daty dokumentów pobierać z Baselinkera", False).ToString.Trim.ToUpper = "TAK"
 
         Try
-            If eee1(eee.IndexOf("want_invoice")) = "1" Then
-                Dim _Invoices_ID As ArrayList = JK_BaselinkerAPI.JK_BaselinkerAPI_getInvoices(Nothing, eee1(0), Nothing, Nothing)
+            If Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("want_invoice")) = "1" Then
+                Dim _Invoices_ID As ArrayList = JK_BaselinkerAPI.JK_BaselinkerAPI_getInvoices(Nothing, Wartosci_Zamowienia(0), Nothing, Nothing)
                 ' Each entry of the invoice reply is read as (?, key, value). Entry 0 holds the
                 ' status, entry 5 is expected to be invoices__number, and entries 10 and 11 hold
                 ' dates. A count of 1 means the status entry is the only one, so no invoice exists
@@ -57,39 +58,38 @@ Partial Public Class Form1
                     If _Invoices_ID.Count > 1 Then
                         If _Invoices_ID(5)(1) = "invoices__number" Then
                             Dim _Numer_faktury As String = _Invoices_ID(5)(2)
-                            Dim s As String = JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z informacją o numerze wystawionej w BL faktury", False).ToString.Trim.ToUpper, _Numer_faktury, False)
-                            Form_Status_Dodaj_Opis(s, False, "", False, False)
+                            Form_Status_Dodaj_Opis(JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z informacją o numerze wystawionej w BL faktury", False).ToString.Trim.ToUpper, _Numer_faktury, False), False, "", False, False)
                             If _Z_oryginalnym_Numerem = True Then
                                 ' Both the invoice number and the document definition's numbering
                                 ' pattern are split on "/". "@brak" segments are dropped from the
                                 ' pattern. The invoice segment at the position of @numer or
                                 ' @numerS becomes NumerNr. For example, "15/03" against a pattern
                                 ' whose first segment is @numer gives NumerNr 15.
-                                Dim _ssss() As String = _Numer_faktury.Split("/")
-                                Dim nnn = DefinicjaDoc.Numeracja.Split("/")
-                                nnn = nnn.Except({"@brak"}).ToArray
+                                Dim _Segmenty_Numeru() As String = _Numer_faktury.Split("/")
+                                Dim _Segmenty_Numeracji = DefinicjaDoc.Numeracja.Split("/")
+                                _Segmenty_Numeracji = _Segmenty_Numeracji.Except({"@brak"}).ToArray
                                 ' When the segment counts differ, the number from the Optima
                                 ' definition is kept and the order id is stored as NumerObcy
                                 ' instead. When the invoice number is copied, NumerObcy is left
                                 ' unset.
-                                If _ssss.Length = nnn.Length Then
-                                    If nnn(0) = "@numerS" OrElse nnn(0) = "@numer" Then
-                                        _Numerator.NumerNr = _ssss(0)
-                                    ElseIf nnn(1) = "@numerS" OrElse nnn(1) = "@numer" Then
-                                        _Numerator.NumerNr = _ssss(1)
-                                    ElseIf nnn(2) = "@numerS" OrElse nnn(2) = "@numer" Then
-                                        _Numerator.NumerNr = _ssss(2)
-                                    ElseIf nnn(3) = "@numerS" OrElse nnn(3) = "@numer" Then
-                                        _Numerator.NumerNr = _ssss(3)
+                                If _Segmenty_Numeru.Length = _Segmenty_Numeracji.Length Then
+                                    If _Segmenty_Numeracji(0) = "@numerS" OrElse _Segmenty_Numeracji(0) = "@numer" Then
+                                        _Numerator.NumerNr = _Segmenty_Numeru(0)
+                                    ElseIf _Segmenty_Numeracji(1) = "@numerS" OrElse _Segmenty_Numeracji(1) = "@numer" Then
+                                        _Numerator.NumerNr = _Segmenty_Numeru(1)
+                                    ElseIf _Segmenty_Numeracji(2) = "@numerS" OrElse _Segmenty_Numeracji(2) = "@numer" Then
+                                        _Numerator.NumerNr = _Segmenty_Numeru(2)
+                                    ElseIf _Segmenty_Numeracji(3) = "@numerS" OrElse _Segmenty_Numeracji(3) = "@numer" Then
+                                        _Numerator.NumerNr = _Segmenty_Numeru(3)
                                     Else
-                                        _Numerator.NumerNr = _ssss(4)
+                                        _Numerator.NumerNr = _Segmenty_Numeru(4)
                                     End If
                                 Else
                                     Form_Status_Dodaj_Opis("#CZłe dopasowanie formtów numerów z BaseLinker-a i Optimy! Użyję domyślnej numeracji z Optimy.", False, "", False, False)
-                                    DokumentHA.NumerObcy = eee1(0)
+                                    DokumentHA.NumerObcy = Wartosci_Zamowienia(0)
                                 End If
                             Else
-                                DokumentHA.NumerObcy = eee1(0)
+                                DokumentHA.NumerObcy = Wartosci_Zamowienia(0)
                             End If
 
                             If _Daty_z_BL = True Then
@@ -108,9 +108,9 @@ Partial Public Class Form1
 
                         Else
                             If _Daty_z_BL = True Then
-                                DokumentHA.DataSprzedazy = JK_UnixToDateTime(eee1(9))
-                                DokumentHA.DataDok = JK_UnixToDateTime(eee1(9))
-                                DokumentHA.DataWys = JK_UnixToDateTime(eee1(9))
+                                DokumentHA.DataSprzedazy = JK_UnixToDateTime(Wartosci_Zamowienia(9))
+                                DokumentHA.DataDok = JK_UnixToDateTime(Wartosci_Zamowienia(9))
+                                DokumentHA.DataWys = JK_UnixToDateTime(Wartosci_Zamowienia(9))
                             Else
                                 DokumentHA.DataSprzedazy = Now
                                 DokumentHA.DataDok = Now
@@ -121,9 +121,9 @@ Partial Public Class Form1
                         End If
                     Else
                         If _Daty_z_BL = True Then
-                            DokumentHA.DataSprzedazy = JK_UnixToDateTime(eee1(9))
-                            DokumentHA.DataDok = JK_UnixToDateTime(eee1(9))
-                            DokumentHA.DataWys = JK_UnixToDateTime(eee1(9))
+                            DokumentHA.DataSprzedazy = JK_UnixToDateTime(Wartosci_Zamowienia(9))
+                            DokumentHA.DataDok = JK_UnixToDateTime(Wartosci_Zamowienia(9))
+                            DokumentHA.DataWys = JK_UnixToDateTime(Wartosci_Zamowienia(9))
                         Else
                             DokumentHA.DataSprzedazy = Now
                             DokumentHA.DataDok = Now
@@ -132,9 +132,9 @@ Partial Public Class Form1
                     End If
                 Else
                     If _Daty_z_BL = True Then
-                        DokumentHA.DataSprzedazy = JK_UnixToDateTime(eee1(9))
-                        DokumentHA.DataDok = JK_UnixToDateTime(eee1(9))
-                        DokumentHA.DataWys = JK_UnixToDateTime(eee1(9))
+                        DokumentHA.DataSprzedazy = JK_UnixToDateTime(Wartosci_Zamowienia(9))
+                        DokumentHA.DataDok = JK_UnixToDateTime(Wartosci_Zamowienia(9))
+                        DokumentHA.DataWys = JK_UnixToDateTime(Wartosci_Zamowienia(9))
                     Else
                         DokumentHA.DataSprzedazy = Now
                         DokumentHA.DataDok = Now
@@ -144,9 +144,9 @@ Partial Public Class Form1
                 End If
             Else
                 If _Daty_z_BL = True Then
-                    DokumentHA.DataSprzedazy = JK_UnixToDateTime(eee1(9))
-                    DokumentHA.DataDok = JK_UnixToDateTime(eee1(9))
-                    DokumentHA.DataWys = JK_UnixToDateTime(eee1(9))
+                    DokumentHA.DataSprzedazy = JK_UnixToDateTime(Wartosci_Zamowienia(9))
+                    DokumentHA.DataDok = JK_UnixToDateTime(Wartosci_Zamowienia(9))
+                    DokumentHA.DataWys = JK_UnixToDateTime(Wartosci_Zamowienia(9))
                 Else
                     DokumentHA.DataSprzedazy = Now
                     DokumentHA.DataDok = Now
@@ -162,8 +162,8 @@ Partial Public Class Form1
 
         DokumentHA.MagazynZrodlowy = Sesja.CreateObject("CDN.Magazyny").item("Mag_Symbol='" & JK_Rejestry.Rejestr_Odczytaj("Symbol magazynu dla dokumentów RO", False).ToString.Trim.ToUpper & "'")
 
-        TSL_Status.Text = "Importowanie RO (order_id:" & eee1(0) & ")..."
-        Dim eee2 As String = ""
+        TSL_Status.Text = "Importowanie RO (order_id:" & Wartosci_Zamowienia(0) & ")..."
+        Dim _Kraj_OSS_ISO As String = ""
 
         Dim _Kraj_NIP As String
 
@@ -171,7 +171,7 @@ Partial Public Class Form1
             If _Zawsze_zakładaj_kontrahenta Then
                 ' The customer-creation routine returns the document, and that return value
                 ' replaces DokumentHA from here on.
-                DokumentHA = BL_Kontrahent.Zakladaj_Kontrahenta(eee, eee1, DokumentHA, OPT_Login, Sesja, eee2)
+                DokumentHA = BL_Kontrahent.Zakladaj_Kontrahenta(Pola_Zamowienia, Wartosci_Zamowienia, DokumentHA, OPT_Login, Sesja, _Kraj_OSS_ISO)
             Else
                 ' A default customer is used, and the buyer and recipient name and address fields
                 ' are still filled from the order below. A payer is set only when its setting is
@@ -181,74 +181,72 @@ Partial Public Class Form1
                     DokumentHA.Platnik = Sesja.CreateObject("CDN.Kontrahenci").Item("Knt_Kod = '" & JK_Rejestry.Rejestr_Odczytaj("Domyślny Płatnik dla sprzedaży", False).ToString.Trim.ToUpper & "'")
                 End If
 
-                If eee1(eee.IndexOf("want_invoice")) = "1" Then
-                    DokumentHA.PodNazwa1 = eee1(eee.IndexOf("invoice_fullname"))
-                    DokumentHA.PodNazwa2 = eee1(eee.IndexOf("invoice_company"))
-                    DokumentHA.PodNipE = eee1(eee.IndexOf("invoice_nip"))
+                If Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("want_invoice")) = "1" Then
+                    DokumentHA.PodNazwa1 = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("invoice_fullname"))
+                    DokumentHA.PodNazwa2 = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("invoice_company"))
+                    DokumentHA.PodNipE = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("invoice_nip"))
 
-                    DokumentHA.PodAdres.Ulica = eee1(eee.IndexOf("invoice_address"))
+                    DokumentHA.PodAdres.Ulica = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("invoice_address"))
 
-                    DokumentHA.PodAdres.Miasto = eee1(eee.IndexOf("invoice_city"))
-                    DokumentHA.PodAdres.KodPocztowyZKreska = eee1(eee.IndexOf("invoice_postcode"))
-                    DokumentHA.PodAdres.Kraj = eee1(eee.IndexOf("invoice_country"))
+                    DokumentHA.PodAdres.Miasto = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("invoice_city"))
+                    DokumentHA.PodAdres.KodPocztowyZKreska = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("invoice_postcode"))
+                    DokumentHA.PodAdres.Kraj = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("invoice_country"))
                     ' The NIP country is filled only when it is still blank; it is derived from
                     ' the invoice country.
-                    If DokumentHA.PodNipKraj.Trim = "" Then DokumentHA.PodNipKraj = JK_Oddaj_Kraj_UE_ISO(eee1(eee.IndexOf("invoice_country")))
+                    If DokumentHA.PodNipKraj.Trim = "" Then DokumentHA.PodNipKraj = JK_Oddaj_Kraj_UE_ISO(Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("invoice_country")))
 
-                    DokumentHA.OdbNazwa1 = eee1(eee.IndexOf("delivery_fullname"))
-                    DokumentHA.OdbNazwa2 = eee1(eee.IndexOf("delivery_company"))
+                    DokumentHA.OdbNazwa1 = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_fullname"))
+                    DokumentHA.OdbNazwa2 = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_company"))
 
-                    DokumentHA.OdbAdres.Ulica = eee1(eee.IndexOf("delivery_address"))
-                    DokumentHA.OdbAdres.Miasto = eee1(eee.IndexOf("delivery_city"))
-                    DokumentHA.OdbAdres.KodPocztowyZKreska = eee1(eee.IndexOf("delivery_postcode"))
-                    DokumentHA.OdbAdres.Kraj = eee1(eee.IndexOf("delivery_country"))
-                    If DokumentHA.OdbNipKraj.Trim = "" Then DokumentHA.OdbNipKraj = JK_Oddaj_Kraj_UE_ISO(eee1(eee.IndexOf("delivery_country")))
+                    DokumentHA.OdbAdres.Ulica = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_address"))
+                    DokumentHA.OdbAdres.Miasto = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_city"))
+                    DokumentHA.OdbAdres.KodPocztowyZKreska = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_postcode"))
+                    DokumentHA.OdbAdres.Kraj = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_country"))
+                    If DokumentHA.OdbNipKraj.Trim = "" Then DokumentHA.OdbNipKraj = JK_Oddaj_Kraj_UE_ISO(Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_country")))
 
-                    DokumentHA.OdbTelefon = eee1(eee.IndexOf("phone"))
-                    DokumentHA.OdbEmail = eee1(eee.IndexOf("email"))
+                    DokumentHA.OdbTelefon = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("phone"))
+                    DokumentHA.OdbEmail = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("email"))
 
                     DokumentHA.PodatekVat = 1
                     DokumentHA.Finalny = 0
 
-                    Dim s As String = JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu oznaczający czy kupujący chce fakturę", False).ToString.Trim.ToUpper, "Tak", False)
-                    Form_Status_Dodaj_Opis(s, False, "", False, False)
+                    Form_Status_Dodaj_Opis(JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu oznaczający czy kupujący chce fakturę", False).ToString.Trim.ToUpper, "Tak", False), False, "", False, False)
 
                 Else
                     ' Without an invoice request, the buyer fields are copied from the delivery
                     ' data.
-                    DokumentHA.PodNazwa1 = eee1(eee.IndexOf("delivery_fullname"))
-                    DokumentHA.PodNazwa2 = eee1(eee.IndexOf("delivery_company"))
+                    DokumentHA.PodNazwa1 = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_fullname"))
+                    DokumentHA.PodNazwa2 = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_company"))
 
-                    DokumentHA.PodAdres.Ulica = eee1(eee.IndexOf("delivery_address"))
+                    DokumentHA.PodAdres.Ulica = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_address"))
 
-                    DokumentHA.PodAdres.Miasto = eee1(eee.IndexOf("delivery_city"))
-                    DokumentHA.PodAdres.KodPocztowyZKreska = eee1(eee.IndexOf("delivery_postcode"))
-                    DokumentHA.PodAdres.Kraj = eee1(eee.IndexOf("delivery_country"))
-                    If DokumentHA.PodNipKraj.Trim = "" Then DokumentHA.PodNipKraj = JK_Oddaj_Kraj_UE_ISO(eee1(eee.IndexOf("delivery_country")))
+                    DokumentHA.PodAdres.Miasto = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_city"))
+                    DokumentHA.PodAdres.KodPocztowyZKreska = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_postcode"))
+                    DokumentHA.PodAdres.Kraj = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_country"))
+                    If DokumentHA.PodNipKraj.Trim = "" Then DokumentHA.PodNipKraj = JK_Oddaj_Kraj_UE_ISO(Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_country")))
 
-                    DokumentHA.OdbNazwa1 = eee1(eee.IndexOf("delivery_fullname"))
-                    DokumentHA.OdbNazwa2 = eee1(eee.IndexOf("delivery_company"))
+                    DokumentHA.OdbNazwa1 = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_fullname"))
+                    DokumentHA.OdbNazwa2 = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_company"))
 
-                    DokumentHA.OdbAdres.Ulica = eee1(eee.IndexOf("delivery_address"))
-                    DokumentHA.OdbAdres.Miasto = eee1(eee.IndexOf("delivery_city"))
-                    DokumentHA.OdbAdres.KodPocztowyZKreska = eee1(eee.IndexOf("delivery_postcode"))
-                    DokumentHA.OdbAdres.Kraj = eee1(eee.IndexOf("delivery_country"))
-                    If DokumentHA.OdbNipKraj.Trim = "" Then DokumentHA.OdbNipKraj = JK_Oddaj_Kraj_UE_ISO(eee1(eee.IndexOf("delivery_country")))
+                    DokumentHA.OdbAdres.Ulica = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_address"))
+                    DokumentHA.OdbAdres.Miasto = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_city"))
+                    DokumentHA.OdbAdres.KodPocztowyZKreska = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_postcode"))
+                    DokumentHA.OdbAdres.Kraj = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_country"))
+                    If DokumentHA.OdbNipKraj.Trim = "" Then DokumentHA.OdbNipKraj = JK_Oddaj_Kraj_UE_ISO(Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_country")))
 
-                    DokumentHA.OdbTelefon = eee1(eee.IndexOf("phone"))
-                    DokumentHA.OdbEmail = eee1(eee.IndexOf("email"))
+                    DokumentHA.OdbTelefon = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("phone"))
+                    DokumentHA.OdbEmail = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("email"))
 
-                    Dim s As String = JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu oznaczający czy kupujący chce fakturę", False).ToString.Trim.ToUpper, "Nie", False)
-                    Form_Status_Dodaj_Opis(s, False, "", False, False)
+                    Form_Status_Dodaj_Opis(JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu oznaczający czy kupujący chce fakturę", False).ToString.Trim.ToUpper, "Nie", False), False, "", False, False)
                 End If
             End If
 
 
             'Dane Waluty BL - na podstawie kodu danych waluty BL do waluty w Optimie
-            If eee1(eee.IndexOf("currency")).ToString.Trim <> "" And eee1(eee.IndexOf("currency")).ToString.Trim.ToUpper <> "PLN" Then
+            If Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("currency")).ToString.Trim <> "" And Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("currency")).ToString.Trim.ToUpper <> "PLN" Then
                 ' An empty currency or PLN leaves the document's default currency. Apostrophes are
                 ' doubled because the code is embedded in a quoted filter.
-                Dim _Waluta_HA As Waluta = Sesja.CreateObject("CDN.Waluty").Item("WNa_Symbol='" & eee1(eee.IndexOf("currency")).ToString.Trim.ToUpper.Replace("'", "''") & "'")
+                Dim _Waluta_HA As Waluta = Sesja.CreateObject("CDN.Waluty").Item("WNa_Symbol='" & Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("currency")).ToString.Trim.ToUpper.Replace("'", "''") & "'")
                 DokumentHA.Waluta = _Waluta_HA
             End If
 
@@ -277,100 +275,90 @@ Partial Public Class Form1
             End If
             '--------------------------------------------------------------
 
-            Dim s1 As String = JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z informacją o ID formularza płatności", False).ToString.Trim.ToUpper, eee1(eee.IndexOf("external_order_id")), False)
-            Form_Status_Dodaj_Opis(s1, False, "", False, False)
-            Dim s2 As String = JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z informacją o statusie płatności", False).ToString.Trim.ToUpper, eee1(eee.IndexOf("payment_done")), False)
-            Form_Status_Dodaj_Opis(s2, False, "", False, False)
-            Dim s3 As String = JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z ID kupującego", False).ToString.Trim.ToUpper, "brak", False)
-            Form_Status_Dodaj_Opis(s3, False, "", False, False)
-            Dim s3a As String = JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z Nikiem kupującego", False).ToString.Trim.ToUpper, eee1(eee.IndexOf("user_login")), False)
-            Form_Status_Dodaj_Opis(s3a, False, "", False, False)
+            Form_Status_Dodaj_Opis(JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z informacją o ID formularza płatności", False).ToString.Trim.ToUpper, Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("external_order_id")), False), False, "", False, False)
+            Form_Status_Dodaj_Opis(JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z informacją o statusie płatności", False).ToString.Trim.ToUpper, Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("payment_done")), False), False, "", False, False)
+            Form_Status_Dodaj_Opis(JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z ID kupującego", False).ToString.Trim.ToUpper, "brak", False), False, "", False, False)
+            Form_Status_Dodaj_Opis(JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z Nikiem kupującego", False).ToString.Trim.ToUpper, Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("user_login")), False), False, "", False, False)
 
-            Dim s3b As String = JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z informacją o sposobie dostawy", False).ToString.Trim.ToUpper, eee1(eee.IndexOf("delivery_method")), False)
-            Form_Status_Dodaj_Opis(s3b, False, "", False, False)
+            Form_Status_Dodaj_Opis(JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z informacją o sposobie dostawy", False).ToString.Trim.ToUpper, Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_method")), False), False, "", False, False)
 
-            Dim s3c As String = JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z informacją o formie płatności Allegro", False).ToString.Trim.ToUpper, eee1(eee.IndexOf("payment_method")), False)
-            Form_Status_Dodaj_Opis(s3c, False, "", False, False)
+            Form_Status_Dodaj_Opis(JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z informacją o formie płatności Allegro", False).ToString.Trim.ToUpper, Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("payment_method")), False), False, "", False, False)
 
-            Dim s5 As String = ""
+            Dim _ID_Sprzedawcy_Allegro As String = ""
             ' The seller ID is looked up by order_source_id in the in-memory mapping. If none is
             ' found, a modal prompt stops the import until it is answered. On OK, the answer is
             ' added to the list and appended to the registry as "source^value". On cancel, the
             ' source id itself is used and nothing is stored, so the next order from this source
             ' prompts again.
             For Each elemList As Object In ID_SP_mapowanie
-                If elemList(0) = eee1(eee.IndexOf("order_source_id")) Then
-                    s5 = elemList(1)
+                If elemList(0) = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("order_source_id")) Then
+                    _ID_Sprzedawcy_Allegro = elemList(1)
                     Exit For
                 End If
             Next
-            If s5.Trim = "" Then
-                Dim f1 As JK_Form_Wprowadz
-                f1 = New JK_Form_Wprowadz
-                f1.TopMost = True
-                f1.Label.Text = "Podaj ID sprzedawcy Allegro" & vbCrLf & "dla ID z Baselinkera " & eee1(eee.IndexOf("order_source_id"))
-                f1.Width = f1.Label.Width + 50
-                f1.Height = f1.Height + 25
-                f1.Refresh()
-                If f1.ShowDialog = Windows.Forms.DialogResult.OK Then
+            If _ID_Sprzedawcy_Allegro.Trim = "" Then
+                Dim Wprowadz_ID As JK_Form_Wprowadz
+                Wprowadz_ID = New JK_Form_Wprowadz
+                Wprowadz_ID.TopMost = True
+                Wprowadz_ID.Label.Text = "Podaj ID sprzedawcy Allegro" & vbCrLf & "dla ID z Baselinkera " & Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("order_source_id"))
+                Wprowadz_ID.Width = Wprowadz_ID.Label.Width + 50
+                Wprowadz_ID.Height = Wprowadz_ID.Height + 25
+                Wprowadz_ID.Refresh()
+                If Wprowadz_ID.ShowDialog = Windows.Forms.DialogResult.OK Then
                     JK_Rejestry.Rejestr_Zapisz("Mapowanie ID konta Baselinkera do ID konta Allegro",
-                                               JK_LastChar(JK_Rejestry.Rejestr_Odczytaj("Mapowanie ID konta Baselinkera do ID konta Allegro", False).ToString.Trim, ";") & eee1(eee.IndexOf("order_source_id")) & "^" & f1.TextBox.Text.Trim, False)
-                    ID_SP_mapowanie.Add({eee1(eee.IndexOf("order_source_id")), f1.TextBox.Text.Trim})
-                    s5 = f1.TextBox.Text.Trim
+                                               JK_LastChar(JK_Rejestry.Rejestr_Odczytaj("Mapowanie ID konta Baselinkera do ID konta Allegro", False).ToString.Trim, ";") & Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("order_source_id")) & "^" & Wprowadz_ID.TextBox.Text.Trim, False)
+                    ID_SP_mapowanie.Add({Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("order_source_id")), Wprowadz_ID.TextBox.Text.Trim})
+                    _ID_Sprzedawcy_Allegro = Wprowadz_ID.TextBox.Text.Trim
                 Else
-                    s5 = eee1(eee.IndexOf("order_source_id"))
+                    _ID_Sprzedawcy_Allegro = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("order_source_id"))
                 End If
             End If
-            Dim s4 As String = JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z ID sprzedającego", False).ToString.Trim.ToUpper, s5, False)
-            Form_Status_Dodaj_Opis(s4, False, "", False, False)
+            Form_Status_Dodaj_Opis(JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z ID sprzedającego", False).ToString.Trim.ToUpper, _ID_Sprzedawcy_Allegro, False), False, "", False, False)
 
-            Dim s6 As String = ""
+            Dim _NIK_Sprzedawcy_Allegro As String = ""
             ' Same lookup and prompt as above, for the seller NIK. It is also keyed by
             ' order_source_id, and cancel falls back to order_source_id in the same way.
             For Each elemList As Object In NIK_SP_mapowanie
-                If elemList(0) = eee1(eee.IndexOf("order_source_id")) Then
-                    s6 = elemList(1)
+                If elemList(0) = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("order_source_id")) Then
+                    _NIK_Sprzedawcy_Allegro = elemList(1)
                     Exit For
                 End If
             Next
-            If s6.Trim = "" Then
-                Dim f2 As JK_Form_Wprowadz
-                f2 = New JK_Form_Wprowadz
-                f2.TopMost = True
-                f2.Label.Text = "Podaj NIK sprzedawcy Allegro" & vbCrLf & "dla ID z Baselinkera " & eee1(eee.IndexOf("order_source_id")) & " z Allegro " & s5
-                f2.Width = f2.Label.Width + 50
-                f2.Height = f2.Height + 25
-                f2.Refresh()
-                If f2.ShowDialog = Windows.Forms.DialogResult.OK Then
+            If _NIK_Sprzedawcy_Allegro.Trim = "" Then
+                Dim Wprowadz_NIK As JK_Form_Wprowadz
+                Wprowadz_NIK = New JK_Form_Wprowadz
+                Wprowadz_NIK.TopMost = True
+                Wprowadz_NIK.Label.Text = "Podaj NIK sprzedawcy Allegro" & vbCrLf & "dla ID z Baselinkera " & Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("order_source_id")) & " z Allegro " & _ID_Sprzedawcy_Allegro
+                Wprowadz_NIK.Width = Wprowadz_NIK.Label.Width + 50
+                Wprowadz_NIK.Height = Wprowadz_NIK.Height + 25
+                Wprowadz_NIK.Refresh()
+                If Wprowadz_NIK.ShowDialog = Windows.Forms.DialogResult.OK Then
                     JK_Rejestry.Rejestr_Zapisz("Mapowanie NIK Allegro do ID konta Allegro",
-                                               JK_LastChar(JK_Rejestry.Rejestr_Odczytaj("Mapowanie NIK Allegro do ID konta Allegro", False).ToString.Trim, ";") & eee1(eee.IndexOf("order_source_id")) & "^" & f2.TextBox.Text.Trim, False)
-                    NIK_SP_mapowanie.Add({eee1(eee.IndexOf("order_source_id")), f2.TextBox.Text.Trim})
-                    s6 = f2.TextBox.Text.Trim
+                                               JK_LastChar(JK_Rejestry.Rejestr_Odczytaj("Mapowanie NIK Allegro do ID konta Allegro", False).ToString.Trim, ";") & Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("order_source_id")) & "^" & Wprowadz_NIK.TextBox.Text.Trim, False)
+                    NIK_SP_mapowanie.Add({Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("order_source_id")), Wprowadz_NIK.TextBox.Text.Trim})
+                    _NIK_Sprzedawcy_Allegro = Wprowadz_NIK.TextBox.Text.Trim
                 Else
-                    s6 = eee1(eee.IndexOf("order_source_id"))
+                    _NIK_Sprzedawcy_Allegro = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("order_source_id"))
                 End If
             End If
-            Dim s7 As String = JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z Nikiem sprzedającego", False).ToString.Trim.ToUpper, s6, False)
-            Form_Status_Dodaj_Opis(s7, False, "", False, False)
+            Form_Status_Dodaj_Opis(JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z Nikiem sprzedającego", False).ToString.Trim.ToUpper, _NIK_Sprzedawcy_Allegro, False), False, "", False, False)
 
-            Dim s8 As String = JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z informacją o wybranym paczkomacie InPost", False).ToString.Trim.ToUpper, eee1(eee.IndexOf("delivery_point_name")), False)
-            Form_Status_Dodaj_Opis(s8, False, "", False, False)
+            Form_Status_Dodaj_Opis(JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z informacją o wybranym paczkomacie InPost", False).ToString.Trim.ToUpper, Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_point_name")), False), False, "", False, False)
 
             '--------------------------------------------------------------------------------
             Try
                 ' order_id is converted to Integer here, so a non-numeric or too large value
                 ' throws. That exception is caught below as a PayU error.
-                Dim keyForOrder As Integer = eee1(eee.IndexOf("order_id"))
-                Dim p As Object = JK_BaselinkerAPI.JK_BaselinkerAPI_getOrderPaymentsHistory(keyForOrder, False)
+                Dim keyForOrder As Integer = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("order_id"))
+                Dim Historia_Platnosci As Object = JK_BaselinkerAPI.JK_BaselinkerAPI_getOrderPaymentsHistory(keyForOrder, False)
                 ' The payment history is skipped when it is empty or exactly equals the
                 ' empty-payments reply. Only the first payments__external_payment_id is used, and
                 ' it is stored only when the payment method is PAYU; otherwise 0 is stored.
-                If p.ToString.Trim <> "" And p <> "{""status"":""SUCCESS"",""payments"":[]}" Then
-                    Dim pr As Object = JK_BaselinkerAPI.dekoduj_dane(p)
-                    For Each ress As Object In pr
-                        If ress(1) = "payments__external_payment_id" Then
-                            Dim s9 As String = JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z informacją o płatności (ID PayU)", False).ToString.Trim.ToUpper, IIf(eee1(eee.IndexOf("payment_method")).ToString.Trim.ToUpper = "PAYU", ress(2), 0), False)
-                            Form_Status_Dodaj_Opis(s9, False, "", False, False)
+                If Historia_Platnosci.ToString.Trim <> "" And Historia_Platnosci <> "{""status"":""SUCCESS"",""payments"":[]}" Then
+                    Dim Dane_Platnosci As Object = JK_BaselinkerAPI.dekoduj_dane(Historia_Platnosci)
+                    For Each Pozycja_Platnosci As Object In Dane_Platnosci
+                        If Pozycja_Platnosci(1) = "payments__external_payment_id" Then
+                            Form_Status_Dodaj_Opis(JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z informacją o płatności (ID PayU)", False).ToString.Trim.ToUpper, IIf(Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("payment_method")).ToString.Trim.ToUpper = "PAYU", Pozycja_Platnosci(2), 0), False), False, "", False, False)
                             Exit For
                         End If
                     Next
@@ -382,9 +370,8 @@ Partial Public Class Form1
 
             ' A payment method listed in pom_FPL counts as cash. This sets the cash attribute and
             ' overrides any mapping below with "gotówka".
-            Dim _1 As Boolean = pom_FPL.IndexOf(eee1(eee.IndexOf("payment_method"))) > -1
-            Dim s10 As String = JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z informacją czy forma płatności to gotówka", False).ToString.Trim.ToUpper, IIf(_1, "Gotówka", "Nie Gotówka"), False)
-            Form_Status_Dodaj_Opis(s10, False, "", False, False)
+            Dim _Platnosc_Gotowka As Boolean = pom_FPL.IndexOf(Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("payment_method"))) > -1
+            Form_Status_Dodaj_Opis(JK_OPT_Dodaj_Atrybut_Dokumentu(DokumentHA, JK_Rejestry.Rejestr_Odczytaj("Kod atrybutu z informacją czy forma płatności to gotówka", False).ToString.Trim.ToUpper, IIf(_Platnosc_Gotowka, "Gotówka", "Nie Gotówka"), False), False, "", False, False)
 
             Try
                 ' The "TAK" setting forces "gotówka" on every RO. Otherwise the mapping string
@@ -396,35 +383,34 @@ Partial Public Class Form1
                 Else
                     'Tak ustawiam Formę Płatności dla Przelewu
                     Dim pom_FP As String = "przelew"
-                    Dim S As String = JK_Rejestry.Rejestr_Odczytaj("Mapowanie form płatności Baslinkera do  form płatności w Optimie", False).ToString
-                    Dim Sp() As String = S.Split(";")
+                    Dim Sp() As String = JK_Rejestry.Rejestr_Odczytaj("Mapowanie form płatności Baslinkera do  form płatności w Optimie", False).ToString.Split(";")
                     For Each elem As String In Sp
-                        If eee1(eee.IndexOf("payment_method")) = elem.Split("^")(0) Then
+                        If Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("payment_method")) = elem.Split("^")(0) Then
                             pom_FP = elem.Split("^")(1)
                         End If
                     Next
-                    DokumentHA.FormaPlatnosci = Sesja.CreateObject("CDN.FormyPlatnosci").Item("FPl_Nazwa = '" & IIf(_1 = True, "gotówka", pom_FP) & "'")
+                    DokumentHA.FormaPlatnosci = Sesja.CreateObject("CDN.FormyPlatnosci").Item("FPl_Nazwa = '" & IIf(_Platnosc_Gotowka = True, "gotówka", pom_FP) & "'")
                 End If
             Catch ex As Exception
                 _Bledy_Obsluga_Komunikatow_Catch("Map fpl w ro:", ex, _Tlo.Czerwony, _Ikona.ICO_Uwaga)
 
             End Try
 
-            DokumentHA.Uwagi = eee1(eee.IndexOf("user_comments"))
+            DokumentHA.Uwagi = Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("user_comments"))
 
             ' This flag is set to True only here. An exception anywhere above it in this block
             ' leaves it False, so the document is never saved.
-            _Dodaj_Pozycje = True
+            _Czy_Zapisac_Sesje = True
 
-            Dodaj_Pozycje(eee, eee1, _Dodaj_Pozycje, ElementHa, DokumentHA, DokumentyHA)
+            Dodaj_Pozycje(Pola_Zamowienia, Wartosci_Zamowienia, _Czy_Zapisac_Sesje, ElementHa, DokumentHA, DokumentyHA)
 
             ' The decimal point is swapped for a comma, so "12.99" becomes "12,99".
-            Dodaj_Dostawe(eee1(eee.IndexOf("delivery_price")).ToString.Replace(".", ","), eee1(eee.IndexOf("delivery_method")).ToString.Trim, ElementHa, DokumentHA, DokumentyHA)
+            Dodaj_Dostawe(Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_price")).ToString.Replace(".", ","), Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("delivery_method")).ToString.Trim, ElementHa, DokumentHA, DokumentyHA)
         Catch ex As Exception
             _Bledy_Obsluga_Komunikatow_Catch("#CBłąd!: ", ex, _Tlo.Czerwony, _Ikona.ICO_Uwaga)
         End Try
 
-        If _Dodaj_Pozycje = True Then
+        If _Czy_Zapisac_Sesje = True Then
             ' Nothing is saved when the licence limit is already exceeded.
             If JK_Komunikacja._Czy_Wersja_Ograniczona_Przekroczona(True, Nothing) = False Then
                 Form_Status_Dodaj_Opis("             Zapisuję dokument RO...", False, "", False, False)
@@ -437,26 +423,26 @@ Partial Public Class Form1
                 ' receipt checkbox gives a receipt. With an invoice request, the invoice checkbox
                 ' gives an invoice. A dispatch note is made only without an invoice request and
                 ' when neither of the other checkboxes is ticked.
-                If eee1(eee.IndexOf("want_invoice")) = "1" = False And CheckBox_RO_do_PA.Checked = True And DokumentHA.TypDokumentu = 308 Then
+                If Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("want_invoice")) = "1" = False And CheckBox_RO_do_PA.Checked = True And DokumentHA.TypDokumentu = 308 Then
                     Przeksztalc_do_HA(DokumentHA, DokumentyHA, Przeksztalc_do_HA_Enum.Paragon)
                 End If
-                If eee1(eee.IndexOf("want_invoice")) = "1" = True And CheckBox_RO_do_FA.Checked = True And DokumentHA.TypDokumentu = 308 Then
+                If Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("want_invoice")) = "1" = True And CheckBox_RO_do_FA.Checked = True And DokumentHA.TypDokumentu = 308 Then
                     Przeksztalc_do_HA(DokumentHA, DokumentyHA, Przeksztalc_do_HA_Enum.Faktura)
                 End If
                 'WZ
-                If eee1(eee.IndexOf("want_invoice")) = "1" = False And CheckBox_RO_do_PA.Checked = False And CheckBox_RO_do_FA.Checked = False And CheckBox_RO_do_WZ.Checked = True And DokumentHA.TypDokumentu = 308 Then
+                If Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("want_invoice")) = "1" = False And CheckBox_RO_do_PA.Checked = False And CheckBox_RO_do_FA.Checked = False And CheckBox_RO_do_WZ.Checked = True And DokumentHA.TypDokumentu = 308 Then
                     Przeksztalc_do_HA(DokumentHA, DokumentyHA, Przeksztalc_do_HA_Enum.WZ)
                 End If
                 'Oznaczam ostatnie przeliczone do strony JK_Baselinker2OPT2_LastID
                 '-----------------------------------------------------------------------------------------
-                Dim _Order_ID As Long = CLng(Val(CStr(eee1(eee.IndexOf("order_id")))))
+                Dim _Order_ID As Long = CLng(Val(CStr(Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("order_id")))))
                 If Tabela_WykonajPolecenie("update JK_Baselinker2OPT2 set JK_Baselinker2OPT2_LastID = " & _Order_ID & " where JK_Baselinker2OPT2_Dokument = 'RO'", False, 0) = 0 Then
                     Tabela_WykonajPolecenie("insert into JK_Baselinker2OPT2 (JK_Baselinker2OPT2_Dokument, JK_Baselinker2OPT2_LastID) VALUES('RO'," & _Order_ID & ")", False, 0)
                 End If
                 '-----------------------------------------------------------------------------------------
 
                 'Zmiana statusów z biblioteki
-                If status_id_NEW.ToString.Trim.ToUpper <> "BRAK" Then JK_BaselinkerAPI.JK_BaselinkerAPI_setOrderStatus(eee1(0), status_id_NEW)
+                If status_id_NEW.ToString.Trim.ToUpper <> "BRAK" Then JK_BaselinkerAPI.JK_BaselinkerAPI_setOrderStatus(Wartosci_Zamowienia(0), status_id_NEW)
 
                 Form_Status_Dodaj_Opis("             Dodano dokument: " & DokumentHA.NumerPelny, False, "", False, False)
 

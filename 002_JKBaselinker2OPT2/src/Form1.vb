@@ -181,21 +181,21 @@ Partial Public Class Form1
     Private Sub sprawdz_tabele()
         ' The file is looked up next to the executable. If sql.txt is missing, the constructor
         ' throws before any SQL is sent.
-        Dim d As New StreamReader(JK_LastChar(My.Application.Info.DirectoryPath, "\") & "sql.txt")
-        Dim e As String = ""
-        e = d.ReadToEnd()
-        Dim f As String = ""
+        Dim Plik_SQL As New StreamReader(JK_LastChar(My.Application.Info.DirectoryPath, "\") & "sql.txt")
+        Dim Skrypt_SQL As String = ""
+        Skrypt_SQL = Plik_SQL.ReadToEnd()
+        Dim Polecenie_SQL As String = ""
         ' type 'U' limits the check to user tables. The script therefore runs only while
         ' dbo.JK_Baselinker2OPT2 is missing, so calling this on every start leaves an existing
         ' table and its rows untouched.
-        f &= "IF not EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'[dbo].[JK_Baselinker2OPT2]') AND type in (N'U'))" & vbCrLf
-        f &= "begin" & vbCrLf
+        Polecenie_SQL &= "IF not EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'[dbo].[JK_Baselinker2OPT2]') AND type in (N'U'))" & vbCrLf
+        Polecenie_SQL &= "begin" & vbCrLf
         ' The text of sql.txt is pasted in verbatim between BEGIN and END, so it must be a single
         ' T-SQL batch that is valid inside a block. A GO separator or anything else that must
         ' start its own batch makes the whole command fail.
-        f = f & e & vbCrLf
-        f &= "end" & vbCrLf
-        Tabela_WykonajPolecenie(f, False, 0)
+        Polecenie_SQL = Polecenie_SQL & Skrypt_SQL & vbCrLf
+        Polecenie_SQL &= "end" & vbCrLf
+        Tabela_WykonajPolecenie(Polecenie_SQL, False, 0)
     End Sub
 
 End Class

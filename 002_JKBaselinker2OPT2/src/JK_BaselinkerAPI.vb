@@ -80,28 +80,28 @@ Module JK_BaselinkerAPI
     ''' boolean and number. Nested names are joined with "_". For example, {"a":{"b":1}} gives the
     ''' row {1, "a_b", 1}. Returns _Odp_OK on success, or an error JSON string.
     ''' </summary>
-    Private Function dekoduj_dane2(obj4 As Object, _name As String, _poziom As Integer) As String
+    Private Function dekoduj_dane2(_wezel As Object, _name As String, _poziom As Integer) As String
         Try
-            For nr_atrybuta As Integer = 0 To obj4.count - 1
-                Dim typ_atrybutu = obj4(nr_atrybuta).GetType.Name
+            For nr_atrybuta As Integer = 0 To _wezel.count - 1
+                Dim typ_atrybutu = _wezel(nr_atrybuta).GetType.Name
                 Select Case typ_atrybutu
                     Case "JsonStringValue"
-                        pom_tbl_JSON.Add({_poziom, _name & obj4(nr_atrybuta).name, obj4(nr_atrybuta).value})
+                        pom_tbl_JSON.Add({_poziom, _name & _wezel(nr_atrybuta).name, _wezel(nr_atrybuta).value})
                     Case "JsonBooleanValue"
-                        pom_tbl_JSON.Add({_poziom, _name & obj4(nr_atrybuta).name, IIf(IsNothing(obj4(nr_atrybuta).value), "", obj4(nr_atrybuta).value)})
+                        pom_tbl_JSON.Add({_poziom, _name & _wezel(nr_atrybuta).name, IIf(IsNothing(_wezel(nr_atrybuta).value), "", _wezel(nr_atrybuta).value)})
                     Case "JsonNumericValue"
-                        pom_tbl_JSON.Add({_poziom, _name & obj4(nr_atrybuta).name, obj4(nr_atrybuta).value})
+                        pom_tbl_JSON.Add({_poziom, _name & _wezel(nr_atrybuta).name, _wezel(nr_atrybuta).value})
                     Case "JsonArrayCollection"
                         ' An empty array adds no rows at all, so a field holding [] cannot be
                         ' found later by name.
-                        If obj4(nr_atrybuta).count > 0 Then
+                        If _wezel(nr_atrybuta).count > 0 Then
                             Dim _name_last = _name
-                            _name &= obj4(nr_atrybuta).name
+                            _name &= _wezel(nr_atrybuta).name
                             ' Names are only extended when a prefix exists, so root-level children
                             ' get no leading "_". An unnamed element, such as an array item, adds
                             ' just another underscore to its parent's prefix.
                             If _name.Trim <> "" Then _name &= "_"
-                            _Last_Error = dekoduj_dane2(obj4(nr_atrybuta), _name, _poziom + 1)
+                            _Last_Error = dekoduj_dane2(_wezel(nr_atrybuta), _name, _poziom + 1)
                             If _Last_Error <> _Odp_OK Then
                                 Return _Last_Error
                             End If
@@ -112,9 +112,9 @@ Module JK_BaselinkerAPI
                         End If
                     Case "JsonObjectCollection"
                         Dim _name_last = _name
-                        _name &= obj4(nr_atrybuta).name
+                        _name &= _wezel(nr_atrybuta).name
                         If _name.Trim <> "" Then _name &= "_"
-                        _Last_Error = dekoduj_dane2(obj4(nr_atrybuta), _name, _poziom + 1)
+                        _Last_Error = dekoduj_dane2(_wezel(nr_atrybuta), _name, _poziom + 1)
                         If _Last_Error <> _Odp_OK Then
                             Return _Last_Error
                         End If
@@ -123,7 +123,7 @@ Module JK_BaselinkerAPI
                     ' Any other value type stops the whole decode with an error. Rows already
                     ' added stay in pom_tbl_JSON, but the caller only receives the error string.
                     Case Else
-                        Return Return_Blad("Nie obsługiwany typ danych: " & obj4(nr_atrybuta).GetType.Name)
+                        Return Return_Blad("Nie obsługiwany typ danych: " & _wezel(nr_atrybuta).GetType.Name)
                 End Select
             Next
             Return _Odp_OK
@@ -157,7 +157,7 @@ Module JK_BaselinkerAPI
         LOG_Zapisz_do_LOGu("{""success"":false,""results"":{""error"":""" & _Tekst & """},""totalcount"":0}", "", "Ścieżka do plików LOG")
         ' Only the returned copy escapes quotes, so an error of Bad "x" becomes "error":"Bad
         ' \"x\"". The logged copy above keeps the raw text.
-        Return "{""success"":false,""results"":{""error"":""" & _Tekst.ToString.Replace("'", "\'").Replace("""", "\""") & """},""totalcount"":0}"
+        Return "{""success"":false,""results"":{""error"":""" & _Tekst.Replace("'", "\'").Replace("""", "\""") & """},""totalcount"":0}"
     End Function
 
     ''' <summary>

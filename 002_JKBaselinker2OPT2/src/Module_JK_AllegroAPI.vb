@@ -130,8 +130,7 @@ Module Module_JK_AllegroAPI
     ''' </summary>
     Public Function JK_AllegroAPI_doGetTransactionsIDs(ByVal sesja_Allegro As String, ByVal lista_ID_Ofert() As Long)
         Try
-            Dim result As Object = __service.doGetTransactionsIDs(sesja_Allegro, lista_ID_Ofert, "seller", Nothing)
-            Return result
+            Return __service.doGetTransactionsIDs(sesja_Allegro, lista_ID_Ofert, "seller", Nothing)
         Catch ex As Exception
             JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Błąd", " => JK_AllegroAPI_doGetTransactionsIDs || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Nothing)
             Return Nothing
@@ -143,8 +142,7 @@ Module Module_JK_AllegroAPI
             ' The version key is queried again on every call, which adds one extra round trip
             ' before doGetShipmentData.
             Dim ver As Object() = __service.doQueryAllSysStatus(1, __key)
-            Dim result As pl.allegro.webapi.ShipmentDataStruct() = __service.doGetShipmentData(1, __key, ver(0).verKey)
-            Return result
+            Return __service.doGetShipmentData(1, __key, ver(0).verKey)
         Catch ex As Exception
             JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Błąd", " => JK_AllegroAPI_doGetShipmentData || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Nothing)
             Return Nothing
@@ -156,8 +154,7 @@ Module Module_JK_AllegroAPI
         ' caller. An empty array returns Nothing without contacting the service.
         If lista_ID_Ofert.Length > 0 Then
             Try
-                Dim result As pl.allegro.webapi.PostBuyFormDataStruct() = __service.doGetPostBuyFormsDataForSellers(sesja_Allegro, lista_ID_Ofert)
-                Return result
+                Return __service.doGetPostBuyFormsDataForSellers(sesja_Allegro, lista_ID_Ofert)
             Catch ex As Exception
                 JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Błąd", " => JK_AllegroAPI_doGetPostBuyFormsDataForSellers || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Nothing)
                 Return Nothing
@@ -197,8 +194,7 @@ Module Module_JK_AllegroAPI
             filterValueId(0) = "4228"
             _filterOptionsStruct(1).filterValueId = filterValueId
 
-            Dim result As Object = __service.doGetPostBuyFormsIds(sesja_Allegro, _filterOptionsStruct, 100, True, 1, True, filterStruct, filterResult)
-            Return result
+            Return __service.doGetPostBuyFormsIds(sesja_Allegro, _filterOptionsStruct, 100, True, 1, True, filterStruct, filterResult)
 
         Catch ex As Exception
             JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Błąd", " => JK_AllegroAPI_doGetPostBuyFormsIds || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Nothing)
@@ -224,18 +220,18 @@ Module Module_JK_AllegroAPI
 
             Dim result_ArrayList As New ArrayList
             Dim result_CountItems As Long = __service.doMyAccountItemsCount(sesja_Allegro, "sold", Nothing)
-            Dim unisParQ As Integer
+            Dim Ilosc_Stron As Integer
             ' Page count is the ceiling of the item count over 100: 250 sold items give 2 + 1 = 3
             ' pages and 200 give exactly 2. A count of 0 still requests one page.
             If result_CountItems <= 100 Then
-                unisParQ = 1
+                Ilosc_Stron = 1
             Else
-                unisParQ = result_CountItems \ 100 + IIf((result_CountItems / 100) - (result_CountItems \ 100) > 0, 1, 0)
+                Ilosc_Stron = result_CountItems \ 100 + IIf((result_CountItems / 100) - (result_CountItems \ 100) > 0, 1, 0)
             End If
-            For ipkm = 0 To unisParQ - 1
-                ' Offset ipkm * 100 and page size 100 must stay equal to the divisor above, or
-                ' pages overlap or items are skipped.
-                filter_result = __service.doMyAccount2(sesja_Allegro, "sold", ipkm * 100, True, filter_int, 100, True)
+            For Nr_Strony = 0 To Ilosc_Stron - 1
+                ' Offset Nr_Strony * 100 and page size 100 must stay equal to the divisor above,
+                ' or pages overlap or items are skipped.
+                filter_result = __service.doMyAccount2(sesja_Allegro, "sold", Nr_Strony * 100, True, filter_int, 100, True)
                 For Each _aukcje In filter_result
                     ' Each row is an Object array of fields 0, 9 and 17 in this order.
                     ' JK_AllegroAPI_Oddaj_Kupujacych reads positions 0 and 1 of these rows.
@@ -368,9 +364,9 @@ Module Module_JK_AllegroAPI
 
         Try
             Dim my_array As Object() = __service.doGetItemsInfo(sesja_Allegro, New Long() {ID_Oferty}, 1, True, 0, False, 1, True, 0, False, 0, False, 1, True, filter_long, filter_result)
-            For Each _ElePusto As pl.allegro.webapi.ItemInfoStruct In my_array
+            For Each _Info_Aukcji As pl.allegro.webapi.ItemInfoStruct In my_array
 
-                Dim Skad_pobrac = _ElePusto.itemInfo.itDescription
+                Dim Skad_pobrac = _Info_Aukcji.itemInfo.itDescription
                 ' InStr is 1-based and 0 means absent, so "> 1" also rejects a start marker at the
                 ' very first character; such a description counts as not found.
                 If InStr(Skad_pobrac, Co_Odszukac_Od) > 1 Then
