@@ -103,17 +103,17 @@ Public Class Form_Pusta
     End Sub
 
     Private Sub Wszystkie_Formanty(ByVal _Formant As Control)
-        For Each Button As Control In _Formant.Controls
-            If TypeOf Button Is Button Or TypeOf Button Is GroupBox Then
+        For Each _Formant_Podrzedny As Control In _Formant.Controls
+            If TypeOf _Formant_Podrzedny Is Button Or TypeOf _Formant_Podrzedny Is GroupBox Then
                 Try
-                    If Button.Text.Trim <> "" Then
-                        JK_Jezyk_Interfejsu_Oddaj(Button.Text)
+                    If _Formant_Podrzedny.Text.Trim <> "" Then
+                        JK_Jezyk_Interfejsu_Oddaj(_Formant_Podrzedny.Text)
                     End If
                 Catch ex As Exception
 
                 End Try
-                If Button.Controls.Count > 0 Then
-                    Wszystkie_Formanty(Button)
+                If _Formant_Podrzedny.Controls.Count > 0 Then
+                    Wszystkie_Formanty(_Formant_Podrzedny)
                 End If
             End If
         Next
@@ -203,7 +203,7 @@ Public Class Form_Pusta
     End Sub
 
     Private Sub TSMI_Aktualizacja_Click(sender As Object, e As EventArgs) Handles TSMI_Aktualizacja.Click
-        JK_Update_Start(CType(False, Boolean), TSMI_Aktualizacja)
+        JK_Update_Start(False, TSMI_Aktualizacja)
     End Sub
 
     Private Sub TSMI_WWW_Click(sender As Object, e As EventArgs) Handles TSMI_WWW.Click

@@ -572,19 +572,19 @@ Public Module JK_FTP
         BackgroundWorker_Update_AkceptacjaLicencji1 = New ComponentModel.BackgroundWorker
         BackgroundWorker_Update_AkceptacjaLicencji2 = New ComponentModel.BackgroundWorker
         BackgroundWorker_Update_AkceptacjaLicencji3 = New ComponentModel.BackgroundWorker
-        Dim _Czasownik As String = Format(Now, "yyyyMMdd_HHmmss")
+        Dim _Znacznik_Czasu As String = Format(Now, "yyyyMMdd_HHmmss")
 
         AddHandler BackgroundWorker_Update_AkceptacjaLicencji1.DoWork, AddressOf BackgroundWorker_Update_AkceptacjaLicencji1_DoWork
         AddHandler BackgroundWorker_Update_AkceptacjaLicencji1.RunWorkerCompleted, AddressOf BackgroundWorker_Update_AkceptacjaLicencji1_RunWorkerCompleted
-        BackgroundWorker_Update_AkceptacjaLicencji1.RunWorkerAsync(New Object() {1, "ftp://ftp.server1.example/" & _Licencja_NIP & IIf(_Czy_Akceptacja = True, "_Akceptacja", "_Odmowa") & "_" & _Licencja_Gwarancja & "_" & My.Application.Info.AssemblyName.Trim & "_" & _Czasownik & ".txt", _Tekst})
+        BackgroundWorker_Update_AkceptacjaLicencji1.RunWorkerAsync(New Object() {1, "ftp://ftp.server1.example/" & _Licencja_NIP & IIf(_Czy_Akceptacja = True, "_Akceptacja", "_Odmowa") & "_" & _Licencja_Gwarancja & "_" & My.Application.Info.AssemblyName.Trim & "_" & _Znacznik_Czasu & ".txt", _Tekst})
 
         AddHandler BackgroundWorker_Update_AkceptacjaLicencji2.DoWork, AddressOf BackgroundWorker_Update_AkceptacjaLicencji2_DoWork
         AddHandler BackgroundWorker_Update_AkceptacjaLicencji2.RunWorkerCompleted, AddressOf BackgroundWorker_Update_AkceptacjaLicencji2_RunWorkerCompleted
-        BackgroundWorker_Update_AkceptacjaLicencji2.RunWorkerAsync(New Object() {10, "ftp://ftp.server2.example/" & _Licencja_NIP & IIf(_Czy_Akceptacja = True, "_Akceptacja", "_Odmowa") & "_" & _Licencja_Gwarancja & "_" & My.Application.Info.AssemblyName.Trim & "_" & _Czasownik & ".txt", _Tekst})
+        BackgroundWorker_Update_AkceptacjaLicencji2.RunWorkerAsync(New Object() {10, "ftp://ftp.server2.example/" & _Licencja_NIP & IIf(_Czy_Akceptacja = True, "_Akceptacja", "_Odmowa") & "_" & _Licencja_Gwarancja & "_" & My.Application.Info.AssemblyName.Trim & "_" & _Znacznik_Czasu & ".txt", _Tekst})
 
         AddHandler BackgroundWorker_Update_AkceptacjaLicencji3.DoWork, AddressOf BackgroundWorker_Update_AkceptacjaLicencji3_DoWork
         AddHandler BackgroundWorker_Update_AkceptacjaLicencji3.RunWorkerCompleted, AddressOf BackgroundWorker_Update_AkceptacjaLicencji3_RunWorkerCompleted
-        BackgroundWorker_Update_AkceptacjaLicencji3.RunWorkerAsync(New Object() {100, "ftp://ftp.server3.example/" & _Licencja_NIP & IIf(_Czy_Akceptacja = True, "_Akceptacja", "_Odmowa") & "_" & _Licencja_Gwarancja & "_" & My.Application.Info.AssemblyName.Trim & "_" & _Czasownik & ".txt", _Tekst})
+        BackgroundWorker_Update_AkceptacjaLicencji3.RunWorkerAsync(New Object() {100, "ftp://ftp.server3.example/" & _Licencja_NIP & IIf(_Czy_Akceptacja = True, "_Akceptacja", "_Odmowa") & "_" & _Licencja_Gwarancja & "_" & My.Application.Info.AssemblyName.Trim & "_" & _Znacznik_Czasu & ".txt", _Tekst})
 
         While _Update_AkceptacjaLicencji_OK = False And (BackgroundWorker_Update_AkceptacjaLicencji1.IsBusy Or BackgroundWorker_Update_AkceptacjaLicencji2.IsBusy Or BackgroundWorker_Update_AkceptacjaLicencji3.IsBusy) = True
             System.Threading.Thread.Sleep(100)
@@ -1164,14 +1164,14 @@ Public Module JK_FTP
         Dim _FTP_Server As String = JK_LastChar(Rejestr_Odczytaj_DopiszJakNieMa("Adres FTP", "xxx").ToString.Trim, "/")
         Dim ftpUsername As String = Rejestr_Odczytaj_DopiszJakNieMa("Użytkownik FTP", "xxx").ToString.Trim()
         Dim ftpPassword As String = Rejestr_Odczytaj_DopiszJakNieMa("Hasło FTP", "xxx").ToString.Trim
-        Dim _Active_FTP As Boolean = IIf(Rejestr_Odczytaj_DopiszJakNieMa("FTP active <Tak/Nie>", "Nie").ToString.Trim.ToUpper = "TAK", False, True)
+        Dim _Pasywny_FTP As Boolean = IIf(Rejestr_Odczytaj_DopiszJakNieMa("FTP active <Tak/Nie>", "Nie").ToString.Trim.ToUpper = "TAK", False, True)
 
         Dim Folder_Do_Wyslania = JK_LastChar(_folder_plikow_do_wyslania, "\")
         Dim Folder_Wyslane = JK_LastChar(_folder_plikow_wyslanych, "\")
-        Dim Pliki_Wyslane As String()
-        Pliki_Wyslane = System.IO.Directory.GetFiles(Folder_Do_Wyslania, _maska_plikow_do_wyslania.Trim)
-        If Pliki_Wyslane.Length > 0 Then
-            For Each _Nazwa_Pliku_Do_Wyslania As String In Pliki_Wyslane
+        Dim Pliki_Do_Wyslania As String()
+        Pliki_Do_Wyslania = System.IO.Directory.GetFiles(Folder_Do_Wyslania, _maska_plikow_do_wyslania.Trim)
+        If Pliki_Do_Wyslania.Length > 0 Then
+            For Each _Nazwa_Pliku_Do_Wyslania As String In Pliki_Do_Wyslania
                 _Nazwa_Pliku_Do_Wyslania = Mid(_Nazwa_Pliku_Do_Wyslania, InStrRev(_Nazwa_Pliku_Do_Wyslania, "\") + 1)
 
                 Dim _Komunikat As String = "Eksport przebiegł pomyślnie."
@@ -1181,7 +1181,7 @@ Public Module JK_FTP
                     request.Method = WebRequestMethods.Ftp.UploadFile
                     request.Timeout = 10000
                     request.Proxy = Nothing
-                    request.UsePassive = _Active_FTP
+                    request.UsePassive = _Pasywny_FTP
                     Dim _FileBinary As Byte() = System.IO.File.ReadAllBytes(Folder_Do_Wyslania & _Nazwa_Pliku_Do_Wyslania)
                     Dim _File As IO.Stream = request.GetRequestStream()
                     _File.Write(_FileBinary, 0, _FileBinary.Length)
@@ -1228,14 +1228,14 @@ Public Module JK_FTP
         Dim _FTP_Server As String = JK_LastChar(Rejestr_Odczytaj_DopiszJakNieMa("Adres FTP", "xxx").ToString.Trim, "/")
         Dim ftpUsername As String = Rejestr_Odczytaj_DopiszJakNieMa("Użytkownik FTP", "xxx").ToString.Trim()
         Dim ftpPassword As String = Rejestr_Odczytaj_DopiszJakNieMa("Hasło FTP", "xxx").ToString.Trim
-        Dim _Active_FTP As Boolean = IIf(Rejestr_Odczytaj_DopiszJakNieMa("FTP active <Tak/Nie>", "Nie").ToString.Trim.ToUpper = "TAK", False, True)
+        Dim _Pasywny_FTP As Boolean = IIf(Rejestr_Odczytaj_DopiszJakNieMa("FTP active <Tak/Nie>", "Nie").ToString.Trim.ToUpper = "TAK", False, True)
 
         Dim Folder_Do_Wyslania = JK_LastChar(_folder_plikow_do_wyslania, "\")
         Dim Folder_Wyslane = JK_LastChar(_folder_plikow_wyslanych, "\")
-        Dim Pliki_Wyslane As String()
-        Pliki_Wyslane = System.IO.Directory.GetFiles(Folder_Do_Wyslania, _maska_plikow_do_wyslania.Trim)
-        If Pliki_Wyslane.Length > 0 Then
-            For Each _Nazwa_Pliku_Do_Wyslania As String In Pliki_Wyslane
+        Dim Pliki_Do_Wyslania As String()
+        Pliki_Do_Wyslania = System.IO.Directory.GetFiles(Folder_Do_Wyslania, _maska_plikow_do_wyslania.Trim)
+        If Pliki_Do_Wyslania.Length > 0 Then
+            For Each _Nazwa_Pliku_Do_Wyslania As String In Pliki_Do_Wyslania
                 _Nazwa_Pliku_Do_Wyslania = Mid(_Nazwa_Pliku_Do_Wyslania, InStrRev(_Nazwa_Pliku_Do_Wyslania, "\") + 1)
 
                 Dim _Komunikat As String = "Eksport na FTP przebiegł pomyślnie."
@@ -1245,7 +1245,7 @@ Public Module JK_FTP
                     request.Method = WebRequestMethods.Ftp.UploadFile
                     request.Timeout = 10000
                     request.Proxy = Nothing
-                    request.UsePassive = _Active_FTP
+                    request.UsePassive = _Pasywny_FTP
                     Dim _FileBinary As Byte() = System.IO.File.ReadAllBytes(Folder_Do_Wyslania & _Nazwa_Pliku_Do_Wyslania)
                     Dim _File As IO.Stream = request.GetRequestStream()
                     _File.Write(_FileBinary, 0, _FileBinary.Length)

@@ -242,13 +242,13 @@ Public Module JK_FTP2
 
     Public Sub BackgroundWorker_FTP_Odczytaj_Licencje1_DoWork(sender As Object, e As DoWorkEventArgs)
         Try
-            Dim _Wynik_GetXX As Byte()
+            Dim _Pobrane_Bajty As Byte()
             Dim wc As New WebClient
             wc.Credentials = New NetworkCredential("<FTP_USER>", "<FTP_PASSWORD>")
-            _Wynik_GetXX = wc.DownloadData(e.Argument(1) & e.Argument(2))
-            Dim _Wynik_Txt As String = System.Text.Encoding.UTF8.GetString(_Wynik_GetXX, 0, _Wynik_GetXX.Length)
+            _Pobrane_Bajty = wc.DownloadData(e.Argument(1) & e.Argument(2))
+            Dim _Wynik_Txt As String = System.Text.Encoding.UTF8.GetString(_Pobrane_Bajty, 0, _Pobrane_Bajty.Length)
             If InStr(_Wynik_Txt, vbNewLine) > 0 Then
-                FTP_Odczytaj_Licencje_OK = _Wynik_Txt.Split(Chr(13))(0)
+                FTP_Odczytaj_Licencje_OK = _Wynik_Txt.Split(vbCr)(0)
             Else
                 FTP_Odczytaj_Licencje_OK = _Wynik_Txt
             End If
@@ -258,13 +258,13 @@ Public Module JK_FTP2
 
     Public Sub BackgroundWorker_FTP_Odczytaj_Licencje2_DoWork(sender As Object, e As DoWorkEventArgs)
         Try
-            Dim _Wynik_GetXX As Byte()
+            Dim _Pobrane_Bajty As Byte()
             Dim wc As New WebClient
             wc.Credentials = New NetworkCredential("<FTP_USER>", "<FTP_PASSWORD>")
-            _Wynik_GetXX = wc.DownloadData(e.Argument(1) & e.Argument(2))
-            Dim _Wynik_Txt As String = System.Text.Encoding.UTF8.GetString(_Wynik_GetXX, 0, _Wynik_GetXX.Length)
+            _Pobrane_Bajty = wc.DownloadData(e.Argument(1) & e.Argument(2))
+            Dim _Wynik_Txt As String = System.Text.Encoding.UTF8.GetString(_Pobrane_Bajty, 0, _Pobrane_Bajty.Length)
             If InStr(_Wynik_Txt, vbNewLine) > 0 Then
-                FTP_Odczytaj_Licencje_OK = _Wynik_Txt.Split(Chr(13))(0)
+                FTP_Odczytaj_Licencje_OK = _Wynik_Txt.Split(vbCr)(0)
             Else
                 FTP_Odczytaj_Licencje_OK = _Wynik_Txt
             End If
@@ -274,13 +274,13 @@ Public Module JK_FTP2
 
     Public Sub BackgroundWorker_FTP_Odczytaj_Licencje3_DoWork(sender As Object, e As DoWorkEventArgs)
         Try
-            Dim _Wynik_GetXX As Byte()
+            Dim _Pobrane_Bajty As Byte()
             Dim wc As New WebClient
             wc.Credentials = New NetworkCredential("<FTP_USER>", "<FTP_PASSWORD>")
-            _Wynik_GetXX = wc.DownloadData(e.Argument(1) & e.Argument(2))
-            Dim _Wynik_Txt As String = System.Text.Encoding.UTF8.GetString(_Wynik_GetXX, 0, _Wynik_GetXX.Length)
+            _Pobrane_Bajty = wc.DownloadData(e.Argument(1) & e.Argument(2))
+            Dim _Wynik_Txt As String = System.Text.Encoding.UTF8.GetString(_Pobrane_Bajty, 0, _Pobrane_Bajty.Length)
             If InStr(_Wynik_Txt, vbNewLine) > 0 Then
-                FTP_Odczytaj_Licencje_OK = _Wynik_Txt.Split(Chr(13))(0)
+                FTP_Odczytaj_Licencje_OK = _Wynik_Txt.Split(vbCr)(0)
             Else
                 FTP_Odczytaj_Licencje_OK = _Wynik_Txt
             End If

@@ -76,9 +76,7 @@ Public Module JK_FTP_HYDRA
 
             WebClient_.Credentials = New Net.NetworkCredential("ftp_user", "<password>")
             Dim Odczytane_Dane As Byte() = WebClient_.DownloadData(e.Argument(1) & e.Argument(2))
-            Dim Odczytano_Ustawienia As String = Text.Encoding.Default.GetString(Odczytane_Dane, 0, Odczytane_Dane.Length)
-
-            _Hydra_Wsad_Do_Tabel = Odczytano_Ustawienia
+            _Hydra_Wsad_Do_Tabel = Text.Encoding.Default.GetString(Odczytane_Dane, 0, Odczytane_Dane.Length)
 
             _Odczytane_Ustawienia_OK = True
 
@@ -144,9 +142,7 @@ Public Module JK_FTP_HYDRA
 
             WebClient_.Credentials = New Net.NetworkCredential("ftp_user", "<password>")
             Dim Odczytane_Dane As Byte() = WebClient_.DownloadData(e.Argument(1) & e.Argument(2))
-            Dim Odczytano_Ustawienia As String = Text.Encoding.Default.GetString(Odczytane_Dane, 0, Odczytane_Dane.Length)
-
-            _Hydra_Wsad_Do_Tabel = Odczytano_Ustawienia
+            _Hydra_Wsad_Do_Tabel = Text.Encoding.Default.GetString(Odczytane_Dane, 0, Odczytane_Dane.Length)
 
             _Odczytane_Ustawienia_OK = True
 
@@ -214,8 +210,7 @@ Public Module JK_FTP_HYDRA
             WebClient_.Credentials = New Net.NetworkCredential("ftp_user", "<password>")
 
             Dim Odczytane_Dane As Byte() = WebClient_.DownloadData(e.Argument(1) & e.Argument(2))
-            Dim Odczytano_Ustawienia As String = Text.Encoding.Default.GetString(Odczytane_Dane, 0, Odczytane_Dane.Length)
-            _Hydra_Wsad_Do_Tabel = Odczytano_Ustawienia
+            _Hydra_Wsad_Do_Tabel = Text.Encoding.Default.GetString(Odczytane_Dane, 0, Odczytane_Dane.Length)
 
             _Odczytane_Ustawienia_OK = True
 

@@ -27,12 +27,12 @@ Public Class JK_Form_Logowanie
         ' the first row.
         ComboBox_Operator.Text = Rejestr_Odczytaj_DopiszJakNieMa("Operator", "ADMIN").ToString.Trim.ToUpper
 
-        Dim Kolej_JK As String = Rejestr_Odczytaj("Jezyk_Interfejsu", False).ToString.Trim
+        Dim JezykInterfejsu As String = Rejestr_Odczytaj("Jezyk_Interfejsu", False).ToString.Trim
         ' An empty code, PL or an unknown code keeps the Polish labels from the designer.
-        If Kolej_JK <> "" And Kolej_JK <> "PL" Then
+        If JezykInterfejsu <> "" And JezykInterfejsu <> "PL" Then
 
 
-            Select Case Kolej_JK
+            Select Case JezykInterfejsu
 
                 Case "DE"
                     Label_Group.Text = "Login"
@@ -65,7 +65,7 @@ Public Class JK_Form_Logowanie
         ' The operator name is upper-cased on both sides, so the match ignores case. The password
         ' is compared only after passing through JK_Kr. Apostrophes are doubled so a quote in
         ' either value stays inside its SQL string literal.
-        Dim Filtr_JK As String = "Aplikacja ='" & My.Application.Info.AssemblyName & "' and { fn UCASE(Operator) } ='" & ComboBox_Operator.Text.Trim.ToUpper.Replace("'", "''") & "' and Haslo='" & JK_Kr(TextBox_Haslo.Text.Trim, True, "").ToString.Replace("'", "''") & "'"
+        Dim Filtr_JK As String = "Aplikacja ='" & My.Application.Info.AssemblyName & "' and { fn UCASE(Operator) } ='" & ComboBox_Operator.Text.Trim.ToUpper.Replace("'", "''") & "' and Haslo='" & JK_Kr(TextBox_Haslo.Text.Trim, True, "").Replace("'", "''") & "'"
         Dim Tabela1 = Tabela_Select(Kolumny_JK, Tabela_JK, Filtr_JK, "", False, 0)
         ' Any matching row counts as a valid login. Only the first row's flags and settings are
         ' read.
@@ -112,7 +112,7 @@ Public Class JK_Form_Logowanie
 
     Private Sub TextBox_Haslo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox_Haslo.KeyPress
         ' Enter in the password box submits the same way as the OK button.
-        If e.KeyChar = Microsoft.VisualBasic.ChrW(13) Or e.KeyChar = Microsoft.VisualBasic.ChrW(13) Then
+        If e.KeyChar = vbCr Or e.KeyChar = vbCr Then
             Button_OK_Click(sender, e)
         End If
     End Sub

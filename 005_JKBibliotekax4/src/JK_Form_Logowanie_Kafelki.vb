@@ -34,15 +34,15 @@ Public Class JK_Form_Logowanie_Kafelki
         TextBox_Haslo.Text = ""
 
         '-----------------------
-        Dim Tabela_Operacji As DataTable
-        Dim Wiersz_Operacji As DataRow
+        Dim Tabela_Operatorow As DataTable
+        Dim Wiersz_Operatora As DataRow
 
         ' Only operators registered for this application's assembly name get a tile.
-        Tabela_Operacji = Tabela_Select("Operator", "JK_Operatorzy", "Aplikacja ='" & My.Application.Info.AssemblyName & "'", "", False, 0)
+        Tabela_Operatorow = Tabela_Select("Operator", "JK_Operatorzy", "Aplikacja ='" & My.Application.Info.AssemblyName & "'", "", False, 0)
 
         Dim Kafelek As RadioButton
 
-        For Each Wiersz_Operacji In Tabela_Operacji.Rows
+        For Each Wiersz_Operatora In Tabela_Operatorow.Rows
             Kafelek = New RadioButton
             Kafelek.Appearance = Appearance.Button
             Kafelek.AutoSize = False
@@ -54,7 +54,7 @@ Public Class JK_Form_Logowanie_Kafelki
             Kafelek.BackgroundImageLayout = ImageLayout.Stretch
 
             Kafelek.Visible = True
-            Kafelek.Text = Wiersz_Operacji("Operator").ToString.Trim.ToUpper
+            Kafelek.Text = Wiersz_Operatora("Operator").ToString.Trim.ToUpper
             ' A tile is preselected when its upper-cased, trimmed name equals the stored
             ' "Operator" setting. "ADMIN" is passed as the default for that setting.
             Kafelek.Checked = Kafelek.Text = Rejestr_Odczytaj_DopiszJakNieMa("Operator", "ADMIN").ToString.Trim.ToUpper
@@ -128,7 +128,7 @@ Public Class JK_Form_Logowanie_Kafelki
     Private Sub Button_OK_Click(sender As Object, e As EventArgs) Handles Button_OK.Click
 
         '----------------------------------------------
-        Dim JK_Pole_Hasla As String = "*"
+        Dim JK_Kolumny As String = "*"
         Dim JK_Tabela As String = "JK_Operatorzy"
         Dim JK_Where As String
         Dim JK_Dane As DataTable
@@ -140,7 +140,7 @@ Public Class JK_Form_Logowanie_Kafelki
         JK_Where = "Aplikacja ='" & My.Application.Info.AssemblyName & "' and { fn UCASE(Operator) } ='" & Wybrany_Operator.Trim.ToUpper.Replace("'", "''") & "' " _
                 & "and Haslo='" & JK_Kr(TextBox_Haslo.Text.Trim, True, "").Replace("'", "''") & "'"
 
-        JK_Dane = Tabela_Select(JK_Pole_Hasla, JK_Tabela, JK_Where, "", False, 0)
+        JK_Dane = Tabela_Select(JK_Kolumny, JK_Tabela, JK_Where, "", False, 0)
 
         ' Only the first matching row supplies the settings. Saving the operator makes it the
         ' preselected tile on the next start.

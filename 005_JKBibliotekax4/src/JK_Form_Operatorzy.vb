@@ -19,12 +19,12 @@ Public Class JK_Form_Operatorzy
     Private Sub Podstaw_DGV1()
         ' The table is shared between applications, so only rows whose Aplikacja matches this
         ' assembly name are listed.
-        Dim TB_Funkcje_BP As DataTable = Tabela_Select("Operator", "JK_Operatorzy",
+        Dim TB_Operatorzy As DataTable = Tabela_Select("Operator", "JK_Operatorzy",
                                                  "Aplikacja='" & My.Application.Info.AssemblyName & "'", "Operator", False, 0)
         DGV1.AutoGenerateColumns = False
         ' With AutoGenerateColumns off, only DGV1_Operator is shown, bound to OPERATOR through its
         ' DataPropertyName.
-        DGV1.DataSource = TB_Funkcje_BP
+        DGV1.DataSource = TB_Operatorzy
         ' Binding may select the first row. Clearing it leaves no operator chosen, which disables
         ' the buttons and empties DGV2.
         DGV1.ClearSelection()
@@ -94,12 +94,12 @@ Public Class JK_Form_Operatorzy
     Private Sub Podstaw_DGV2()
         ' DGV2 is filled by hand, so it is cleared first to stop rows piling up.
         DGV2.Rows.Clear()
-        Dim TB_Funkcje_BP As DataTable = Tabela_Select("*", "JK_Operatorzy",
+        Dim TB_Operatorzy As DataTable = Tabela_Select("*", "JK_Operatorzy",
                                                  "Aplikacja='" & My.Application.Info.AssemblyName & "' and Operator='" & Tekst_SQL(DGV1.SelectedRows(0).Cells.Item("DGV1_Operator").Value) & "'", "", False, 0)
         For X1 As Integer = 0 To Operatorzy_Parametry.Count - 1
             ' Parameter index X1 maps to column ParamT_(X1+1), e.g. index 2 to ParamT_3. Rows(0)
             ' expects the selected operator to exist in the table.
-            Dim linia() As Object = {Operatorzy_Parametry.Item(X1), TB_Funkcje_BP.Rows(0).Item("ParamT_" & CStr(X1 + 1))}
+            Dim linia() As Object = {Operatorzy_Parametry.Item(X1), TB_Operatorzy.Rows(0).Item("ParamT_" & CStr(X1 + 1))}
             DGV2.Rows.Add(linia)
         Next
     End Sub

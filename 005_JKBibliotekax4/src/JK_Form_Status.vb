@@ -312,10 +312,10 @@ Public Class JK_Form_Status
             If Form_Status_Bledow > 0 Then
                 Form_Status_Status_Blad = True
                 Label1.ForeColor = Color.OrangeRed
-                Label1.Text = JK_Jezyk_Interfejsu_Oddaj("!!! UWAGA !!! Stwierdzono błędy!") & Chr(13) & Chr(10)
+                Label1.Text = JK_Jezyk_Interfejsu_Oddaj("!!! UWAGA !!! Stwierdzono błędy!") & vbCrLf
             Else
-                Label1.ForeColor = Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
-                Label1.Text = JK_Jezyk_Interfejsu_Oddaj("!!! UWAGA !!! Pojawiły się ostrzeżenia!") & Chr(13) & Chr(10)
+                Label1.ForeColor = Color.FromArgb(192, 64, 0)
+                Label1.Text = JK_Jezyk_Interfejsu_Oddaj("!!! UWAGA !!! Pojawiły się ostrzeżenia!") & vbCrLf
             End If
             Label1.Text = Label1.Text & "Ostrzeżeń: " & Form_Status_Ostrzezen & " ;   Błędów: " & Form_Status_Bledow
             Label1.Refresh()

@@ -89,8 +89,7 @@ Public Class JK_Form_StatusTree
 
 
         ' ' '    Dodawanie obrazków do listy obrazków podpięte pod TreeView1     ' ' '
-        Dim list_m_Image As List(Of JK_Funkcje_Graficzne._TN_Image) = [Enum].GetValues(GetType(JK_Funkcje_Graficzne._TN_Image)).Cast(Of JK_Funkcje_Graficzne._TN_Image).ToList()
-        For Each _Image As JK_Funkcje_Graficzne._TN_Image In list_m_Image
+        For Each _Image As JK_Funkcje_Graficzne._TN_Image In [Enum].GetValues(GetType(JK_Funkcje_Graficzne._TN_Image)).Cast(Of JK_Funkcje_Graficzne._TN_Image).ToList()
             ' Images are keyed by the enum member's name, the same text saved in StatusTree_Ikona
             ' on insert, so the key and the enum name must stay equal. The match ignores case. A
             ' member without a Case gets no image.
@@ -272,17 +271,17 @@ Public Class JK_Form_StatusTree
         ' Filter codes compared with StatusTree_Status: 2 for warnings, 1 for errors, -1 for no
         ' status filter. They are taken from the radio buttons, so a button's Checked must already
         ' be set before this runs.
-        Dim _T As Integer = -1
+        Dim _Status_Filtr As Integer = -1
         If RB_Ostrzezenia.Checked Then
-            _T = 2
+            _Status_Filtr = 2
         ElseIf RB_Bledy.Checked Then
-            _T = 1
+            _Status_Filtr = 1
         End If
 
-        If _T = -1 Then
+        If _Status_Filtr = -1 Then
             pom_where = "StatusTree_Aplikacja ='" & My.Application.Info.AssemblyName.Trim.Replace("'", "''") & "' and StatusTree_Stanowisko ='" & My.Computer.Name.Trim.Replace("'", "''") & "'"
         Else
-            pom_where = "StatusTree_Aplikacja ='" & My.Application.Info.AssemblyName.Trim.Replace("'", "''") & "' and StatusTree_Stanowisko ='" & My.Computer.Name.Trim.Replace("'", "''") & "' and StatusTree_Status=" & _T
+            pom_where = "StatusTree_Aplikacja ='" & My.Application.Info.AssemblyName.Trim.Replace("'", "''") & "' and StatusTree_Stanowisko ='" & My.Computer.Name.Trim.Replace("'", "''") & "' and StatusTree_Status=" & _Status_Filtr
         End If
 
         ' Lets the progress bar that was just shown paint before the query blocks the UI thread.
@@ -293,7 +292,7 @@ Public Class JK_Form_StatusTree
             ' Passing -1 means a full reload: the target table is cleared first, so ostatnie_id
             ' falls back to 0, and the query gets no top() limit.
             If _ile = -1 Then
-                If _T = -1 Then
+                If _Status_Filtr = -1 Then
                     pom_StatusTree_tab_SQL_all.Rows.Clear()
                 Else
                     pom_StatusTree_tab_SQL_Bledy_Ostrzezenia.Rows.Clear()
@@ -304,8 +303,8 @@ Public Class JK_Form_StatusTree
             ' rows, even when a filter is active.
             Call JK_Doczytaj_Dane2(Me, pom_StatusTree_tab_SQL_all, "StatusTree_ID", "*", "JK_StatusTree", "StatusTree_Aplikacja ='" & My.Application.Info.AssemblyName.Trim.Replace("'", "''") & "' and StatusTree_Stanowisko ='" & My.Computer.Name.Trim.Replace("'", "''") & "'", "", _ile)
 
-            If _T <> -1 Then
-                If _T = 1 Then
+            If _Status_Filtr <> -1 Then
+                If _Status_Filtr = 1 Then
                     Dim ostatnie_id As Long = 0
                     ' ostatnie_id is read from the last row, so this table must stay ordered by
                     ' StatusTree_ID (the query's order by keeps that). When the table is empty,
@@ -334,7 +333,7 @@ Public Class JK_Form_StatusTree
                         pom_StatusTree_tab_SQL_Bledy_Ostrzezenia.Rows.Add(pom_tab_AuditLog.Rows(lp).ItemArray)
                     Next
 
-                ElseIf _T = 2 Then
+                ElseIf _Status_Filtr = 2 Then
                     Dim ostatnie_id As Long = 0
                     If pom_StatusTree_tab_SQL_Bledy_Ostrzezenia.Rows.Count > 0 Then
                         ostatnie_id = CLng(pom_StatusTree_tab_SQL_Bledy_Ostrzezenia.Rows(pom_StatusTree_tab_SQL_Bledy_Ostrzezenia.Rows.Count - 1).Item("StatusTree_ID"))
@@ -421,11 +420,11 @@ Public Class JK_Form_StatusTree
         End If
 
         If _Czy_Jest_SQL Then
-            Dim sql_tresc_Update As String
+            Dim sql_Wartosci_Insert As String
             ' Values must follow the column list in the Tabela_Insert call below, from
             ' StatusTree_Kolor to StatusTree_Ikona. Apostrophes are doubled for SQL, and double
             ' quotes are doubled as well. getdate() stamps the server's time.
-            sql_tresc_Update = CInt(_kolor) & ",'" & _
+            sql_Wartosci_Insert = CInt(_kolor) & ",'" & _
                  My.Application.Info.AssemblyName.Trim.Replace("'", "''") & "','" & My.Computer.Name.Trim.Replace("'", "''") & "'," & _ParentID & ", getdate() ,'" &
                  Tekst.Replace("'", "''").Replace("""", """""") & "'," &
                  CInt(_Status) &
@@ -433,7 +432,7 @@ Public Class JK_Form_StatusTree
 
             ' The new ID is returned to the caller, who can pass it as _ParentID to nest later
             ' entries. Without SQL it is not updated, so the value last held is returned.
-            JK_TreeView.JK_StatusTree_Current_ID = Tabela_Insert("JK_StatusTree", "StatusTree_Kolor, StatusTree_Aplikacja, StatusTree_Stanowisko, StatusTree_ParentID, StatusTree_Godzina, StatusTree_Komunikat, StatusTree_Status, StatusTree_Ikona", sql_tresc_Update, "StatusTree_ID", "StatusTree_ID", False, 0)
+            JK_TreeView.JK_StatusTree_Current_ID = Tabela_Insert("JK_StatusTree", "StatusTree_Kolor, StatusTree_Aplikacja, StatusTree_Stanowisko, StatusTree_ParentID, StatusTree_Godzina, StatusTree_Komunikat, StatusTree_Status, StatusTree_Ikona", sql_Wartosci_Insert, "StatusTree_ID", "StatusTree_ID", False, 0)
 
             oo()
         Else

@@ -172,7 +172,7 @@ Public Module JK_Funkcje_Graficzne
 
 
         Public Structure Img
-            Public n As Image
+            Public Obraz As Image
             Public X As Integer
             Public Y As Integer
             Public Width As Integer
@@ -203,55 +203,55 @@ Public Module JK_Funkcje_Graficzne
     End Structure
 
     Public Function JK_Polacz_Wiele_Image(ByVal _Tab_IMG As JK_Img_Struc, ByVal _Wielkosc As JK_Img_Struc.Size) As Image
-        Dim mg As Image
-        mg = New Bitmap(CInt(_Wielkosc), CInt(_Wielkosc))
+        Dim _Obraz As Image
+        _Obraz = New Bitmap(CInt(_Wielkosc), CInt(_Wielkosc))
         ' Any size other than 32 draws on the 16x16 blank.
         If _Wielkosc = JK_Img_Struc.Size.Wielkosc_Image_32x32 Then
-            mg = My.Resources.Puste_32x32
+            _Obraz = My.Resources.Puste_32x32
         Else
-            mg = My.Resources.Puste_16x16
+            _Obraz = My.Resources.Puste_16x16
         End If
 
-        Dim g As Graphics = Graphics.FromImage(mg)
+        Dim g As Graphics = Graphics.FromImage(_Obraz)
         ' Images are drawn in array order, so later entries cover earlier ones. With nothing
         ' added, TabOfIMG is Nothing and the loop throws.
         For Each Img As JK_Img_Struc.Img In _Tab_IMG.TabOfIMG
-            g.DrawImage(Img.n, Img.X, Img.Y, Img.Width, Img.Height)
+            g.DrawImage(Img.Obraz, Img.X, Img.Y, Img.Width, Img.Height)
         Next
-        Return mg
+        Return _Obraz
     End Function
 
     Public Function JK_Polacz_Wiele_Image(ByVal TabOfIMG() As JK_Img_Struc.Img, ByVal _Wielkosc As JK_Img_Struc.Size) As Image
-        Dim mg As Image
-        mg = New Bitmap(CInt(_Wielkosc), CInt(_Wielkosc))
+        Dim _Obraz As Image
+        _Obraz = New Bitmap(CInt(_Wielkosc), CInt(_Wielkosc))
         If _Wielkosc = JK_Img_Struc.Size.Wielkosc_Image_32x32 Then
-            mg = My.Resources.Puste_32x32
+            _Obraz = My.Resources.Puste_32x32
         Else
-            mg = My.Resources.Puste_16x16
+            _Obraz = My.Resources.Puste_16x16
         End If
 
-        Dim g As Graphics = Graphics.FromImage(mg)
+        Dim g As Graphics = Graphics.FromImage(_Obraz)
         For Each Img As JK_Img_Struc.Img In TabOfIMG
-            g.DrawImage(Img.n, Img.X, Img.Y, Img.Width, Img.Height)
+            g.DrawImage(Img.Obraz, Img.X, Img.Y, Img.Width, Img.Height)
         Next
-        Return mg
+        Return _Obraz
     End Function
 
     Public Function JK_Polacz_Image(ByVal _1_img As Image, ByVal _1_x As Integer, ByVal _1_y As Integer, ByVal _1_width As Integer, ByVal _1_height As Integer, ByVal _2_img As Image, ByVal _2_x As Integer, ByVal _2_y As Integer, ByVal _2_width As Integer, ByVal _2_height As Integer, ByVal _Wielkosc As JK_Img_Struc.Size) As Image 'nałóż jeden na drugi
 
-        Dim mg As Image = New Bitmap(CInt(_Wielkosc), CInt(_Wielkosc))
+        Dim _Obraz As Image = New Bitmap(CInt(_Wielkosc), CInt(_Wielkosc))
         If _Wielkosc = JK_Img_Struc.Size.Wielkosc_Image_32x32 Then
-            mg = My.Resources.Puste_32x32
+            _Obraz = My.Resources.Puste_32x32
         Else
-            mg = My.Resources.Puste_16x16
+            _Obraz = My.Resources.Puste_16x16
         End If
 
-        Dim g As Graphics = Graphics.FromImage(mg)
+        Dim g As Graphics = Graphics.FromImage(_Obraz)
         g.DrawImage(_1_img, _1_x, _1_y, _1_width, _1_height)
         ' The second image is drawn last and covers the first where they overlap.
         g.DrawImage(_2_img, _2_x, _2_y, _2_width, _2_height)
 
-        Return mg
+        Return _Obraz
     End Function
 
 

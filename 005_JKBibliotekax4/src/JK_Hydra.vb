@@ -25,10 +25,10 @@ Public Module JK_Hydra
         _Jest_Tabela_Jezyk = Tabela_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Jezyk", "JK_H_Jezyk_ID")
         '</string to operator>
 
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Jezyk", "JK_H_Jezyk_Aplikacja", "[nvarchar](50)", False, CStr(""))
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Jezyk", "JK_H_Jezyk_Aplikacja", "[nvarchar](50)", False, "")
         ' The default is passed with its SQL quotes, so 'PL' is a string literal. The "" used
         ' elsewhere is passed without quotes.
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Jezyk", "JK_H_Jezyk_Jezyk", "[nvarchar](2)", False, CStr("'PL'"))
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Jezyk", "JK_H_Jezyk_Jezyk", "[nvarchar](2)", False, "'PL'")
 
         ' The five language rows for this assembly are inserted only when Tabela_Dodaj_Jak_Nie_Ma
         ' returned True for JK_H_Jezyk.
@@ -43,18 +43,18 @@ Public Module JK_Hydra
         '</string to operator>
         Tabela_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Oper", "JK_H_Oper_ID")
         '</string to operator>
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Oper", "JK_H_Oper_Aplikacja", "[nvarchar](50)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Oper", "JK_H_Oper_OperID", "[int]", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Oper", "JK_H_Oper_Jezyk", "[nvarchar](2)", False, CStr("'PL'"))
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Oper", "JK_H_Oper_Aplikacja", "[nvarchar](50)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Oper", "JK_H_Oper_OperID", "[int]", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Oper", "JK_H_Oper_Jezyk", "[nvarchar](2)", False, "'PL'")
 
         '<string to operator>
         Tabela_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Pro", "JK_H_Pro_ID")
         '</string to operator>
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Pro", "JK_H_Pro_Aplikacja", "[nvarchar](50)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Pro", "JK_H_Pro_Formatka", "[nvarchar](50)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Pro", "JK_H_Pro_Grid_Nazwa", "[nvarchar](250)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Pro", "JK_H_Pro_Name", "[nvarchar](max)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Pro", "JK_H_Pro_Value", "[nvarchar](max)", False, CStr(""))
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Pro", "JK_H_Pro_Aplikacja", "[nvarchar](50)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Pro", "JK_H_Pro_Formatka", "[nvarchar](50)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Pro", "JK_H_Pro_Grid_Nazwa", "[nvarchar](250)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Pro", "JK_H_Pro_Name", "[nvarchar](max)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Pro", "JK_H_Pro_Value", "[nvarchar](max)", False, "")
 
     End Sub
 
@@ -81,89 +81,89 @@ Public Module JK_Hydra
 
         '<GRID Layout>
         Tabela_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_ID")
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Aplikacja", "[nvarchar](50)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Formatka", "[nvarchar](50)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Grid_Nazwa", "[nvarchar](250)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Kol_Kod", "int", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Col_Nazwa", "[nvarchar](250)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Operator", "int", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Col_Width", "int", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Col_Visible", "int", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Col_Jezyk", "[nvarchar](max)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Col_Lp", "int", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Suma", "int", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_SumaZaznaczenia", "int", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Filtrowanie", "int", False, CStr("0"))
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Aplikacja", "[nvarchar](50)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Formatka", "[nvarchar](50)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Grid_Nazwa", "[nvarchar](250)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Kol_Kod", "int", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Col_Nazwa", "[nvarchar](250)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Operator", "int", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Col_Width", "int", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Col_Visible", "int", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Col_Jezyk", "[nvarchar](max)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Col_Lp", "int", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Suma", "int", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_SumaZaznaczenia", "int", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Oper", "JK_H_Grid_Oper_Filtrowanie", "int", False, "0")
 
         '<Parametry Operatora>
         Tabela_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Par_Oper", "JK_H_Grid_Par_Oper_ID")
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Par_Oper", "JK_H_Grid_Par_Oper_Aplikacja", "[nvarchar](50)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Par_Oper", "JK_H_Grid_Par_Oper_Formatka", "[nvarchar](50)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Par_Oper", "JK_H_Grid_Par_Oper_Grid_Nazwa", "[nvarchar](250)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Par_Oper", "H_Grid_Par_Oper_H_Oper", "int", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Par_Oper", "JK_H_Grid_Par_Oper_Sumowanie", "int", False, CStr(""))
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Par_Oper", "JK_H_Grid_Par_Oper_Aplikacja", "[nvarchar](50)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Par_Oper", "JK_H_Grid_Par_Oper_Formatka", "[nvarchar](50)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Par_Oper", "JK_H_Grid_Par_Oper_Grid_Nazwa", "[nvarchar](250)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Par_Oper", "H_Grid_Par_Oper_H_Oper", "int", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Konfiguracja, "JK_H_Grid_Par_Oper", "JK_H_Grid_Par_Oper_Sumowanie", "int", False, "")
         '</string to operator>
         '</Parametry Operatora>
 
         '<GRID>
         Tabela_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_ID")
 
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_Kod", "int", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_Aplikacja", "[nvarchar](50)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_Formatka", "[nvarchar](50)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_Grid_Nazwa", "[nvarchar](250)", False, CStr(""))
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_Kod", "int", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_Aplikacja", "[nvarchar](50)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_Formatka", "[nvarchar](50)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_Grid_Nazwa", "[nvarchar](250)", False, "")
         'Nr kolumny
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_Col_Numer", "int", False, CStr(""))
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_Col_Numer", "int", False, "")
         ' 1 - wyswietlaj, 0 - nie wyświetlaj
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_Col_Visible", "int", False, CStr("1"))
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_Col_Visible", "int", False, "1")
         ' 1 to 1 nr kolumny
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_Col_Index", "int", False, CStr(""))
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_Col_Index", "int", False, "")
         ' 0 - Edit, 1 - ComboBox, 2 - CheckBox, 3 - Foto, 4 - Button
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_Col_Zawartosc", "int", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_Col_DataProperty", "[nvarchar](max)", False, CStr(""))
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_Col_Zawartosc", "int", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_Col_DataProperty", "[nvarchar](max)", False, "")
         '</string to operator>
         '</GRID>
 
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_Col_Jezyk", "[nvarchar](max)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_Pole_Archiwalny", "bit", False, CStr("0"))
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_Col_Jezyk", "[nvarchar](max)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_Pole_Archiwalny", "bit", False, "0")
 
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_TypKolumny", "int", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_TypParametry", "[nvarchar](max)", False, CStr(""))
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_TypKolumny", "int", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Kol", "JK_H_Grid_Kol_TypParametry", "[nvarchar](max)", False, "")
 
         '<string to operator>
         Tabela_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Pro", "JK_H_Pro_ID")
         '</string to operator>
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Pro", "JK_H_Pro_Aplikacja", "[nvarchar](50)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Pro", "JK_H_Pro_Formatka", "[nvarchar](50)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Pro", "JK_H_Pro_Grid_Nazwa", "[nvarchar](250)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Pro", "JK_H_Pro_Name", "[nvarchar](max)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Pro", "JK_H_Pro_Value", "[nvarchar](max)", False, CStr(""))
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Pro", "JK_H_Pro_Aplikacja", "[nvarchar](50)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Pro", "JK_H_Pro_Formatka", "[nvarchar](50)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Pro", "JK_H_Pro_Grid_Nazwa", "[nvarchar](250)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Pro", "JK_H_Pro_Name", "[nvarchar](max)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Pro", "JK_H_Pro_Value", "[nvarchar](max)", False, "")
 
         Tabela_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Zaznaczenia", "JK_H_Grid_Zaznaczenia_ID")
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Zaznaczenia", "JK_H_Grid_Zaznaczenia_Aplikacja", "[nvarchar](50)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Zaznaczenia", "JK_H_Grid_Zaznaczenia_Formatka", "[nvarchar](50)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Zaznaczenia", "JK_H_Grid_Zaznaczenia_Grid_Nazwa", "[nvarchar](250)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Zaznaczenia", "JK_H_Grid_Zaznaczenia_Operator", "int", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Zaznaczenia", "JK_H_Grid_Zaznaczenia_Tabela_IndexID", "int", False, CStr(""))
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Zaznaczenia", "JK_H_Grid_Zaznaczenia_Aplikacja", "[nvarchar](50)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Zaznaczenia", "JK_H_Grid_Zaznaczenia_Formatka", "[nvarchar](50)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Zaznaczenia", "JK_H_Grid_Zaznaczenia_Grid_Nazwa", "[nvarchar](250)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Zaznaczenia", "JK_H_Grid_Zaznaczenia_Operator", "int", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Zaznaczenia", "JK_H_Grid_Zaznaczenia_Tabela_IndexID", "int", False, "")
 
         Tabela_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_ID")
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Aplikacja", "[nvarchar](50)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Formatka", "[nvarchar](50)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Grid_Nazwa", "[nvarchar](250)", False, CStr(""))
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Aplikacja", "[nvarchar](50)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Formatka", "[nvarchar](50)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Grid_Nazwa", "[nvarchar](250)", False, "")
 
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Nadrzedny_Obiektem", "int", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Nadrzedny_Wartosc", "[nvarchar](max)", False, CStr(""))
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Nadrzedny_Obiektem", "int", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Nadrzedny_Wartosc", "[nvarchar](max)", False, "")
         ' The codes here are the same as for JK_H_Grid_Kol_Col_Zawartosc, without 4 - Button.
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Zawartosc", "int", False, CStr(""))             '     0 - Edit, 1 - ComboBox, 2 - CheckBox, 3 - Foto
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Zawartosc_Wartosc1", "[nvarchar](max)", False, CStr(""))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Zawartosc_Wartosc2", "[nvarchar](max)", False, CStr(""))
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Zawartosc", "int", False, "")             '     0 - Edit, 1 - ComboBox, 2 - CheckBox, 3 - Foto
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Zawartosc_Wartosc1", "[nvarchar](max)", False, "")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Zawartosc_Wartosc2", "[nvarchar](max)", False, "")
         ' These defaults are given in parenthesised form as the SQL empty string ('').
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Dzialanie", "[nvarchar](max)", False, CStr("('')"))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Pole_Odczyt", "[nvarchar](max)", False, CStr("('')"))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Pole_SQL", "bit", False, CStr("0"))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Pole_Zapis", "[nvarchar](max)", False, CStr("('')"))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_WartDomyslna", "[nvarchar](max)", False, CStr("('')"))
-        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Pole_Archiwalny", "[nvarchar](max)", False, CStr("('')"))
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Dzialanie", "[nvarchar](max)", False, "('')")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Pole_Odczyt", "[nvarchar](max)", False, "('')")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Pole_SQL", "bit", False, "0")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Pole_Zapis", "[nvarchar](max)", False, "('')")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_WartDomyslna", "[nvarchar](max)", False, "('')")
+        Tabela_Kolumna_Dodaj_Jak_Nie_Ma("dbo", _Serwer_Baza, "JK_H_Grid_Par", "JK_H_Grid_Par_Pole_Archiwalny", "[nvarchar](max)", False, "('')")
 
     End Sub
 
@@ -334,25 +334,25 @@ Public Module JK_Hydra
 
             For Each ic In JK_Grid_Lista_Ikon
 
-                Dim myact As DictionaryEntry = CType(ic, DictionaryEntry)
+                Dim _Zasob As DictionaryEntry = CType(ic, DictionaryEntry)
                 ' The key only has to contain 16x16 somewhere, not start or end with it.
-                If InStr(CStr(myact.Key), "16x16") > 0 Then
+                If InStr(CStr(_Zasob.Key), "16x16") > 0 Then
 
                     ' This is an exact type match, so only a value whose runtime type is exactly
                     ' Icon or exactly Bitmap is added.
-                    If myact.Value.GetType() Is GetType(Icon) Then
+                    If _Zasob.Value.GetType() Is GetType(Icon) Then
 
-                        JK_Grid_Typ_Kolumny_IconsList.Add(New JK_Grid_Typ_Kolumny_IconList1 With {.Ikona = CType(myact.Value, Icon), .Ikona_Name = CStr(myact.Key)})
+                        JK_Grid_Typ_Kolumny_IconsList.Add(New JK_Grid_Typ_Kolumny_IconList1 With {.Ikona = CType(_Zasob.Value, Icon), .Ikona_Name = CStr(_Zasob.Key)})
 
                     End If
 
-                    If myact.Value.GetType() Is GetType(Bitmap) Then
+                    If _Zasob.Value.GetType() Is GetType(Bitmap) Then
 
-                        Dim bmp As Bitmap = CType(myact.Value, Bitmap)
+                        Dim bmp As Bitmap = CType(_Zasob.Value, Bitmap)
                         ' The bitmap is turned into an Icon through its HICON handle. Ikona_ID is
                         ' never set here and stays 0 for every entry.
                         Dim ico As Icon = Icon.FromHandle(bmp.GetHicon())
-                        JK_Grid_Typ_Kolumny_IconsList.Add(New JK_Grid_Typ_Kolumny_IconList1 With {.Ikona = ico, .Ikona_Name = CStr(myact.Key)})
+                        JK_Grid_Typ_Kolumny_IconsList.Add(New JK_Grid_Typ_Kolumny_IconList1 With {.Ikona = ico, .Ikona_Name = CStr(_Zasob.Key)})
 
                     End If
 

@@ -40,26 +40,26 @@ Public Module JK_Module_Optima
                 End If
 
                 If _Licencja_WersjaNr > 1 And _Licencja_WersjaNr < 999 Then
-                    Dim _sqlx As String = ""
+                    Dim _SQL_Bazy As String = ""
                     ' Takes Baz_Dostep of an active database, drops its first four characters and
                     ' keeps the text between the next two commas as the server name. With several
                     ' active rows, the value from the last row read is used. Text without the
                     ' second comma makes SUBSTRING fail, and the outer Catch ends the setup.
-                    _sqlx &= "declare @Dostep_Serwer  as nvarchar(100) " & vbNewLine
-                    _sqlx &= "SELECT @Dostep_Serwer = Baz_Dostep FROM CDN.Bazy WHERE (Baz_Nieaktywna = 0)   " & vbNewLine
-                    _sqlx &= "set @Dostep_Serwer = substring(@Dostep_Serwer ,5,500) " & vbNewLine
-                    _sqlx &= "set @Dostep_Serwer = SUBSTRING(@Dostep_Serwer,CHARINDEX(',', @Dostep_Serwer)+1,500) " & vbNewLine
-                    _sqlx &= "set @Dostep_Serwer = substring(@Dostep_Serwer ,1,charindex(',',@Dostep_Serwer)-1) " & vbNewLine
-                    _sqlx &= "declare @SQL as nvarchar(1000) " & vbNewLine
+                    _SQL_Bazy &= "declare @Dostep_Serwer  as nvarchar(100) " & vbNewLine
+                    _SQL_Bazy &= "SELECT @Dostep_Serwer = Baz_Dostep FROM CDN.Bazy WHERE (Baz_Nieaktywna = 0)   " & vbNewLine
+                    _SQL_Bazy &= "set @Dostep_Serwer = substring(@Dostep_Serwer ,5,500) " & vbNewLine
+                    _SQL_Bazy &= "set @Dostep_Serwer = SUBSTRING(@Dostep_Serwer,CHARINDEX(',', @Dostep_Serwer)+1,500) " & vbNewLine
+                    _SQL_Bazy &= "set @Dostep_Serwer = substring(@Dostep_Serwer ,1,charindex(',',@Dostep_Serwer)-1) " & vbNewLine
+                    _SQL_Bazy &= "declare @SQL as nvarchar(1000) " & vbNewLine
                     ' Dostep is built as [server].[database] so the query below can read each
                     ' database by a three-part name.
-                    _sqlx &= "set @sql = 'SELECT Baz_Nazwa, Baz_NazwaBazy, ''[' + @Dostep_Serwer + '].['' + Baz_NazwaBazy + '']'' as Dostep from cdn.bazy   ' " & vbNewLine
-                    _sqlx &= "execute sp_executesql @Sql " & vbNewLine
-                    Dim _Tabela_B As DataTable = Tabela_WykonajPolecenie_ExecuteReader(_sqlx, True)
+                    _SQL_Bazy &= "set @sql = 'SELECT Baz_Nazwa, Baz_NazwaBazy, ''[' + @Dostep_Serwer + '].['' + Baz_NazwaBazy + '']'' as Dostep from cdn.bazy   ' " & vbNewLine
+                    _SQL_Bazy &= "execute sp_executesql @Sql " & vbNewLine
+                    Dim _Tabela_B As DataTable = Tabela_WykonajPolecenie_ExecuteReader(_SQL_Bazy, True)
                     Application.DoEvents()
-                    ' _iStop counts the listed databases and the loop stops when it reaches
+                    ' _Licz_Baz counts the listed databases and the loop stops when it reaches
                     ' _Licencja_WersjaNr, e.g. level 3 lists at most three.
-                    Dim _iStop As Integer = 0
+                    Dim _Licz_Baz As Integer = 0
                     For Each _Wiersz_B As DataRow In _Tabela_B.Rows
                         Application.DoEvents()
                         ' With a NIP list, a database is offered only when its Fir_Numer=1101
@@ -67,31 +67,31 @@ Public Module JK_Module_Optima
                         ' not trimmed. A database with no such row throws on Rows(0), and the
                         ' outer Catch ends the loop.
                         If _Licencja_Dodatkowe_Bazy_NIPy.Trim <> "" Then
-                            Dim _sqlA = ""
-                            _sqlA &= "declare @SQL as nvarchar(1000) " & vbNewLine
-                            _sqlA &= "set @sql = 'SELECT Fir_Wartosc as NIP from " & _Wiersz_B("Dostep") & ".CDN.Firma where Fir_Numer=1101   ' " & vbNewLine
-                            _sqlA &= "execute sp_executesql @Sql " & vbNewLine
-                            Dim _Tabela_T As DataTable = Tabela_WykonajPolecenie_ExecuteReader(_sqlA, True)
+                            Dim _SQL_NIP = ""
+                            _SQL_NIP &= "declare @SQL as nvarchar(1000) " & vbNewLine
+                            _SQL_NIP &= "set @sql = 'SELECT Fir_Wartosc as NIP from " & _Wiersz_B("Dostep") & ".CDN.Firma where Fir_Numer=1101   ' " & vbNewLine
+                            _SQL_NIP &= "execute sp_executesql @Sql " & vbNewLine
+                            Dim _Tabela_T As DataTable = Tabela_WykonajPolecenie_ExecuteReader(_SQL_NIP, True)
                             If Array.IndexOf(_Licencja_Dodatkowe_Bazy_NIPy.Split(";"), _Tabela_T.Rows(0)("NIP")) > -1 Then
                                 ' A database is listed only when Sprawdz_Licencje_Bazy returns
                                 ' False for it.
                                 If Not Sprawdz_Licencje_Bazy(_Wiersz_B("Baz_NazwaBazy"), False) Then
                                     Application.DoEvents()
-                                    _iStop += 1
+                                    _Licz_Baz += 1
                                     ' Entries are "Baz_Nazwa;Baz_NazwaBazy". The handler uses the
                                     ' second part as the catalog and login uses the first as the
                                     ' company acronym, so a name containing ';' would shift these
                                     ' parts.
                                     .ComboBox_Bazy_Wielofirmowosc.Items.Add(_Wiersz_B("Baz_Nazwa") & ";" & _Wiersz_B("Baz_NazwaBazy"))
-                                    If _iStop >= _Licencja_WersjaNr Then Exit For
+                                    If _Licz_Baz >= _Licencja_WersjaNr Then Exit For
                                 End If
                             End If
                         Else
                             If Not Sprawdz_Licencje_Bazy(_Wiersz_B("Baz_NazwaBazy"), False) Then
                                 Application.DoEvents()
-                                _iStop += 1
+                                _Licz_Baz += 1
                                 .ComboBox_Bazy_Wielofirmowosc.Items.Add(_Wiersz_B("Baz_Nazwa") & ";" & _Wiersz_B("Baz_NazwaBazy"))
-                                If _iStop >= _Licencja_WersjaNr Then Exit For
+                                If _Licz_Baz >= _Licencja_WersjaNr Then Exit For
                             End If
                         End If
                     Next

@@ -132,7 +132,7 @@ Public Module JK_Rejestry
         Return ZwracanaWartosc
     End Function
 
-    Public Function Rejestr_UsunRejestr(RegistryPath As String, RegistryKey As String) As Boolean
+    Public Function Rejestr_UsunRejestr(RegistryPath As String, ValueName As String) As Boolean
         Dim ZwracanaWartosc As Boolean
         Dim hive As RegistryHive
         Dim regkey As String = ""
@@ -149,7 +149,7 @@ Public Module JK_Rejestry
             Dim _ThisKey As RegistryKey = _ParentKeyHive.OpenSubKey(regkey & "\" & RegistryPath, True)
             ' Passing True makes a missing value throw, so False also means the value did not
             ' exist.
-            _ThisKey.DeleteValue(RegistryKey, True)
+            _ThisKey.DeleteValue(ValueName, True)
             ZwracanaWartosc = True
         Catch ex As Exception
             ZwracanaWartosc = False
@@ -200,8 +200,7 @@ Public Module JK_Rejestry
             End If
         Else
             hive = RegistryHive.LocalMachine
-            Dim Assembly__ = System.Reflection.Assembly.GetExecutingAssembly()
-            regkey = "SOFTWARE\GarlaTo\" & Assembly__.GetType().GUID.ToString()
+            regkey = "SOFTWARE\GarlaTo\" & System.Reflection.Assembly.GetExecutingAssembly().GetType().GUID.ToString()
         End If
         Try
             Dim _ParentKeyHive As RegistryKey
@@ -234,8 +233,7 @@ Public Module JK_Rejestry
             End If
         Else
             hive = RegistryHive.LocalMachine
-            Dim Assembly__ = System.Reflection.Assembly.GetExecutingAssembly()
-            regkey = "SOFTWARE\GarlaTo\" & Assembly__.GetType().GUID.ToString()
+            regkey = "SOFTWARE\GarlaTo\" & System.Reflection.Assembly.GetExecutingAssembly().GetType().GUID.ToString()
         End If
         Try
             Dim _ParentKeyHive As RegistryKey
@@ -295,8 +293,7 @@ Public Module JK_Rejestry
             End If
         Else
             hive = RegistryHive.LocalMachine
-            Dim Assembly__ = System.Reflection.Assembly.GetExecutingAssembly()
-            regkey = "SOFTWARE\GarlaTo\" & Assembly__.GetType().GUID.ToString()
+            regkey = "SOFTWARE\GarlaTo\" & System.Reflection.Assembly.GetExecutingAssembly().GetType().GUID.ToString()
         End If
         Try
             Dim _ParentKeyHive As RegistryKey
@@ -398,8 +395,7 @@ Public Module JK_Rejestry
             End If
         Else
             hive = RegistryHive.LocalMachine
-            Dim Assembly__ = System.Reflection.Assembly.GetExecutingAssembly()
-            regkey = "SOFTWARE\GarlaTo\" & Assembly__.GetType().GUID.ToString()
+            regkey = "SOFTWARE\GarlaTo\" & System.Reflection.Assembly.GetExecutingAssembly().GetType().GUID.ToString()
         End If
         Try
             Dim _ParentKeyHive As RegistryKey
@@ -446,8 +442,7 @@ Public Module JK_Rejestry
             End If
         Else
             hive = RegistryHive.LocalMachine
-            Dim Assembly__ = System.Reflection.Assembly.GetExecutingAssembly()
-            regkey = "SOFTWARE\GarlaTo\" & Assembly__.GetType().GUID.ToString()
+            regkey = "SOFTWARE\GarlaTo\" & System.Reflection.Assembly.GetExecutingAssembly().GetType().GUID.ToString()
         End If
         Try
             Dim _ParentKeyHive As RegistryKey

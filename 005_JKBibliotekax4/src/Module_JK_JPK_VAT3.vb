@@ -87,11 +87,11 @@ Public Module Module_JK_JPK_VAT3
             JK_Progres_Pokaz_Center_Form(_Forma, _Progres)
 
             ' This must match the encoding named in the XML declaration written below.
-            Dim _Enc1250 As Encoding = Encoding.GetEncoding("UTF-8")
+            Dim _Kodowanie_UTF8 As Encoding = Encoding.GetEncoding("UTF-8")
             ' The sale/purchase tag and the time stamp in the name keep separate exports from
             ' sharing a file. An existing file of the same name is overwritten, because append is
             ' False.
-            Dim _Streamwriter1 As TextWriter = New StreamWriter((JK_LastChar(_Katalog_Raportu.SelectedPath, "\") & "Plik [" & IIf(_Czy_Sprzedaz, "SPRZEDAZ", "ZAKUP") & "] " & _nazwa_Pliku & " eksport dnia " & Format(Now(), "yyy-MM-dd HH-mm-ss") & ".xml").ToString, False, _Enc1250)
+            Dim _Streamwriter1 As TextWriter = New StreamWriter((JK_LastChar(_Katalog_Raportu.SelectedPath, "\") & "Plik [" & IIf(_Czy_Sprzedaz, "SPRZEDAZ", "ZAKUP") & "] " & _nazwa_Pliku & " eksport dnia " & Format(Now(), "yyy-MM-dd HH-mm-ss") & ".xml").ToString, False, _Kodowanie_UTF8)
 
             _Streamwriter1.WriteLine("<?xml version=" & Chr(34) & "1.0" & Chr(34) & " encoding=" & Chr(34) & "UTF-8" & Chr(34) & "?>")
             _Streamwriter1.WriteLine("<tns:JPK xmlns:xsi=" & Chr(34) & "http://www.w3.org/2001/XMLSchema-instance" & Chr(34) & " xmlns:tns=" & Chr(34) & "http://jpk.mf.gov.pl/wzor/2017/11/13/1113/" & Chr(34) & " xmlns:etd=" & Chr(34) & "http://crd.gov.pl/xml/schematy/dziedzinowe/mf/2016/01/25/eD/DefinicjeTypy/" & Chr(34) & ">")
@@ -281,8 +281,8 @@ Public Module Module_JK_JPK_VAT3
             _Progres.Label.Text = "Eksport dokumentów..."
             JK_Progres_Pokaz_Center_Form(_Forma, _Progres)
 
-            Dim _Enc1250 As Encoding = Encoding.GetEncoding("UTF-8")
-            Dim _Streamwriter1 As TextWriter = New StreamWriter((JK_LastChar(_FolderBrowserDialog.SelectedPath, "\") & "Plik " & _pierwotna_nazwa_Pliku & " eksport dnia " & Format(Now(), "yyy-MM-dd HH-mm-ss") & ".xml").ToString, False, _Enc1250)
+            Dim _Kodowanie_UTF8 As Encoding = Encoding.GetEncoding("UTF-8")
+            Dim _Streamwriter1 As TextWriter = New StreamWriter(JK_LastChar(_FolderBrowserDialog.SelectedPath, "\") & "Plik " & _pierwotna_nazwa_Pliku & " eksport dnia " & Format(Now(), "yyy-MM-dd HH-mm-ss") & ".xml", False, _Kodowanie_UTF8)
 
             _Streamwriter1.WriteLine("<?xml version=" & Chr(34) & "1.0" & Chr(34) & " encoding=" & Chr(34) & "UTF-8" & Chr(34) & "?>")
             _Streamwriter1.WriteLine("<tns:JPK xmlns:xsi=" & Chr(34) & "http://www.w3.org/2001/XMLSchema-instance" & Chr(34) & " xmlns:tns=" & Chr(34) & "http://jpk.mf.gov.pl/wzor/2017/11/13/1113/" & Chr(34) & " xmlns:etd=" & Chr(34) & "http://crd.gov.pl/xml/schematy/dziedzinowe/mf/2016/01/25/eD/DefinicjeTypy/" & Chr(34) & ">")

@@ -26,35 +26,35 @@ Public Module Module_JK_Poczta
             If JK_Poczta_Stopka = True Then
                 JK_Linia1 = JK_Poczta_CrLF & JK_Poczta_CrLF & JK_Poczta_CrLF & JK_Poczta_CrLF & "Proszę nie zmieniać tekstu poniżej! " & JK_Poczta_CrLF
 
-                Dim JK_linia_tmp As DataTable
-                JK_linia_tmp = Nothing
+                Dim JK_Dane_Firmy As DataTable
+                JK_Dane_Firmy = Nothing
 
                 If _Wspolpraca_Z_Optima = True Then
-                    JK_linia_tmp = Tabela_Select("Fir_Wartosc", "CDN.Firma", "Fir_Numer=1101 or Fir_Numer=1156 or Fir_Numer=1157", "Fir_Numer", False, 0)
-                    If IsNothing(JK_linia_tmp) = False Then
-                        If JK_linia_tmp.Rows.Count > 0 Then
+                    JK_Dane_Firmy = Tabela_Select("Fir_Wartosc", "CDN.Firma", "Fir_Numer=1101 or Fir_Numer=1156 or Fir_Numer=1157", "Fir_Numer", False, 0)
+                    If IsNothing(JK_Dane_Firmy) = False Then
+                        If JK_Dane_Firmy.Rows.Count > 0 Then
                             ' Rows are ordered by Fir_Numer. Row 0 gives the tax number and rows 1
                             ' and 2 are joined into the company name.
-                            JK_Linia1 = JK_Linia1 & " Nip:" & Replace(Replace(JK_linia_tmp.Rows(0)("Fir_Wartosc"), " ", ""), "-", "") & ";"
+                            JK_Linia1 = JK_Linia1 & " Nip:" & Replace(Replace(JK_Dane_Firmy.Rows(0)("Fir_Wartosc"), " ", ""), "-", "") & ";"
                             ' The same value with spaces and dashes removed is also kept globally
                             ' in _Licencja_NIP.
-                            _Licencja_NIP = JK_linia_tmp.Rows(0)("Fir_Wartosc").ToString.Replace(" ", "").Replace("-", "")
-                            JK_Linia1 = JK_Linia1 & " Firma:" & (JK_linia_tmp.Rows(1)("Fir_Wartosc").ToString.Trim & " " & JK_linia_tmp.Rows(2)("Fir_Wartosc")).ToString.Trim & ";"
+                            _Licencja_NIP = JK_Dane_Firmy.Rows(0)("Fir_Wartosc").ToString.Replace(" ", "").Replace("-", "")
+                            JK_Linia1 = JK_Linia1 & " Firma:" & (JK_Dane_Firmy.Rows(1)("Fir_Wartosc").ToString.Trim & " " & JK_Dane_Firmy.Rows(2)("Fir_Wartosc")).ToString.Trim & ";"
                         End If
                     End If
-                    JK_linia_tmp = Tabela_Select("Fir_Wartosc", "CDN.Firma", "Fir_Numer=2222", "", False, 0)
-                    If IsNothing(JK_linia_tmp) = False Then
-                        If JK_linia_tmp.Rows.Count > 0 Then
+                    JK_Dane_Firmy = Tabela_Select("Fir_Wartosc", "CDN.Firma", "Fir_Numer=2222", "", False, 0)
+                    If IsNothing(JK_Dane_Firmy) = False Then
+                        If JK_Dane_Firmy.Rows.Count > 0 Then
                         End If
                     End If
                 Else
                     If _Wspolpraca_Z_Subiekt = True Then
-                        JK_linia_tmp = Tabela_Select("pd_LicNIP, pd_LicNazwaFirmy", "pd__Podmiot", "", "", False, 0)
-                        If IsNothing(JK_linia_tmp) = False Then
-                            If JK_linia_tmp.Rows.Count > 0 Then
-                                JK_Linia1 = JK_Linia1 & " Nip:" & Replace(Replace(JK_linia_tmp.Rows(0)("pd_LicNIP"), " ", ""), "-", "") & ";"
-                                _Licencja_NIP = JK_linia_tmp.Rows(0)("pd_LicNIP").ToString.Replace(" ", "").Replace("-", "")
-                                JK_Linia1 = JK_Linia1 & " Firma:" & JK_linia_tmp.Rows(0)("pd_LicNazwaFirmy").ToString.Trim & ";"
+                        JK_Dane_Firmy = Tabela_Select("pd_LicNIP, pd_LicNazwaFirmy", "pd__Podmiot", "", "", False, 0)
+                        If IsNothing(JK_Dane_Firmy) = False Then
+                            If JK_Dane_Firmy.Rows.Count > 0 Then
+                                JK_Linia1 = JK_Linia1 & " Nip:" & Replace(Replace(JK_Dane_Firmy.Rows(0)("pd_LicNIP"), " ", ""), "-", "") & ";"
+                                _Licencja_NIP = JK_Dane_Firmy.Rows(0)("pd_LicNIP").ToString.Replace(" ", "").Replace("-", "")
+                                JK_Linia1 = JK_Linia1 & " Firma:" & JK_Dane_Firmy.Rows(0)("pd_LicNazwaFirmy").ToString.Trim & ";"
                             End If
                         End If
                     Else
@@ -85,7 +85,7 @@ Public Module Module_JK_Poczta
         If _Czy_Wysylka_Z_GarlaTo = True Then
             ' Concat turns Nothing into "". With no recipient nothing is sent and the function
             ' falls through to False.
-            If String.Concat(_Do, "").ToString.Trim = "" Then
+            If String.Concat(_Do, "").Trim = "" Then
                 'burze obcego użytkonika nie wysylamy
             Else
                 Return jK_Wyslij_PoczteSMTP_GarlaTo(_Do, _Temat, _Wiadomosc, _Convert_RTF2Html, _Is_HTML, _Lista_Zalacznikow)
@@ -105,7 +105,7 @@ Public Module Module_JK_Poczta
 
             Dim JK_SMTP As Net.Mail.SmtpClient
             Dim JK_Poczta As Net.Mail.MailMessage
-            Dim _Temp As String: Dim _Od_Kogo As String
+            Dim _Temp As String
             Try
                 JK_Poczta = New Net.Mail.MailMessage
                 ' A blank sender falls back to the SMTP_eMail registry value.
@@ -134,23 +134,22 @@ Public Module Module_JK_Poczta
                 'Join the attachment collection
                 Try
                     If IsNothing(_Lista_Zalacznikow) = False Then
-                        For Each _Od_Kogo In _Lista_Zalacznikow
-                            Dim Item As String = _Od_Kogo
+                        For Each _Nazwa_Zalacznika As String In _Lista_Zalacznikow
                             ' The extension is the text after the last dot, compared without case.
                             ' A name with no dot is compared as a whole.
-                            Dim _Extension As String() = Item.Split(".")
+                            Dim _Extension As String() = _Nazwa_Zalacznika.Split(".")
                             If _Extension(_Extension.Length - 1).ToUpper.Trim = "PDF" Then
-                                Dim attachment = New System.Net.Mail.Attachment(Item)
+                                Dim attachment = New System.Net.Mail.Attachment(_Nazwa_Zalacznika)
                                 attachment.ContentType.MediaType = "application/pdf"
                                 JK_Poczta.Attachments.Add(attachment)
                             ElseIf _Extension(_Extension.Length - 1).ToUpper.Trim = "ZIP" Then
-                                Dim attachment = New System.Net.Mail.Attachment(Item)
+                                Dim attachment = New System.Net.Mail.Attachment(_Nazwa_Zalacznika)
                                 attachment.ContentType.MediaType = "application/zip"
                                 JK_Poczta.Attachments.Add(attachment)
                             Else
                                 ' Other types keep the content type the Attachment constructor
                                 ' gives them.
-                                JK_Poczta.Attachments.Add(New System.Net.Mail.Attachment(Item))
+                                JK_Poczta.Attachments.Add(New System.Net.Mail.Attachment(_Nazwa_Zalacznika))
                             End If
                         Next
                     End If

@@ -58,9 +58,6 @@ Public Module Module_JK_Tabele
 
         Try
             Dim strCnn As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & _strPath & ";Extended Properties=dBase IV"
-            Dim strCmd As String
-
-            strCmd = polecenie
 
 
             '3. Create connection to dBaseIV file.
@@ -68,7 +65,7 @@ Public Module Module_JK_Tabele
             cnn.Open()
 
             '4. Create DataAdapter to get records from dbf file.
-            Dim da As System.Data.OleDb.OleDbDataAdapter = New System.Data.OleDb.OleDbDataAdapter(strCmd, cnn)
+            Dim da As System.Data.OleDb.OleDbDataAdapter = New System.Data.OleDb.OleDbDataAdapter(polecenie, cnn)
 
             '5. Fill records into dataset.
             Dim ds As System.Data.DataSet = New System.Data.DataSet("dBaseTables")
@@ -869,9 +866,9 @@ Public Module Module_JK_Tabele
 
         Else
 
-            Dim TKO As DataTable = Tabela_Select("Operator", "JK_Operatorzy", "Aplikacja = '" & My.Application.Info.AssemblyName & "' and Operator = 'Admin' ", "", False)
+            Dim T_Admin As DataTable = Tabela_Select("Operator", "JK_Operatorzy", "Aplikacja = '" & My.Application.Info.AssemblyName & "' and Operator = 'Admin' ", "", False)
 
-            If TKO.Rows.Count = 0 Then
+            If T_Admin.Rows.Count = 0 Then
                 Call Tabela_Insert("JK_Operatorzy", "Aplikacja, Operator, Haslo, ParamT_1", "'" & My.Application.Info.AssemblyName & "','Admin','" & JK_Kr("admin", True, "") & "', 'Tak'", "ID", "ID", False)
             End If
 
@@ -951,8 +948,8 @@ Public Module Module_JK_Tabele
 
         SQL_Dane_DT = Tabela_Select("*", "INFORMATION_SCHEMA.COLUMNS", "(TABLE_NAME = N'" & Replace(_Nazwa_Tabeli, "'", "''") & "') AND (TABLE_CATALOG = N'" & Replace(_Nazwa_Bazy, "'", "''") & "') AND (TABLE_SCHEMA = N'" & Replace(_SCHEMA, "'", "''") & "') and (COLUMN_NAME = '" & Replace(_Nazwa_Kolumny, "'", "''") & "') ", "", _Nazwa_Bazy = _Serwer_Konfiguracja)
 
-        Dim STR0 As String() = _Nazwa_Tabeli.Trim.Split(".")
-        Dim _Nazwa_Tabeli_bez_Serwera As String = STR0(STR0.Length - 1)
+        Dim _Czesci_Nazwy_Tabeli As String() = _Nazwa_Tabeli.Trim.Split(".")
+        Dim _Nazwa_Tabeli_bez_Serwera As String = _Czesci_Nazwy_Tabeli(_Czesci_Nazwy_Tabeli.Length - 1)
 
         If SQL_Dane_DT.Rows.Count = 0 Then
             Dim Tekst_SQL As String
@@ -1004,8 +1001,8 @@ Public Module Module_JK_Tabele
 
         SQL_Dane_DT = Tabela_Select("*", "INFORMATION_SCHEMA.COLUMNS", "(TABLE_NAME = N'" & Replace(_Nazwa_Tabeli, "'", "''") & "') AND (TABLE_CATALOG = N'" & Replace(_Nazwa_Bazy, "'", "''") & "') AND (TABLE_SCHEMA = N'" & Replace(_SCHEMA, "'", "''") & "') and (COLUMN_NAME = '" & Replace(_Nazwa_Kolumny, "'", "''") & "') ", "", _Nazwa_Bazy = _Serwer_Konfiguracja)
 
-        Dim STR0 As String() = _Nazwa_Tabeli.Trim.Split(".")
-        Dim _Nazwa_Tabeli_bez_Serwera As String = STR0(STR0.Length - 1)
+        Dim _Czesci_Nazwy_Tabeli As String() = _Nazwa_Tabeli.Trim.Split(".")
+        Dim _Nazwa_Tabeli_bez_Serwera As String = _Czesci_Nazwy_Tabeli(_Czesci_Nazwy_Tabeli.Length - 1)
 
         If SQL_Dane_DT.Rows.Count = 0 Then
             Call Tabela_WykonajPolecenie("ALTER TABLE " & _Nazwa_Tabeli & " ADD " & _Nazwa_Kolumny & " AS (" & _computed_column & ") PERSISTED  ;", _Nazwa_Bazy = _Serwer_Konfiguracja)

@@ -7,13 +7,13 @@ Public Module Module_JK_TabeleMySQL
     Public Function Tabela_Select_MySQL(_select As String, _from As String, _filtr As String, _sortuj As String) As DataTable
 
         Dim _Wynik As DataTable = Nothing
-        Dim _Password As String = Dane_dostepowe_MySQL(0).ToString
+        Dim _Serwer_Port As String = Dane_dostepowe_MySQL(0).ToString
         Dim _UserName As String = Dane_dostepowe_MySQL(1).ToString
         Dim _Haslo As String = Dane_dostepowe_MySQL(2).ToString
         Dim _Nazwa_SQL_Database As String = Dane_dostepowe_MySQL(3).ToString
         Dim _SQL As String = "SELECT " & _select.Trim & " FROM " & _from.Trim & IIf(_filtr.Trim <> "", " WHERE " & _filtr.Trim, "").ToString & IIf(_sortuj.Trim <> "", " order by " & _sortuj.Trim, "").ToString
         Try
-            Dim MysqlCon = New MySqlConnection("Server=" & Mid(_Password, 1, InStrRev(_Password, ":") - 1) & ";" & "Port= " & Mid(_Password, InStrRev(_Password, ":") + 1) & " ;" & "User Id=" & _UserName & ";" & "Password=" & _Haslo & ";")
+            Dim MysqlCon = New MySqlConnection("Server=" & Mid(_Serwer_Port, 1, InStrRev(_Serwer_Port, ":") - 1) & ";" & "Port= " & Mid(_Serwer_Port, InStrRev(_Serwer_Port, ":") + 1) & " ;" & "User Id=" & _UserName & ";" & "Password=" & _Haslo & ";")
             MysqlCon.Open()
             If MysqlCon.State = System.Data.ConnectionState.Open Then
                 MysqlCon.ChangeDatabase(_Nazwa_SQL_Database)
@@ -34,13 +34,13 @@ Public Module Module_JK_TabeleMySQL
     Public Function Tabela_WykonajPolecenie_MySQL(_Zapytanie As String) As Object
 
         Dim _Wynik As Object = Nothing
-        Dim _Password As String = Dane_dostepowe_MySQL(0).ToString
+        Dim _Serwer_Port As String = Dane_dostepowe_MySQL(0).ToString
         Dim _UserName As String = Dane_dostepowe_MySQL(1).ToString
         Dim _Haslo As String = Dane_dostepowe_MySQL(2).ToString
         Dim _Nazwa_SQL_Database As String = Dane_dostepowe_MySQL(3).ToString
         Dim _SQL As String = _Zapytanie
         Try
-            Dim MysqlCon = New MySqlConnection("Server=" & Mid(_Password, 1, InStrRev(_Password, ":") - 1) & ";" & "Port= " & Mid(_Password, InStrRev(_Password, ":") + 1) & " ;" & "User Id=" & _UserName & ";" & "Password=" & _Haslo & ";")
+            Dim MysqlCon = New MySqlConnection("Server=" & Mid(_Serwer_Port, 1, InStrRev(_Serwer_Port, ":") - 1) & ";" & "Port= " & Mid(_Serwer_Port, InStrRev(_Serwer_Port, ":") + 1) & " ;" & "User Id=" & _UserName & ";" & "Password=" & _Haslo & ";")
             MysqlCon.Open()
             If MysqlCon.State = System.Data.ConnectionState.Open Then
                 MysqlCon.ChangeDatabase(_Nazwa_SQL_Database)
@@ -61,13 +61,13 @@ Public Module Module_JK_TabeleMySQL
     Public Function Tabela_WykonajPolecenie_MySQL2(_Zapytanie As String) As Object
 
         Dim _Wynik As Object = Nothing
-        Dim _Password As String = Dane_dostepowe_MySQL(0).ToString
+        Dim _Serwer_Port As String = Dane_dostepowe_MySQL(0).ToString
         Dim _UserName As String = Dane_dostepowe_MySQL(1).ToString
         Dim _Haslo As String = Dane_dostepowe_MySQL(2).ToString
         Dim _Nazwa_SQL_Database As String = Dane_dostepowe_MySQL(3).ToString
         Dim _SQL As String = _Zapytanie
         Try
-            Dim MysqlCon = New MySqlConnection("Server=" & Mid(_Password, 1, InStrRev(_Password, ":") - 1) & ";" & "Port= " & Mid(_Password, InStrRev(_Password, ":") + 1) & " ;" & "User Id=" & _UserName & ";" & "Password=" & _Haslo & ";")
+            Dim MysqlCon = New MySqlConnection("Server=" & Mid(_Serwer_Port, 1, InStrRev(_Serwer_Port, ":") - 1) & ";" & "Port= " & Mid(_Serwer_Port, InStrRev(_Serwer_Port, ":") + 1) & " ;" & "User Id=" & _UserName & ";" & "Password=" & _Haslo & ";")
             MysqlCon.Open()
             If MysqlCon.State = System.Data.ConnectionState.Open Then
                 MysqlCon.ChangeDatabase(_Nazwa_SQL_Database)

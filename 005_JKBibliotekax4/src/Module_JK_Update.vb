@@ -57,7 +57,7 @@ Public Module Module_JK_Update
                             ' _Licencja_NIP is stored with spaces and dashes removed, but the
                             ' record above keeps the raw value.
                             _Licencja_NIP = Klient_NIP.Rows(0).Item("Fir_Wartosc").ToString.Replace(" ", "").Replace("-", "")
-                            _Log = _Log & CStr(Klient_NIP.Rows(1).Item("Fir_Wartosc").ToString.Trim & " " & Klient_NIP.Rows(2).Item("Fir_Wartosc")).ToString.Trim & ";"
+                            _Log = _Log & CStr(Klient_NIP.Rows(1).Item("Fir_Wartosc").ToString.Trim & " " & Klient_NIP.Rows(2).Item("Fir_Wartosc")).Trim & ";"
                         End If
                     End If
 
@@ -73,7 +73,7 @@ Public Module Module_JK_Update
                         If Klient_NIP.Rows.Count > 0 Then
                             ' An empty licence NIP falls back to the address register, the same as
                             ' having no pd__Podmiot row at all.
-                            If CStr(Klient_NIP.Rows(0)("pd_LicNIP").ToString.Replace(" ", "").Replace("-", "").Trim) = "" Then
+                            If Klient_NIP.Rows(0)("pd_LicNIP").ToString.Replace(" ", "").Replace("-", "").Trim = "" Then
                                 ' Descending by adr_Id and then adr_IdWersja, so row 0 is the
                                 ' newest address record of that type.
                                 Klient_NIP = Tabela_Select("adr_NIP, adr_NazwaPelna", "adr__Ewid", "(adr_TypAdresu = 8)", "adr_Id DESC, adr_IdWersja DESC", False, 0)
@@ -313,7 +313,7 @@ Public Module Module_JK_Update
                     _Status.Button_Zamknij.Enabled = True
                 Else
 
-                    Dim Wersja() = Czytanie.ToString.Split(".")
+                    Dim Wersja() = Czytanie.Split(".")
                     Dim Aktualna_Wersja() = My.Application.Info.Version.ToString.Split(".")
                     If Format(CInt(Wersja(0)), "00000") & Format(CInt(Wersja(1)), "00000") & Format(CInt(Wersja(2)), "00000") & Format(CInt(Wersja(3)), "00000") > Format(CInt(Aktualna_Wersja(0)), "00000") & Format(CInt(Aktualna_Wersja(1)), "00000") & Format(CInt(Aktualna_Wersja(2)), "00000") & Format(CInt(Aktualna_Wersja(3)), "00000") Then
                         _Status.Form_Status_Dodaj_Opis_wew(JK_Jezyk_Interfejsu_Oddaj("Nowa wersja (") & Czytanie & JK_Jezyk_Interfejsu_Oddaj(") gotowa do pobrania!"), False, JK_Form_Status.Form_Status_Dodaj_Opis_Kolory.Bialy)
@@ -331,7 +331,7 @@ Public Module Module_JK_Update
                 End If
             Else
                 If Czytanie <> "" Then
-                    Dim Wersja() = Czytanie.ToString.Split(".")
+                    Dim Wersja() = Czytanie.Split(".")
                     Dim Aktualna_Wersja() = My.Application.Info.Version.ToString.Split(".")
                     If Czytanie <> "" And Format(CInt(Wersja(0)), "00000") & Format(CInt(Wersja(1)), "00000") & Format(CInt(Wersja(2)), "00000") & Format(CInt(Wersja(3)), "00000") > Format(CInt(Aktualna_Wersja(0)), "00000") & Format(CInt(Aktualna_Wersja(1)), "00000") & Format(CInt(Aktualna_Wersja(2)), "00000") & Format(CInt(Aktualna_Wersja(3)), "00000") Then
                         If JK_Komunikat(_Tlo.Czerwony, _Ikona.ICO_Uwaga, "Uwaga", "Dostępna jest now wersja (" & Czytanie & ") programu!||Pamiętaj aby zawsze używać najnowszej wersji programu.||Nową wersję możesz pobrać klikająć przycisk pobierz.", "Pobierz aktualizację", _Button_Ikona.ICO_Brak, "", _Button_Ikona.ICO_OK, True, -1, DialogResult.OK, -1, "", _Button_Ikona.ICO_Brak) = DialogResult.OK Then
@@ -368,7 +368,7 @@ Public Module Module_JK_Update
                 _Status.Button_Zamknij.Enabled = True
             Else
 
-                Dim Wersja() = Czytanie.ToString.Split(".")
+                Dim Wersja() = Czytanie.Split(".")
                 Dim Aktualna_Wersja() = My.Application.Info.Version.ToString.Split(".")
                 If Format(CInt(Wersja(0)), "00000") & Format(CInt(Wersja(1)), "00000") & Format(CInt(Wersja(2)), "00000") & Format(CInt(Wersja(3)), "00000") > Format(CInt(Aktualna_Wersja(0)), "00000") & Format(CInt(Aktualna_Wersja(1)), "00000") & Format(CInt(Aktualna_Wersja(2)), "00000") & Format(CInt(Aktualna_Wersja(3)), "00000") Then
                     _Status.Form_Status_Dodaj_Opis_wew(JK_Jezyk_Interfejsu_Oddaj("Nowa wersja (") & Czytanie & JK_Jezyk_Interfejsu_Oddaj(") gotowa do pobrania!"), False, JK_Form_Status.Form_Status_Dodaj_Opis_Kolory.Bialy)
@@ -384,7 +384,7 @@ Public Module Module_JK_Update
             End If
         Else
             If Czytanie <> "" Then
-                Dim Wersja() = Czytanie.ToString.Split(".")
+                Dim Wersja() = Czytanie.Split(".")
                 Dim Aktualna_Wersja() = My.Application.Info.Version.ToString.Split(".")
                 If Czytanie <> "" And Format(CInt(Wersja(0)), "00000") & Format(CInt(Wersja(1)), "00000") & Format(CInt(Wersja(2)), "00000") & Format(CInt(Wersja(3)), "00000") > Format(CInt(Aktualna_Wersja(0)), "00000") & Format(CInt(Aktualna_Wersja(1)), "00000") & Format(CInt(Aktualna_Wersja(2)), "00000") & Format(CInt(Aktualna_Wersja(3)), "00000") Then
                     If JK_Komunikat(_Tlo.Czerwony, _Ikona.ICO_Uwaga, "Uwaga", "Dostępna jest now wersja (" & Czytanie & ") programu!||Pamiętaj aby zawsze używać najnowszej wersji programu.||Nową wersję możesz pobrać klikająć przycisk pobierz.", "Pobierz aktualizację", _Button_Ikona.ICO_Brak, "", _Button_Ikona.ICO_OK, True, -1, DialogResult.OK, -1, "", _Button_Ikona.ICO_Brak) = DialogResult.OK Then
@@ -435,7 +435,7 @@ Public Module Module_JK_Update
                         If Klient_NIP.Rows.Count > 0 Then
                             _Log = _Log & Klient_NIP.Rows(0).Item("Fir_Wartosc") & ";"
                             _Licencja_NIP = Klient_NIP.Rows(0).Item("Fir_Wartosc").ToString.Replace(" ", "").Replace("-", "")
-                            _Log = _Log & CStr(Klient_NIP.Rows(1).Item("Fir_Wartosc").ToString.Trim & " " & Klient_NIP.Rows(2).Item("Fir_Wartosc")).ToString.Trim & ";"
+                            _Log = _Log & CStr(Klient_NIP.Rows(1).Item("Fir_Wartosc").ToString.Trim & " " & Klient_NIP.Rows(2).Item("Fir_Wartosc")).Trim & ";"
                         End If
                     End If
 
@@ -449,7 +449,7 @@ Public Module Module_JK_Update
                     Klient_NIP = Tabela_Select("pd_LicNIP, pd_LicNazwaFirmy", "pd__Podmiot", "", "", False, 0)
                     If IsNothing(Klient_NIP) = False Then
                         If Klient_NIP.Rows.Count > 0 Then
-                            If CStr(Klient_NIP.Rows(0)("pd_LicNIP").ToString.Replace(" ", "").Replace("-", "").Trim) = "" Then
+                            If Klient_NIP.Rows(0)("pd_LicNIP").ToString.Replace(" ", "").Replace("-", "").Trim = "" Then
                                 Klient_NIP = Tabela_Select("adr_NIP, adr_NazwaPelna", "adr__Ewid", "(adr_TypAdresu = 8)", "adr_Id DESC, adr_IdWersja DESC", False, 0)
                                 If Klient_NIP.Rows.Count > 0 Then
                                     _Log = _Log & Replace(Replace(CStr(Klient_NIP.Rows(0)("adr_NIP")), " ", ""), "-", "") & ";"

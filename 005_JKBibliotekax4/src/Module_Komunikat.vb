@@ -11,12 +11,11 @@ Public Module Module_Komunikat
     Public Function JK_Komunikat(_Tlo As JK_Funkcje_Graficzne._Tlo, _Ikona As JK_Funkcje_Graficzne._Ikona, _Nazwa As String, _Tekst As String, Optional _Button_OK As String = "", Optional _Button_OK_ICO As JK_Funkcje_Graficzne._Button_Ikona = JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, Optional _Button_Cancel As String = "", Optional _Button_Cancel_ICO As JK_Funkcje_Graficzne._Button_Ikona = JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Optional _Czy_Koperta As Boolean = True, Optional _ID_Komunikatu As Integer = -1, Optional _Domyslna_Wartosc_DialogResult As DialogResult = DialogResult.OK, Optional _Czas_Wyswietlania As Integer = -1, Optional _Button_Inne As String = "", Optional _Button_Inne_ICO As JK_Funkcje_Graficzne._Button_Ikona = JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Optional _Okno_Nadrzedne As IWin32Window = Nothing) As System.Windows.Forms.DialogResult
 
         ' Sprawdza czy wyświetlanie tego komunikatu nie zostało wstrzymane
-        Dim Pomijaj_Komunikaty As String = Rejestr_Odczytaj_DopiszJakNieMa("Pomijaj komunikaty nr", "0").ToString.Trim()
-        Dim XX() As String = Pomijaj_Komunikaty.Split(","c)
+        Dim _Pomijane_ID() As String = Rejestr_Odczytaj_DopiszJakNieMa("Pomijaj komunikaty nr", "0").ToString.Trim().Split(","c)
         ' The stored list is split on commas and each entry must match the ID text exactly, so "1,
         ' 2" does not match ID 2 because of the space. With the default value "0", a message with
         ' ID 0 is always skipped.
-        If Array.IndexOf(XX, _ID_Komunikatu.ToString) > -1 Then
+        If Array.IndexOf(_Pomijane_ID, _ID_Komunikatu.ToString) > -1 Then
             ' A suppressed message is never shown; the caller gets the value it passed in as the
             ' default.
             Return _Domyslna_Wartosc_DialogResult

@@ -64,11 +64,11 @@ Public Module Module_LOG
         End If
 
         ' Sprawdzamy czy program pracuje kilka dni to zmieniamy plik
-        If IsNothing(writeFileLOG) Or IO.File.Exists((LOG_Sciezka & "LOG_" & My.Application.Info.AssemblyName & "_" & Format(Now, "yyyy_MM_dd") & ".txt").ToString) = False Or LOG_Sciezka.Trim.ToUpper <> writeFileLOG_Path_Old.Trim.ToUpper Then
+        If IsNothing(writeFileLOG) Or IO.File.Exists(LOG_Sciezka & "LOG_" & My.Application.Info.AssemblyName & "_" & Format(Now, "yyyy_MM_dd") & ".txt") = False Or LOG_Sciezka.Trim.ToUpper <> writeFileLOG_Path_Old.Trim.ToUpper Then
             LOG_Zamknij_Plik()
             ' True opens the file for appending, so reopening on the same day continues the same
             ' file.
-            writeFileLOG = New StreamWriter((LOG_Sciezka & "LOG_" & My.Application.Info.AssemblyName & "_" & Format(Now, "yyyy_MM_dd") & ".txt").ToString, True)
+            writeFileLOG = New StreamWriter(LOG_Sciezka & "LOG_" & My.Application.Info.AssemblyName & "_" & Format(Now, "yyyy_MM_dd") & ".txt", True)
             writeFileLOG_Data = Format(Now, "yyyy-MM-dd")
         End If
 
