@@ -26,35 +26,35 @@ Public Module Module_JK_Poczta
             If JK_Poczta_Stopka = True Then
                 JK_Linia1 = JK_Poczta_CrLF & JK_Poczta_CrLF & JK_Poczta_CrLF & JK_Poczta_CrLF & "Proszę nie zmieniać tekstu poniżej! " & JK_Poczta_CrLF
 
-                Dim JK_Dane_Firmy As DataTable
-                JK_Dane_Firmy = Nothing
+                Dim JK_linia_tmp As DataTable
+                JK_linia_tmp = Nothing
 
                 If _Wspolpraca_Z_Optima = True Then
-                    JK_Dane_Firmy = Tabela_Select("Fir_Wartosc", "CDN.Firma", "Fir_Numer=1101 or Fir_Numer=1156 or Fir_Numer=1157", "Fir_Numer", False, 0)
-                    If IsNothing(JK_Dane_Firmy) = False Then
-                        If JK_Dane_Firmy.Rows.Count > 0 Then
+                    JK_linia_tmp = Tabela_Select("Fir_Wartosc", "CDN.Firma", "Fir_Numer=1101 or Fir_Numer=1156 or Fir_Numer=1157", "Fir_Numer", False, 0)
+                    If IsNothing(JK_linia_tmp) = False Then
+                        If JK_linia_tmp.Rows.Count > 0 Then
                             ' Rows are ordered by Fir_Numer. Row 0 gives the tax number and rows 1
                             ' and 2 are joined into the company name.
-                            JK_Linia1 = JK_Linia1 & " Nip:" & Replace(Replace(JK_Dane_Firmy.Rows(0)("Fir_Wartosc"), " ", ""), "-", "") & ";"
+                            JK_Linia1 = JK_Linia1 & " Nip:" & Replace(Replace(JK_linia_tmp.Rows(0)("Fir_Wartosc"), " ", ""), "-", "") & ";"
                             ' The same value with spaces and dashes removed is also kept globally
                             ' in _Licencja_NIP.
-                            _Licencja_NIP = JK_Dane_Firmy.Rows(0)("Fir_Wartosc").ToString.Replace(" ", "").Replace("-", "")
-                            JK_Linia1 = JK_Linia1 & " Firma:" & (JK_Dane_Firmy.Rows(1)("Fir_Wartosc").ToString.Trim & " " & JK_Dane_Firmy.Rows(2)("Fir_Wartosc")).ToString.Trim & ";"
+                            _Licencja_NIP = JK_linia_tmp.Rows(0)("Fir_Wartosc").ToString.Replace(" ", "").Replace("-", "")
+                            JK_Linia1 = JK_Linia1 & " Firma:" & (JK_linia_tmp.Rows(1)("Fir_Wartosc").ToString.Trim & " " & JK_linia_tmp.Rows(2)("Fir_Wartosc")).ToString.Trim & ";"
                         End If
                     End If
-                    JK_Dane_Firmy = Tabela_Select("Fir_Wartosc", "CDN.Firma", "Fir_Numer=2222", "", False, 0)
-                    If IsNothing(JK_Dane_Firmy) = False Then
-                        If JK_Dane_Firmy.Rows.Count > 0 Then
+                    JK_linia_tmp = Tabela_Select("Fir_Wartosc", "CDN.Firma", "Fir_Numer=2222", "", False, 0)
+                    If IsNothing(JK_linia_tmp) = False Then
+                        If JK_linia_tmp.Rows.Count > 0 Then
                         End If
                     End If
                 Else
                     If _Wspolpraca_Z_Subiekt = True Then
-                        JK_Dane_Firmy = Tabela_Select("pd_LicNIP, pd_LicNazwaFirmy", "pd__Podmiot", "", "", False, 0)
-                        If IsNothing(JK_Dane_Firmy) = False Then
-                            If JK_Dane_Firmy.Rows.Count > 0 Then
-                                JK_Linia1 = JK_Linia1 & " Nip:" & Replace(Replace(JK_Dane_Firmy.Rows(0)("pd_LicNIP"), " ", ""), "-", "") & ";"
-                                _Licencja_NIP = JK_Dane_Firmy.Rows(0)("pd_LicNIP").ToString.Replace(" ", "").Replace("-", "")
-                                JK_Linia1 = JK_Linia1 & " Firma:" & JK_Dane_Firmy.Rows(0)("pd_LicNazwaFirmy").ToString.Trim & ";"
+                        JK_linia_tmp = Tabela_Select("pd_LicNIP, pd_LicNazwaFirmy", "pd__Podmiot", "", "", False, 0)
+                        If IsNothing(JK_linia_tmp) = False Then
+                            If JK_linia_tmp.Rows.Count > 0 Then
+                                JK_Linia1 = JK_Linia1 & " Nip:" & Replace(Replace(JK_linia_tmp.Rows(0)("pd_LicNIP"), " ", ""), "-", "") & ";"
+                                _Licencja_NIP = JK_linia_tmp.Rows(0)("pd_LicNIP").ToString.Replace(" ", "").Replace("-", "")
+                                JK_Linia1 = JK_Linia1 & " Firma:" & JK_linia_tmp.Rows(0)("pd_LicNazwaFirmy").ToString.Trim & ";"
                             End If
                         End If
                     Else
