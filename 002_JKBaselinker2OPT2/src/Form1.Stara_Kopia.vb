@@ -196,6 +196,7 @@ Partial Public Class Form1
         Dim sr As New StreamReader(JK_LastChar(My.Application.Info.DirectoryPath, "\") & "sql.txt")
         Dim line As String = ""
         line = sr.ReadToEnd
+        sr.Close()
         Dim SQL As String = ""
 
 
