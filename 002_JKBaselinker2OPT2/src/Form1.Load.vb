@@ -109,7 +109,11 @@ Partial Public Class Form1
         _Czas_Sek = 0
         ' The setting is in minutes and is kept in seconds, so 5 gives 300. The text is converted
         ' to a number implicitly.
-        _Czas_Sek_Do = Rejestr_Odczytaj("Importuj RO automatycznie co ilość minut", False).ToString.Trim * 60
+        Try
+            _Czas_Sek_Do = Rejestr_Odczytaj("Importuj RO automatycznie co ilość minut", False).ToString.Trim * 60
+        Catch ex As Exception
+            _Bledy_Obsluga_Komunikatow_Catch("Błąd LOAD(7)", ex, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Tlo.Czerwony, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Ikona.ICO_Uwaga)
+        End Try
 
         ' A missing setting is saved as "Nie", so auto import stays off until it is switched on,
         ' and it can only start when the license allows RO.
