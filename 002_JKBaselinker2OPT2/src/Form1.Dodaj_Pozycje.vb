@@ -46,8 +46,8 @@ Partial Public Class Form1
                 ' keeps the previous item's value.
                 For Each pozycja As Object In Wartosci_Zamowienia(i)
                     If pozycja(0).ToString = Odszukiwanie_BL Then
-                        ' One document line is added for each occurrence of the code key, not for
-                        ' each recorded item.
+                        ' Occurrences of the code key are counted here; document lines are added
+                        ' for each recorded item.
                         Ile_wiazan += 1
                         kod_towaru_BL = pozycja(1)
                     End If
@@ -67,7 +67,7 @@ Partial Public Class Form1
 
                 Next
 
-                For kl As Integer = 0 To Ile_wiazan - 1
+                For kl As Integer = 0 To Lista_pozycje.Count - 1
 
                     ' The element is added before the lookup, so it already exists when a failing
                     ' lookup exits the loop.
@@ -240,10 +240,10 @@ Partial Public Class Form1
                             ' The new pair is stored as "method^code" and appended to the existing
                             ' registry value with ";" as the separator. Later runs read the
                             ' mapping back from there.
-                            Rejestr_Zapisz("Mapowanie dostawy Baselinkera do usługi w Optimie", JK_LastChar(Rejestr_Odczytaj("Mapowanie dostawy Baselinkera do usługi w Optimie", False).ToString.Trim, ";") & _delivery_method & "^" & Wprowadz.TextBox.Text.Trim, False)
+                            Rejestr_Zapisz("Mapowanie dostawy Baselinkera do usługi w Optimie", JK_LastChar(Rejestr_Odczytaj("Mapowanie dostawy Baselinkera do usługi w Optimie", False).ToString.Trim, ";") & _delivery_method.Trim & "^" & Wprowadz.TextBox.Text.Trim, False)
                             ' Also added in memory, so later orders in this run find the mapping
                             ' without asking again.
-                            dostawa_mapowanie.Add({_delivery_method, Wprowadz.TextBox.Text.Trim})
+                            dostawa_mapowanie.Add({_delivery_method.Trim, Wprowadz.TextBox.Text.Trim})
 
 
                             Form_Status_Dodaj_Opis("                          dodaję usługę transportu: " & _delivery_method & " cena: " & delivery_price1, False, "", False, False)
