@@ -32,7 +32,7 @@ Partial Public Class Form1
     Private Sub Dodaj_KNT_FS(ByRef _rVAT As CDNRVAT.VATClass)
         ' Text containing "Wybierz" is treated as no tax number.
         If _rVAT.NipE.ToString.Trim <> "" And InStr(_rVAT.NipE.ToString.Trim, "Wybierz") = 0 Then
-            ' Customer ID 1 is the fallback if both lookup and creation fail.
+            ' Customer ID 1 is the initial value before the lookup.
             Dim knt As CDNHeal.Kontrahent = Sesja.CreateObject("CDN.Kontrahenci").Item("Knt_KntID = 1 ")
             Try
                 ' Item throws when no customer matches, which leads to creation. Spaces and dashes
@@ -60,7 +60,8 @@ Partial Public Class Form1
                     knt.Adres.Kraj = _rVAT.PodAdres.Kraj
                     sys.Save()
                 Catch exx As Exception
-                    oo()
+                    Form_Status_Dodaj_Opis("#PNie udało się założyć kontrahenta: " & exx.Message, False, "", False, False)
+                    Exit Sub
                 End Try
             End Try
             _rVAT.Podmiot = knt
@@ -79,14 +80,15 @@ Partial Public Class Form1
                     knta.Nazwa2 = _rVAT.Nazwa2
                     knta.Nazwa3 = _rVAT.Nazwa3
 
-                    knta.NipE = _rVAT.NipE.Trim.Replace(" ", "").Replace("-", "")
+                    If InStr(_rVAT.NipE.ToString.Trim, "Wybierz") = 0 Then knta.NipE = _rVAT.NipE.Trim.Replace(" ", "").Replace("-", "")
                     knta.Adres.Ulica = _rVAT.PodAdres.Ulica
                     knta.Adres.Miasto = _rVAT.PodAdres.Miasto
                     knta.Adres.KodPocztowyZKreska = _rVAT.PodAdres.KodPocztowyZKreska
                     knta.Adres.Kraj = _rVAT.PodAdres.Kraj
                     sys.Save()
                 Catch exx As Exception
-                    oo()
+                    Form_Status_Dodaj_Opis("#PNie udało się założyć kontrahenta: " & exx.Message, False, "", False, False)
+                    Exit Sub
                 End Try
                 _rVAT.Podmiot = knta
                 Exit Sub
