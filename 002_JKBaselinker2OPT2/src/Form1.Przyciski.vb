@@ -25,6 +25,7 @@ Partial Public Class Form1
             JK_Bibliotekax_4.Form_Status_Dodaj_Opis("Pobrano dokumenty z Baselinkera.", False, "", False, False)
 
             If JK_Bibliotekax_4.JK_Module_Optima.JK_CDN_Logowanie_OPT("KB;HA", Nothing, OPT_Application, OPT_Login, False, Nothing, False) Then
+                Try
 
                 ' Nowa_Pozycja_VAT is True while a register entry is filled but not yet saved.
                 Dim Nowa_Pozycja_VAT As Boolean = False
@@ -243,8 +244,10 @@ Dalej_01:
 
                 End If
 
+                Finally
                 ' Logout runs only when login succeeded.
                 JK_Bibliotekax_4.JK_Module_Optima.Wylogowanie(Nothing, False)
+                End Try
 
 
             End If
