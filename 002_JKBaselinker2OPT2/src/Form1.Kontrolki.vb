@@ -10,11 +10,11 @@ Partial Public Class Form1
         If _Load Then Exit Sub
         Rejestr_Zapisz("Automatycznie importuj RO <Tak/Nie>", IIf(CheckBox_Auto_RO.Checked, "Tak", "Nie"), False)
 
-        Timer_Odswiez_RO.Enabled = Rejestr_Odczytaj("Automatycznie importuj RO <Tak/Nie>", False).ToString.Trim.ToUpper = "TAK"
-        CheckBox_Auto_RO.Text = "Automatycznie importuj RO " & IIf(CheckBox_Auto_RO.Checked, " - kolejne za: " & Format(_Czas_Min, "00") & ":" & Format(_Czas_Sek, "00"), "")
         ' The stored minutes are converted implicitly, so 5 gives 300 seconds; an empty or
         ' non-numeric value throws here.
         _Czas_Sek_Do = Rejestr_Odczytaj("Importuj RO automatycznie co ilość minut", False).ToString.Trim * 60
+        Timer_Odswiez_RO.Enabled = Rejestr_Odczytaj("Automatycznie importuj RO <Tak/Nie>", False).ToString.Trim.ToUpper = "TAK"
+        CheckBox_Auto_RO.Text = "Automatycznie importuj RO " & IIf(CheckBox_Auto_RO.Checked, " - kolejne za: " & Format(_Czas_Min, "00") & ":" & Format(_Czas_Sek, "00"), "")
     End Sub
 
     Private Sub Timer_Odswiez_RO_Tick(sender As Object, e As EventArgs) Handles Timer_Odswiez_RO.Tick
@@ -32,8 +32,8 @@ Partial Public Class Form1
             Button_RO.PerformClick()
             ' Re-reads both settings after the import, so a change made meanwhile applies to the
             ' next cycle and the countdown restarts from the full interval.
-            Timer_Odswiez_RO.Enabled = Rejestr_Odczytaj("Automatycznie importuj RO <Tak/Nie>", False).ToString.Trim.ToUpper = "TAK"
             _Czas_Sek_Do = Rejestr_Odczytaj("Importuj RO automatycznie co ilość minut", False).ToString.Trim * 60
+            Timer_Odswiez_RO.Enabled = Rejestr_Odczytaj("Automatycznie importuj RO <Tak/Nie>", False).ToString.Trim.ToUpper = "TAK"
         End If
     End Sub
 
