@@ -169,7 +169,8 @@ Module Module_JK_AllegroAPI
     Public Function JK_AllegroAPI_doGetPostBuyFormsIds(ByVal sesja_Allegro As String)
         Try
             '=> Filtrowanie po:
-            Dim filterValueRange(-1) As Object
+            Dim filterValueRange(0) As Object
+            filterValueRange(0) = New pl.allegro.webapi.FilterOptionsType
             filterValueRange(0).filterValueRange = New pl.allegro.webapi.RangeValueType With {.rangeValueMin = "0", .rangeValueMax = "9999999999999"}
 
             Dim filterStruct() As Long
@@ -182,7 +183,7 @@ Module Module_JK_AllegroAPI
             ReDim filterResult(-1)
 
             Dim _filterOptionsStruct As Object
-            _filterOptionsStruct = New pl.allegro.webapi.FilterOptionsType
+            _filterOptionsStruct = New pl.allegro.webapi.FilterOptionsType(1) {}
             _filterOptionsStruct(0) = New pl.allegro.webapi.FilterOptionsType
             _filterOptionsStruct(0).filterId = "search"
             ReDim filterValueId(0)
@@ -283,13 +284,12 @@ Module Module_JK_AllegroAPI
         Try
             Dim _UnixToDateTime As Date
             ' Val reads only the leading number, so a non-numeric string gives 0 and 1970-01-01
-            ' 00:00:00.
-            _UnixToDateTime = DateAdd(DateInterval.Second, Val(strUnixTime), New Date(1970, 1, 1, 0, 0, 0, 0))
-            ' The Date has Kind Unspecified, so IsDaylightSavingTime judges it against the
-            ' machine's current time zone. One hour is added only inside that zone's
-            ' daylight-saving period.
-            If _UnixToDateTime.IsDaylightSavingTime Then
-                _UnixToDateTime = DateAdd(DateInterval.Hour, 1.0#, _UnixToDateTime)
+            ' 00:00:00 UTC.
+            _UnixToDateTime = DateAdd(DateInterval.Second, Val(strUnixTime), New Date(1970, 1, 1, 0, 0, 0, 0, DateTimeKind.Utc))
+            ' The Date is marked as UTC, so ToLocalTime applies the machine's current time zone
+            ' offset, including the daylight-saving hour where it applies.
+            If _UnixToDateTime.Kind = DateTimeKind.Utc Then
+                _UnixToDateTime = _UnixToDateTime.ToLocalTime()
             End If
             Return _UnixToDateTime
         Catch ex As Exception
@@ -330,7 +330,7 @@ Module Module_JK_AllegroAPI
                     NewObject.Add(ElemObjectZliczanie.bidsArray(5))
                     NewObject.Add(ElemObjectZliczanie.bidsArray(6))
                     ' The bid time is stored as text on a 24-hour clock, e.g. "86400" gives
-                    ' "1970-01-02 00:00:00" when no daylight-saving hour is added.
+                    ' "1970-01-02 00:00:00" on a machine set to UTC.
                     NewObject.Add(Format(JK_UnixToDateTime(ElemObjectZliczanie.bidsArray(7)), "yyyy-MM-dd HH:mm:ss"))
                     NewObject.Add(ID_Oferty)
                 End If
@@ -367,17 +367,16 @@ Module Module_JK_AllegroAPI
             For Each _Info_Aukcji As pl.allegro.webapi.ItemInfoStruct In my_array
 
                 Dim Skad_pobrac = _Info_Aukcji.itemInfo.itDescription
-                ' InStr is 1-based and 0 means absent, so "> 1" also rejects a start marker at the
-                ' very first character; such a description counts as not found.
-                If InStr(Skad_pobrac, Co_Odszukac_Od) > 1 Then
+                ' InStr is 1-based and 0 means absent, so "> 0" also accepts a start marker at the
+                ' very first character.
+                If InStr(Skad_pobrac, Co_Odszukac_Od) > 0 Then
                     ' Example: description "ab[K]123[/K]x" with markers "[K]" and "[/K]": the
                     ' start marker is at 3, the text from 3 + 3 = 6 on is "123[/K]x", and cutting
                     ' before the end marker at 4 leaves "123".
                     Dim Co_odszukac_Od_Start = Mid(Skad_pobrac, (InStr(Skad_pobrac, Co_Odszukac_Od) + Co_Odszukac_Od.Length))
 
-                    ' With no end marker, or with the end marker directly after the start marker,
-                    ' the whole remainder is returned untrimmed.
-                    If InStr(Co_odszukac_Od_Start, Co_Odszukac_Do) > 1 Then
+                    ' With no end marker the whole remainder is returned untrimmed.
+                    If InStr(Co_odszukac_Od_Start, Co_Odszukac_Do) > 0 Then
                         Co_odszukac_Od_Start = Mid(Co_odszukac_Od_Start, 1, (InStr(Co_odszukac_Od_Start, Co_Odszukac_Do) - 1))
                     End If
                     ' Only the first returned item whose description holds the start marker is
