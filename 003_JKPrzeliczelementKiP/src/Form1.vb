@@ -114,7 +114,7 @@ Public Class Form1
                                     Dim _Pracownicy As CDNPrac.Pracownicy = _Session.CreateObject("CDN.Pracownicy")
                                     Dim PP As CDNWypb.PoliczPodatki = New CDNWypb.PoliczPodatki
                                     PP = _Session.CreateObject("CDNWyplaty.PoliczPodatki")
-                                    Dim Pracownik As CDNPrac.Pracownik
+                                    Dim Pracownik As CDNPrac.Pracownik = Nothing
 
                                     W = New CDNWypb.Wyplata
                                     Dim Element As New CDNWypb.WypElementClass
@@ -171,7 +171,7 @@ Public Class Form1
                                         oo()
 
                                     Catch ex As Exception
-                                        Form_Status_Dodaj_Opis("#CPracownika " & Pracownik.Kod & " nie ma w liście płac!" & Chr(13) & Chr(10) _
+                                        Form_Status_Dodaj_Opis("#CPracownika " & If(Pracownik Is Nothing, CStr(Wiersz_Wyplaty("WPL_PraId")), Pracownik.Kod) & " nie ma w liście płac!" & Chr(13) & Chr(10) _
                                         & Chr(13) & Chr(10) _
                                         & "Blad! => " & ex.Message, False, "", False, False)
 
