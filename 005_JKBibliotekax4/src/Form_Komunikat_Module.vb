@@ -131,6 +131,7 @@ Public Module Form_Komunikat_Module
 
 
         Dim Odpowiedz_Komunikatu As DialogResult = Form.ShowDialog()
+        Form.Dispose()
         Return Odpowiedz_Komunikatu
     End Function
 
