@@ -63,11 +63,13 @@ Public Class JK_Module_Doczytaj_Dane_Class
                 Exit While
             Else
 
-                If _Wolajacy.DataSource.Rows.Count > 0 Then
-                    _Ostatnie_ID = _Wolajacy.DataSource.Rows(_Wolajacy.DataSource.Rows.Count - 1).Item(_JK_Grid_Kolumna_Index)
-                Else
-                    _Ostatnie_ID = 0
-                End If
+                _Wolajacy.Invoke(New MethodInvoker(Sub()
+                                                       If _Wolajacy.DataSource.Rows.Count > 0 Then
+                                                           _Ostatnie_ID = _Wolajacy.DataSource.Rows(_Wolajacy.DataSource.Rows.Count - 1).Item(_JK_Grid_Kolumna_Index)
+                                                       Else
+                                                           _Ostatnie_ID = 0
+                                                       End If
+                                                   End Sub))
 
                 Dim _Element As Integer = 0
                 Dim _Data_Table As New DataTable
@@ -75,7 +77,7 @@ Public Class JK_Module_Doczytaj_Dane_Class
 
                 For _Element = 0 To _Data_Table.Rows.Count - 1
 
-                    _Wolajacy.DataSource.Rows.Add(_Data_Table.Rows(_Element).ItemArray)
+                    _Wolajacy.Invoke(New MethodInvoker(Sub() _Wolajacy.DataSource.Rows.Add(_Data_Table.Rows(_Element).ItemArray)))
                     Thread.Sleep(10)
 
                 Next
