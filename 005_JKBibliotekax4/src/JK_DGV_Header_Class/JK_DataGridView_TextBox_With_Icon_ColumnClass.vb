@@ -92,10 +92,11 @@ Public Class JK_DataGridViewCell_TextBox_with_ICO : Inherits DataGridViewTextBox
                         cellStyleText = col.InheritedStyle.SelectionForeColor
                     End If
 
+                    Using textBrush As New SolidBrush(cellStyleText)
                     If iconAlign = JK_DataGridViewColumn_TextBox_with_ICO.IconAlignEnum.Left Then
                         ' A 16-pixel icon in a cell at X 100 sits at 102, and the text starts at
                         ' 118.
-                        graphics.DrawString(CStr(value), cellStyleFont, New SolidBrush(cellStyleText), cellBounds.X + x_Offset + 2, cellBounds.Y + 0)
+                        graphics.DrawString(CStr(value), cellStyleFont, textBrush, cellBounds.X + x_Offset + 2, cellBounds.Y + 0)
                     Else
                         Dim re As New RectangleF
 
@@ -108,8 +109,9 @@ Public Class JK_DataGridViewCell_TextBox_with_ICO : Inherits DataGridViewTextBox
                             .Width = (cellBounds.Width - x_Offset - 2)
                         End With
 
-                        graphics.DrawString(CStr(value), cellStyleFont, New SolidBrush(cellStyleText), re)
+                        graphics.DrawString(CStr(value), cellStyleFont, textBrush, re)
                     End If
+                    End Using
                 End If
             End If
 
