@@ -293,13 +293,13 @@ Public Class JK_Form_Status
         End If
 
         If _Czy_Jest_SQL Then
-            Tabela_WykonajPolecenie("INSERT INTO JK_STAT (STAT_Aplikacja, STAT_Stanowisko, STAT_Godzina, STAT_Komunikat, STAT_Status) VALUES ('" & My.Application.Info.AssemblyName.Trim & "','" & My.Computer.Name.Trim & "', getdate() ,'" & Tekst.Replace("'", "''").Replace("""", """""") & "'," & pom_status_id & " )", False, 0)
+            Tabela_WykonajPolecenie("INSERT INTO JK_STAT (STAT_Aplikacja, STAT_Stanowisko, STAT_Godzina, STAT_Komunikat, STAT_Status) VALUES ('" & My.Application.Info.AssemblyName.Trim & "','" & My.Computer.Name.Trim & "', getdate() ,'" & Tekst.Replace("'", "''") & "'," & pom_status_id & " )", False, 0)
         Else ' Jeżeli nie ma SQL
             Dim _Nowy_Wiersz1 As DataRow = pom_stat_tab1.NewRow()
             _Nowy_Wiersz1("STAT_Aplikacja") = My.Application.Info.AssemblyName.Trim
             _Nowy_Wiersz1("STAT_Stanowisko") = My.Computer.Name.Trim
             _Nowy_Wiersz1("STAT_Godzina") = Now()
-            _Nowy_Wiersz1("STAT_Komunikat") = Tekst.Replace("'", "''").Replace("""", """""")
+            _Nowy_Wiersz1("STAT_Komunikat") = Tekst
             _Nowy_Wiersz1("STAT_Status") = pom_status_id
             pom_stat_tab1.Rows.Add(_Nowy_Wiersz1)
         End If
