@@ -68,7 +68,7 @@ Public Module JK_Hydra
         ' are doubled in every value so that text like it's becomes it''s inside the SQL literal.
         If Tabela_WykonajPolecenie("UPDATE JK_H_Pro set JK_H_Pro_Value = N'" & Pro_Value.Replace("'", "''") & "' WHERE (JK_H_Pro_Aplikacja = N'" & Aplikacja.Replace("'", "''") & "') and (JK_H_Pro_Formatka = N'" & Formatka.Replace("'", "''") & "') and (JK_H_Pro_Grid_Nazwa = N'" & Element.Replace("'", "''") & "') and (JK_H_Pro_Name = N'" & Pro_Name.Replace("'", "''") & "') ", _Czy_Konfiguracja, 0) = 0 Then
 
-            Tabela_WykonajPolecenie("INSERT INTO JK_H_Pro (JK_H_Pro_Aplikacja, JK_H_Pro_Formatka, JK_H_Pro_Grid_Nazwa, JK_H_Pro_Name, JK_H_Pro_Value) VALUES ('" & Aplikacja.Replace("'", "''") & "', '" & Formatka.Replace("'", "''") & "','" & Element.Replace("'", "''") & "', '" & Pro_Name.Replace("'", "''") & "', '" & Pro_Value.Replace("'", "''") & "')", _Czy_Konfiguracja, 0)
+            Tabela_WykonajPolecenie("INSERT INTO JK_H_Pro (JK_H_Pro_Aplikacja, JK_H_Pro_Formatka, JK_H_Pro_Grid_Nazwa, JK_H_Pro_Name, JK_H_Pro_Value) VALUES (N'" & Aplikacja.Replace("'", "''") & "', N'" & Formatka.Replace("'", "''") & "',N'" & Element.Replace("'", "''") & "', N'" & Pro_Name.Replace("'", "''") & "', N'" & Pro_Value.Replace("'", "''") & "')", _Czy_Konfiguracja, 0)
 
         End If
 
@@ -220,9 +220,9 @@ Public Module JK_Hydra
                         _NazwyKolumn = JK_Czy_Puste(_NazwyKolumn, ",", True) & _Alias.Trim
                         '</Nazwy kolumn>
                     Case "String", "DateTime"
-                        ' DateTime values go through CStr, so they are quoted in the current
-                        ' culture's date format, not a fixed SQL format.
-                        _WartosciProperty = JK_Czy_Puste(_WartosciProperty, ",", True) & "'" & CStr(Wartosc).Replace("'", "''") & "'"
+                        ' DateTime values are quoted in a fixed ISO 8601 format, independent of
+                        ' the current culture.
+                        _WartosciProperty = JK_Czy_Puste(_WartosciProperty, ",", True) & "'" & If(TypeOf Wartosc Is DateTime, CDate(Wartosc).ToString("yyyy-MM-dd'T'HH:mm:ss.fff", Globalization.CultureInfo.InvariantCulture), CStr(Wartosc)).Replace("'", "''") & "'"
                         '<Nazwy kolumn>
                         _NazwyKolumn = JK_Czy_Puste(_NazwyKolumn, ",", True) & _Alias.Trim
                         '</Nazwy kolumn>
@@ -275,7 +275,7 @@ Public Module JK_Hydra
                     Case "Int32", "Decimal", "Double"
                         _WartosciProperty = JK_Czy_Puste(_WartosciProperty, ",", True) & Wartosc.ToString().Replace(",", ".")
                     Case "String", "DateTime"
-                        _WartosciProperty = JK_Czy_Puste(_WartosciProperty, ",", True) & "'" & CStr(Wartosc).Replace("'", "''") & "'"
+                        _WartosciProperty = JK_Czy_Puste(_WartosciProperty, ",", True) & "'" & If(TypeOf Wartosc Is DateTime, CDate(Wartosc).ToString("yyyy-MM-dd'T'HH:mm:ss.fff", Globalization.CultureInfo.InvariantCulture), CStr(Wartosc)).Replace("'", "''") & "'"
 
                     Case Else
                         Dim _Typx As Object = Wartosc.GetType.Name
@@ -330,7 +330,7 @@ Public Module JK_Hydra
 
             ' With tryParents set to True, the lookup falls back to parent cultures when the
             ' current culture has no resource set of its own.
-            JK_Grid_Lista_Ikon = My.Resources.ResourceManager.GetResourceSet(Globalization.CultureInfo.CurrentCulture, False, True)
+            JK_Grid_Lista_Ikon = My.Resources.ResourceManager.GetResourceSet(Globalization.CultureInfo.CurrentCulture, True, True)
 
             For Each ic In JK_Grid_Lista_Ikon
 
