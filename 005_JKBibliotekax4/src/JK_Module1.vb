@@ -67,7 +67,7 @@ Public Module JK_Module1
                 ElseIf Mid(_Komunikat, 1, 2) = "#P" Then
                     Form_StatusTree_Opis_AddNew(JK_TreeView._TN_Status.Ostrzezenie, Mid(_Komunikat, 3), JK_TreeView._TN_Poziom.Current_Node, -1, JK_Funkcje_Graficzne._TN_Image.Uwaga, False, JK_Funkcje_Graficzne._Tlo.Pomaranczowy, JK_TreeView._TN_Poziom.Top_of_Top)
                 Else
-                    Form_StatusTree_Opis_AddNew(JK_TreeView._TN_Status.Normalny, Mid(_Komunikat, 3), JK_TreeView._TN_Poziom.Current_Node, -1, JK_Funkcje_Graficzne._TN_Image.Uwaga, False, JK_Funkcje_Graficzne._Tlo.Bialy, JK_TreeView._TN_Poziom.Top_of_Top)
+                    Form_StatusTree_Opis_AddNew(JK_TreeView._TN_Status.Normalny, _Komunikat, JK_TreeView._TN_Poziom.Current_Node, -1, JK_Funkcje_Graficzne._TN_Image.Uwaga, False, JK_Funkcje_Graficzne._Tlo.Bialy, JK_TreeView._TN_Poziom.Top_of_Top)
                 End If
             Else
                 Form_Status_Dodaj_Opis(_Bledy_Ostatni_Komunikat, False)
