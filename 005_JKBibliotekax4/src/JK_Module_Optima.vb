@@ -618,8 +618,8 @@ Public Module JK_Module_Optima
                         End Try
                     End If
                 Catch ex As Exception
-                    Form_Status_Dodaj_Opis("#PBłąd dodawania kontrahenta: " & _Nazwa.Trim & " , NIP: " & _Podmiot.NipE & "|Użyję kontrahenta: !NIEOKREŚLONY!")
-                    Form_StatusTree_Opis_AddNew(_TN_Status.Blad, "Błąd dodawania kontrahenta: " & _Nazwa.Trim & " , NIP: " & _Podmiot.NipE & "|Użyję kontrahenta: !NIEOKREŚLONY!", _TN_Poziom.Current_Node, , _TN_Image.Uwaga, , _Tlo.Czerwony)
+                    Form_Status_Dodaj_Opis("#PBłąd dodawania kontrahenta: " & _Nazwa.Trim & " , NIP: " & _NipE & "|Użyję kontrahenta: !NIEOKREŚLONY!")
+                    Form_StatusTree_Opis_AddNew(_TN_Status.Blad, "Błąd dodawania kontrahenta: " & _Nazwa.Trim & " , NIP: " & _NipE & "|Użyję kontrahenta: !NIEOKREŚLONY!", _TN_Poziom.Current_Node, , _TN_Image.Uwaga, , _Tlo.Czerwony)
                     _NIP = ""
                     Return JK_OPT_Dodaj_KNT_dla_VAT(JK_OPT_Login, JK_OPT_Sesja, _DokumentVAT, True, _czy_Dodatkowe, _Dodatkowe, "", _NipE, _Nazwa, _KodPocztowy, _Miasto, _Ulica, _Telefon, _Email, "Polska")
 
