@@ -10,7 +10,7 @@ Public Module JK_Reduktor_Pamieci
 
         Try
             JK_proc = System.Diagnostics.Process.GetCurrentProcess
-            SetProcessWorkingSetSize(JK_proc.Handle.ToInt64, -1, -1)
+            SetProcessWorkingSetSize(JK_proc.Handle.ToInt64, New IntPtr(-1), New IntPtr(-1))
 
         Catch ex As Exception
         End Try
@@ -18,7 +18,7 @@ Public Module JK_Reduktor_Pamieci
     End Sub
 
     <System.Runtime.InteropServices.DllImport("kernel32.dll", CharSet:=System.Runtime.InteropServices.CharSet.Auto, SetLastError:=True)>
-    Private Function SetProcessWorkingSetSize(procHandle As IntPtr, min As Integer, max As Integer) As Boolean
+    Private Function SetProcessWorkingSetSize(procHandle As IntPtr, min As IntPtr, max As IntPtr) As Boolean
     End Function
 
 End Module
