@@ -40,9 +40,9 @@ Public Module JK_Spliter
 
         If _load = True Then Exit Sub
 
-        ' Only a move made while the container has focus, as in a user drag, is saved; other
+        ' Only a move made while the container itself has focus, as in a user drag, is saved; other
         ' moves, such as from resizing, are undone by reloading the stored distance.
-        If sender.ContainsFocus = True Then
+        If sender.Focused = True Then
             JK_Rejestry.Rejestr_ZapiszPath("Ustawienia okien", sender.Name, sender.SplitterDistance.ToString, False)
         Else
             sender.SplitterDistance = CInt(JK_Rejestry.Rejestr_OdczytajPath_DopiszJakNieMa("Ustawienia okien", sender.Name, sender.SplitterDistance.ToString))
