@@ -184,10 +184,9 @@ Public Class JK_Struktury
 
             Pozycje(Pozycje.Length - 1) = Pozycja
             RazemNetto += Pozycja.Cena_Netto
-            ' StawkaVAT is a percentage. VAT is rounded per line to whole units, halves to even:
-            ' net 50 at 5 gives 2.5, stored as 2; net 100.50 at 23 gives 23.115, stored as 23. So
+            ' StawkaVAT is a percentage. VAT is rounded per line to cents, halves to even, so
             ' RazemVAT can differ from rounding the total net times the rate.
-            RazemVAT += Math.Round(Pozycja.Cena_Netto * (Pozycja.StawkaVAT / 100))
+            RazemVAT += Math.Round(Pozycja.Cena_Netto * (Pozycja.StawkaVAT / 100), 2)
             ' Recomputed on every call, so it always equals RazemNetto + RazemVAT.
             RazemBrutto = RazemNetto + RazemVAT
         End Sub
