@@ -38,6 +38,7 @@ Public Class JK_TabControl
                     If tc.RadioButton.Visible And Not tc.RadioButton.Checked Then
                         tc.RadioButton.Checked = True
                         JK_TabControl_TabPages.Item(_TabIndex).RadioButton.Visible = False
+                        RadioButton_Click(tc.RadioButton, EventArgs.Empty)
                         Exit Sub
                     End If
                 Next
@@ -48,6 +49,7 @@ Public Class JK_TabControl
     End Sub
     Public Sub JK_TabControl_Page_Select(_TabIndex As Int32)
         JK_TabControl_TabPages.Item(_TabIndex).RadioButton.Checked = True
+        RadioButton_Click(JK_TabControl_TabPages.Item(_TabIndex).RadioButton, EventArgs.Empty)
     End Sub
     ''' <summary>
     ''' Copies the designer button's look, adds a hidden panel and returns the new page's index.
@@ -121,7 +123,7 @@ Public Class JK_TabControl
         If Not IsNothing(JK_TabControl_Page_Border_Color) Then
             Dim _c As Color = JK_TabControl_Page_Border_Color
             Dim _w As Int32 = JK_TabControl_Border_Width
-            ControlPaint.DrawBorder(e.Graphics, New Rectangle(e.ClipRectangle.Left, e.ClipRectangle.Top, e.ClipRectangle.Width, e.ClipRectangle.Height), _c, _w, ButtonBorderStyle.Solid, _c, _w, ButtonBorderStyle.Solid, _c, _w, ButtonBorderStyle.Solid, _c, _w, ButtonBorderStyle.Solid)
+            ControlPaint.DrawBorder(e.Graphics, DirectCast(sender, Control).ClientRectangle, _c, _w, ButtonBorderStyle.Solid, _c, _w, ButtonBorderStyle.Solid, _c, _w, ButtonBorderStyle.Solid, _c, _w, ButtonBorderStyle.Solid)
         End If
     End Sub
     ''' <summary>
@@ -151,7 +153,7 @@ Public Class JK_TabControl
         If Not IsNothing(JK_TabControl_Page_Border_Color) Then
             Dim _c As Color = JK_TabControl_Page_Border_Color
             Dim _w As Int32 = JK_TabControl_Border_Width
-            ControlPaint.DrawBorder(e.Graphics, New Rectangle(e.ClipRectangle.Left, e.ClipRectangle.Top, e.ClipRectangle.Width, e.ClipRectangle.Height), _c, _w, ButtonBorderStyle.Solid, _c, _w, ButtonBorderStyle.Solid, _c, _w, ButtonBorderStyle.Solid, _c, _w, ButtonBorderStyle.Solid)
+            ControlPaint.DrawBorder(e.Graphics, DirectCast(sender, Control).ClientRectangle, _c, _w, ButtonBorderStyle.Solid, _c, _w, ButtonBorderStyle.Solid, _c, _w, ButtonBorderStyle.Solid, _c, _w, ButtonBorderStyle.Solid)
         End If
     End Sub
 
