@@ -144,7 +144,7 @@ Public Module JK_TreeView
                                  , False, 0)
         Else
             ' Without SQL the change is shown on screen only.
-            MsgBox("Form_StatusTree_Dodaj_Opis_wew (no SQL)")
+            System.Diagnostics.Debug.WriteLine("Form_StatusTree_Dodaj_Opis_wew (no SQL)")
         End If
     End Sub
 
@@ -268,6 +268,7 @@ Public Module JK_TreeView
         ' Drawing is suspended for the whole load and resumed after the last row.
         _TreeView.BeginUpdate()
         Dim _Root_ID As Integer = 0
+        Try
         ' The whole tree is replaced by the table contents.
         _TreeView.Nodes.Clear()
         Dim _Ikona As Object
@@ -333,7 +334,9 @@ Public Module JK_TreeView
                                        _Ikona
                                        )
         Next
+        Finally
         _TreeView.EndUpdate()
+        End Try
         Return _Root_ID 'zwraca Root_ID
     End Function
 
