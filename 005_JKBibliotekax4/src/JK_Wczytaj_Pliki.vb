@@ -19,13 +19,13 @@ Public Module JK_Wczytaj_Pliki
 
 
             'Create Connection
-            Dim Connection As OleDbConnection = New OleDbConnection(Tekst_Connection)
+            Using Connection As OleDbConnection = New OleDbConnection(Tekst_Connection)
             Connection.Open()
 
-            Dim Command As OleDbCommand = New OleDbCommand(Tekst_SQL, Connection)
+            Using Command As OleDbCommand = New OleDbCommand(Tekst_SQL, Connection)
 
             'Create DataAdapter
-            Dim DataAdapter As OleDbDataAdapter = New OleDbDataAdapter(Command)
+            Using DataAdapter As OleDbDataAdapter = New OleDbDataAdapter(Command)
 
             'Fill The DataTable
             DataAdapter.Fill(_Obiekt_DataTable)
@@ -35,6 +35,9 @@ Public Module JK_Wczytaj_Pliki
             Command.Dispose()
             Connection.Close()
             Connection.Dispose()
+            End Using
+            End Using
+            End Using
 
             'KorektaDanych
             Wczytaj_plik_CSV_KorektaDanych(_Obiekt_DataTable)
