@@ -117,8 +117,8 @@ Public Module Module_Form_StatusTree
 
         Module_JK_Licencja.JK_Czy_Demo_DLL("Dodaj_Opis")
 
-        If IsNothing(Form_StatusTree_Formatka) Then Form_StatusTree_Formatka = New JK_Form_StatusTree
-        If Form_StatusTree_Formatka.IsDisposed Then Form_StatusTree_Formatka = New JK_Form_StatusTree
+        If IsNothing(Form_StatusTree_Formatka) Then Exit Sub
+        If Form_StatusTree_Formatka.IsDisposed Then Exit Sub
         If Form_StatusTree_Formatka.Visible = False Then Form_StatusTree_Formatka.Show()
 
         Form_StatusTree_Formatka.Close()
