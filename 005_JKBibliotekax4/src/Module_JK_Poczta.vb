@@ -99,12 +99,11 @@ Public Module Module_JK_Poczta
             If Rejestr_Odczytaj("SMTP_Wylaczone", False) = "True" Then
                 'uzytkownik wylazyl, to pracuj na starym Systemie
                 Call JK_Wyslij_Poczte(_Do, _Temat, _Wiadomosc, False)
-                _Bledy_Ostatni_Komunikat = ""
-                Return True
+                Return _Bledy_Ostatni_Komunikat = ""
             End If
 
-            Dim JK_SMTP As Net.Mail.SmtpClient
-            Dim JK_Poczta As Net.Mail.MailMessage
+            Dim JK_SMTP As Net.Mail.SmtpClient = Nothing
+            Dim JK_Poczta As Net.Mail.MailMessage = Nothing
             Dim _Temp As String
             Try
                 JK_Poczta = New Net.Mail.MailMessage
@@ -156,6 +155,7 @@ Public Module Module_JK_Poczta
 
                 Catch ex As Exception
                     Call _Bledy_Obsluga_Komunikatow_Catch("#CBłąd (JK_Wyslij_PoczteSMTP => Załączniki)! ", ex, JK_Funkcje_Graficzne._Tlo.Czerwony, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga)
+                    Return False
                 End Try
 
                 'Wiadomość może być w postaci czystego Tekstu, HTML, lub RTF 
@@ -203,6 +203,9 @@ Public Module Module_JK_Poczta
             Catch ex As Exception
                 Call _Bledy_Obsluga_Komunikatow_Catch("#CBłąd (JK_Wyslij_PoczteSMTP)! ", ex, JK_Funkcje_Graficzne._Tlo.Czerwony, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga)
                 Return False
+            Finally
+                If JK_Poczta IsNot Nothing Then JK_Poczta.Dispose()
+                If JK_SMTP IsNot Nothing Then JK_SMTP.Dispose()
             End Try
         End If
 
@@ -210,8 +213,8 @@ Public Module Module_JK_Poczta
 
     'Wysyłanie poczty przez Protokuł SMTP
     Private Function jK_Wyslij_PoczteSMTP_GarlaTo(_Do As String, _Temat As String, _Wiadomosc As String, _Convert_RTF2Html As Boolean, _Is_HTML As Boolean, Optional _Lista_Zalacznikow As ArrayList = Nothing) As Boolean
-        Dim jK_SMTP As Net.Mail.SmtpClient
-        Dim jK_Poczta As Net.Mail.MailMessage
+        Dim jK_SMTP As Net.Mail.SmtpClient = Nothing
+        Dim jK_Poczta As Net.Mail.MailMessage = Nothing
         Try
             jK_Poczta = New Net.Mail.MailMessage
             If _Do.Trim.Length > 0 Then
@@ -262,6 +265,9 @@ Public Module Module_JK_Poczta
         Catch ex As Exception
             Call _Bledy_Obsluga_Komunikatow_Catch("#CBłąd (jK_Wyslij_PoczteSMTP_GarlaTo)! ", ex, JK_Funkcje_Graficzne._Tlo.Czerwony, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga)
             Return False
+        Finally
+            If jK_Poczta IsNot Nothing Then jK_Poczta.Dispose()
+            If jK_SMTP IsNot Nothing Then jK_SMTP.Dispose()
         End Try
     End Function
 
