@@ -18,6 +18,7 @@ Public Module Module_JK_TitleBarButton
     End Structure
 
     Private Declare Function GetWindowDC Lib "user32.dll" (ByVal hWnd As IntPtr) As IntPtr
+    Private Declare Function ReleaseDC Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal hDC As IntPtr) As Integer
 
     Public Const WM_NCPAINT = &H85
     Public Const WM_NCMOUSEMOVE As Integer = &HA0
@@ -43,7 +44,8 @@ Public Module Module_JK_TitleBarButton
             _JK_Title_Button.TitleBarButtonRectangle.X = _JK_Title_Button._Wolajacy.Width - ((_JK_Title_Button._Button_Nr - 1) * (21 + 2) + 10 + (3 * 21 + 13 + 10) - (3 * (21 + 2)))
         End If
 
-        Dim _graph As Graphics = Graphics.FromHdc(GetWindowDC(_JK_Title_Button._Wolajacy.Handle))
+        Dim _hdc As IntPtr = GetWindowDC(_JK_Title_Button._Wolajacy.Handle)
+        Dim _graph As Graphics = Graphics.FromHdc(_hdc)
 
         Dim _ourStringFormat As New StringFormat
         _ourStringFormat.LineAlignment = StringAlignment.Center
@@ -58,12 +60,15 @@ Public Module Module_JK_TitleBarButton
 
         _graph.TextRenderingHint = TextRenderingHint.ClearTypeGridFit
 
-        _graph.DrawImage(My.Resources.TitleButton_Niebieski_Pusty_24x24, _JK_Title_Button.TitleBarButtonRectangle.Left, _JK_Title_Button.TitleBarButtonRectangle.Top, _JK_Title_Button.TitleBarButtonRectangle.Width, _JK_Title_Button.TitleBarButtonRectangle.Height)
+        Using _tlo As Image = My.Resources.TitleButton_Niebieski_Pusty_24x24
+            _graph.DrawImage(_tlo, _JK_Title_Button.TitleBarButtonRectangle.Left, _JK_Title_Button.TitleBarButtonRectangle.Top, _JK_Title_Button.TitleBarButtonRectangle.Width, _JK_Title_Button.TitleBarButtonRectangle.Height)
+        End Using
         _graph.DrawImage(_JK_Title_Button._Ikona, _JK_Title_Button.TitleBarButtonRectangle.Left + 2, _JK_Title_Button.TitleBarButtonRectangle.Top + 2, _JK_Title_Button.TitleBarButtonRectangle.Width - 4, _JK_Title_Button.TitleBarButtonRectangle.Height - 4)
 
         _graph.DrawString(_JK_Title_Button._Tekst, _JK_Title_Button._Wolajacy.Font, Brushes.Black, _JK_Title_Button.TitleBarButtonRectangle, _ourStringFormat)
 
         _graph.Dispose()
+        ReleaseDC(_JK_Title_Button._Wolajacy.Handle, _hdc)
         _ourStringFormat.Dispose()
 
     End Sub
