@@ -204,6 +204,7 @@ Public Module Module_JK_Update
         Dim Czytanie As New System.IO.StreamReader(My.Computer.FileSystem.SpecialDirectories.Temp & "\" & My.Application.Info.AssemblyName & ".txt")
         Dim Wersja As String = ""
         Wersja = Czytanie.ReadToEnd
+        Czytanie.Close()
         Wersja = Wersja.Replace(".", "_")
         Pobieranie.FileName = My.Application.Info.AssemblyName & "_v" & Wersja & ".7z"
         Pobieranie.InitialDirectory = _Gdzie_Pobrac
@@ -321,8 +322,9 @@ Public Module Module_JK_Update
                         _Status.Button_Piorun.Visible = True
                         _Status.Button_Piorun.Enabled = True
                         _Status.Label1.Text = JK_Jezyk_Interfejsu_Oddaj("Kliknij aby ropocząć pobieranie aktualizacji")
-                        ' A handler is added each time a newer version is found on the same status
-                        ' form.
+                        ' The handler is removed first, so it stays attached only once on the same
+                        ' status form.
+                        RemoveHandler _Status.Button_Piorun.Click, AddressOf Aktualizacja_Pobieranie
                         AddHandler _Status.Button_Piorun.Click, AddressOf Aktualizacja_Pobieranie
                     Else
                         _Status.Form_Status_Dodaj_Opis_Jezyk("Posiadasz aktualną wersję!")
@@ -348,6 +350,12 @@ Public Module Module_JK_Update
 
         Catch ex As Exception
             Dim dd = 0
+            _Status.Form_Status_Dodaj_Opis_wew(ex.Message, False, JK_Form_Status.Form_Status_Dodaj_Opis_Kolory.Bialy)
+            _Status.Label1.Text = ""
+            _Status.Button_Zamknij.Enabled = True
+            If IsNothing(_Wolajacy) = False Then
+                _Wolajacy.Enabled = True
+            End If
 
         End Try
 
