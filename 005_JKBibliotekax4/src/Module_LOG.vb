@@ -59,8 +59,10 @@ Public Module Module_LOG
             ' The file name is appended directly to this path, so the path has to end with a
             ' separator. Upper-casing matches the case-insensitive comparison below.
             LOG_Sciezka = JK_LastChar(_Sciezka_Do_LOG.Trim.ToUpper, "\")
-        Else
+        ElseIf _Nazwa_Klucza_Rejestru.Trim.ToUpper = "Ścieżka do plików LOG".Trim.ToUpper Then
             LOG_Sciezka = writeFileLOG_Path_Old
+        Else
+            LOG_Sciezka = Rejestr_Odczytaj_DopiszJakNieMa(_Nazwa_Klucza_Rejestru, JK_LastChar(My.Application.Info.DirectoryPath, "\"))
         End If
 
         ' Sprawdzamy czy program pracuje kilka dni to zmieniamy plik
