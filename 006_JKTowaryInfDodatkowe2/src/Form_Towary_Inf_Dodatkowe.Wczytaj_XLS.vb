@@ -109,16 +109,17 @@ Partial Public Class Form_Towary_Inf_Dodatkowe
 
                         ' A worksheet is addressed as a table by its name followed by "$".
                         Dim sqlStr As String = "SELECT " & Arkusz_Kolumny & " FROM [" & Arkusz_Nazwa & "$]"
-                        Dim con As New OleDbConnection(conStr)
+                        Dim dt As New DataTable
+                        Using con As New OleDbConnection(conStr)
                         con.Open()
                         Dim cmd As New OleDbCommand(sqlStr, con)
                         Dim oleDA As New OleDbDataAdapter(cmd)
-                        Dim dt As New DataTable
                         oleDA.Fill(dt)
                         oleDA.Dispose()
                         cmd.Dispose()
                         con.Close()
                         con.Dispose()
+                        End Using
 
                         Select Case Arkusz
 
