@@ -161,8 +161,8 @@ Partial Public Class JK_Magazyn
             If e.Row.Index > -1 Then
 
                 '' Przeterminowany
-                If String.Format(DGV_WZ.Rows(e.Row.Index).Cells("DGV_WZ_DATA").Value, "yyyy-MM-dd") <= String.Format(DGV_WZ.Rows(e.Row.Index).Cells("DGV_WZ_TERMIN").Value, "yyyy-MM-dd") And _
-                   String.Format(DGV_WZ.Rows(e.Row.Index).Cells("DGV_WZ_TERMIN").Value, "yyyy-MM-dd") < String.Format(Tabela_Select("top(1) getdate()", "cdn.tranag", "", "", False, 0).Rows(0)(0), "yyyy-MM-dd") Then
+                If Format(CDate(DGV_WZ.Rows(e.Row.Index).Cells("DGV_WZ_DATA").Value), "yyyy-MM-dd") <= Format(CDate(DGV_WZ.Rows(e.Row.Index).Cells("DGV_WZ_TERMIN").Value), "yyyy-MM-dd") And _
+                   Format(CDate(DGV_WZ.Rows(e.Row.Index).Cells("DGV_WZ_TERMIN").Value), "yyyy-MM-dd") < Format(CDate(Tabela_Select("top(1) getdate()", "cdn.tranag", "", "", False, 0).Rows(0)(0)), "yyyy-MM-dd") Then
 
                     ' A red bell marks an overdue document: issue date not after its deadline, and
                     ' deadline before today. Today comes from the server's getdate(), not the
