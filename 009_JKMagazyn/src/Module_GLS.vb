@@ -67,8 +67,8 @@ Module Module_GLS
                             Try
 
                                 ' This rounds up. A weight of 25 with a parcel weight of 10 gives
-                                ' 25 \ 10 = 2, and 2.5 ≠ 2, so 3 parcels.
-                                Dim Ilosc As Integer = DT.Rows(0).Item("Waga") \ CInt(_Waga_paczki_kg) + IIf(DT.Rows(0).Item("Waga") \ CInt(_Waga_paczki_kg) <> DT.Rows(0).Item("Waga") / CInt(_Waga_paczki_kg), 1, 0)
+                                ' 2.5, so 3 parcels.
+                                Dim Ilosc As Integer = CInt(Math.Ceiling(CDbl(DT.Rows(0).Item("Waga")) / CInt(_Waga_paczki_kg)))
 
                                 ' Counts document lines whose Twr_Typ is 1; more than one such
                                 ' line, or a weight above one parcel, opens the count dialog.
