@@ -46,6 +46,8 @@ Module Module_Kolektor
 
             Dim _Odczyt As StreamReader = New StreamReader("dane.txt")
 
+            Try
+
             Dim _Text As String = ""
 
             Do While True
@@ -89,7 +91,9 @@ Module Module_Kolektor
 
             Loop
 
-            _Odczyt.Close()
+            Finally
+                _Odczyt.Close()
+            End Try
 
             System.IO.File.Delete("dane.txt")
 
