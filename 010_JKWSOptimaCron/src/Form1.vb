@@ -245,7 +245,7 @@ Public Class Form1
         If IsNumeric(_czyliczba) = True Then
             ' A fractional value fails this test. For "2,5", CInt gives 2 and CDbl gives 2.5, so
             ' the difference is -0.5, not 0.
-            If CInt(_czyliczba) - CDbl(_czyliczba) = 0 Then
+            If CDbl(_czyliczba) >= Integer.MinValue AndAlso CDbl(_czyliczba) <= Integer.MaxValue AndAlso CInt(_czyliczba) - CDbl(_czyliczba) = 0 Then
                 Return _Odp_OK
             Else
                 _writeFileLOG(_Funkcja_Wolajaca & " - Liczba: " & _par & " nie jest typu Integer")
