@@ -33,13 +33,13 @@ Partial Public Module GenerujDokumenty
                         Case "TrN_TypNB".Trim.ToUpper
                             If el(2).ToString.Trim <> "" Then _Nag.TypNB = el(2).ToString.Trim
                         Case "TrN_FPlId".Trim.ToUpper
-                            If el(2).ToString.Trim <> "" Then _Nag.FormaPlatnosci = Sesja.CreateObject("CDN.FormyPlatnosci").Item("FPl_FPlId=" & el(2).ToString.Trim)
+                            If el(2).ToString.Trim <> "" Then _Nag.FormaPlatnosci = Sesja.CreateObject("CDN.FormyPlatnosci").Item("FPl_FPlId=" & Long.Parse(el(2).ToString.Trim))
                         Case "TrN_Termin".Trim.ToUpper
                             If el(2).ToString.Trim <> "" Then _Nag.Termin = el(2).ToString.Trim
                         Case "TrN_PodID".Trim.ToUpper
-                            If el(2).ToString.Trim <> "" Then _Nag.Podmiot = Sesja.CreateObject("CDN.Kontrahenci").Item("KnT_KnTID=" & el(2).ToString.Trim)
+                            If el(2).ToString.Trim <> "" Then _Nag.Podmiot = Sesja.CreateObject("CDN.Kontrahenci").Item("KnT_KnTID=" & Long.Parse(el(2).ToString.Trim))
                         Case "TrN_OdbID".Trim.ToUpper
-                            If el(2).ToString.Trim <> "" Then _Nag.Odbiorca = Sesja.CreateObject("CDN.Kontrahenci").Item("KnT_KnTID=" & el(2).ToString.Trim)
+                            If el(2).ToString.Trim <> "" Then _Nag.Odbiorca = Sesja.CreateObject("CDN.Kontrahenci").Item("KnT_KnTID=" & Long.Parse(el(2).ToString.Trim))
                         Case "TrN_MagZrdId".Trim.ToUpper
                             If el(2).ToString.Trim <> "" Then _Nag.MagazynZrodlowyID = el(2).ToString.Trim
                         Case "TrN_Waluta".Trim.ToUpper
