@@ -15,10 +15,11 @@ Partial Public Module GenerujDokumenty
                     Wylogowanie_Z_Optimy()
                     Return Return_Blad("Niepoprawna nazwa bazy: " & _NazaBazy)
                 End If
+                _NazaBazy = _NazaBazy.Trim
                 Dim _DT_Bazy As DataTable = Tabela_Select("*", "CDN.Bazy", "Baz_Nazwa='" & _NazaBazy & "'", "", True, 0)
                 If _DT_Bazy.Rows.Count = 0 Then
                     Dim strCon_CDN As String = "Data Source=" & _Serwer & ";" & "Initial Catalog=" & _Serwer_Baza & ";" & IIf(_Serwer_Integrated_Security, "Integrated Security=True", "user id=" & _Serwer_User & ";password=" & _Serwer_Haslo).ToString()
-                    Dim cnJK As SqlConnection = New SqlConnection(strCon_CDN)
+                    Using cnJK As SqlConnection = New SqlConnection(strCon_CDN)
                     cnJK.Open()
                     Dim cmJK As SqlCommand = New SqlCommand
                     cmJK.Connection = cnJK
@@ -82,6 +83,7 @@ Partial Public Module GenerujDokumenty
                     cmJK.CommandText = _strSQL
                     cmJK.ExecuteNonQuery()
                     cnJK.Close()
+                    End Using
 
 
                     Dim Sesja = Login.CreateSession
@@ -114,6 +116,7 @@ Partial Public Module GenerujDokumenty
             If Not Nazwa_Bazy_Poprawna(_NazaBazy) Then
                 Return Return_Blad("Niepoprawna nazwa bazy: " & _NazaBazy)
             End If
+            _NazaBazy = _NazaBazy.Trim
             Dim _DT_Bazy As DataTable = Tabela_Select("*", "CDN.Bazy", "Baz_Nazwa='" & _NazaBazy & "'", "", True, 0)
             If _DT_Bazy.Rows.Count <> 0 Then
                 Dim nazwa_poln As String = "BACKUP DATABASE CDN_" & _NazaBazy.Trim & " TO DISK = '" & JK_LastChar(JK_Rejestry.Rejestr_Odczytaj("Scieżka do kopii baz Optimy", False).ToString.Trim, "\") & _NazaBazy.Trim & "_" & Format(Now, "yyyyMMdd_HHmmss") & ".bac'"
@@ -131,10 +134,11 @@ Partial Public Module GenerujDokumenty
             If Not Nazwa_Bazy_Poprawna(_NazaBazy) Then
                 Return Return_Blad("Niepoprawna nazwa bazy: " & _NazaBazy)
             End If
+            _NazaBazy = _NazaBazy.Trim
             Dim _DT_Bazy As DataTable = Tabela_Select("*", "CDN.Bazy", "Baz_Nazwa='" & _NazaBazy & "'", "", True, 0)
             If _DT_Bazy.Rows.Count <> 0 Then
                 Dim strCon_CDN As String = "Data Source=" & _Serwer & ";" & "Initial Catalog=" & _Serwer_Baza & ";" & IIf(_Serwer_Integrated_Security, "Integrated Security=True", "user id=" & _Serwer_User & ";password=" & _Serwer_Haslo).ToString()
-                Dim cnCC As SqlConnection = New SqlConnection(strCon_CDN)
+                Using cnCC As SqlConnection = New SqlConnection(strCon_CDN)
                 cnCC.Open()
                 Dim cmCC As SqlCommand = New SqlCommand
                 cmCC.Connection = cnCC
@@ -151,9 +155,20 @@ Partial Public Module GenerujDokumenty
                 _strSQL = _strSQL & "RESTORE DATABASE CDN_" & _NazaBazy & " FROM DISK = '" & JK_LastChar(JK_Rejestry.Rejestr_Odczytaj("Scieżka do kopii baz Optimy", False).ToString.Trim, "\") & Replace(_NazaBazyWzoru.Trim, "'", "''") & ".bac' WITH FILE = 1" & vbCrLf
 
                 cmCC.CommandText = _strSQL
-                cmCC.ExecuteNonQuery()
+                Try
+                    cmCC.ExecuteNonQuery()
+                Catch
+                    ' A failing reset must not hide the restore's own error.
+                    Try
+                        cmCC.CommandText = "USE master" & vbCrLf & "ALTER DATABASE [CDN_" & _NazaBazy & "] SET MULTI_USER" & vbCrLf
+                        cmCC.ExecuteNonQuery()
+                    Catch
+                    End Try
+                    Throw
+                End Try
                 cnCC.Close()
                 Return Return_OK()
+                End Using
             Else
                 Return Return_Blad("Baza o nazwie: " & _NazaBazy & " NIE istnieje!")
             End If
