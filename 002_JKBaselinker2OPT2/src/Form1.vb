@@ -184,6 +184,7 @@ Partial Public Class Form1
         Dim Plik_SQL As New StreamReader(JK_LastChar(My.Application.Info.DirectoryPath, "\") & "sql.txt")
         Dim Skrypt_SQL As String = ""
         Skrypt_SQL = Plik_SQL.ReadToEnd()
+        Plik_SQL.Close()
         Dim Polecenie_SQL As String = ""
         ' type 'U' limits the check to user tables. The script therefore runs only while
         ' dbo.JK_Baselinker2OPT2 is missing, so calling this on every start leaves an existing
