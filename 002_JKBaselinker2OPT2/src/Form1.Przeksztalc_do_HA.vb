@@ -237,9 +237,9 @@ Partial Public Class Form1
 
         Me.Enabled = True
         JK_Bibliotekax_4.JK_Powiedz(False)
-        Timer_Odswiez_RO.Enabled = IIf(JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Automatycznie importuj RO <Tak/Nie>").ToString.Trim.ToUpper = "TAK", True, False)
         ' Minutes become seconds, e.g. 15 gives 900.
         _Czas_Sek_Do = JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Importuj RO automatycznie co ilość minut").ToString.Trim * 60
+        Timer_Odswiez_RO.Enabled = IIf(JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Automatycznie importuj RO <Tak/Nie>").ToString.Trim.ToUpper = "TAK", True, False)
 
     End Sub
 
