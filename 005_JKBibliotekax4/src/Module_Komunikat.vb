@@ -142,7 +142,9 @@ Public Module Module_Komunikat
             ' DialogResult.None, not the user's choice.
             frm.Show()
         Else
-            Return frm.ShowDialog(_Okno_Nadrzedne)
+            Dim _Odpowiedz As DialogResult = frm.ShowDialog(_Okno_Nadrzedne)
+            frm.Dispose()
+            Return _Odpowiedz
         End If
     End Function
 End Module
