@@ -422,11 +422,11 @@ Public Class JK_Form_StatusTree
         If _Czy_Jest_SQL Then
             Dim sql_Wartosci_Insert As String
             ' Values must follow the column list in the Tabela_Insert call below, from
-            ' StatusTree_Kolor to StatusTree_Ikona. Apostrophes are doubled for SQL, and double
-            ' quotes are doubled as well. getdate() stamps the server's time.
+            ' StatusTree_Kolor to StatusTree_Ikona. Apostrophes are doubled for SQL. getdate()
+            ' stamps the server's time.
             sql_Wartosci_Insert = CInt(_kolor) & ",'" & _
                  My.Application.Info.AssemblyName.Trim.Replace("'", "''") & "','" & My.Computer.Name.Trim.Replace("'", "''") & "'," & _ParentID & ", getdate() ,'" &
-                 Tekst.Replace("'", "''").Replace("""", """""") & "'," &
+                 Tekst.Replace("'", "''") & "'," &
                  CInt(_Status) &
                  ",'" & _Ikona.ToString & "'"
 
@@ -488,7 +488,7 @@ Public Class JK_Form_StatusTree
             WczytajTree(1)
 
             If Me.RB_Wszystko.Checked Then
-                Dim TNode As TreeNode = JK_TreeView.JK_TreeView_Dodaj_TreeNode(False, Me.TreeView_Status_ALL, _ParentID, JK_TreeView.JK_StatusTree_Current_ID, Tekst.Replace("'", "''").Replace("""", """"""), _Status, _kolor, _Ikona)
+                Dim TNode As TreeNode = JK_TreeView.JK_TreeView_Dodaj_TreeNode(False, Me.TreeView_Status_ALL, _ParentID, JK_TreeView.JK_StatusTree_Current_ID, Tekst, _Status, _kolor, _Ikona)
                 TreeView_Status_ALL.SelectedNode = TNode
             End If
         End If
