@@ -351,7 +351,7 @@ Public Class JK_Form_StatusTree
                 End If
             End If
         Else
-            MsgBox("no SQL")
+            System.Diagnostics.Debug.WriteLine("no SQL")
         End If
 
         Application.DoEvents()
@@ -436,7 +436,7 @@ Public Class JK_Form_StatusTree
 
             oo()
         Else
-            MsgBox("Form_StatusTree_Dodaj_Opis_wew (no SQL)")
+            System.Diagnostics.Debug.WriteLine("Form_StatusTree_Dodaj_Opis_wew (no SQL)")
 
             oo()
         End If
