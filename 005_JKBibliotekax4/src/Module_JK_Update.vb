@@ -384,6 +384,7 @@ Public Module Module_JK_Update
                     _Status.Button_Piorun.Visible = True
                     _Status.Button_Piorun.Enabled = True
                     _Status.Label1.Text = JK_Jezyk_Interfejsu_Oddaj("Kliknij aby ropocząć pobieranie aktualizacji")
+                    RemoveHandler _Status.Button_Piorun.Click, AddressOf Aktualizacja_Pobieranie
                     AddHandler _Status.Button_Piorun.Click, AddressOf Aktualizacja_Pobieranie
                 Else
                     _Status.Form_Status_Dodaj_Opis_Jezyk("Posiadasz aktualną wersję!")
