@@ -894,6 +894,7 @@ Public Module Module_JK_Tabele
             Dim Tekst_SQL As String = ""
             Dim SR As New System.IO.StreamReader(Module_JK_Funkcje.JK_LastChar(My.Application.Info.DirectoryPath, "\") & _Nazwa_Pliku_SQL)
             Tekst_SQL = SR.ReadToEnd
+            SR.Close()
             Call Tabela_WykonajPolecenie(Tekst_SQL, _Czy_Konfiguracja)
 
         End If
