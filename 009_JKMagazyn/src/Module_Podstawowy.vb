@@ -1076,6 +1076,7 @@ Module Module_Podstawowy
             Dim Plik_SQl As System.IO.StreamReader
             Plik_SQl = New System.IO.StreamReader(JK_LastChar(My.Application.Info.DirectoryPath, "\") & "sql.txt")
             Tabela_WykonajPolecenie(Plik_SQl.ReadToEnd)
+            Plik_SQl.Close()
         End If
     End Sub
     ''' <summary>

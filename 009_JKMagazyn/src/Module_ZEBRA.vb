@@ -33,6 +33,7 @@ Module Module_ZEBRA
         Dim _Etykieta As String
         Dim objReader As New StreamReader(JK_LastChar(ZEBRA_sciezka_do_etykiet, "\") & ZEBRA_nazwa_etykiety_Karton)
         Dim _Wzor_Etykiety As String = objReader.ReadToEnd()
+        objReader.Close()
         Dim _ZCPoPrzecinku As Integer = 2
         Try
             _ZCPoPrzecinku = CInt(ZEBRA_ceny_cale_ile_po_przecinku)
@@ -281,6 +282,7 @@ Module Module_ZEBRA
         Dim _Etykieta As String
         Dim objReader As New StreamReader(JK_LastChar(ZEBRA_sciezka_do_etykiet, "\") & ZEBRA_nazwa_etykiety)
         Dim _Wzor_Etykiety As String = objReader.ReadToEnd()
+        objReader.Close()
         Dim _ZCPoPrzecinku As Integer = 2
         Try
             _ZCPoPrzecinku = CInt(ZEBRA_ceny_cale_ile_po_przecinku)
