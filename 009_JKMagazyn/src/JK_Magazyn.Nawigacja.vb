@@ -375,7 +375,7 @@ Partial Public Class JK_Magazyn
     Private Sub Timer_DataGodzina_Tick(sender As Object, e As EventArgs) Handles Timer_DataGodzina.Tick
         ' The clock shows server time, not terminal time.
         Dim _Data_Pomoc As String = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("top(1) getdate()", "cdn.tranag", "", "", False, 0).Rows(0)(0)
-        SS_Dolny.Items("Data").Text = Mid(String.Format(CDate(_Data_Pomoc), "yyyy-MM-dd HH:mm"), 1, 16)
+        SS_Dolny.Items("Data").Text = Mid(Format(CDate(_Data_Pomoc), "yyyy-MM-dd HH:mm"), 1, 16)
         SS_Dolny.Refresh()
     End Sub
 
