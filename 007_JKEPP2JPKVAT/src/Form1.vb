@@ -194,6 +194,7 @@ Public Class Form1
                 pok_fak = New ArrayList
                 pozycje_bloku = New ArrayList
                 tresc_pliku = sr.ReadToEnd
+                sr.Close()
                 ' The file must contain an [INFO] marker, and the INFO part needs at least 11
                 ' comma fields. Otherwise the index error is reported by the outer Catch.
                 tresc = tresc_pliku.Split({"[INFO]"}, StringSplitOptions.None)
@@ -335,6 +336,8 @@ Public Class Form1
                 Wczytaj_PLIK = True
 
             Catch ex As Exception
+                If Not IsNothing(sw) Then sw.Close()
+                If Not IsNothing(sr) Then sr.Close()
 
                 module_jk_progres.JK_Progres_Ukryj(JK_Progres)
                 JK_Komunikat(_Tlo.Bialy, _Ikona.ICO_Uwaga, "Błąd", ex.Message, "", _Button_Ikona.ICO_Brak, "", _Button_Ikona.ICO_OK, True, -1, DialogResult.OK)
