@@ -61,7 +61,7 @@ Public Module Module_JK_Tabele
 
 
             '3. Create connection to dBaseIV file.
-            Dim cnn As System.Data.OleDb.OleDbConnection = New System.Data.OleDb.OleDbConnection(strCnn)
+            Using cnn As System.Data.OleDb.OleDbConnection = New System.Data.OleDb.OleDbConnection(strCnn)
             cnn.Open()
 
             '4. Create DataAdapter to get records from dbf file.
@@ -72,6 +72,7 @@ Public Module Module_JK_Tabele
             da.Fill(ds, "MydBase")
 
             Tabela_Select_DBFIV = ds.Tables("MydBase")
+            End Using
 
             _Bledy_Ostatni_Komunikat = ""
 
