@@ -528,12 +528,13 @@ Partial Public Class Form1
                         End If
                     End If
 
-                    Call JK_Module_Optima.Wylogowanie(Nothing, False)
                 Catch ex As Exception
                     ' _Dane_Linii_Numer names the field and value being read when the error hit.
                     ' An error ends the import; invoices already saved stay saved, and LastID
                     ' points at the last of them.
                     Call JK_Module1._Bledy_Obsluga_Komunikatow_Catch("#CBłąd: ( " & _Dane_Linii_Numer & " ) ", ex, JK_Funkcje_Graficzne._Tlo.Czerwony, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga)
+                Finally
+                    Call JK_Module_Optima.Wylogowanie(Nothing, False)
                 End Try
             End If
 
