@@ -361,7 +361,8 @@ Public Class Form1_Tests
 
     <Fact>
     Public Sub Listy_statusow_i_magazynow_z_API_a_wybor_eMail_NIP_zapamietany()
-        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom()
+        ' Ilość minut autoimportu, która nie jest liczbą, nie przerywa startu.
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(_Dodatkowe:=New Dictionary(Of String, String) From {{"Importuj RO automatycznie co ilość minut", "x"}})
             Dim _Pokazane = Function(_Przycisk As String) As String
                                 Kontrolka(Of Button)(_Forma, _Przycisk).PerformClick()
                                 Application.DoEvents()

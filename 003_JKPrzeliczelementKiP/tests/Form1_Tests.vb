@@ -67,6 +67,8 @@ Public Class Form1_Tests
             Assert.Empty(Status_Od(_Od))
 
             Module_JK_Licencja._Czy_Wersja_Demo = False
+            ' Wypłata pracownika, którego nie ma w ERP, idzie pierwsza: zgłoszona, reszta liczona dalej.
+            Sql(_Firma, "INSERT INTO CDN.Wyplaty (WPL_WplId, WPL_LplId, WPL_PraId, WPL_OkresOd, WPL_OkresDo) VALUES (9, 1, 3, '2026-11-01', '2026-11-30')")
             Dim _Katalog As String = Environment.CurrentDirectory
             Try
                 _Przycisk.PerformClick()
@@ -86,6 +88,7 @@ Public Class Form1_Tests
             Dim _Status As String() = Status_Od(_Od)
             Assert.Contains("Przeliczam element dla : [KOWALSKI] Kowalski Jan", _Status)
             Assert.Contains(_Status, Function(s) s.StartsWith("Pracownik NOWAK nie ma elementu (Premia uznaniowa)"))
+            Assert.Contains(_Status, Function(s) s.StartsWith("Pracownika 3 nie ma w liście płac!"))
             Assert.Equal("Zakonczono przeliczanie elementów.", _Status.Last)
         End Using
     End Sub

@@ -59,6 +59,15 @@ Public Class Module_JK_Tabele_Tests
     End Sub
 
     <Fact>
+    Public Sub Status_zapisuje_apostrof_i_cudzyslow_tak_jak_podane()
+        Using _Okna As New Okna_Dialogowe
+            Polacz(_Okna)
+            Module_Form_Status.Form_Status_Dodaj_Opis("Plik ""a.txt"" i 'b'")
+            Assert.Equal("Plik ""a.txt"" i 'b'", Tabela_Select("TOP 1 STAT_Komunikat", "JK_STAT", "", "STAT_ID DESC", False).Rows(0)(0))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Tabela_i_kolumna_dodawane_tylko_gdy_ich_nie_ma()
         Using _Okna As New Okna_Dialogowe
             Polacz(_Okna)

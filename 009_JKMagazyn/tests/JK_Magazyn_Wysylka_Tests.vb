@@ -117,7 +117,8 @@ Partial Public Class JK_Magazyn_Tests
                 {"Scieżka do folderu eksportu plików GLS", _Katalog}, {"Stała ilość Paczek GLS (1 paczka) <Tak/Nie>", "Nie"}, {"Waga paczki [kg]", "10"},
                 {_Kodowanie, "Tak"}}))
             Dane_Wysylki("Kurier GLS")
-            ' Okno ilości paczek: proponuje ilość z wagi (4 x 7 kg po 10 kg = 3), operator wybiera 5.
+            Sql(_Firma, "UPDATE CDN.Towary SET Twr_WagaKG = 4.9 WHERE Twr_TwrId = 1")
+            ' Okno ilości paczek: proponuje ilość z wagi (4 x 4,9 kg = 19,6 kg po 10 kg = 2), operator wybiera 5.
             Dim _Proponowana As Decimal = 0
             Forma("Ilosc_Paczek") = Nothing
             Dim _Okno = Forma("Ilosc_Paczek")
@@ -128,7 +129,7 @@ Partial Public Class JK_Magazyn_Tests
                                         CType(_Okno.AcceptButton, Button).PerformClick()
                                     End Sub
             Zbierz_I_Zamknij(_Forma)
-            Assert.Equal(3D, _Proponowana)
+            Assert.Equal(2D, _Proponowana)
             Dim _Plik As String = IO.Path.Combine(_Katalog, "ALG-77.txt")
             Dim _Tekst As String = If(_Kodowanie.StartsWith("Windows"), IO.File.ReadAllText(_Plik, Text.Encoding.GetEncoding(1250)), Text.Encoding.UTF8.GetString(Convert.FromBase64String(IO.File.ReadAllText(_Plik))))
             Assert.Equal("[1]|giNazwa=Jan Żółkiewski|giKontakt=jan@example.com|giTelefon=+48 600-100-200|giAdres=Długa 5 / 3|giKod =90-001|giMiasto =Łódź|giKraj =PL|giReferencje=Zam: ALG-77|giLiczbaPaczek = 5|giCODKwota =115.5",

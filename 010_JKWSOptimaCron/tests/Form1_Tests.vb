@@ -191,6 +191,8 @@ Public Class Form1_Tests
         Sql("CDN_" & _Nazwa, "DELETE FROM CDN.Kontrahenci")
         Assert.Equal(1, CInt(Wykonaj("Restore_Firmy", _Nazwa & "#" & Path.GetFileNameWithoutExtension(_Kopia))!JK_Cron_Poprawnie))
         Assert.Equal("WZOR", Wiersze("CDN_" & _Nazwa, "SELECT Knt_Kod FROM CDN.Kontrahenci").Rows(0)(0))
+        ' Nazwa ze spacją na początku: ta sama firma.
+        Assert.Equal(1, CInt(Wykonaj("BackUP_Firmy", " " & _Nazwa)!JK_Cron_Poprawnie))
         Assert.Contains("NIE istnieje", Wykonaj("BackUP_Firmy", "Brak_Firmy")!JK_Cron_Rezultat.ToString)
     End Sub
 
