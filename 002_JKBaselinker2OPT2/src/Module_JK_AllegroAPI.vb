@@ -282,16 +282,9 @@ Module Module_JK_AllegroAPI
 
     Public Function JK_UnixToDateTime(ByVal strUnixTime As String) As Date
         Try
-            Dim _UnixToDateTime As Date
             ' Val reads only the leading number, so a non-numeric string gives 0 and 1970-01-01
-            ' 00:00:00 UTC.
-            _UnixToDateTime = DateAdd(DateInterval.Second, Val(strUnixTime), New Date(1970, 1, 1, 0, 0, 0, 0, DateTimeKind.Utc))
-            ' The Date is marked as UTC, so ToLocalTime applies the machine's current time zone
-            ' offset, including the daylight-saving hour where it applies.
-            If _UnixToDateTime.Kind = DateTimeKind.Utc Then
-                _UnixToDateTime = _UnixToDateTime.ToLocalTime()
-            End If
-            Return _UnixToDateTime
+            ' 00:00:00 UTC, shown in the machine's local time.
+            Return JK_Bibliotekax_4.Module_JK_Funkcje.JK_UnixTimestamp_to_DateTime(strUnixTime)
         Catch ex As Exception
             JK_Komunikat(JK_Funkcje_Graficzne._Tlo.Bialy, JK_Funkcje_Graficzne._Ikona.ICO_Uwaga, "Błąd", " => JK_UnixToDateTime || " & ex.Message, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_OK, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1, "", JK_Funkcje_Graficzne._Button_Ikona.ICO_Brak, Nothing)
             ' A value outside the Date range makes DateAdd throw, and the current local time is
