@@ -17,11 +17,7 @@ Public Class JK_Form_Autor
 
         ' A custom logo clears the whole panel, so the web and e-mail links go with the designer
         ' pictures.
-        Dim Czy_Domyslne_Logo As Boolean
-        Using Logo_Domyslne As Image = My.Resources.JK_soft
-            Czy_Domyslne_Logo = Czy_To_Samo_Logo(JK_Logo_Autora, Logo_Domyslne)
-        End Using
-        If Czy_Domyslne_Logo = False Then
+        If Object.Equals(JK_Logo_Autora, JK_Logo_Autora_Domyslne) = False Then
             Panel_Logo_Autor.Controls.Clear()
             Panel_Logo_Autor.BackgroundImage = JK_Logo_Autora
             Panel_Logo_Autor.BackgroundImageLayout = ImageLayout.Zoom
@@ -77,18 +73,6 @@ Public Class JK_Form_Autor
             Call Rejestr_Zapisz("Czy przeczytany komunikat o Asyście (data)", Format(Now, "yyyy-MM-dd"), False)
         End If
     End Sub
-    Private Function Czy_To_Samo_Logo(a As Image, b As Image) As Boolean
-        If a Is Nothing OrElse b Is Nothing Then Return a Is b
-        If a.Size <> b.Size Then Return False
-        Using ba As New Bitmap(a), bb As New Bitmap(b)
-            For x As Integer = 0 To ba.Width - 1
-                For y As Integer = 0 To ba.Height - 1
-                    If ba.GetPixel(x, y).ToArgb <> bb.GetPixel(x, y).ToArgb Then Return False
-                Next
-            Next
-        End Using
-        Return True
-    End Function
     Private Sub Button_Drukuj_Click(sender As System.Object, e As System.EventArgs) Handles Button_Drukuj.Click
     End Sub
     Private Sub LinkLabel_WWW_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel_WWW.LinkClicked

@@ -2,7 +2,9 @@ Public Module JK_Module1
     Public JK_Ikona_Programu As System.Drawing.Icon = My.Resources.ZENTEZO_IC_16x161
     Public JK_strona_WWW As String = "www.vendor.example"
     Public JK_strona_WWW2 As String = "www.vendor-com.example"
-    Public JK_Logo_Autora As Bitmap = My.Resources.JK_soft
+    ' Kept once, as each read of My.Resources.JK_soft gives a new image.
+    Friend ReadOnly JK_Logo_Autora_Domyslne As Bitmap = My.Resources.JK_soft
+    Public JK_Logo_Autora As Bitmap = JK_Logo_Autora_Domyslne
     Public JK_Form_Autor_Text As String = "Autor"
 
     Public DGV_Par_Dodatkowe As ArrayList
