@@ -27,11 +27,12 @@ Module BL_Kontrahent
         ' keeps the found customer and creates nothing.
         Try
             If Form1.RB_eMail.Checked Then
-                dokumentHA.Podmiot = Sesja.CreateObject("CDN.Kontrahenci").Item(IIf(_Odszukuj_tylko_aktywnych = True, " Knt_Nieaktywny = 0 and ", "") & " Knt_Email = '" & Replace(CStr(Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("email"))), "'", "''") & "'")
+                dokumentHA.Podmiot = Sesja.CreateObject("CDN.Kontrahenci").Item(IIf(_Odszukuj_tylko_aktywnych = True, " Knt_Nieaktywny = 0 and ", "") & " Knt_Email <> '' and Knt_Email = '" & Replace(CStr(Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("email"))), "'", "''") & "'")
             Else
                 ' The tax ID is put through JK_NIP_usun_znaki before matching, and quotes are
-                ' doubled so the value stays inside the SQL literal.
-                dokumentHA.Podmiot = Sesja.CreateObject("CDN.Kontrahenci").Item(IIf(_Odszukuj_tylko_aktywnych = True, " Knt_Nieaktywny = 0 and ", "") & " Knt_Nip = '" & Replace(JK_NIP_usun_znaki(Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("invoice_nip")).ToString), "'", "''") & "'")
+                ' doubled so the value stays inside the SQL literal. An empty tax ID (or e-mail
+                ' above) matches no customer, so a buyer without one gets a customer of its own.
+                dokumentHA.Podmiot = Sesja.CreateObject("CDN.Kontrahenci").Item(IIf(_Odszukuj_tylko_aktywnych = True, " Knt_Nieaktywny = 0 and ", "") & " Knt_Nip <> '' and Knt_Nip = '" & Replace(JK_NIP_usun_znaki(Wartosci_Zamowienia(Pola_Zamowienia.IndexOf("invoice_nip")).ToString), "'", "''") & "'")
             End If
 
         Catch ex As Exception
@@ -113,8 +114,9 @@ Module BL_Kontrahent
 
             oConn.Save()
 
-            ' Reloads the customer by the ID assigned on Save, so Save must come first.
-            dokumentHA.Podmiot = oConn.CreateObject("CDN.Kontrahenci").Item(" Knt_KntID = " & Kontrahent.ID)
+            ' Reloads the customer by the ID assigned on Save, so Save must come first. It is read
+            ' in the document's session: an object of another session cannot be given to it.
+            dokumentHA.Podmiot = Sesja.CreateObject("CDN.Kontrahenci").Item(" Knt_KntID = " & Kontrahent.ID)
 
         End Try
 

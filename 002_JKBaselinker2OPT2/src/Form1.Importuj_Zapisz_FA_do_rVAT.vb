@@ -460,17 +460,19 @@ Partial Public Class Form1
                                 ' Amounts are written when the quantity arrives, so the item's net
                                 ' or gross price must come before it in the stream. Example: 3 ×
                                 ' 19.99 gives 59.97, rounded to 2 places with halves away from
-                                ' zero.
+                                ' zero. The system (PLN) amounts are the document's amounts at the
+                                ' record's rates (1 for PLN; the invoice's exchange rate, which
+                                ' comes before the items, for another currency).
                                 Ilosc = Wiersz(2)
 
                                 If Licz_Dokumenty_Od_netto_czy_brutto_pozycji Then
                                     pozycja.Netto = Math.Round(cena_netto * Ilosc, 2, MidpointRounding.AwayFromZero)
-                                    pozycja.NettoSys = Math.Round(cena_netto * Ilosc, 2, MidpointRounding.AwayFromZero)
-                                    pozycja.NettoSysDoVAT = Math.Round(cena_netto * Ilosc, 2, MidpointRounding.AwayFromZero)
+                                    pozycja.NettoSys = Math.Round(pozycja.Netto * vat.KursL, 2, MidpointRounding.AwayFromZero)
+                                    pozycja.NettoSysDoVAT = Math.Round(pozycja.Netto * vat.KursLDoVAT, 2, MidpointRounding.AwayFromZero)
                                 Else
                                     pozycja.Brutto = Math.Round(cena_brutto * Ilosc, 2, MidpointRounding.AwayFromZero)
-                                    pozycja.BruttoSys = Math.Round(cena_brutto * Ilosc, 2, MidpointRounding.AwayFromZero)
-                                    pozycja.BruttoSysDoVAT = Math.Round(cena_brutto * Ilosc, 2, MidpointRounding.AwayFromZero)
+                                    pozycja.BruttoSys = Math.Round(pozycja.Brutto * vat.KursL, 2, MidpointRounding.AwayFromZero)
+                                    pozycja.BruttoSysDoVAT = Math.Round(pozycja.Brutto * vat.KursLDoVAT, 2, MidpointRounding.AwayFromZero)
                                 End If
 
 

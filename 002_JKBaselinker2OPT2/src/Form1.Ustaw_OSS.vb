@@ -41,7 +41,8 @@ Partial Public Class Form1
             Catch ex As Exception
                 Try
                     Dim sys As CDNBase.AdoSession
-                    ' The new customer is saved in its own session, apart from Sesja.
+                    ' The new customer is saved in its own session, apart from Sesja, and then read
+                    ' again in Sesja: the record may only be given an object of its own session.
                     sys = OPT_Login.CreateSession
 
                     knt = sys.CreateObject("CDN.Kontrahenci").addnew
@@ -59,6 +60,7 @@ Partial Public Class Form1
                     knt.Adres.KodPocztowyZKreska = _rVAT.PodAdres.KodPocztowyZKreska
                     knt.Adres.Kraj = _rVAT.PodAdres.Kraj
                     sys.Save()
+                    knt = Sesja.CreateObject("CDN.Kontrahenci").Item("Knt_KntID = " & knt.ID)
                 Catch exx As Exception
                     Form_Status_Dodaj_Opis("#PNie udało się założyć kontrahenta: " & exx.Message, False, "", False, False)
                     Exit Sub
@@ -86,6 +88,7 @@ Partial Public Class Form1
                     knta.Adres.KodPocztowyZKreska = _rVAT.PodAdres.KodPocztowyZKreska
                     knta.Adres.Kraj = _rVAT.PodAdres.Kraj
                     sys.Save()
+                    knta = Sesja.CreateObject("CDN.Kontrahenci").Item("Knt_KntID = " & knta.ID)
                 Catch exx As Exception
                     Form_Status_Dodaj_Opis("#PNie udało się założyć kontrahenta: " & exx.Message, False, "", False, False)
                     Exit Sub

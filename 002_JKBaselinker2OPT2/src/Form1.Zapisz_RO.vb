@@ -154,7 +154,9 @@ Partial Public Class Form1
                 End If
             End If
         Catch ex As Exception
-            oo()
+            ' A header (number, dates) that could not be built is reported; the order is not saved.
+            _Bledy_Obsluga_Komunikatow_Catch("#CBłąd!: ", ex, _Tlo.Czerwony, _Ikona.ICO_Uwaga)
+            Exit Sub
         End Try
 
         DokumentHA.Bufor = _RO_do_bufora

@@ -179,8 +179,8 @@ Module JK_BaselinkerAPI
             objCznWeb = WebRequest.Create(_Urls)
             'Utworzenie obliektu tekstu kodowanego 7-bitowym kodem ASCII.
             Dim objKodowanie As New ASCIIEncoding
-            'Zamiana ciągu znaków parametrów na tablicę bajtów.
-            Dim tabBajtow() As Byte = objKodowanie.GetBytes("token=" & _Baselinker_token & "&method=" & method & IIf(Not IsNothing(parameters), "&parameters=" & parameters, ""))
+            'Zamiana ciągu znaków parametrów na tablicę bajtów; każda wartość w URL-encoding (UTF-8), więc tekst jest 7-bitowy.
+            Dim tabBajtow() As Byte = objKodowanie.GetBytes("token=" & WebUtility.UrlEncode(_Baselinker_token) & "&method=" & WebUtility.UrlEncode(method) & IIf(Not IsNothing(parameters), "&parameters=" & WebUtility.UrlEncode(parameters), ""))
 
             ' ----------------------------------------------------------------------------
             ' Ustawienie właściwości obiektu żądania HTTP.

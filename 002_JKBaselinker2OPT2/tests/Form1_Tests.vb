@@ -132,6 +132,20 @@ Public Class Form1_Tests
         Return CType(_Json(_Lista), ArrayList).Cast(Of Dictionary(Of String, Object)).First(Function(o) CInt(o(_Pole_ID)) = _ID)
     End Function
 
+    ''' <summary>Sesja ERP (zastępnika), w której program budował ostatni dokument, i jej obiekty.</summary>
+    Private Shared Function Sesja_Formy(_Forma As Global.JK_Baselinker2OPT2.Form1) As Object
+        Return GetType(Global.JK_Baselinker2OPT2.Form1).GetField("Sesja", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(_Forma)
+    End Function
+
+    Private Shared Function Obiekty_Sesji(_Sesja As Object) As IEnumerable(Of Object)
+        Return CType(_Sesja.GetType.GetField("Obiekty", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(_Sesja), IEnumerable).Cast(Of Object)
+    End Function
+
+    ''' <summary>Sesja, która odczytała obiekt (Nothing dla obiektu nowego, nieodczytanego).</summary>
+    Private Shared Function Sesja_Obiektu(_Obiekt As Object) As Object
+        Return GetType(Optima_Obiekt).GetField("Sesja", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(_Obiekt)
+    End Function
+
     Private Shared Sub Kliknij_Ukryty(_Przycisk As Button)
         GetType(Button).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(_Przycisk, {EventArgs.Empty})
         Application.DoEvents()
@@ -177,6 +191,9 @@ Public Class Form1_Tests
             Assert.Contains(Status(), Function(s) s.Contains("Nie znalazłem kodu dla towaru: Nieznany"))
             Assert.Equal({1003, 1003, 1001, 1002}, {5001, 5002, 5003, 5004}.Select(Function(i) CInt(W_Pliku("orders", "order_id", i)("order_status_id"))).ToArray)
             Assert.Equal({"RO|5002"}, Kolumna("SELECT JK_Baselinker2OPT2_Dokument, JK_Baselinker2OPT2_LastID FROM dbo.JK_Baselinker2OPT2"))
+            ' Założony kontrahent (ostatni dokument: 5003) dany dokumentowi z sesji dokumentu.
+            Dim _Sesja As Object = Sesja_Formy(_Forma)
+            Assert.Same(_Sesja, Sesja_Obiektu(Obiekty_Sesji(_Sesja).OfType(Of CDNHlmn.DokumentHaMag).Single.Podmiot))
 
             ' Drugi import: nic nowego (zamówienia są już w innym statusie).
             Kontrolka(Of Button)(_Forma, "Button_RO").PerformClick()
@@ -216,6 +233,22 @@ Public Class Form1_Tests
             Kontrolka(Of Button)(_Forma, "Button_RO").PerformClick()
             Application.DoEvents()
             Assert.Equal("3", Kolumna("SELECT TrN_PodID FROM CDN.TraNag WHERE TrN_NumerObcy = '5002'").Single)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Klient bez NIP-u (5001) przy szukaniu po NIP-ie, albo bez e-maila przy szukaniu po e-mailu,
+    ''' dostaje nowego kontrahenta, a nie pierwszego z pustym NIP-em / e-mailem (!NIEOKREŚLONY!).
+    ''' </summary>
+    <Theory>
+    <InlineData("NIP-ie")>
+    <InlineData("eMail")>
+    Public Sub Klient_bez_NIP_u_albo_e_maila_dostaje_nowego_kontrahenta(_Szukaj_Po As String)
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(_Dodatkowe:=New Dictionary(Of String, String) From {{"Odszukuj kontrahentów po < eMail / NIP-ie >", _Szukaj_Po}})
+            File.WriteAllText(_Plik, _Dane.Replace("""email"": ""jan.kowalski@example.com""", """email"": """""))
+            Kontrolka(Of Button)(_Forma, "Button_RO").PerformClick()
+            Application.DoEvents()
+            Assert.Equal("KLNT000008||Jan Kowalski", Kolumna("SELECT k.Knt_Kod, k.Knt_Nip, k.Knt_Nazwa1 FROM CDN.TraNag n JOIN CDN.Kontrahenci k ON k.Knt_KntId = n.TrN_PodID ORDER BY n.TrN_TrNID")(0))
         End Using
     End Sub
 
@@ -314,6 +347,40 @@ Public Class Form1_Tests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Kontrahent założony dla faktury (NIP-u nie ma w bazie; albo bez NIP-u, z zakładaniem takich i
+    ''' autonumeracją akronimów) dany zapisowi VAT z sesji zapisu (ostatni zapis: 7003).
+    ''' </summary>
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub Kontrahent_zalozony_dla_faktury_z_sesji_zapisu_VAT(_Z_NIP As Boolean)
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(True, New Dictionary(Of String, String) From {{"Zakładaj kontrahentów bez NIP-u <Tak/Nie>", "Tak"}})
+            Sql(_Firma, "UPDATE CDN.Kontrahenci SET Knt_Nip = '' WHERE Knt_KntId = 3; UPDATE CDN.Firma SET Fir_Wartosc = '1' WHERE Fir_Numer = 2177")
+            If Not _Z_NIP Then File.WriteAllText(_Plik, _Dane.Replace("""invoice_nip"": ""5250000000"", ""invoice_country"": ""Polska"", ""correcting_to_invoice_id""", """invoice_nip"": """", ""invoice_country"": ""Polska"", ""correcting_to_invoice_id"""))
+            Kliknij_Ukryty(Kontrolka(Of Button)(_Forma, "Button_FS"))
+            Assert.Equal(3, Kolumna("SELECT VaN_VaNID FROM CDN.VatNag").Length)
+            Dim _Sesja As Object = Sesja_Formy(_Forma)
+            Dim _Podmiot As Object = Obiekty_Sesji(_Sesja).OfType(Of CDNRVAT.VATClass).Single.Podmiot
+            Assert.Same(_Sesja, Sesja_Obiektu(_Podmiot))
+            Assert.NotEqual(1, CInt(_Podmiot.ID))
+        End Using
+    End Sub
+
+    ''' <summary>Faktura w EUR z kursem 4,30: kwoty systemowe (PLN) pozycji to kwoty faktury po kursie.</summary>
+    <Fact>
+    Public Sub Faktura_w_walucie_kwoty_systemowe_po_kursie()
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom()
+            Sql(_Firma, "DELETE FROM CDN.WalNazwy; INSERT INTO CDN.WalNazwy (WNa_Symbol) VALUES ('EUR')")
+            File.WriteAllText(_Plik, _Dane.Replace("1736000000, ""currency"": ""PLN""", "1736000000, ""currency"": ""EUR"", ""exchange_rate"": 4.3"))
+            Kliknij_Ukryty(Kontrolka(Of Button)(_Forma, "Button_FS"))
+            Assert.Equal({"FV/1/01/2025|", "FV/2/01/2025|", "FK/1/01/2025|EUR"}, Kolumna("SELECT VaN_Dokument, VaN_Waluta FROM CDN.VatNag ORDER BY VaN_VaNID"))
+            Dim _Zapis As CDNRVAT.VATClass = Obiekty_Sesji(Sesja_Formy(_Forma)).OfType(Of CDNRVAT.VATClass).Single
+            Dim _Pozycja As CDNRVAT.VATElement = CType(GetType(CDNRVAT.VATElementy).GetField("Lista", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(_Zapis.Elementy), IEnumerable).Cast(Of CDNRVAT.VATElement).Single
+            Assert.Equal({-30.0, -129.0, -129.0}, {_Pozycja.Brutto, _Pozycja.BruttoSys, _Pozycja.BruttoSysDoVAT})
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Forma_platnosci_faktury_nieznana_w_ERP_zgloszona_a_import_trwa()
         Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(True, New Dictionary(Of String, String) From {{"Mapowanie form płatności Baslinkera do  form płatności w Optimie", "Przelew^karta;"}})
@@ -359,6 +426,15 @@ Public Class Form1_Tests
         End Using
     End Sub
 
+    ''' <summary>Wartości idą do API w URL-encoding (UTF-8): plus i polskie litery bez zmian.</summary>
+    <Fact>
+    Public Sub Numer_paragonu_z_plusem_i_polskimi_literami_dochodzi_do_API_bez_zmian()
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom()
+            _Forma.GetType.Assembly.GetType("JK_Baselinker2OPT2.JK_BaselinkerAPI").GetMethod("JK_BaselinkerAPI_setOrderReceipt").Invoke(Nothing, {1, "PA/12+1/Łódź", 1234})
+            Assert.Equal("PA/12+1/Łódź", W_Pliku("receipts", "invoice_id", 1)("receipt_nr"))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Listy_statusow_i_magazynow_z_API_a_wybor_eMail_NIP_zapamietany()
         ' Ilość minut autoimportu, która nie jest liczbą, nie przerywa startu.
@@ -395,6 +471,22 @@ Public Class Form1_Tests
             Kliknij_Ukryty(Kontrolka(Of Button)(_Forma, "Button1"))
             Assert.Contains(" | Mapowanie numeru dokumentu | ", _Okna.Komunikaty)
             Assert.Equal({"@symbol=@symbol", "@numer=@numer", "@rok=@rok"}, _Wiersze)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Numer faktury z Baselinkera (FV/1/01/2025) nie pasuje do numeracji definicji RO (numer na
+    ''' pierwszym miejscu): błąd nagłówka zgłoszony, RO dla 5002 niezapisane, status zamówienia bez zmian.
+    ''' </summary>
+    <Fact>
+    Public Sub Blad_numeru_z_faktury_zgloszony_a_RO_niezapisane()
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(_Dodatkowe:=New Dictionary(Of String, String) From {{"Czy importować dokumenty z ORYGINALNYM numerem", "Tak"}})
+            Sql(_Firma, "UPDATE CDN.DokDefinicje SET DDf_Numeracja = '@numer/@symbol/@miesiac/@rok'")
+            Kontrolka(Of Button)(_Forma, "Button_RO").PerformClick()
+            Application.DoEvents()
+            Assert.Equal({""}, Kolumna("SELECT TrN_NumerObcy FROM CDN.TraNag"))
+            Assert.Contains(Status(), Function(s) s.Contains("Błąd!:"))
+            Assert.Equal(1001, CInt(W_Pliku("orders", "order_id", 5002)("order_status_id")))
         End Using
     End Sub
 
