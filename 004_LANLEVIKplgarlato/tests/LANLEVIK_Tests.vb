@@ -116,6 +116,20 @@ Public Class LANLEVIK_Tests
     End Sub
 
     <Fact>
+    Public Sub Puste_zrodlo_i_ID_wydruku_z_ustawien_a_na_FTP_plik_z_podanego_folderu()
+        Przygotuj("LANLEVIK_Start")
+        Using _Klucz = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("GarlaTo\LANLEVIK_Start")
+            _Klucz.SetValue("Domyślny rodzaj wydruku <0 - standardowy/1 - użytkownika>", "1")
+            _Klucz.SetValue("Domyślny ID wydruku", "2745")
+        End Using
+        Directory.CreateDirectory(Path.Combine(_Katalog, "INNE"))
+        Process.Start("ln", "-sfn INNE '" & Path.Combine(_Katalog, "INNE") & "\'").WaitForExit()
+        Assert.Equal(0, Uruchom("LANLEVIK_Start.exe", Wiersz_Polecen("TrN_TrNID = 5", "HA", "inne.pdf").Replace("#0#2744#   #", "#   #   #INNE#")))
+        Assert.Contains("Wydruk 2745 \(zrodlo 1\)", File.ReadAllText(Path.Combine(_Katalog, "INNE", "inne.pdf")))
+        Assert.Equal(File.ReadAllText(Path.Combine(_Katalog, "INNE", "inne.pdf")), File.ReadAllText(Path.Combine(Environment.GetEnvironmentVariable("FTP_DIR"), "inne.pdf")))
+    End Sub
+
+    <Fact>
     Public Sub Dokument_ktorego_nie_ma_konczy_sie_kodem_1_i_bledem_w_wierszu()
         Przygotuj("LANLEVIK_Start")
         Assert.Equal(1, Uruchom("LANLEVIK_Start.exe", Wiersz_Polecen("TrN_TrNID = 999")))

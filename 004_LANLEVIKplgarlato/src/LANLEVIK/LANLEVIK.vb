@@ -702,7 +702,7 @@ Public Class LANLEVIK
                         Else
                             _Plik_tmp_Nazwa_Pliku = _Plik_Tablica(0)
                         End If
-                        _Wynik = JK_FTP_Wyslij_Plik(_Plik_tmp_Nazwa_Pliku, _Domyslna_Sciezka_PDF, _NotifyIcon, IsNothing(_NotifyIcon), "", _Sciezka_Pliku_LOG)
+                        _Wynik = JK_FTP_Wyslij_Plik(_Plik_tmp_Nazwa_Pliku, Mid(plik, 1, InStrRev(plik, "\")), _NotifyIcon, IsNothing(_NotifyIcon), "", _Sciezka_Pliku_LOG)
                         If Mid(_Wynik, 1, 2).Trim.ToUpper = "#C" Then
                             Tabela_WykonajPolecenie("update dbo.LANLEVIK set  OPT2PDF_FTP_Data = convert( nvarchar(20), getdate() , 120), OPT2PDF_FTP_Status = N'" & Replace(_Wynik, "'", "''") & "' where OPT2PDF_ID = " & _Id_dokudemntu_Opt2PDF)
                         Else
@@ -738,7 +738,7 @@ Public Class LANLEVIK
         Return _Wynik
     End Function
 
-    Public Function Wydruk_OPT2PDF(_Oper As String, _Pass As String, _Baza As String, FiltrTPS As String, ZrodloID As Integer, ID As Integer, _Plik_Wynikowy_Sciezka As String, _Plik_Wynikowy_Nazwa As String, Optional _Rodzaj_Dokumentu As Rodzaj_Dokumentu = Rodzaj_Dokumentu.Handlowy, Optional Param As Object = Nothing) As Object
+    Public Function Wydruk_OPT2PDF(_Oper As String, _Pass As String, _Baza As String, FiltrTPS As String, ZrodloID As String, ID As String, _Plik_Wynikowy_Sciezka As String, _Plik_Wynikowy_Nazwa As String, Optional _Rodzaj_Dokumentu As Rodzaj_Dokumentu = Rodzaj_Dokumentu.Handlowy, Optional Param As Object = Nothing) As Object
         Dim _Wynik As Object = "Błąd"
         Try
             ' FiltrTPS, Sortowanie, ZrodloID, ID, IloscKopii, Urzadzenie, Param
