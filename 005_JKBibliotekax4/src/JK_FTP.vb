@@ -1197,7 +1197,7 @@ Public Module JK_FTP
                         _NotifyIcon.ShowBalloonTip(1500, My.Application.Info.AssemblyName, "Zakończono eksport danych." & vbCrLf & vbCrLf & _Komunikat, ToolTipIcon.Info)
                     End If
                     LOG_Zapisz_do_LOGu(Format(Now, "yyyy-MM-dd HH:mm:ss") & " ; Zakończono eksport danych." & _Komunikat, "", "Ścieżka do plików LOG")
-                    _Komunikat_Bledu = _Komunikat
+                    If Mid(_Komunikat_Bledu, 1, 2) <> "#C" Then _Komunikat_Bledu = _Komunikat
 
                 Catch exc As Exception
                     _Komunikat = "Eksport z błędami! [" & _Nazwa_Pliku_Do_Wyslania & "] " & vbNewLine & exc.Message
@@ -1208,7 +1208,6 @@ Public Module JK_FTP
                     LOG_Zapisz_do_LOGu(Format(Now, "yyyy-MM-dd HH:mm:ss") & " ; Zakończono eksport danych." & _Komunikat, "", "Ścieżka do plików LOG")
                     _Komunikat_Bledu = "#C" & _Komunikat
                 End Try
-                Exit For
 
             Next
         Else

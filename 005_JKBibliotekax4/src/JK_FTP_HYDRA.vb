@@ -28,6 +28,7 @@ Public Module JK_FTP_HYDRA
 
         _Odczytane_Ustawienia = {"sprawdzam ...", "sprawdzam ...", "sprawdzam ..."}
         _Odczytane_Ustawienia_OK = False
+        _Hydra_Wsad_Do_Tabel = ""
 
         BackgroundWorker_Hydra_Ustawienia1 = New System.ComponentModel.BackgroundWorker
         BackgroundWorker_Hydra_Ustawienia2 = New System.ComponentModel.BackgroundWorker
@@ -76,6 +77,7 @@ Public Module JK_FTP_HYDRA
 
             WebClient_.Credentials = New Net.NetworkCredential("ftp_user", "<password>")
             Dim Odczytane_Dane As Byte() = WebClient_.DownloadData(e.Argument(1) & e.Argument(2))
+            If sender IsNot BackgroundWorker_Hydra_Ustawienia1 Then Exit Sub
             _Hydra_Wsad_Do_Tabel = Text.Encoding.Default.GetString(Odczytane_Dane, 0, Odczytane_Dane.Length)
 
             _Odczytane_Ustawienia_OK = True
@@ -142,6 +144,7 @@ Public Module JK_FTP_HYDRA
 
             WebClient_.Credentials = New Net.NetworkCredential("ftp_user", "<password>")
             Dim Odczytane_Dane As Byte() = WebClient_.DownloadData(e.Argument(1) & e.Argument(2))
+            If sender IsNot BackgroundWorker_Hydra_Ustawienia2 Then Exit Sub
             _Hydra_Wsad_Do_Tabel = Text.Encoding.Default.GetString(Odczytane_Dane, 0, Odczytane_Dane.Length)
 
             _Odczytane_Ustawienia_OK = True
@@ -210,6 +213,7 @@ Public Module JK_FTP_HYDRA
             WebClient_.Credentials = New Net.NetworkCredential("ftp_user", "<password>")
 
             Dim Odczytane_Dane As Byte() = WebClient_.DownloadData(e.Argument(1) & e.Argument(2))
+            If sender IsNot BackgroundWorker_Hydra_Ustawienia3 Then Exit Sub
             _Hydra_Wsad_Do_Tabel = Text.Encoding.Default.GetString(Odczytane_Dane, 0, Odczytane_Dane.Length)
 
             _Odczytane_Ustawienia_OK = True

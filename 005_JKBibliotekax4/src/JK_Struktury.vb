@@ -226,7 +226,7 @@ Public Class JK_Struktury
             Kontrahent = 1
             Bank = 2
             Pracownik = 3
-            Wspolnik = 3
+            Wspolnik = 4
             Urzad = 5
         End Enum
 

@@ -80,7 +80,7 @@ Public Module Module_JK_Tabele
             _Bledy_Obsluga_Komunikatow_Catch("#CBłąd! " & Komunikat_Podziel(Mid(polecenie, 1, 50), "|"), ex, _Tlo.Czerwony, _Ikona.ICO_Uwaga)
 
             If _proba_Nr < 5 And (InStr(ex.Message.ToUpper, "TIMEOUT") > 0 Or InStr(ex.Message.ToUpper, "TIME OUT") > 0 Or InStr(ex.Message.ToUpper, "TIME-OUT") > 0 Or InStr(ex.Message.ToUpper, "DEADLOCK") > 0 Or InStr(ex.Message.ToUpper, "ofiara tego zakleszczenia") > 0) Then
-                Tabela_Select_DBFIV(_select, _from, _filtr, _sortuj, _strPath, _proba_Nr + 1)
+                Tabela_Select_DBFIV = Tabela_Select_DBFIV(_select, _from, _filtr, _sortuj, _strPath, _proba_Nr + 1)
             End If
         End Try
 
@@ -128,12 +128,12 @@ Public Module Module_JK_Tabele
 
             _Bledy_Obsluga_Komunikatow_Catch("#CBłąd! " & Komunikat_Podziel(Mid(polecenie, 1, 50), "|"), ex, _Tlo.Czerwony, _Ikona.ICO_Uwaga)
 
-            If InStr(ex.Message.ToUpper, "The connection's current state is closed.".ToUpper) > 0 Then
+            If _proba_Nr < 5 And InStr(ex.Message.ToUpper, "The connection's current state is closed.".ToUpper) > 0 Then
                 Ustaw_Polaczenie_SQL_NEW()
-                Tabela_Select(_select, _from, _filtr, _sortuj, _Czy_Konfiguracja, _proba_Nr + 1)
+                Tabela_Select = Tabela_Select(_select, _from, _filtr, _sortuj, _Czy_Konfiguracja, _proba_Nr + 1)
             Else
                 If _proba_Nr < 5 And (InStr(ex.Message.ToUpper, "TIMEOUT") > 0 Or InStr(ex.Message.ToUpper, "TIME OUT") > 0 Or InStr(ex.Message.ToUpper, "TIME-OUT") > 0 Or InStr(ex.Message.ToUpper, "DEADLOCK") > 0 Or InStr(ex.Message.ToUpper, "ofiara tego zakleszczenia") > 0) Then
-                    Tabela_Select(_select, _from, _filtr, _sortuj, _Czy_Konfiguracja, _proba_Nr + 1)
+                    Tabela_Select = Tabela_Select(_select, _from, _filtr, _sortuj, _Czy_Konfiguracja, _proba_Nr + 1)
                 End If
             End If
 
@@ -156,12 +156,12 @@ Public Module Module_JK_Tabele
         Catch ex As Exception
             _Bledy_Obsluga_Komunikatow_Catch("#CBłąd! " & Komunikat_Podziel(Mid(TekstPolecenia, 1, 50), "|"), ex, _Tlo.Czerwony, _Ikona.ICO_Uwaga)
 
-            If InStr(ex.Message.ToUpper, "The connection's current state is closed.".ToUpper) > 0 Then
+            If _proba_Nr < 5 And InStr(ex.Message.ToUpper, "The connection's current state is closed.".ToUpper) > 0 Then
                 Ustaw_Polaczenie_SQL_NEW()
-                Tabela_WykonajPolecenie(TekstPolecenia, _Czy_Konfiguracja, _proba_Nr + 1)
+                Tabela_WykonajPolecenie = Tabela_WykonajPolecenie(TekstPolecenia, _Czy_Konfiguracja, _proba_Nr + 1)
             Else
                 If _proba_Nr < 5 And (InStr(ex.Message.ToUpper, "TIMEOUT") > 0 Or InStr(ex.Message.ToUpper, "TIME OUT") > 0 Or InStr(ex.Message.ToUpper, "TIME-OUT") > 0 Or InStr(ex.Message.ToUpper, "DEADLOCK") > 0 Or InStr(ex.Message.ToUpper, "ofiara tego zakleszczenia") > 0) Then
-                    Tabela_WykonajPolecenie(TekstPolecenia, _Czy_Konfiguracja, _proba_Nr + 1)
+                    Tabela_WykonajPolecenie = Tabela_WykonajPolecenie(TekstPolecenia, _Czy_Konfiguracja, _proba_Nr + 1)
                 End If
             End If
 
@@ -187,12 +187,12 @@ Public Module Module_JK_Tabele
         Catch ex As Exception
             _Bledy_Obsluga_Komunikatow_Catch("#CBłąd! " & Komunikat_Podziel(Mid(TekstPolecenia, 1, 50), "|"), ex, _Tlo.Czerwony, _Ikona.ICO_Uwaga)
 
-            If InStr(ex.Message.ToUpper, "The connection's current state is closed.".ToUpper) > 0 Then
+            If _proba_Nr < 5 And InStr(ex.Message.ToUpper, "The connection's current state is closed.".ToUpper) > 0 Then
                 Ustaw_Polaczenie_SQL_NEW()
-                Tabela_WykonajPolecenie_Scalar(TekstPolecenia, _Czy_Konfiguracja, _proba_Nr + 1)
+                Tabela_WykonajPolecenie_Scalar = Tabela_WykonajPolecenie_Scalar(TekstPolecenia, _Czy_Konfiguracja, _proba_Nr + 1)
             Else
                 If _proba_Nr < 5 And (InStr(ex.Message.ToUpper, "TIMEOUT") > 0 Or InStr(ex.Message.ToUpper, "TIME OUT") > 0 Or InStr(ex.Message.ToUpper, "TIME-OUT") > 0 Or InStr(ex.Message.ToUpper, "DEADLOCK") > 0 Or InStr(ex.Message.ToUpper, "ofiara tego zakleszczenia") > 0) Then
-                    Tabela_WykonajPolecenie_Scalar(TekstPolecenia, _Czy_Konfiguracja, _proba_Nr + 1)
+                    Tabela_WykonajPolecenie_Scalar = Tabela_WykonajPolecenie_Scalar(TekstPolecenia, _Czy_Konfiguracja, _proba_Nr + 1)
                 End If
             End If
 
@@ -227,12 +227,12 @@ Public Module Module_JK_Tabele
         Catch ex As Exception
             _Bledy_Obsluga_Komunikatow_Catch("#CBłąd! " & Komunikat_Podziel(Mid(TekstPolecenia, 1, 50), "|"), ex, _Tlo.Czerwony, _Ikona.ICO_Uwaga)
 
-            If InStr(ex.Message.ToUpper, "The connection's current state is closed.".ToUpper) > 0 Then
+            If _proba_Nr < 5 And InStr(ex.Message.ToUpper, "The connection's current state is closed.".ToUpper) > 0 Then
                 Ustaw_Polaczenie_SQL_NEW()
-                Tabela_WykonajPolecenie_ExecuteReader(TekstPolecenia, _Czy_Konfiguracja, _proba_Nr + 1)
+                Tabela_WykonajPolecenie_ExecuteReader = Tabela_WykonajPolecenie_ExecuteReader(TekstPolecenia, _Czy_Konfiguracja, _proba_Nr + 1)
             Else
                 If _proba_Nr < 5 And (InStr(ex.Message.ToUpper, "TIMEOUT") > 0 Or InStr(ex.Message.ToUpper, "TIME OUT") > 0 Or InStr(ex.Message.ToUpper, "TIME-OUT") > 0 Or InStr(ex.Message.ToUpper, "DEADLOCK") > 0 Or InStr(ex.Message.ToUpper, "ofiara tego zakleszczenia") > 0) Then
-                    Tabela_WykonajPolecenie_ExecuteReader(TekstPolecenia, _Czy_Konfiguracja, _proba_Nr + 1)
+                    Tabela_WykonajPolecenie_ExecuteReader = Tabela_WykonajPolecenie_ExecuteReader(TekstPolecenia, _Czy_Konfiguracja, _proba_Nr + 1)
                 End If
             End If
 
@@ -311,12 +311,12 @@ Public Module Module_JK_Tabele
         Catch ex As Exception
             _Bledy_Obsluga_Komunikatow_Catch("#CBłąd! " & Komunikat_Podziel(Mid(TekstPolecenia, 1, 50), "|"), ex, _Tlo.Czerwony, _Ikona.ICO_Uwaga)
 
-            If InStr(ex.Message.ToUpper, "The connection's current state is closed.".ToUpper) > 0 Then
+            If _proba_Nr < 5 And InStr(ex.Message.ToUpper, "The connection's current state is closed.".ToUpper) > 0 Then
                 Ustaw_Polaczenie_SQL_NEW()
-                Tabela_WykonajPolecenie_P1(TekstPolecenia, _Czy_Konfiguracja, _P1_Text, _proba_Nr + 1)
+                Tabela_WykonajPolecenie_P1 = Tabela_WykonajPolecenie_P1(TekstPolecenia, _Czy_Konfiguracja, _P1_Text, _proba_Nr + 1)
             Else
                 If _proba_Nr < 5 And (InStr(ex.Message.ToUpper, "TIMEOUT") > 0 Or InStr(ex.Message.ToUpper, "TIME OUT") > 0 Or InStr(ex.Message.ToUpper, "TIME-OUT") > 0 Or InStr(ex.Message.ToUpper, "DEADLOCK") > 0 Or InStr(ex.Message.ToUpper, "ofiara tego zakleszczenia") > 0) Then
-                    Tabela_WykonajPolecenie_P1(TekstPolecenia, _Czy_Konfiguracja, _P1_Text, _proba_Nr + 1)
+                    Tabela_WykonajPolecenie_P1 = Tabela_WykonajPolecenie_P1(TekstPolecenia, _Czy_Konfiguracja, _P1_Text, _proba_Nr + 1)
                 End If
             End If
 
@@ -367,7 +367,7 @@ Public Module Module_JK_Tabele
                 Ustaw_Polaczenie_SQL_NEW = False
                 Exit Function
             End If
-            Ustaw_Polaczenie_SQL_NEW(_Proba_Polaczenia + 1)
+            Ustaw_Polaczenie_SQL_NEW = Ustaw_Polaczenie_SQL_NEW(_Proba_Polaczenia + 1)
         End Try
     End Function
 
@@ -712,12 +712,12 @@ Public Module Module_JK_Tabele
         Catch ex As Exception
             _Bledy_Obsluga_Komunikatow_Catch("#CBłąd! " & Komunikat_Podziel(Mid(polecenie, 1, 50), "|"), ex, _Tlo.Czerwony, _Ikona.ICO_Uwaga)
 
-            If InStr(ex.Message.ToUpper, "The connection's current state is closed.".ToUpper) > 0 Then
+            If _proba_Nr < 5 And InStr(ex.Message.ToUpper, "The connection's current state is closed.".ToUpper) > 0 Then
                 Ustaw_Polaczenie_SQL_NEW()
-                Tabela_Insert(_tabela, _kolumny, _wartosci, _oddaj, _oddaj_ID, _Czy_Konfiguracja, _proba_Nr + 1)
+                Tabela_Insert = Tabela_Insert(_tabela, _kolumny, _wartosci, _oddaj, _oddaj_ID, _Czy_Konfiguracja, _proba_Nr + 1)
             Else
                 If _proba_Nr < 5 And (InStr(ex.Message.ToUpper, "TIMEOUT") > 0 Or InStr(ex.Message.ToUpper, "TIME OUT") > 0 Or InStr(ex.Message.ToUpper, "TIME-OUT") > 0 Or InStr(ex.Message.ToUpper, "DEADLOCK") > 0 Or InStr(ex.Message.ToUpper, "ofiara tego zakleszczenia") > 0) Then
-                    Tabela_Insert(_tabela, _kolumny, _wartosci, _oddaj, _oddaj_ID, _Czy_Konfiguracja, _proba_Nr + 1)
+                    Tabela_Insert = Tabela_Insert(_tabela, _kolumny, _wartosci, _oddaj, _oddaj_ID, _Czy_Konfiguracja, _proba_Nr + 1)
                 End If
             End If
 

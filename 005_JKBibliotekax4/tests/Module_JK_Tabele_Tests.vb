@@ -101,6 +101,48 @@ Public Class Module_JK_Tabele_Tests
     End Sub
 
     <Fact>
+    Public Sub Polecenie_ponowione_po_zamknietym_polaczeniu_oddaje_swoj_wynik()
+        Using _Okna As New Okna_Dialogowe
+            Polacz(_Okna)
+            Dim _Znacznik As String = "ponowione " & Guid.NewGuid.ToString("N")
+            ' Każde wywołanie trafia na zamknięte połączenie, otwiera je ponownie i powtarza polecenie.
+            Connection_Baza.Close()
+            Assert.Equal(1, Tabela_WykonajPolecenie("INSERT INTO JK_STAT (STAT_Aplikacja, STAT_Stanowisko, STAT_Godzina, STAT_Komunikat, STAT_Status) VALUES ('Test', 'PC', GETDATE(), '" & _Znacznik & "', 2)", False))
+            Connection_Baza.Close()
+            Assert.NotNull(Tabela_Insert("JK_STAT", "STAT_Aplikacja, STAT_Stanowisko, STAT_Godzina, STAT_Komunikat, STAT_Status", "'Test', 'PC', GETDATE(), '" & _Znacznik & "', 2", "STAT_ID", "STAT_ID", False))
+            Connection_Baza.Close()
+            Assert.Equal(2, CInt(Tabela_WykonajPolecenie_Scalar("SELECT COUNT(*) FROM JK_STAT WHERE STAT_Komunikat = '" & _Znacznik & "'", False)))
+            Connection_Baza.Close()
+            Assert.Equal(2, Tabela_WykonajPolecenie_ExecuteReader("SELECT STAT_ID FROM JK_STAT WHERE STAT_Komunikat = '" & _Znacznik & "'", False).Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Polecenie_przy_wylaczonym_serwerze_konczy_ponawianie()
+        Using _Okna As New Okna_Dialogowe
+            Polacz(_Okna)
+            ' Serwer wyłączony: połączenie zamknięte, a każde ponowne otwarcie się nie udaje.
+            Connection_Baza.Close()
+            Connection_Baza.ConnectionString = "Data Source=127.0.0.1,1;User ID=sa;Password=haslo;Connect Timeout=1;Pooling=false"
+            Dim _Wynik As Integer = -1
+            Dim _Watek As New Threading.Thread(Sub() _Wynik = Tabela_WykonajPolecenie("DELETE FROM JK_STAT WHERE 1 = 0", False)) With {.IsBackground = True}
+            ' Bez okna błędu i wpisu do logu (wątek czeka tylko na serwer, nie na okno).
+            JK_Module1._Bledy_Do_Komunikatu = False
+            JK_Module1._Bledy_Do_Logu = False
+            Try
+                _Watek.Start()
+                Assert.True(_Watek.Join(TimeSpan.FromSeconds(120)))
+                Assert.Equal(0, _Wynik)
+            Finally
+                Polacz(_Okna)
+                _Watek.Join(TimeSpan.FromSeconds(30))
+                JK_Module1._Bledy_Do_Komunikatu = True
+                JK_Module1._Bledy_Do_Logu = True
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Operatorzy_dodanie_operatora_i_zmiana_hasla()
         Using _Okna As New Okna_Dialogowe With {.Wpisz = "Kasia"}
             Polacz(_Okna)
