@@ -126,9 +126,8 @@ Public Module Module_JK_PaczkomatyAPI
     ''' \param [in] _polecenie - polecenie.
     ''' \return Oddane dane.
     Private Function JK_PaczkomatyAPI_Oddaj_Dane(ByVal _polecenie As String)
-        ' The GET-style helper sends the login as NetworkCredential over _Url. The POST helper
-        ' instead sends the login in the body over _Urls. It returns the body as a string on
-        ' success and Nothing on any failure.
+        ' The GET-style helper sends the login as NetworkCredential, the POST helper in the body;
+        ' both over _Urls. It returns the body as a string on success and Nothing on any failure.
         JK_PaczkomatyAPI_Ustaw_DEMO()
         If _Loguj_komendy_API = True Then Form_Status_Dodaj_Opis("#P JK_PaczkomatyAPI_Oddaj_Dane(polecenie = " & _polecenie & ")")
 
@@ -137,7 +136,7 @@ Public Module Module_JK_PaczkomatyAPI
         Try
             ' _polecenie is appended as is, so callers must encode every value they put into it
             ' themselves.
-            Dim wrRequest As HttpWebRequest = WebRequest.Create(_Url & "?do=" & _polecenie)
+            Dim wrRequest As HttpWebRequest = WebRequest.Create(_Urls & "?do=" & _polecenie)
             wrRequest.Credentials = New NetworkCredential(_User, _Pass)
             wrRequest.Method = "POST"
             wrResponse = wrRequest.GetResponse
@@ -832,6 +831,7 @@ Public Module Module_JK_PaczkomatyAPI
         Dim pom_statusCode As HttpStatusCode = HttpStatusCode.ExpectationFailed
 
         pom_rData = JK_PaczkomatyAPI_Wyslij_Dane(_Urls & "?do=getsticker", "email=" & JK_PaczkomatyAPI_Url(_User) & "&password=" & JK_PaczkomatyAPI_Url(_Pass) & "&packcode=" & JK_PaczkomatyAPI_Url(_KodPaczki) & "&labelType=" & JK_PaczkomatyAPI_Url(_A4_A6P) & "&labelFormat=" & JK_PaczkomatyAPI_Url(_PDF_EPL2), pom_statusCode)
+        If pom_rData Is Nothing Then Return pom_statusCode.ToString
         Dim pom_rText As Object
 
         pom_rText = Encoding.UTF8.GetString(pom_rData, 0, pom_rData.Length)
@@ -858,6 +858,7 @@ Public Module Module_JK_PaczkomatyAPI
         Dim pom_statusCode As HttpStatusCode = HttpStatusCode.ExpectationFailed
 
         pom_rData = JK_PaczkomatyAPI_Wyslij_Dane(_Urls & "?do=setcustomerref", "email=" & JK_PaczkomatyAPI_Url(_User) & "&password=" & JK_PaczkomatyAPI_Url(_Pass) & "&packcode=" & JK_PaczkomatyAPI_Url(_KodPaczki) & "&customerref=" & JK_PaczkomatyAPI_Url(_Opis), pom_statusCode)
+        If pom_rData Is Nothing Then Return pom_statusCode.ToString
         pom_rText = Encoding.UTF8.GetString(pom_rData, 0, pom_rData.Length)
 
         ' Only a reply containing <status>Set</status> counts as success. Anything else goes
@@ -877,6 +878,7 @@ Public Module Module_JK_PaczkomatyAPI
         Dim pom_statusCode As HttpStatusCode = HttpStatusCode.ExpectationFailed
 
         pom_rData = JK_PaczkomatyAPI_Wyslij_Dane(_Urls & "?do=cancelpack", "email=" & JK_PaczkomatyAPI_Url(_User) & "&password=" & JK_PaczkomatyAPI_Url(_Pass) & "&packcode=" & JK_PaczkomatyAPI_Url(_KodPaczki), pom_statusCode)
+        If pom_rData Is Nothing Then Return pom_statusCode.ToString
         pom_rText = Encoding.UTF8.GetString(pom_rData, 0, pom_rData.Length)
 
         If InStr(pom_rText, "<status>Set</status>") <> 0 Then
@@ -893,6 +895,7 @@ Public Module Module_JK_PaczkomatyAPI
         Dim pom_statusCode As HttpStatusCode = HttpStatusCode.ExpectationFailed
 
         pom_rData = JK_PaczkomatyAPI_Wyslij_Dane(_Urls & "?do=change_packsize", "email=" & JK_PaczkomatyAPI_Url(_User) & "&password=" & JK_PaczkomatyAPI_Url(_Pass) & "&packcode=" & JK_PaczkomatyAPI_Url(_KodPaczki) & "&packsize=" & JK_PaczkomatyAPI_Url(_Wielkosc), pom_statusCode)
+        If pom_rData Is Nothing Then Return pom_statusCode.ToString
 
         Try
             pom_rData = Encoding.UTF8.GetString(pom_rData)
@@ -918,6 +921,7 @@ Public Module Module_JK_PaczkomatyAPI
         Dim pom_statusCode As HttpStatusCode = HttpStatusCode.ExpectationFailed
 
         pom_rData = JK_PaczkomatyAPI_Wyslij_Dane(_Urls & "?do=getconfirmprintout", "email=" & JK_PaczkomatyAPI_Url(_User) & "&password=" & JK_PaczkomatyAPI_Url(_Pass) & "&content=" & JK_PaczkomatyAPI_Url(_KodPaczki), pom_statusCode)
+        If pom_rData Is Nothing Then Return pom_statusCode.ToString
 
         If InStr(Encoding.UTF8.GetString(pom_rData), "<error key=") = 0 Then
             p_Wszystko = pom_rData
@@ -936,6 +940,7 @@ Public Module Module_JK_PaczkomatyAPI
         Dim pom_statusCode As HttpStatusCode = HttpStatusCode.ExpectationFailed
 
         pom_rData = JK_PaczkomatyAPI_Wyslij_Dane(_Urls & "?do=payforpack", "email=" & JK_PaczkomatyAPI_Url(_User) & "&password=" & JK_PaczkomatyAPI_Url(_Pass) & "&packcode=" & JK_PaczkomatyAPI_Url(_KodPaczki), pom_statusCode)
+        If pom_rData Is Nothing Then Return pom_statusCode.ToString
         pom_rText = Encoding.UTF8.GetString(pom_rData, 0, pom_rData.Length)
 
         ' The server may confirm payment either with a Set status or with a bare "1". Both give

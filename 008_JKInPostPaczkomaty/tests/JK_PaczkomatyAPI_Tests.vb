@@ -18,8 +18,11 @@ Public Class JK_PaczkomatyAPI_Tests
         Try
             _InPost.StandardOutput.ReadLine()
             Module_JK_Licencja._Czy_Wersja_Demo = False
-            _Url = "http://127.0.0.1:" & _Port & "/"
-            _Urls = _Url
+            ' Błędy bez okna statusu, które tu, bez SQL, pokazałoby komunikat.
+            JK_Module1._Czy_Uzywac_Nowe_Okno_Statusu = True
+            ' Login i hasło idą tylko przez adres https (_Urls); pod adresem http nikt nie słucha.
+            _Url = "http://127.0.0.1:1/"
+            _Urls = "http://127.0.0.1:" & _Port & "/"
             _User = "user@example.com"
             _Pass = "HASLO_API"
             Dim _Paczka As Object = JK_Paczkomaty_Paczka_Dodaj("T1", False, "", "jan@example.com", "600100200", "KRA010", "A", False)
@@ -36,6 +39,11 @@ Public Class JK_PaczkomatyAPI_Tests
             Assert.Contains(_Kod, Text.Encoding.ASCII.GetString(_Potwierdzenie))
 
             Assert.Equal({"OK", "user@example.com", "KRA010", "KRA01M"}, CType(JK_Paczkomaty_Odszukaj_Klienta("user@example.com"), ArrayList).Cast(Of String).ToArray)
+
+            ' Serwer nie odpowiada: etykieta i opłata oddają błąd zamiast wyjątku.
+            _Urls = "http://127.0.0.1:1/"
+            Assert.Equal("ExpectationFailed", JK_Paczkomaty_Oddaj_Etykiety(_Kod, "A4", "PDF", IO.Path.GetTempPath))
+            Assert.Equal("ExpectationFailed", JK_Paczkomaty_Oplac_Paczke(_Kod))
         Finally
             _InPost.Kill()
         End Try
