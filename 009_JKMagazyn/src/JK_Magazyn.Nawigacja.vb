@@ -61,6 +61,8 @@ Partial Public Class JK_Magazyn
 
     Private Sub Button_Do_Wprowadzanie_Click(sender As Object, e As EventArgs) Handles Button_Do_Wprowadzanie.Click
         Dim _Czy_Blokada As Boolean = False
+        ' The selected row is the document opened: its number replaces text typed without Enter.
+        TextBox_Dokument.Text = DGV_WZ.SelectedRows(0).Cells(2).Value.ToString.Trim
 
         ' The document type comes from the first two characters, case-insensitive. Only WZ
         ' documents get a label template chosen.

@@ -421,39 +421,39 @@ Module Module_Podstawowy
         Application.DoEvents()
     End Sub
     ''' <summary>
-    ''' When numeric-keypad mode is off, keypad digits act as shortcuts and the result is Nothing.
+    ''' When numeric-keypad mode is off, keypad digits act as shortcuts and the result is empty.
     ''' Otherwise it returns _Klawisz_Else unchanged.
     ''' </summary>
     Public Function Klawisz_NumPad(ByVal _Klawisz As Keys, ByVal _Klawisz_Else As Object) As Object
         If _Klawiatura_Numeryczna = False Then
             Select Case Asc(_Klawisz) - 96
                 Case 0
-                    Wykonaj_Etykiete_Dodatkowa(Keys.F12)
+                    Wykonaj_Klawisz_F(Keys.F12)
                 Case 1
-                    Wykonaj_Etykiete_Dodatkowa(Keys.F11)
+                    Wykonaj_Klawisz_F(Keys.F11)
                 Case 2
-                    Wykonaj_Etykiete_Dodatkowa(Keys.F2)
+                    Wykonaj_Klawisz_F(Keys.F2)
                 Case 3
-                    Wykonaj_Etykiete_Dodatkowa(Keys.F3)
+                    Wykonaj_Klawisz_F(Keys.F3)
                 Case 4
-                    Wykonaj_Etykiete_Dodatkowa(Keys.F4)
+                    Wykonaj_Klawisz_F(Keys.F4)
                 Case 5
-                    Wykonaj_Etykiete_Dodatkowa(Keys.F5)
+                    Wykonaj_Klawisz_F(Keys.F5)
                 Case 6
-                    Wykonaj_Etykiete_Dodatkowa(Keys.F6)
+                    Wykonaj_Klawisz_F(Keys.F6)
                 Case 7
-                    Wykonaj_Etykiete_Dodatkowa(Keys.F7)
+                    Wykonaj_Klawisz_F(Keys.F7)
                 Case 8
-                    Wykonaj_Etykiete_Dodatkowa(Keys.F8)
+                    Wykonaj_Klawisz_F(Keys.F8)
                 Case 9
-                    Wykonaj_Etykiete_Dodatkowa(Keys.F9)
+                    Wykonaj_Klawisz_F(Keys.F9)
                 Case Else
                     Return _Klawisz_Else
             End Select
         Else
             Return _Klawisz_Else
         End If
-        Return Nothing
+        Return ""
     End Function
 
     ''' <summary>
@@ -605,6 +605,16 @@ Module Module_Podstawowy
             End If
         ElseIf _klawisz = Keys.F4 Or (_Klawiatura_Numeryczna = False And _klawisz = Keys.NumPad4) Then
             If JK_Magazyn.Button_Do_Wprowadzanie.Visible And JK_Magazyn.Button_Do_Wprowadzanie.Enabled Then
+                ' The selected row is the document opened: its number replaces text typed without Enter.
+                JK_Magazyn.TextBox_Dokument.Text = JK_Magazyn.DGV_WZ.SelectedRows(0).Cells(2).Value.ToString.Trim
+                ' A locked document is refused, as by the button, before any session row is written.
+                Dim dt_Blokada As DataTable = Tabela_Select("*", "dbo.JK_Magazyn_Blokada", "JK_Mag_Blk_DokID=" & _pom_DokumentID)
+                If dt_Blokada.Rows.Count > 0 AndAlso dt_Blokada.Rows(0)("JK_Mag_Blk_Blokada") Then
+                    Komunikat1.Label_Nazwa_Z_EAN.Text = "UWAGA !!!"
+                    Komunikat1.Label_Opis.Text = "Dokument jest zablokowany !"
+                    Komunikat1.ShowDialog(JK_Magazyn)
+                    Exit Sub
+                End If
                 ' The session stamp is the server's current time. The query needs at least one row
                 ' in cdn.tranag to return it.
                 _Sesja = Tabela_Select("top(1) getdate()", "cdn.tranag").Rows(0)(0)
@@ -1065,7 +1075,7 @@ Module Module_Podstawowy
             DO_SQL = DO_SQL & " 	[JK_Mag_Elem_Ilosc_Skan] [int] NOT NULL, " & vbNewLine
             DO_SQL = DO_SQL & " 	[JK_Mag_Elem_Ilosc_Skan_Nadwyzka] [int] NOT NULL, " & vbNewLine
             DO_SQL = DO_SQL & " 	[Dok_ID] [int] NOT NULL " & vbNewLine
-            DO_SQL = DO_SQL & " ) ON [PRIMARY] TEXTIMAGE_ON [PRIMARY] " & vbNewLine
+            DO_SQL = DO_SQL & " ) ON [PRIMARY] " & vbNewLine
             Tabela_WykonajPolecenie(DO_SQL)
         End If
 

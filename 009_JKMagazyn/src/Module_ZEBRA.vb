@@ -492,7 +492,7 @@ Module Module_ZEBRA
 
                 _Plik_Etykiety = File.Create(_SciezkaTemp & "etykieta.txt")
 
-                Dim info = New UTF8Encoding(True).GetBytes(_etykieta)
+                Dim info = Encoding.GetEncoding(1250).GetBytes(_etykieta)
                 _Plik_Etykiety.Write(info, 0, info.Length)
                 _Plik_Etykiety.Close()
                 SuccessfullySaved = True

@@ -148,6 +148,47 @@ Partial Public Class JK_Magazyn_Tests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Tekst dokumentu zmieniony bez Enter przy wybranym wierszu RO/1/2026: otwarty (przyciskiem albo F4)
+    ''' jest RO/1/2026 i jego numer jest na etykietach, także po skanie; typ dokumentu (nie WZ) z niego.
+    ''' </summary>
+    <Fact>
+    Public Sub Otwarcie_po_zmianie_tekstu_bez_Enter_pokazuje_numer_wybranego_dokumentu()
+        For Each _F4 In {False, True}
+            Using _Okna As New Okna_Dialogowe, _Forma = Zaloguj(Uruchom())
+                Dim _DGV = Kontrolka(Of DataGridView)(_Forma, "DGV_WZ")
+                _DGV.ClearSelection()
+                _DGV.Rows(0).Selected = True
+                Application.DoEvents()
+                Kontrolka(Of TextBox)(_Forma, "TextBox_Dokument").Text = "WZ/2/2026"
+                If _F4 Then Klawisz(_Forma, Keys.F4) Else Kontrolka(Of Button)(_Forma, "Button_Do_Wprowadzanie").PerformClick()
+                Application.DoEvents()
+                Dim _Elementy = Kontrolka(Of DataGridView)(_Forma, "DGV_WZ_ELEM")
+                Assert.Equal("A=4/0", Pozycje(_Elementy)(0))
+                Assert.Equal({"RO/1/2026", "RO/1/2026", "RO/1/2026"}, {"Label_Wybrany_Dokument", "Label_Zapis_Dokumentu", "Label_Wydr_dok"}.Select(Function(n) Kontrolka(Of Label)(_Forma, n).Text).ToArray)
+                If Not _F4 Then Assert.False(GetType(Global.JK_Magazyn.JK_Magazyn).Assembly.GetType("JK_Magazyn.Module_BarTender").GetField("_Czy_Wz").GetValue(Nothing))
+                Wpisz(_Elementy, "5900000000011" & vbCr)
+                Assert.Equal("RO/1/2026", Kontrolka(Of Label)(_Forma, "Label_Wybrany_Dokument").Text)
+            End Using
+        Next
+    End Sub
+
+    ''' <summary>F4 otwiera dokument jak przycisk: zablokowany RO/2/2026 jest odrzucony, bez wiersza sesji.</summary>
+    <Fact>
+    Public Sub Otwarcie_klawiszem_F4_odmawia_zablokowanego_dokumentu()
+        Using _Okna As New Okna_Dialogowe, _Forma = Zaloguj(Uruchom())
+            Dim _DGV = Kontrolka(Of DataGridView)(_Forma, "DGV_WZ")
+            _DGV.ClearSelection()
+            _DGV.Rows(1).Selected = True
+            Application.DoEvents()
+            Klawisz(_Forma, Keys.F4)
+            Assert.Contains(_Okna.Komunikaty, Function(k) k.StartsWith("Komunikat1"))
+            Assert.Equal("Dokument jest zablokowany !", Kontrolka(Of Label)(Forma("Komunikat1"), "Label_Opis").Text)
+            Assert.False(Kontrolka(Of Panel)(_Forma, "Panel_Wprowadzanie_Danych").Visible)
+            Assert.Empty(Wiersze(_Firma, "SELECT JK_Mag_ID FROM dbo.JK_Magazyn WHERE JK_Mag_DokID = 2").Rows)
+        End Using
+    End Sub
+
     Private Shared Function Skan(_Elem As Integer, _Twr As Integer) As String
         Return String.Join("/", Wiersze(_Firma, "SELECT JK_Mag_Elem_Ilosc_Skan, JK_Mag_Elem_Ilosc_Skan_Nadwyzka FROM dbo.JK_Magazyn_Elem WHERE JK_Mag_Elem_DokID = 1 AND JK_Mag_Elem_ElemID = " & _Elem & " AND JK_Mag_Elem_TwrID = " & _Twr).Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0)).ToString("0.##") & "+" & CDec(r(1)).ToString("0.##")))
     End Function

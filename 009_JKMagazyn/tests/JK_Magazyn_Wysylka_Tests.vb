@@ -177,8 +177,9 @@ Partial Public Class JK_Magazyn_Tests
                 "INSERT INTO CDN.DefAtrybuty (DeA_DeAId, DeA_Kod, DeA_Typ, DeA_Format) VALUES (1, 'KOLOR', 1, 1); INSERT INTO CDN.TwrAtrybuty (TwA_TwrId, TwA_DeAId, TwA_WartoscTxt) VALUES (1, 1, 'czerwony')")
             Dim _Elementy = Otworz(_Forma, 0)
             Drukuj_Etykiete(_Forma, _Elementy, 1)
-            Dim _Etykieta As String = IO.File.ReadAllText(IO.Path.Combine(_Wydruki, "zebra"))
-            Assert.Equal("[ " & ChrW(377) & "b " & ChrW(347) & ChrW(728) & "d" & ChrW(166) & "|  wielka| skrzynia][abcdefghij|ABCDEFGHIJ|xyz][czerwony][][5900000000011]", _Etykieta)
+            ' Drukarka dostaje bajty kodu Mazovia (Ą = 8F, Ł = 9C, ó = A2, ź = A6), każdy znak jednym bajtem, bez BOM.
+            Dim _Etykieta As String = Text.Encoding.GetEncoding(28591).GetString(IO.File.ReadAllBytes(IO.Path.Combine(_Wydruki, "zebra")))
+            Assert.Equal("[ " & ChrW(&H8F) & "b " & ChrW(&H9C) & ChrW(&HA2) & "d" & ChrW(&HA6) & "|  wielka| skrzynia][abcdefghij|ABCDEFGHIJ|xyz][czerwony][][5900000000011]", _Etykieta)
         End Using
     End Sub
 
