@@ -77,7 +77,7 @@ Module Baselinker
         File.WriteAllText(_Plik, dane.ToString(Formatting.Indented))
     End Sub
 
-    ' The body is not URL-encoded by 002 (its JSON goes as it is), so "parameters=" takes the rest.
+    ' Each value is URL-encoded; "parameters=", the last field, takes the rest of the body.
     Private Function Pole(body As String, nazwa As String) As String
         Dim p = If(body.StartsWith(nazwa & "="), 0, body.IndexOf("&" & nazwa & "="))
         If p < 0 Then Return Nothing
