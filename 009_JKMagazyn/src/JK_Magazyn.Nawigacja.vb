@@ -59,8 +59,22 @@ Partial Public Class JK_Magazyn
         TextBox_Dokument.Select(TextBox_Dokument.Text.Length, 0)
     End Sub
 
+    ''' <summary>
+    ''' A locked document is refused with a message before any session row is written or label
+    ''' chosen; True when it is locked. The button and F4 both open a document through it.
+    ''' </summary>
+    Friend Function Dokument_Zablokowany() As Boolean
+        Dim dt_Blokada As DataTable = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("*", "dbo.JK_Magazyn_Blokada", "JK_Mag_Blk_DokID=" & _pom_DokumentID, "", False, 0)
+        If dt_Blokada.Rows.Count > 0 AndAlso dt_Blokada.Rows(0)("JK_Mag_Blk_Blokada") Then
+            Komunikat1.Label_Nazwa_Z_EAN.Text = "UWAGA !!!"
+            Komunikat1.Label_Opis.Text = "Dokument jest zablokowany !"
+            Komunikat1.ShowDialog(Me)
+            Return True
+        End If
+        Return False
+    End Function
+
     Private Sub Button_Do_Wprowadzanie_Click(sender As Object, e As EventArgs) Handles Button_Do_Wprowadzanie.Click
-        Dim _Czy_Blokada As Boolean = False
         ' The selected row is the document opened: its number replaces text typed without Enter.
         TextBox_Dokument.Text = DGV_WZ.SelectedRows(0).Cells(2).Value.ToString.Trim
 
@@ -71,20 +85,7 @@ Partial Public Class JK_Magazyn
         Else
             _Czy_Wz = False
         End If
-        ' A locked document is refused before any session row is written or label chosen.
-        Dim dt_Blokada As DataTable = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("*", "dbo.JK_Magazyn_Blokada", "JK_Mag_Blk_DokID=" & _pom_DokumentID, "", False, 0)
-        If dt_Blokada.Rows.Count > 0 Then
-            Dim _Blok As Boolean = dt_Blokada.Rows(0)("JK_Mag_Blk_Blokada")
-            If _Blok = True Then
-                _Czy_Blokada = True
-            End If
-        End If
-        If _Czy_Blokada = True Then
-            Komunikat1.Label_Nazwa_Z_EAN.Text = "UWAGA !!!"
-            Komunikat1.Label_Opis.Text = "Dokument jest zablokowany !"
-            Komunikat1.ShowDialog(Me)
-            Exit Sub
-        End If
+        If Dokument_Zablokowany() Then Exit Sub
         ' The session stamp is taken from the database server clock, so all terminals share one
         ' time. This throws if cdn.tranag has no rows.
         _Sesja = JK_Bibliotekax_4.Module_JK_Tabele.Tabela_Select("top(1) getdate()", "cdn.tranag", "", "", False, 0).Rows(0)(0)

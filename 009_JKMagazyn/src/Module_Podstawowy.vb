@@ -607,14 +607,7 @@ Module Module_Podstawowy
             If JK_Magazyn.Button_Do_Wprowadzanie.Visible And JK_Magazyn.Button_Do_Wprowadzanie.Enabled Then
                 ' The selected row is the document opened: its number replaces text typed without Enter.
                 JK_Magazyn.TextBox_Dokument.Text = JK_Magazyn.DGV_WZ.SelectedRows(0).Cells(2).Value.ToString.Trim
-                ' A locked document is refused, as by the button, before any session row is written.
-                Dim dt_Blokada As DataTable = Tabela_Select("*", "dbo.JK_Magazyn_Blokada", "JK_Mag_Blk_DokID=" & _pom_DokumentID)
-                If dt_Blokada.Rows.Count > 0 AndAlso dt_Blokada.Rows(0)("JK_Mag_Blk_Blokada") Then
-                    Komunikat1.Label_Nazwa_Z_EAN.Text = "UWAGA !!!"
-                    Komunikat1.Label_Opis.Text = "Dokument jest zablokowany !"
-                    Komunikat1.ShowDialog(JK_Magazyn)
-                    Exit Sub
-                End If
+                If JK_Magazyn.Dokument_Zablokowany() Then Exit Sub
                 ' The session stamp is the server's current time. The query needs at least one row
                 ' in cdn.tranag to return it.
                 _Sesja = Tabela_Select("top(1) getdate()", "cdn.tranag").Rows(0)(0)
