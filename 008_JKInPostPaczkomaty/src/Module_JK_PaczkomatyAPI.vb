@@ -159,8 +159,10 @@ Public Module Module_JK_PaczkomatyAPI
         ' Expects the shape <error key="KEY">TEXT</error>. The key starts 12 characters after the
         ' start of `<error key=` and ends at the first `">`. The text runs from there to
         ' `</error>`. For example, `<error key="AUTH">Bad login</error>` gives {"BŁĄD", "AUTH",
-        ' "Bad login"}. The input must contain that element; any `">` earlier in the text would
-        ' shift both values.
+        ' "Bad login"}. Without that element (no reply, or a reply that is no error) the key is
+        ' empty and the text is the whole reply. Any `">` earlier in the text would shift both
+        ' values.
+        If InStr(_XML_Bledu, "<error key=" & Chr(34)) = 0 Then Return {"BŁĄD", "", _XML_Bledu}
         Dim pom_display_BLAD As String
 
         pom_display_BLAD = _XML_Bledu

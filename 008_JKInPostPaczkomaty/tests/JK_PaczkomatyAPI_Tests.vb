@@ -40,10 +40,11 @@ Public Class JK_PaczkomatyAPI_Tests
 
             Assert.Equal({"OK", "user@example.com", "KRA010", "KRA01M"}, CType(JK_Paczkomaty_Odszukaj_Klienta("user@example.com"), ArrayList).Cast(Of String).ToArray)
 
-            ' Serwer nie odpowiada: etykieta i opłata oddają błąd zamiast wyjątku.
+            ' Serwer nie odpowiada: etykieta, opłata i status oddają błąd zamiast wyjątku.
             _Urls = "http://127.0.0.1:1/"
             Assert.Equal("ExpectationFailed", JK_Paczkomaty_Oddaj_Etykiety(_Kod, "A4", "PDF", IO.Path.GetTempPath))
             Assert.Equal("ExpectationFailed", JK_Paczkomaty_Oplac_Paczke(_Kod))
+            Assert.Equal("BŁĄD", JK_Paczkomaty_Status_Przesylki(_Kod)(0))
         Finally
             _InPost.Kill()
         End Try

@@ -47,7 +47,7 @@ Module Module_ZEBRA
         ' after the loop. A placeholder that an earlier row has already replaced is not filled
         ' again by later rows.
         _Etykieta = _Wzor_Etykiety
-        Dim _DT_Elementy As DataTable = Tabela_Select("*", "JK_Magazyn_Elem", "JK_Mag_Elem_DokID = " & JK_Mag_Elem_DokID, "", False, 0)
+        Dim _DT_Elementy As DataTable = Tabela_Select("*, JK_Mag_Elem_TwrID AS Twr_TwrID", "JK_Magazyn_Elem", "JK_Mag_Elem_DokID = " & JK_Mag_Elem_DokID, "", False, 0)
 
         For Each r1 As DataRow In _DT_Elementy.Rows
             Dim _DT_Twrb As DataTable = Tabela_Select("*", "cdn.Towary", "Twr_TwrID = " & r1("Twr_TwrID"), "", False, 0)
@@ -231,7 +231,7 @@ Module Module_ZEBRA
 
                             ' The same fill-and-strip as for product attributes, using
                             ' "@@E_ATR_<code>_ATR_E@@" placeholders and values from TraElemAtr.
-                            DT_atrybuty = Tabela_Select("CDN.DefAtrybuty.DeA_Kod, CASE WHEN DeA_Format = 4 THEN CASE WHEN CAST(DateAdd(day, CAST(TrA_Wartosc AS int), CAST('1800-12-28' AS date)) AS nvarchar(20)) = '1800-12-28' THEN '' ELSE CAST(DateAdd(day, CAST(TrA_Wartosc AS int), CAST('1800-12-28' AS date)) AS nvarchar(20)) END ELSE TrA_Wartosc END AS TrA_Wartosc, CDN.TraElemAtr.TrA_TrEId", "CDN.DefAtrybuty INNER JOIN CDN.TraElemAtr ON CDN.DefAtrybuty.DeA_DeAId = CDN.TraElemAtr.TrA_DeAId", "(CDN.DefAtrybuty.DeA_Typ = 1) AND (CDN.DefAtrybuty.DeA_Format < 5) AND (CDN.TraElemAtr.TrA_TrEId = " & r1("Twr_TwrID") & ")", "", False, 0)
+                            DT_atrybuty = Tabela_Select("CDN.DefAtrybuty.DeA_Kod, CASE WHEN DeA_Format = 4 THEN CASE WHEN CAST(DateAdd(day, CAST(TrA_Wartosc AS int), CAST('1800-12-28' AS date)) AS nvarchar(20)) = '1800-12-28' THEN '' ELSE CAST(DateAdd(day, CAST(TrA_Wartosc AS int), CAST('1800-12-28' AS date)) AS nvarchar(20)) END ELSE TrA_Wartosc END AS TrA_Wartosc, CDN.TraElemAtr.TrA_TrEId", "CDN.DefAtrybuty INNER JOIN CDN.TraElemAtr ON CDN.DefAtrybuty.DeA_DeAId = CDN.TraElemAtr.TrA_DeAId", "(CDN.DefAtrybuty.DeA_Typ = 1) AND (CDN.DefAtrybuty.DeA_Format < 5) AND (CDN.TraElemAtr.TrA_TrEId = " & r1("JK_Mag_Elem_ElemID") & ")", "", False, 0)
                             For Each Row3 As DataRow In DT_atrybuty.Rows
                                 _Etykieta = _Etykieta.Replace("@@E_ATR_" & Row3("DeA_Kod") & "_ATR_E@@", Row3("TrA_Wartosc"))
                             Next
@@ -440,7 +440,7 @@ Module Module_ZEBRA
 
                         End If
 
-                        DT_atrybuty = Tabela_Select("CDN.DefAtrybuty.DeA_Kod, CASE WHEN DeA_Format = 4 THEN CASE WHEN CAST(DateAdd(day, CAST(TrA_Wartosc AS int), CAST('1800-12-28' AS date)) AS nvarchar(20)) = '1800-12-28' THEN '' ELSE CAST(DateAdd(day, CAST(TrA_Wartosc AS int), CAST('1800-12-28' AS date)) AS nvarchar(20)) END ELSE TrA_Wartosc END AS TrA_Wartosc, CDN.TraElemAtr.TrA_TrEId", "CDN.DefAtrybuty INNER JOIN CDN.TraElemAtr ON CDN.DefAtrybuty.DeA_DeAId = CDN.TraElemAtr.TrA_DeAId", "(CDN.DefAtrybuty.DeA_Typ = 1) AND (CDN.DefAtrybuty.DeA_Format < 5) AND (CDN.TraElemAtr.TrA_TrEId = " & _Twr_TwrID & ")", "", False, 0)
+                        DT_atrybuty = Tabela_Select("CDN.DefAtrybuty.DeA_Kod, CASE WHEN DeA_Format = 4 THEN CASE WHEN CAST(DateAdd(day, CAST(TrA_Wartosc AS int), CAST('1800-12-28' AS date)) AS nvarchar(20)) = '1800-12-28' THEN '' ELSE CAST(DateAdd(day, CAST(TrA_Wartosc AS int), CAST('1800-12-28' AS date)) AS nvarchar(20)) END ELSE TrA_Wartosc END AS TrA_Wartosc, CDN.TraElemAtr.TrA_TrEId", "CDN.DefAtrybuty INNER JOIN CDN.TraElemAtr ON CDN.DefAtrybuty.DeA_DeAId = CDN.TraElemAtr.TrA_DeAId", "(CDN.DefAtrybuty.DeA_Typ = 1) AND (CDN.DefAtrybuty.DeA_Format < 5) AND (CDN.TraElemAtr.TrA_TrEId = " & JK_Magazyn.DGV_WZ_ELEM.SelectedRows(0).Cells("DGV_WZ_ELEM_ELEMID").Value & ")", "", False, 0)
                         For Each Row3 As DataRow In DT_atrybuty.Rows
                             _Etykieta = _Etykieta.Replace("@@E_ATR_" & Row3("DeA_Kod") & "_ATR_E@@", Row3("TrA_Wartosc"))
                         Next

@@ -170,16 +170,32 @@ Partial Public Class JK_Magazyn_Tests
         Dim _Wydruki As String = Drukarki()
         Dim _Szablony As String = IO.Path.Combine(_Wydruki, "szablony")
         IO.Directory.CreateDirectory(_Szablony)
-        IO.File.WriteAllText(IO.Path.Combine(_Szablony, "T.txt"), "[@@n@@|@@n2@@|@@n3@@][@@o@@|@@o2@@|@@o3@@][@@T_ATR_KOLOR_ATR_T@@][@@T_ATR_BRAK_ATR_T@@][1234567890128]")
+        IO.File.WriteAllText(IO.Path.Combine(_Szablony, "T.txt"), "[@@n@@|@@n2@@|@@n3@@][@@o@@|@@o2@@|@@o3@@][@@T_ATR_KOLOR_ATR_T@@][@@T_ATR_BRAK_ATR_T@@][@@E_ATR_PARTIA_ATR_E@@][1234567890128]")
         Using _Okna As New Okna_Dialogowe, _Forma = Zaloguj(Uruchom(False, New Dictionary(Of String, String) From {{"Wydruk etykiet na ZEBRA <Tak/Nie>", "Tak"},
                 {"Ścieżka do etykiet", _Szablony}, {"Nazwa etykiet", "T.txt"}, {"Ścieżka do drukarki ZEBRA", "zebra"}, {"Czy ogonki", "Tak"}, {"Ile znaków w lini", "10"}, {"Czekaj między etykietami (w milisekundach)", "10"}}))
-            Sql(_Firma, "UPDATE CDN.Towary SET Twr_Nazwa = 'Ąb Łódź wielka skrzynia', Twr_Opis = 'abcdefghijABCDEFGHIJxyz', Twr_SWW = '' WHERE Twr_TwrId = 1; " &
-                "INSERT INTO CDN.DefAtrybuty (DeA_DeAId, DeA_Kod, DeA_Typ, DeA_Format) VALUES (1, 'KOLOR', 1, 1); INSERT INTO CDN.TwrAtrybuty (TwA_TwrId, TwA_DeAId, TwA_WartoscTxt) VALUES (1, 1, 'czerwony')")
+            ' Towar 1 stoi w pozycji 5 dokumentu; atrybut pozycji 1 należy do innej pozycji.
+            Sql(_Firma, "UPDATE CDN.Towary SET Twr_Nazwa = 'Ąb Łódź wielka skrzynia', Twr_Opis = 'abcdefghijABCDEFGHIJxyz', Twr_SWW = '' WHERE Twr_TwrId = 1; UPDATE CDN.TraElem SET TrE_TrEID = 5 WHERE TrE_TrEID = 1; " &
+                "DELETE FROM CDN.DefAtrybuty; DELETE FROM CDN.TraElemAtr; INSERT INTO CDN.DefAtrybuty (DeA_DeAId, DeA_Kod, DeA_Typ, DeA_Format) VALUES (1, 'KOLOR', 1, 1), (2, 'PARTIA', 1, 1); " &
+                "INSERT INTO CDN.TwrAtrybuty (TwA_TwrId, TwA_DeAId, TwA_WartoscTxt) VALUES (1, 1, 'czerwony'); INSERT INTO CDN.TraElemAtr (TrA_TrEId, TrA_DeAId, TrA_Wartosc) VALUES (5, 2, 'P-7'), (1, 2, 'obca')")
             Dim _Elementy = Otworz(_Forma, 0)
             Drukuj_Etykiete(_Forma, _Elementy, 1)
             ' Drukarka dostaje bajty kodu Mazovia (Ą = 8F, Ł = 9C, ó = A2, ź = A6), każdy znak jednym bajtem, bez BOM.
             Dim _Etykieta As String = Text.Encoding.GetEncoding(28591).GetString(IO.File.ReadAllBytes(IO.Path.Combine(_Wydruki, "zebra")))
-            Assert.Equal("[ " & ChrW(&H8F) & "b " & ChrW(&H9C) & ChrW(&HA2) & "d" & ChrW(&HA6) & "|  wielka| skrzynia][abcdefghij|ABCDEFGHIJ|xyz][czerwony][][5900000000011]", _Etykieta)
+            Assert.Equal("[ " & ChrW(&H8F) & "b " & ChrW(&H9C) & ChrW(&HA2) & "d" & ChrW(&HA6) & "|  wielka| skrzynia][abcdefghij|ABCDEFGHIJ|xyz][czerwony][][P-7][5900000000011]", _Etykieta)
+        End Using
+    End Sub
+
+    ''' <summary>Etykieta kartonu: towar i atrybuty pozycji z wierszy dokumentu (pozycja 3 to towar 1).</summary>
+    <Fact>
+    Public Sub Etykieta_kartonu_z_atrybutami_pozycji_dokumentu()
+        Dim _Wydruki As String = Drukarki()
+        IO.File.WriteAllText(IO.Path.Combine(_Wydruki, "K.txt"), "[@@k@@][@@E_ATR_PARTIA_ATR_E@@]")
+        Using _Okna As New Okna_Dialogowe, _Forma = Uruchom(False, New Dictionary(Of String, String) From {{"Ścieżka do etykiet", _Wydruki}, {"Nazwa etykiety Karton", "K.txt"},
+                {"Ścieżka do drukarki ZEBRA", "zebra"}, {"Ile znaków w lini", "10"}, {"Czekaj między etykietami (w milisekundach)", "10"}})
+            Sql(_Firma, "INSERT INTO dbo.JK_Magazyn_Elem (JK_Mag_Elem_DokID, JK_Mag_Elem_ElemID, JK_Mag_Elem_TwrID, JK_Mag_Elem_Ilosc_Dok) VALUES (1, 3, 1, 4); UPDATE CDN.Towary SET Twr_SWW = '', Twr_Opis = '' WHERE Twr_TwrId = 1; DELETE FROM CDN.DefAtrybuty; DELETE FROM CDN.TraElemAtr; " &
+                "INSERT INTO CDN.DefAtrybuty (DeA_DeAId, DeA_Kod, DeA_Typ, DeA_Format) VALUES (2, 'PARTIA', 1, 1); INSERT INTO CDN.TraElemAtr (TrA_TrEId, TrA_DeAId, TrA_Wartosc) VALUES (3, 2, 'P-7'), (1, 2, 'obca')")
+            GetType(Global.JK_Magazyn.JK_Magazyn).Assembly.GetType("JK_Magazyn.Module_ZEBRA").GetMethod("ZEBRA_Drukuj_Karton").Invoke(Nothing, {1, 1})
+            Assert.Equal("[A][P-7]", IO.File.ReadAllText(IO.Path.Combine(_Wydruki, "zebra")))
         End Using
     End Sub
 
